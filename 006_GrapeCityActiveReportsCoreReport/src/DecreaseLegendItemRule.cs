@@ -1,0 +1,111 @@
+namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
+{
+    internal class DecreaseLegendItemRule : LegendRule, LegendRuleBuilder, IInterfaceQueryable, IPluginInfo
+    {
+        private string pluginName;
+        private string pluginType;
+        private double pluginPriority;
+
+        public DecreaseLegendItemRule()
+        {
+            name = ResourceStrings.LookupString("", 58234);
+            type = ResourceStrings.LookupString("", 58234);
+            priority = EmbeddedArrays.GetDouble(0);
+        }
+
+        public string ruleType
+        {
+            get
+            {
+                return ResourceStrings.LookupString("", 59019);
+            }
+        }
+
+        public double rulePriority
+        {
+            get
+            {
+                return priority;
+            }
+        }
+
+        public bool conformity(IPointView2 view)
+        {
+            if (view is IPointView)
+            {
+                IPreviousValue displayValue = (view as IPointView)._getDisplayValue();
+                if (displayValue != null)
+                {
+                    double current = displayValue.value.HasValue
+                        ? displayValue.value.Value
+                        : EmbeddedArrays.GetDouble(0);
+                    double? previous = displayValue.previous;
+                    if (previous.HasValue)
+                    {
+                        return current < previous.Value;
+                    }
+                    return current < EmbeddedArrays.GetDouble(0);
+                }
+            }
+            return EmbeddedArrays.GetInt(0) != 0;
+        }
+
+        public LegendRule buildRule(IPlotDefinition definition, string ruleTypeName)
+        {
+            if (ruleTypeName == ruleType)
+            {
+                return this;
+            }
+            return null;
+        }
+
+        public string name
+        {
+            get
+            {
+                return pluginName;
+            }
+            private set
+            {
+                pluginName = value;
+            }
+        }
+
+        public string type
+        {
+            get
+            {
+                return pluginType;
+            }
+            private set
+            {
+                pluginType = value;
+            }
+        }
+
+        public double priority
+        {
+            get
+            {
+                return pluginPriority;
+            }
+            private set
+            {
+                pluginPriority = value;
+            }
+        }
+
+        public IInterfaceQueryable queryInterface(string interfaceName)
+        {
+            if (interfaceName == ResourceStrings.LookupString("", 61135)
+                || interfaceName == ResourceStrings.LookupString("", 57614)
+                || interfaceName == ResourceStrings.LookupString("", 62272))
+            {
+                return this;
+            }
+            return null;
+        }
+
+        public static readonly DecreaseLegendItemRule _defaultPlugin = new DecreaseLegendItemRule();
+    }
+}

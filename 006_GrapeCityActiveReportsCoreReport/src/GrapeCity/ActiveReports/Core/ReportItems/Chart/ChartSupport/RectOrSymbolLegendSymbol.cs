@@ -1,0 +1,57 @@
+namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
+{
+    internal class RectOrSymbolLegendSymbol : LegendSymbolItemBase
+	{
+        private readonly bool __showSymbol;
+        private bua __rect;
+
+        public RectOrSymbolLegendSymbol(ILegendItem legendItemView, bool showSymbol = false, cgd gridCell = null, ISymbolStyleBuilder styleBuilder = null) : base(legendItemView, gridCell, styleBuilder)
+        {
+            this.__showSymbol = showSymbol;
+        }
+
+        public override bool _showSymbol()
+        {
+            return this.__showSymbol;
+        }
+
+        protected override void __nb594d2b8c62ff0e490233123(cji context, eew availableRect, buq dataPointStyleOption)
+        {
+            double size = availableRect.width < availableRect.height ? availableRect.width : availableRect.height;
+            if (!this._showSymbol())
+            {
+                __rect = new buc((availableRect.left + availableRect.right) / 2 - size / 2, availableRect.top, size, size,
+                    _buildSymbolStyle(dataPointStyleOption), null, null);
+            }
+        }
+
+        public override void _render(cji context, buq dataPointStyleOption)
+        {
+            if (this._showSymbol())
+            {
+                base._render(context, dataPointStyleOption);
+            }
+            else
+            {
+                if (this.__rect != null)
+                {
+                    __updateStyle(this.__rect._getStyle(), dataPointStyleOption);
+                    this.__rect._draw(context);
+                }
+            }
+        }
+
+        protected eey _buildSymbolStyle(buq dataPointStyleOption)
+        {
+            eey style = ehu._buildStrokeStyle(null, null, 1, null, null);
+            ehu._applyStyle(style, base._legendItemView()._getLegendView()._getPlotAreaView()._buildLegendSymbolStyle(this, dataPointStyleOption, false));
+            return style;
+        }
+
+        private void __updateStyle(eey temp, buq dataPointStyleOption)
+        {
+            ehu._clearStyle(temp);
+            ehu._applyStyle(temp, _buildSymbolStyle(dataPointStyleOption));
+        }
+    }
+}

@@ -1,0 +1,10 @@
+namespace GrapeCity.DataVisualization.Options
+{
+	/// <summary>
+	/// Auto is its only member.
+	/// </summary>
+	internal enum HeaderFooterWidthOptionType
+	{
+		Auto,
+	}
+}

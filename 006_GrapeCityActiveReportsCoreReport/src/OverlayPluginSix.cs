@@ -1,0 +1,78 @@
+namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
+{
+    internal class OverlayPluginSix : IOverlayDefinitionBuilder, IInterfaceQueryable, IPluginInfo
+    {
+        public OverlayPluginSix()
+        {
+            this.name = "solid3doverlay";
+            this.type = "solid3doverlay";
+            this.priority = EmbeddedArrays.GetDouble(0);
+        }
+        public IOverlayDefinition _buildOverlayDefinition(IPlotDefinition _cartesianPlotDefinition, IChartOption _overlayDefinition, IPlugin _context)
+        {
+            if (PlotDefinitionChecks._isBarCartesianPlotDefinition(_cartesianPlotDefinition) || PlotDefinitionChecks._isLineCartesianPlotDefinition(_cartesianPlotDefinition) || PlotDefinitionChecks._isScatterCartesianPlotDefinition(_cartesianPlotDefinition) || PlotDefinitionChecks._isAreaCartesianPlotDefinition(_cartesianPlotDefinition))
+            {
+                if (_overlayDefinition is IPieSeriesSource)
+                {
+                    IPieSeriesSource solid = _overlayDefinition as IPieSeriesSource;
+                    return new OverlayDefinition(_cartesianPlotDefinition, solid);
+                }
+                else if (_overlayDefinition is IStyled)
+                {
+                    IStyled strict = (_overlayDefinition as IStyled);
+                    if (strict.type == "SolidColor")
+                    {
+                        var _strict = (strict is IStrictModeOption) ? ((IStrictModeOption)strict)._strictMode : ((bool?)null);
+                        return new OverlayDefinition(_cartesianPlotDefinition, new PeriodOptions2(_overlayDefinition.option(), _strict));
+                    }
+                }
+            }
+            return null;
+        }
+        public string name
+        {
+            get
+            {
+                return this.nameValue;
+            }
+            private set
+            {
+                this.nameValue = value;
+            }
+        }
+        public string type
+        {
+            get
+            {
+                return this.typeValue;
+            }
+            private set
+            {
+                this.typeValue = value;
+            }
+        }
+        public double priority
+        {
+            get
+            {
+                return this.priorityValue;
+            }
+            private set
+            {
+                this.priorityValue = value;
+            }
+        }
+        public IInterfaceQueryable queryInterface(string _interface)
+        {
+            if (_interface == "solidoverlay" || _interface == "Overlay.Solid")
+            {
+                return this;
+            }
+            return null;
+        }
+        public static readonly OverlayPluginSix _defaultPlugin = new OverlayPluginSix();
+        private string nameValue;
+        private string typeValue;
+        private double priorityValue;
+    }
+}

@@ -1,0 +1,86 @@
+Imports Zalktis
+Namespace Global.Bribezo
+Partial Public Class ardarbatabele
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+    Friend WithEvents Detail As GrapeCity.ActiveReports.SectionReportModel.Detail
+    Friend WithEvents Field2 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field5 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field6 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field8 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field9 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field10 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field11 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field12 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field13 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field14 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field17 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field18 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field19 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field20 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field21 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field22 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field23 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field24 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field25 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field26 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field27 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field28 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field29 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field30 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field31 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field32 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field33 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field34 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field35 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field36 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field1 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Line10 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line11 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line12 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line13 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line14 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line15 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line16 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Field7 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Line17 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line18 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line19 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line20 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line21 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line22 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line23 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line24 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line25 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line26 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line27 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line28 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line29 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line30 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line31 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line32 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line33 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line34 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line35 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line36 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Field38 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents ReportHeader As GrapeCity.ActiveReports.SectionReportModel.ReportHeader
+    Friend WithEvents Label181 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label191 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label23 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label24 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label26 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label27 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label28 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents ReportFooter As GrapeCity.ActiveReports.SectionReportModel.ReportFooter
+    Friend WithEvents Label25 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line37 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents PageHeader As GrapeCity.ActiveReports.SectionReportModel.PageHeader
+    Friend WithEvents Label2 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label7 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label8 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label9 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label10 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label11 As GrapeCity.ActiveReports.SectionReportModel.Label
+End Class
+End Namespace

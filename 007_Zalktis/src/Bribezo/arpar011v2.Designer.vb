@@ -1,0 +1,86 @@
+Imports Zalktis
+Namespace Global.Bribezo
+Partial Public Class arpar011v2
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+    Friend WithEvents Detail As GrapeCity.ActiveReports.SectionReportModel.Detail
+    Friend WithEvents Label17 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label8 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label32 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label130 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label141 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label152 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label154 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label156 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label24 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label158 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label159 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label160 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label161 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label162 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label163 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label164 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label165 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label166 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label167 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label168 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label169 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label170 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label171 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label172 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label173 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label174 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label175 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label176 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label177 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label178 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label179 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label180 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label181 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label182 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label183 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label184 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label185 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label186 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label187 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label188 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label189 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label190 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label191 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label192 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label193 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label194 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label195 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label196 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label197 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label198 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label199 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label200 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label201 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label202 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label203 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label204 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label205 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label206 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label207 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label208 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label209 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label210 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label211 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label212 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label213 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label214 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label215 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label216 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label217 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label218 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label219 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label220 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label221 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label222 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label223 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label224 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label225 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label226 As GrapeCity.ActiveReports.SectionReportModel.Label
+End Class
+End Namespace

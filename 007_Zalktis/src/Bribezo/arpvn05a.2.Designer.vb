@@ -1,0 +1,86 @@
+Imports Zalktis
+Namespace Global.Bribezo
+Partial Class arpvn05a
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+    Friend WithEvents Label268 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label269 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label270 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label271 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label272 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label273 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label274 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label275 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label276 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label277 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label278 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label279 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label280 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label281 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line86 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Label282 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label283 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label284 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label285 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label286 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label287 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label288 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label289 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label290 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label291 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label292 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label293 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label294 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label295 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label296 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label297 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label298 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label299 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label300 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label301 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label302 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label303 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label304 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label305 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label306 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label307 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label308 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label309 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label310 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label311 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label312 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label343 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label344 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label345 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label346 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label347 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label348 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label349 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label350 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label351 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label352 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label353 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label354 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label355 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label356 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label357 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label358 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label359 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label360 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label361 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label362 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label363 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label364 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label365 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label366 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label367 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label368 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line87 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Label370 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label371 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label369 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label372 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label373 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label374 As GrapeCity.ActiveReports.SectionReportModel.Label
+End Class
+End Namespace

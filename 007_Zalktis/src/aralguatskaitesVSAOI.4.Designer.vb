@@ -1,0 +1,4 @@
+Partial Class aralguatskaitesVSAOI
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

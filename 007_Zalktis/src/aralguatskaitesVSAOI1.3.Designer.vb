@@ -1,0 +1,4 @@
+Partial Public Class aralguatskaitesVSAOI1
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

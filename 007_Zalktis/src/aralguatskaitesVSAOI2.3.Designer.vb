@@ -1,0 +1,4 @@
+Partial Public Class aralguatskaitesVSAOI2
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ardarbatabele1
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

@@ -1,0 +1,853 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class arklientuapgr
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Friend WithEvents Detail As GrapeCity.ActiveReports.SectionReportModel.Detail
+    Friend WithEvents Field1 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field2 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field5 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents ReportHeader As GrapeCity.ActiveReports.SectionReportModel.ReportHeader
+    Friend WithEvents Label18 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label19 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label20 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label21 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label23 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label24 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents ReportFooter As GrapeCity.ActiveReports.SectionReportModel.ReportFooter
+    Friend WithEvents Line7 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Label25 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents PageHeader As GrapeCity.ActiveReports.SectionReportModel.PageHeader
+    Friend WithEvents Label1 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label2 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label6 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label7 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents PageFooter As GrapeCity.ActiveReports.SectionReportModel.PageFooter
+    Friend WithEvents Label3 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line6 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents ReportInfo1 As GrapeCity.ActiveReports.SectionReportModel.ReportInfo
+    Friend WithEvents Label29 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Field16 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field15 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Line8 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line11 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line12 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line2 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line4 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line3 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line1 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents TextBox1 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox2 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox3 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox4 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Label4 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label5 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label8 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label9 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label10 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label11 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line5 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line9 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents TextBox8 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox6 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox7 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox5 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents ReportInfo2 As GrapeCity.ActiveReports.SectionReportModel.ReportInfo
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(arklientuapgr))
+        Me.Detail = New GrapeCity.ActiveReports.SectionReportModel.Detail()
+        Me.Field1 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field2 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field5 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox1 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox2 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox3 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox4 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.ReportHeader = New GrapeCity.ActiveReports.SectionReportModel.ReportHeader()
+        Me.Label18 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label19 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label20 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label21 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label23 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label24 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.ReportFooter = New GrapeCity.ActiveReports.SectionReportModel.ReportFooter()
+        Me.TextBox8 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox6 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox7 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox5 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field16 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field15 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Line1 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label29 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line7 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label25 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line8 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line11 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line12 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line2 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line4 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line3 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line5 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line9 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.PageHeader = New GrapeCity.ActiveReports.SectionReportModel.PageHeader()
+        Me.Label1 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label2 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label6 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label7 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label4 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label5 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label8 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label9 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label10 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label11 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.PageFooter = New GrapeCity.ActiveReports.SectionReportModel.PageFooter()
+        Me.ReportInfo1 = New GrapeCity.ActiveReports.SectionReportModel.ReportInfo()
+        Me.ReportInfo2 = New GrapeCity.ActiveReports.SectionReportModel.ReportInfo()
+        Me.Label3 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line6 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        CType(Me.Field1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label18, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label19, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label20, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label21, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label23, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label24, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field15, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label29, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label25, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ReportInfo1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ReportInfo2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'Detail
+        '
+        Me.Detail.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Field1, Me.Field2, Me.Field5, Me.TextBox1, Me.TextBox2, Me.TextBox3, Me.TextBox4})
+        Me.Detail.Height = 0.1574803!
+        Me.Detail.KeepTogether = True
+        Me.Detail.Name = "Detail"
+        '
+        'Field1
+        '
+        Me.Field1.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Field1.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field1.CanShrink = True
+        Me.Field1.DataField = "1"
+        Me.Field1.Height = 0.1574803!
+        Me.Field1.Left = 0!
+        Me.Field1.Name = "Field1"
+        Me.Field1.OutputFormat = resources.GetString("Field1.OutputFormat")
+        Me.Field1.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; ddo-char-set: 186"
+        Me.Field1.Text = "1"
+        Me.Field1.Top = 0!
+        Me.Field1.Width = 1.968504!
+        '
+        'Field2
+        '
+        Me.Field2.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Field2.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field2.CanShrink = True
+        Me.Field2.DataField = "2"
+        Me.Field2.Height = 0.1574803!
+        Me.Field2.Left = 1.968504!
+        Me.Field2.Name = "Field2"
+        Me.Field2.OutputFormat = resources.GetString("Field2.OutputFormat")
+        Me.Field2.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.Field2.Text = "2"
+        Me.Field2.Top = 0!
+        Me.Field2.Width = 0.7874017!
+        '
+        'Field5
+        '
+        Me.Field5.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Field5.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field5.DataField = "7"
+        Me.Field5.Height = 0.1574803!
+        Me.Field5.Left = 5.905512!
+        Me.Field5.Name = "Field5"
+        Me.Field5.OutputFormat = resources.GetString("Field5.OutputFormat")
+        Me.Field5.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.Field5.Text = "7"
+        Me.Field5.Top = 0!
+        Me.Field5.Width = 0.7874017!
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.TextBox1.DataField = "3"
+        Me.TextBox1.Height = 0.1574803!
+        Me.TextBox1.Left = 2.755905!
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.OutputFormat = resources.GetString("TextBox1.OutputFormat")
+        Me.TextBox1.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox1.Text = "3"
+        Me.TextBox1.Top = 0!
+        Me.TextBox1.Width = 0.7874017!
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.TextBox2.DataField = "4"
+        Me.TextBox2.Height = 0.1574803!
+        Me.TextBox2.Left = 3.543307!
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.OutputFormat = resources.GetString("TextBox2.OutputFormat")
+        Me.TextBox2.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox2.Text = "4"
+        Me.TextBox2.Top = 0!
+        Me.TextBox2.Width = 0.7874015!
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.TextBox3.DataField = "5"
+        Me.TextBox3.Height = 0.1574803!
+        Me.TextBox3.Left = 4.330709!
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.OutputFormat = resources.GetString("TextBox3.OutputFormat")
+        Me.TextBox3.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox3.Text = "5"
+        Me.TextBox3.Top = 0!
+        Me.TextBox3.Width = 0.7874015!
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.TextBox4.DataField = "6"
+        Me.TextBox4.Height = 0.1574803!
+        Me.TextBox4.Left = 5.11811!
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.OutputFormat = resources.GetString("TextBox4.OutputFormat")
+        Me.TextBox4.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox4.Text = "6"
+        Me.TextBox4.Top = 0!
+        Me.TextBox4.Width = 0.7874017!
+        '
+        'ReportHeader
+        '
+        Me.ReportHeader.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label18, Me.Label19, Me.Label20, Me.Label21, Me.Label23, Me.Label24})
+        Me.ReportHeader.Height = 1.023622!
+        Me.ReportHeader.Name = "ReportHeader"
+        '
+        'Label18
+        '
+        Me.Label18.Height = 0.1576389!
+        Me.Label18.HyperLink = Nothing
+        Me.Label18.Left = 0!
+        Me.Label18.Name = "Label18"
+        Me.Label18.Style = "font-family: Arial Unicode MS; font-size: 9.75pt; ddo-char-set: 186"
+        Me.Label18.Text = "Firmas, organizācijas nosaukums:"
+        Me.Label18.Top = 0!
+        Me.Label18.Width = 1.889583!
+        '
+        'Label19
+        '
+        Me.Label19.Height = 0.1576389!
+        Me.Label19.HyperLink = Nothing
+        Me.Label19.Left = 0!
+        Me.Label19.Name = "Label19"
+        Me.Label19.Style = "font-family: Arial Unicode MS; font-size: 9.75pt; ddo-char-set: 186"
+        Me.Label19.Text = "Reģistrācijas nr."
+        Me.Label19.Top = 0.1574803!
+        Me.Label19.Width = 1.889583!
+        '
+        'Label20
+        '
+        Me.Label20.Height = 0.1576389!
+        Me.Label20.HyperLink = Nothing
+        Me.Label20.Left = 1.889764!
+        Me.Label20.Name = "Label20"
+        Me.Label20.Style = "font-family: Arial Unicode MS; font-size: 9.75pt; ddo-char-set: 186"
+        Me.Label20.Text = "Label20"
+        Me.Label20.Top = 0!
+        Me.Label20.Width = 4.803472!
+        '
+        'Label21
+        '
+        Me.Label21.Height = 0.1576389!
+        Me.Label21.HyperLink = Nothing
+        Me.Label21.Left = 1.889764!
+        Me.Label21.Name = "Label21"
+        Me.Label21.Style = "font-family: Arial Unicode MS; font-size: 9.75pt; ddo-char-set: 186"
+        Me.Label21.Text = "Label21"
+        Me.Label21.Top = 0.1574803!
+        Me.Label21.Width = 4.803472!
+        '
+        'Label23
+        '
+        Me.Label23.Height = 0.2362205!
+        Me.Label23.HyperLink = Nothing
+        Me.Label23.Left = 0!
+        Me.Label23.Name = "Label23"
+        Me.Label23.Style = "font-family: Arial Unicode MS; font-size: 12pt; font-weight: bold; text-align: center; ddo-char-set: 186"
+        Me.Label23.Text = "Klientu apgrozījumu pārskats"
+        Me.Label23.Top = 0.3937008!
+        Me.Label23.Width = 6.692914!
+        '
+        'Label24
+        '
+        Me.Label24.Height = 0.3937008!
+        Me.Label24.HyperLink = Nothing
+        Me.Label24.Left = 0!
+        Me.Label24.Name = "Label24"
+        Me.Label24.Style = "font-family: Arial Unicode MS; font-size: 9.75pt; text-align: center; ddo-char-set: 186"
+        Me.Label24.Text = "Label24"
+        Me.Label24.Top = 0.6299213!
+        Me.Label24.Width = 6.692914!
+        '
+        'ReportFooter
+        '
+        Me.ReportFooter.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.TextBox8, Me.TextBox6, Me.TextBox7, Me.TextBox5, Me.Field16, Me.Field15, Me.Line1, Me.Label29, Me.Line7, Me.Label25, Me.Line8, Me.Line11, Me.Line12, Me.Line2, Me.Line4, Me.Line3, Me.Line5, Me.Line9})
+        Me.ReportFooter.Height = 0.5511811!
+        Me.ReportFooter.Name = "ReportFooter"
+        '
+        'TextBox8
+        '
+        Me.TextBox8.DataField = "2"
+        Me.TextBox8.Height = 0.1574803!
+        Me.TextBox8.Left = 1.968504!
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.OutputFormat = resources.GetString("TextBox8.OutputFormat")
+        Me.TextBox8.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox8.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox8.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.TextBox8.Text = "2"
+        Me.TextBox8.Top = 0!
+        Me.TextBox8.Width = 0.7874017!
+        '
+        'TextBox6
+        '
+        Me.TextBox6.DataField = "4"
+        Me.TextBox6.Height = 0.1574803!
+        Me.TextBox6.Left = 3.543307!
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.OutputFormat = resources.GetString("TextBox6.OutputFormat")
+        Me.TextBox6.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox6.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.TextBox6.Text = "4"
+        Me.TextBox6.Top = 0!
+        Me.TextBox6.Width = 0.7874015!
+        '
+        'TextBox7
+        '
+        Me.TextBox7.DataField = "3"
+        Me.TextBox7.Height = 0.1574803!
+        Me.TextBox7.Left = 2.755905!
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.OutputFormat = resources.GetString("TextBox7.OutputFormat")
+        Me.TextBox7.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox7.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox7.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.TextBox7.Text = "3"
+        Me.TextBox7.Top = 0!
+        Me.TextBox7.Width = 0.7874017!
+        '
+        'TextBox5
+        '
+        Me.TextBox5.DataField = "5"
+        Me.TextBox5.Height = 0.1574803!
+        Me.TextBox5.Left = 4.330709!
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.OutputFormat = resources.GetString("TextBox5.OutputFormat")
+        Me.TextBox5.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox5.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox5.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.TextBox5.Text = "5"
+        Me.TextBox5.Top = 0!
+        Me.TextBox5.Width = 0.7874015!
+        '
+        'Field16
+        '
+        Me.Field16.DataField = "6"
+        Me.Field16.Height = 0.1574803!
+        Me.Field16.Left = 5.11811!
+        Me.Field16.Name = "Field16"
+        Me.Field16.OutputFormat = resources.GetString("Field16.OutputFormat")
+        Me.Field16.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.Field16.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field16.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field16.Text = "6"
+        Me.Field16.Top = 0!
+        Me.Field16.Width = 0.7874017!
+        '
+        'Field15
+        '
+        Me.Field15.DataField = "7"
+        Me.Field15.Height = 0.1574803!
+        Me.Field15.Left = 5.905512!
+        Me.Field15.Name = "Field15"
+        Me.Field15.OutputFormat = resources.GetString("Field15.OutputFormat")
+        Me.Field15.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.Field15.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field15.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field15.Text = "7"
+        Me.Field15.Top = 0!
+        Me.Field15.Width = 0.7874017!
+        '
+        'Line1
+        '
+        Me.Line1.Height = 0.1574803!
+        Me.Line1.Left = 4.330709!
+        Me.Line1.LineWeight = 1.0!
+        Me.Line1.Name = "Line1"
+        Me.Line1.Top = 0!
+        Me.Line1.Width = 0!
+        Me.Line1.X1 = 4.330709!
+        Me.Line1.X2 = 4.330709!
+        Me.Line1.Y1 = 0.1574803!
+        Me.Line1.Y2 = 0!
+        '
+        'Label29
+        '
+        Me.Label29.Height = 0.1574803!
+        Me.Label29.HyperLink = Nothing
+        Me.Label29.Left = 0!
+        Me.Label29.Name = "Label29"
+        Me.Label29.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: right; ddo-char-set: 186"
+        Me.Label29.Text = "KOPĀ, Ls:"
+        Me.Label29.Top = 0!
+        Me.Label29.Width = 1.889764!
+        '
+        'Line7
+        '
+        Me.Line7.Height = 0!
+        Me.Line7.Left = 0!
+        Me.Line7.LineWeight = 1.0!
+        Me.Line7.Name = "Line7"
+        Me.Line7.Top = 0!
+        Me.Line7.Width = 6.692914!
+        Me.Line7.X1 = 0!
+        Me.Line7.X2 = 6.692914!
+        Me.Line7.Y1 = 0!
+        Me.Line7.Y2 = 0!
+        '
+        'Label25
+        '
+        Me.Label25.Height = 0.1972222!
+        Me.Label25.HyperLink = Nothing
+        Me.Label25.Left = 0!
+        Me.Label25.Name = "Label25"
+        Me.Label25.Style = "font-family: Arial Unicode MS; font-size: 9pt; ddo-char-set: 186"
+        Me.Label25.Text = "Paraksts: __________________"
+        Me.Label25.Top = 0.3149606!
+        Me.Label25.Width = 2.854167!
+        '
+        'Line8
+        '
+        Me.Line8.Height = 0!
+        Me.Line8.Left = 0!
+        Me.Line8.LineWeight = 1.0!
+        Me.Line8.Name = "Line8"
+        Me.Line8.Top = 0.1574803!
+        Me.Line8.Width = 6.692914!
+        Me.Line8.X1 = 0!
+        Me.Line8.X2 = 6.692914!
+        Me.Line8.Y1 = 0.1574803!
+        Me.Line8.Y2 = 0.1574803!
+        '
+        'Line11
+        '
+        Me.Line11.Height = 0.1574803!
+        Me.Line11.Left = 3.543307!
+        Me.Line11.LineWeight = 1.0!
+        Me.Line11.Name = "Line11"
+        Me.Line11.Top = 0!
+        Me.Line11.Width = 0!
+        Me.Line11.X1 = 3.543307!
+        Me.Line11.X2 = 3.543307!
+        Me.Line11.Y1 = 0.1574803!
+        Me.Line11.Y2 = 0!
+        '
+        'Line12
+        '
+        Me.Line12.Height = 0.1574803!
+        Me.Line12.Left = 6.692914!
+        Me.Line12.LineWeight = 1.0!
+        Me.Line12.Name = "Line12"
+        Me.Line12.Top = 0!
+        Me.Line12.Width = 0!
+        Me.Line12.X1 = 6.692914!
+        Me.Line12.X2 = 6.692914!
+        Me.Line12.Y1 = 0.1574803!
+        Me.Line12.Y2 = 0!
+        '
+        'Line2
+        '
+        Me.Line2.Height = 0.1574803!
+        Me.Line2.Left = 1.968504!
+        Me.Line2.LineWeight = 1.0!
+        Me.Line2.Name = "Line2"
+        Me.Line2.Top = 0!
+        Me.Line2.Width = 0!
+        Me.Line2.X1 = 1.968504!
+        Me.Line2.X2 = 1.968504!
+        Me.Line2.Y1 = 0.1574803!
+        Me.Line2.Y2 = 0!
+        '
+        'Line4
+        '
+        Me.Line4.Height = 0.1574803!
+        Me.Line4.Left = 6.692914!
+        Me.Line4.LineWeight = 1.0!
+        Me.Line4.Name = "Line4"
+        Me.Line4.Top = 0!
+        Me.Line4.Width = 0!
+        Me.Line4.X1 = 6.692914!
+        Me.Line4.X2 = 6.692914!
+        Me.Line4.Y1 = 0.1574803!
+        Me.Line4.Y2 = 0!
+        '
+        'Line3
+        '
+        Me.Line3.Height = 0.1574803!
+        Me.Line3.Left = 2.755905!
+        Me.Line3.LineWeight = 1.0!
+        Me.Line3.Name = "Line3"
+        Me.Line3.Top = 0!
+        Me.Line3.Width = 0!
+        Me.Line3.X1 = 2.755905!
+        Me.Line3.X2 = 2.755905!
+        Me.Line3.Y1 = 0.1574803!
+        Me.Line3.Y2 = 0!
+        '
+        'Line5
+        '
+        Me.Line5.Height = 0.1574803!
+        Me.Line5.Left = 5.11811!
+        Me.Line5.LineWeight = 1.0!
+        Me.Line5.Name = "Line5"
+        Me.Line5.Top = 0!
+        Me.Line5.Width = 0!
+        Me.Line5.X1 = 5.11811!
+        Me.Line5.X2 = 5.11811!
+        Me.Line5.Y1 = 0.1574803!
+        Me.Line5.Y2 = 0!
+        '
+        'Line9
+        '
+        Me.Line9.Height = 0.1574803!
+        Me.Line9.Left = 5.905512!
+        Me.Line9.LineWeight = 1.0!
+        Me.Line9.Name = "Line9"
+        Me.Line9.Top = 0!
+        Me.Line9.Width = 0!
+        Me.Line9.X1 = 5.905512!
+        Me.Line9.X2 = 5.905512!
+        Me.Line9.Y1 = 0.1574803!
+        Me.Line9.Y2 = 0!
+        '
+        'PageHeader
+        '
+        Me.PageHeader.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label1, Me.Label2, Me.Label6, Me.Label7, Me.Label4, Me.Label5, Me.Label8, Me.Label9, Me.Label10, Me.Label11})
+        Me.PageHeader.Height = 0.3149606!
+        Me.PageHeader.Name = "PageHeader"
+        '
+        'Label1
+        '
+        Me.Label1.Border.BottomColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label1.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Border.LeftColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label1.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Border.RightColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label1.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label1.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Height = 0.3149606!
+        Me.Label1.HyperLink = Nothing
+        Me.Label1.Left = 0!
+        Me.Label1.Name = "Label1"
+        Me.Label1.Style = "background-color: rgb(255,255,255); font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; vertical-align: middle; ddo-char-set: 186"
+        Me.Label1.Text = "Klienti"
+        Me.Label1.Top = 0!
+        Me.Label1.Width = 1.968504!
+        '
+        'Label2
+        '
+        Me.Label2.Border.BottomColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label2.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label2.Border.LeftColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label2.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label2.Border.RightColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label2.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label2.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label2.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label2.Height = 0.1574803!
+        Me.Label2.HyperLink = Nothing
+        Me.Label2.Left = 1.968504!
+        Me.Label2.Name = "Label2"
+        Me.Label2.Style = "background-color: rgb(255,255,255); font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label2.Text = "Sākuma saldo"
+        Me.Label2.Top = 0!
+        Me.Label2.Width = 1.574803!
+        '
+        'Label6
+        '
+        Me.Label6.Border.BottomColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label6.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label6.Border.LeftColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label6.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label6.Border.RightColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label6.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label6.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label6.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label6.Height = 0.1574803!
+        Me.Label6.HyperLink = Nothing
+        Me.Label6.Left = 5.11811!
+        Me.Label6.Name = "Label6"
+        Me.Label6.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label6.Text = "Debets"
+        Me.Label6.Top = 0.1574803!
+        Me.Label6.Width = 0.7874017!
+        '
+        'Label7
+        '
+        Me.Label7.Border.BottomColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label7.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label7.Border.LeftColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label7.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label7.Border.RightColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label7.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label7.Border.TopColor = System.Drawing.Color.FromArgb(0, 0, 0)
+        Me.Label7.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label7.Height = 0.1574803!
+        Me.Label7.HyperLink = Nothing
+        Me.Label7.Left = 5.905512!
+        Me.Label7.Name = "Label7"
+        Me.Label7.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label7.Text = "Kredīts"
+        Me.Label7.Top = 0.1574803!
+        Me.Label7.Width = 0.7874017!
+        '
+        'Label4
+        '
+        Me.Label4.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Height = 0.1574803!
+        Me.Label4.HyperLink = Nothing
+        Me.Label4.Left = 3.543307!
+        Me.Label4.Name = "Label4"
+        Me.Label4.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label4.Text = "Apgrozījums"
+        Me.Label4.Top = 0!
+        Me.Label4.Width = 1.574803!
+        '
+        'Label5
+        '
+        Me.Label5.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label5.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label5.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label5.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label5.Height = 0.1574803!
+        Me.Label5.HyperLink = Nothing
+        Me.Label5.Left = 5.11811!
+        Me.Label5.Name = "Label5"
+        Me.Label5.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label5.Text = "Beigu saldo"
+        Me.Label5.Top = 0!
+        Me.Label5.Width = 1.574803!
+        '
+        'Label8
+        '
+        Me.Label8.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Height = 0.1574803!
+        Me.Label8.HyperLink = Nothing
+        Me.Label8.Left = 3.543307!
+        Me.Label8.Name = "Label8"
+        Me.Label8.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label8.Text = "Debets"
+        Me.Label8.Top = 0.1574803!
+        Me.Label8.Width = 0.7874015!
+        '
+        'Label9
+        '
+        Me.Label9.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label9.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label9.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label9.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label9.Height = 0.1574803!
+        Me.Label9.HyperLink = Nothing
+        Me.Label9.Left = 4.330709!
+        Me.Label9.Name = "Label9"
+        Me.Label9.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label9.Text = "Kredīts"
+        Me.Label9.Top = 0.1574803!
+        Me.Label9.Width = 0.7874017!
+        '
+        'Label10
+        '
+        Me.Label10.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label10.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label10.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label10.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label10.Height = 0.1574803!
+        Me.Label10.HyperLink = Nothing
+        Me.Label10.Left = 2.755905!
+        Me.Label10.Name = "Label10"
+        Me.Label10.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label10.Text = "Kredīts"
+        Me.Label10.Top = 0.1574803!
+        Me.Label10.Width = 0.7874015!
+        '
+        'Label11
+        '
+        Me.Label11.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label11.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label11.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label11.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label11.Height = 0.1574803!
+        Me.Label11.HyperLink = Nothing
+        Me.Label11.Left = 1.968504!
+        Me.Label11.Name = "Label11"
+        Me.Label11.Style = "font-family: Arial Unicode MS; font-size: 8.25pt; text-align: center; ddo-char-set: 186"
+        Me.Label11.Text = "Debets"
+        Me.Label11.Top = 0.1574803!
+        Me.Label11.Width = 0.7874015!
+        '
+        'PageFooter
+        '
+        Me.PageFooter.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.ReportInfo1, Me.ReportInfo2, Me.Label3, Me.Line6})
+        Me.PageFooter.Height = 0.1576389!
+        Me.PageFooter.Name = "PageFooter"
+        '
+        'ReportInfo1
+        '
+        Me.ReportInfo1.FormatString = "Lpp. {PageNumber} , kopā: {PageCount}"
+        Me.ReportInfo1.Height = 0.1574803!
+        Me.ReportInfo1.Left = 0!
+        Me.ReportInfo1.Name = "ReportInfo1"
+        Me.ReportInfo1.Style = "font-family: Arial Unicode MS; font-size: 6.75pt; ddo-char-set: 186"
+        Me.ReportInfo1.Top = 0!
+        Me.ReportInfo1.Width = 1.417323!
+        '
+        'ReportInfo2
+        '
+        Me.ReportInfo2.FormatString = "Izdrukas laiks: {RunDateTime:dd.MM.yyyy HH:mm}"
+        Me.ReportInfo2.Height = 0.1574803!
+        Me.ReportInfo2.Left = 2.207676!
+        Me.ReportInfo2.Name = "ReportInfo2"
+        Me.ReportInfo2.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.ReportInfo2.Top = 0!
+        Me.ReportInfo2.Width = 2.334646!
+        '
+        'Label3
+        '
+        Me.Label3.Height = 0.1576389!
+        Me.Label3.HyperLink = Nothing
+        Me.Label3.Left = 3.705906!
+        Me.Label3.Name = "Label3"
+        Me.Label3.Style = "font-family: Arial Unicode MS; font-size: 6.75pt; text-align: right; ddo-char-set: 186"
+        Me.Label3.Text = "Label3"
+        Me.Label3.Top = 0!
+        Me.Label3.Width = 2.986854!
+        '
+        'Line6
+        '
+        Me.Line6.Height = 0!
+        Me.Line6.Left = 0!
+        Me.Line6.LineWeight = 1.0!
+        Me.Line6.Name = "Line6"
+        Me.Line6.Top = 0!
+        Me.Line6.Width = 6.692914!
+        Me.Line6.X1 = 0!
+        Me.Line6.X2 = 6.692914!
+        Me.Line6.Y1 = 0!
+        Me.Line6.Y2 = 0!
+        '
+        'arklientuapgr
+        '
+        Me.MasterReport = False
+        Me.PageSettings.Margins.Bottom = 0.5!
+        Me.PageSettings.Margins.Left = 0.7519685!
+        Me.PageSettings.Margins.Right = 0.5!
+        Me.PageSettings.Margins.Top = 0.4980315!
+        Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Portrait
+        Me.PageSettings.PaperHeight = 11.69!
+        Me.PageSettings.PaperWidth = 8.27!
+        Me.PrintWidth = 6.749998!
+        Me.ScriptLanguage = "VB.NET"
+        Me.Sections.Add(Me.ReportHeader)
+        Me.Sections.Add(Me.PageHeader)
+        Me.Sections.Add(Me.Detail)
+        Me.Sections.Add(Me.PageFooter)
+        Me.Sections.Add(Me.ReportFooter)
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule(resources.GetString("$this.StyleSheet"), "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'inherit'; font-style: inherit; font-variant: inherit; font-weight: bold; font-size: 16pt; font-size-adjust: inherit; font-stretch: inherit", "Heading1", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'Times New Roman'; font-style: italic; font-variant: inherit; font-weight: bold; font-size: 14pt; font-size-adjust: inherit; font-stretch: inherit", "Heading2", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'inherit'; font-style: inherit; font-variant: inherit; font-weight: bold; font-size: 13pt; font-size-adjust: inherit; font-stretch: inherit", "Heading3", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("", "Heading4", "Normal"))
+        CType(Me.Field1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label18, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label19, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label20, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label21, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label23, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label24, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field15, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label29, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label25, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ReportInfo1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ReportInfo2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+    End Sub
+End Class

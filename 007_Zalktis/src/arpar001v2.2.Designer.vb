@@ -1,0 +1,4 @@
+Partial Public Class arpar001v2
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class arpar011
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

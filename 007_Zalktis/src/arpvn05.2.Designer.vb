@@ -1,0 +1,4 @@
+Partial Public Class arpvn05
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

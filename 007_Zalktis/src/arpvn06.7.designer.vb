@@ -1,0 +1,3 @@
+Partial Class arpvn06
+    Inherits GrapeCity.ActiveReports.SectionReport
+End Class

@@ -1,0 +1,4 @@
+Partial Class arpvn08pvn
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class arpvn08pvn
+	Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

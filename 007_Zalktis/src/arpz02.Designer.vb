@@ -1,0 +1,1200 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Public Class arpz02
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'NOTE: The following procedure is required by the ActiveReports Designer
+    'It can be modified using the ActiveReports Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(arpz02))
+        Me.Detail = New GrapeCity.ActiveReports.SectionReportModel.Detail()
+        Me.Field1 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field2 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field5 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field6 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field7 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field8 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field9 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field10 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field11 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field12 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field15 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field16 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field27 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.ReportHeader = New GrapeCity.ActiveReports.SectionReportModel.ReportHeader()
+        Me.Label6 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label7 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label9 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label10 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label12 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label31 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label32 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.ReportFooter = New GrapeCity.ActiveReports.SectionReportModel.ReportFooter()
+        Me.Label26 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line7 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label42 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Field20 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field23 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field24 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field25 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field26 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Label43 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line8 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line12 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line17 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line18 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line20 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line21 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line22 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line23 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line24 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line25 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.PageHeader = New GrapeCity.ActiveReports.SectionReportModel.PageHeader()
+        Me.Label1 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label2 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label16 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label17 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label18 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label27 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label28 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label29 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label34 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label35 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label37 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label38 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label40 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label41 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label44 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.PageFooter = New GrapeCity.ActiveReports.SectionReportModel.PageFooter()
+        Me.Label3 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line6 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Field3 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Label4 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label5 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Field4 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Label8 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.TextBox1 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        CType(Me.Field1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field15, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field27, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label31, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label32, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label26, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label42, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field20, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field23, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field24, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field25, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field26, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label43, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label17, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label18, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label27, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label28, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label29, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label34, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label35, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label37, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label38, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label40, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label41, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label44, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'Detail
+        '
+        Me.Detail.ColumnSpacing = 0!
+        Me.Detail.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Field16, Me.Field1, Me.Field2, Me.Field5, Me.Field6, Me.Field7, Me.Field8, Me.Field9, Me.Field10, Me.Field11, Me.Field12, Me.Field15, Me.Field27, Me.TextBox1})
+        Me.Detail.Height = 0.1979167!
+        Me.Detail.KeepTogether = True
+        Me.Detail.Name = "Detail"
+        '
+        'Field1
+        '
+        Me.Field1.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field1.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field1.DataField = "2"
+        Me.Field1.Height = 0.1965278!
+        Me.Field1.Left = 0.5902778!
+        Me.Field1.Name = "Field1"
+        Me.Field1.OutputFormat = resources.GetString("Field1.OutputFormat")
+        Me.Field1.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field1.Text = "2"
+        Me.Field1.Top = 0!
+        Me.Field1.Width = 0.6895834!
+        '
+        'Field2
+        '
+        Me.Field2.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field2.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field2.DataField = "3"
+        Me.Field2.Height = 0.1965278!
+        Me.Field2.Left = 1.279861!
+        Me.Field2.Name = "Field2"
+        Me.Field2.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field2.Text = "3"
+        Me.Field2.Top = 0!
+        Me.Field2.Width = 0.2951389!
+        '
+        'Field5
+        '
+        Me.Field5.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field5.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field5.DataField = "4"
+        Me.Field5.Height = 0.1965278!
+        Me.Field5.Left = 1.575!
+        Me.Field5.Name = "Field5"
+        Me.Field5.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field5.Text = "4"
+        Me.Field5.Top = 0!
+        Me.Field5.Width = 0.6888889!
+        '
+        'Field6
+        '
+        Me.Field6.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field6.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field6.CanGrow = False
+        Me.Field6.DataField = "5"
+        Me.Field6.Height = 0.1965278!
+        Me.Field6.Left = 2.263889!
+        Me.Field6.Name = "Field6"
+        Me.Field6.Style = "font-size: 8.5pt; text-align: left; ddo-char-set: 186"
+        Me.Field6.Text = "5"
+        Me.Field6.Top = 0!
+        Me.Field6.Width = 1.575!
+        '
+        'Field7
+        '
+        Me.Field7.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field7.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field7.DataField = "6"
+        Me.Field7.Height = 0.1965278!
+        Me.Field7.Left = 3.838889!
+        Me.Field7.Name = "Field7"
+        Me.Field7.Style = "font-size: 8.5pt; text-align: left; ddo-char-set: 186"
+        Me.Field7.Text = "6"
+        Me.Field7.Top = 0!
+        Me.Field7.Width = 0.7868056!
+        '
+        'Field8
+        '
+        Me.Field8.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field8.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field8.DataField = "7"
+        Me.Field8.Height = 0.1965278!
+        Me.Field8.Left = 4.625694!
+        Me.Field8.Name = "Field8"
+        Me.Field8.Style = "font-size: 8.5pt; text-align: left; ddo-char-set: 186"
+        Me.Field8.Text = "7"
+        Me.Field8.Top = 0!
+        Me.Field8.Width = 1.870139!
+        '
+        'Field9
+        '
+        Me.Field9.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field9.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field9.DataField = "10"
+        Me.Field9.Height = 0.1965278!
+        Me.Field9.Left = 8.231!
+        Me.Field9.Name = "Field9"
+        Me.Field9.OutputFormat = resources.GetString("Field9.OutputFormat")
+        Me.Field9.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Field9.Text = "10"
+        Me.Field9.Top = 0!
+        Me.Field9.Width = 0.6940002!
+        '
+        'Field10
+        '
+        Me.Field10.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field10.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field10.DataField = "1"
+        Me.Field10.Height = 0.1965278!
+        Me.Field10.Left = 0!
+        Me.Field10.Name = "Field10"
+        Me.Field10.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field10.Text = "1"
+        Me.Field10.Top = 0!
+        Me.Field10.Width = 0.5902778!
+        '
+        'Field11
+        '
+        Me.Field11.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field11.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field11.CanGrow = False
+        Me.Field11.DataField = "8"
+        Me.Field11.Height = 0.1965278!
+        Me.Field11.Left = 6.889583!
+        Me.Field11.Name = "Field11"
+        Me.Field11.OutputFormat = resources.GetString("Field11.OutputFormat")
+        Me.Field11.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field11.Text = "8"
+        Me.Field11.Top = 0!
+        Me.Field11.Width = 0.6524173!
+        '
+        'Field12
+        '
+        Me.Field12.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field12.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field12.DataField = "9"
+        Me.Field12.Height = 0.1965278!
+        Me.Field12.Left = 7.542!
+        Me.Field12.Name = "Field12"
+        Me.Field12.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field12.Text = "9"
+        Me.Field12.Top = 0!
+        Me.Field12.Width = 0.6888889!
+        '
+        'Field15
+        '
+        Me.Field15.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field15.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field15.CanGrow = False
+        Me.Field15.DataField = "11"
+        Me.Field15.Height = 0.1965278!
+        Me.Field15.Left = 8.925!
+        Me.Field15.Name = "Field15"
+        Me.Field15.OutputFormat = resources.GetString("Field15.OutputFormat")
+        Me.Field15.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field15.Text = "11"
+        Me.Field15.Top = 0!
+        Me.Field15.Width = 0.6888889!
+        '
+        'Field16
+        '
+        Me.Field16.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field16.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field16.DataField = "12"
+        Me.Field16.Height = 0.1965278!
+        Me.Field16.Left = 9.614!
+        Me.Field16.Name = "Field16"
+        Me.Field16.OutputFormat = resources.GetString("Field16.OutputFormat")
+        Me.Field16.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Field16.Text = "12"
+        Me.Field16.Top = 0!
+        Me.Field16.Width = 0.7040001!
+        '
+        'Field27
+        '
+        Me.Field27.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Field27.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Field27.DataField = "13"
+        Me.Field27.Height = 0.1965278!
+        Me.Field27.Left = 6.495833!
+        Me.Field27.Name = "Field27"
+        Me.Field27.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field27.Text = "13"
+        Me.Field27.Top = 0!
+        Me.Field27.Width = 0.39375!
+        '
+        'ReportHeader
+        '
+        Me.ReportHeader.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label6, Me.Label7, Me.Label9, Me.Label10, Me.Label12, Me.Label31, Me.Label32})
+        Me.ReportHeader.Height = 0.9791667!
+        Me.ReportHeader.Name = "ReportHeader"
+        '
+        'Label6
+        '
+        Me.Label6.Height = 0.1576389!
+        Me.Label6.HyperLink = Nothing
+        Me.Label6.Left = 0!
+        Me.Label6.Name = "Label6"
+        Me.Label6.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label6.Text = "Firmas, organizācijas nosaukums:"
+        Me.Label6.Top = 0!
+        Me.Label6.Width = 1.889583!
+        '
+        'Label7
+        '
+        Me.Label7.Height = 0.1576389!
+        Me.Label7.HyperLink = Nothing
+        Me.Label7.Left = 0!
+        Me.Label7.Name = "Label7"
+        Me.Label7.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label7.Text = "Reģistrācijas nr."
+        Me.Label7.Top = 0.1576389!
+        Me.Label7.Width = 1.889583!
+        '
+        'Label9
+        '
+        Me.Label9.Height = 0.1576389!
+        Me.Label9.HyperLink = Nothing
+        Me.Label9.Left = 1.889583!
+        Me.Label9.Name = "Label9"
+        Me.Label9.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label9.Text = "Label9"
+        Me.Label9.Top = 0!
+        Me.Label9.Width = 4.803472!
+        '
+        'Label10
+        '
+        Me.Label10.Height = 0.1576389!
+        Me.Label10.HyperLink = Nothing
+        Me.Label10.Left = 1.889583!
+        Me.Label10.Name = "Label10"
+        Me.Label10.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label10.Text = "Label10"
+        Me.Label10.Top = 0.1576389!
+        Me.Label10.Width = 4.803472!
+        '
+        'Label12
+        '
+        Me.Label12.Height = 0.1965278!
+        Me.Label12.HyperLink = Nothing
+        Me.Label12.Left = 0.7875!
+        Me.Label12.Name = "Label12"
+        Me.Label12.Style = "font-weight: bold; text-align: center; ddo-char-set: 186"
+        Me.Label12.Text = "Preču kustības pārskats"
+        Me.Label12.Top = 0.39375!
+        Me.Label12.Width = 8.267361!
+        '
+        'Label31
+        '
+        Me.Label31.Height = 0.2951389!
+        Me.Label31.HyperLink = Nothing
+        Me.Label31.Left = 0!
+        Me.Label31.Name = "Label31"
+        Me.Label31.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label31.Text = "Atlases nosacījumi:"
+        Me.Label31.Top = 0.6888889!
+        Me.Label31.Width = 1.18125!
+        '
+        'Label32
+        '
+        Me.Label32.Height = 0.2951389!
+        Me.Label32.HyperLink = Nothing
+        Me.Label32.Left = 1.18125!
+        Me.Label32.Name = "Label32"
+        Me.Label32.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label32.Text = "Label32"
+        Me.Label32.Top = 0.6888889!
+        Me.Label32.Width = 8.661111!
+        '
+        'ReportFooter
+        '
+        Me.ReportFooter.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label26, Me.Label42, Me.Field20, Me.Field23, Me.Field24, Me.Field25, Me.Field26, Me.Label43, Me.Line8, Me.Line12, Me.Line17, Me.Line18, Me.Line20, Me.Line21, Me.Line22, Me.Line23, Me.Line24, Me.Line25, Me.Line7})
+        Me.ReportFooter.Height = 0.4895833!
+        Me.ReportFooter.KeepTogether = True
+        Me.ReportFooter.Name = "ReportFooter"
+        '
+        'Label26
+        '
+        Me.Label26.Height = 0.1972222!
+        Me.Label26.HyperLink = Nothing
+        Me.Label26.Left = 0.09861111!
+        Me.Label26.Name = "Label26"
+        Me.Label26.Style = "font-size: 8.5pt; vertical-align: top; ddo-char-set: 186"
+        Me.Label26.Text = "Grāmatvedis: ______________________"
+        Me.Label26.Top = 0.2951389!
+        Me.Label26.Width = 3.247917!
+        '
+        'Line7
+        '
+        Me.Line7.Height = 0!
+        Me.Line7.Left = 0!
+        Me.Line7.LineWeight = 1.0!
+        Me.Line7.Name = "Line7"
+        Me.Line7.Top = 0!
+        Me.Line7.Width = 10.318!
+        Me.Line7.X1 = 0!
+        Me.Line7.X2 = 10.318!
+        Me.Line7.Y1 = 0!
+        Me.Line7.Y2 = 0!
+        '
+        'Label42
+        '
+        Me.Label42.Height = 0.1965278!
+        Me.Label42.HyperLink = Nothing
+        Me.Label42.Left = 0!
+        Me.Label42.MultiLine = False
+        Me.Label42.Name = "Label42"
+        Me.Label42.Style = "font-size: 8.5pt; vertical-align: top; ddo-char-set: 186"
+        Me.Label42.Text = "Ierakstu daudzums:"
+        Me.Label42.Top = 0!
+        Me.Label42.Width = 1.18125!
+        '
+        'Field20
+        '
+        Me.Field20.DataField = "1"
+        Me.Field20.Height = 0.1965278!
+        Me.Field20.Left = 1.18125!
+        Me.Field20.Name = "Field20"
+        Me.Field20.Style = "font-size: 8.5pt; text-align: center; vertical-align: top; ddo-char-set: 186"
+        Me.Field20.SummaryFunc = GrapeCity.ActiveReports.SectionReportModel.SummaryFunc.Count
+        Me.Field20.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field20.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field20.Text = "1"
+        Me.Field20.Top = 0!
+        Me.Field20.Width = 0.39375!
+        '
+        'Field23
+        '
+        Me.Field23.DataField = "9"
+        Me.Field23.Height = 0.1965278!
+        Me.Field23.Left = 7.542!
+        Me.Field23.Name = "Field23"
+        Me.Field23.OutputFormat = resources.GetString("Field23.OutputFormat")
+        Me.Field23.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field23.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field23.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field23.Text = "9"
+        Me.Field23.Top = 0!
+        Me.Field23.Width = 0.6889997!
+        '
+        'Field24
+        '
+        Me.Field24.DataField = "10"
+        Me.Field24.Height = 0.1965278!
+        Me.Field24.Left = 8.231!
+        Me.Field24.Name = "Field24"
+        Me.Field24.OutputFormat = resources.GetString("Field24.OutputFormat")
+        Me.Field24.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Field24.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field24.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field24.Text = "10"
+        Me.Field24.Top = 0!
+        Me.Field24.Width = 0.6940002!
+        '
+        'Field25
+        '
+        Me.Field25.DataField = "11"
+        Me.Field25.Height = 0.1965278!
+        Me.Field25.Left = 8.925!
+        Me.Field25.Name = "Field25"
+        Me.Field25.OutputFormat = resources.GetString("Field25.OutputFormat")
+        Me.Field25.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Field25.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field25.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field25.Text = "11"
+        Me.Field25.Top = 0!
+        Me.Field25.Width = 0.6888889!
+        '
+        'Field26
+        '
+        Me.Field26.DataField = "12"
+        Me.Field26.Height = 0.1965278!
+        Me.Field26.Left = 9.614!
+        Me.Field26.Name = "Field26"
+        Me.Field26.OutputFormat = resources.GetString("Field26.OutputFormat")
+        Me.Field26.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Field26.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field26.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field26.Text = "12"
+        Me.Field26.Top = 0!
+        Me.Field26.Width = 0.7040001!
+        '
+        'Label43
+        '
+        Me.Label43.Height = 0.1965278!
+        Me.Label43.HyperLink = Nothing
+        Me.Label43.Left = 6.755!
+        Me.Label43.Name = "Label43"
+        Me.Label43.Style = "font-size: 8.5pt; text-align: center; vertical-align: top; ddo-char-set: 186"
+        Me.Label43.Text = "Kopā:"
+        Me.Label43.Top = 0!
+        Me.Label43.Width = 0.7875!
+        '
+        'Line8
+        '
+        Me.Line8.Height = 0.0004722178!
+        Me.Line8.Left = 0!
+        Me.Line8.LineWeight = 1.0!
+        Me.Line8.Name = "Line8"
+        Me.Line8.Top = 0.1965278!
+        Me.Line8.Width = 10.318!
+        Me.Line8.X1 = 0!
+        Me.Line8.X2 = 10.318!
+        Me.Line8.Y1 = 0.1965278!
+        Me.Line8.Y2 = 0.197!
+        '
+        'Line12
+        '
+        Me.Line12.Height = 0.1965278!
+        Me.Line12.Left = 6.755!
+        Me.Line12.LineWeight = 1.0!
+        Me.Line12.Name = "Line12"
+        Me.Line12.Top = 0!
+        Me.Line12.Width = 0!
+        Me.Line12.X1 = 6.755!
+        Me.Line12.X2 = 6.755!
+        Me.Line12.Y1 = 0!
+        Me.Line12.Y2 = 0.1965278!
+        '
+        'Line17
+        '
+        Me.Line17.Height = 0.1965278!
+        Me.Line17.Left = 7.542!
+        Me.Line17.LineWeight = 1.0!
+        Me.Line17.Name = "Line17"
+        Me.Line17.Top = 0!
+        Me.Line17.Width = 0!
+        Me.Line17.X1 = 7.542!
+        Me.Line17.X2 = 7.542!
+        Me.Line17.Y1 = 0!
+        Me.Line17.Y2 = 0.1965278!
+        '
+        'Line18
+        '
+        Me.Line18.Height = 0.1965278!
+        Me.Line18.Left = 8.231!
+        Me.Line18.LineWeight = 1.0!
+        Me.Line18.Name = "Line18"
+        Me.Line18.Top = 0!
+        Me.Line18.Width = 0!
+        Me.Line18.X1 = 8.231!
+        Me.Line18.X2 = 8.231!
+        Me.Line18.Y1 = 0!
+        Me.Line18.Y2 = 0.1965278!
+        '
+        'Line20
+        '
+        Me.Line20.Height = 0.1965278!
+        Me.Line20.Left = 8.925!
+        Me.Line20.LineWeight = 1.0!
+        Me.Line20.Name = "Line20"
+        Me.Line20.Top = 0!
+        Me.Line20.Width = 0!
+        Me.Line20.X1 = 8.925!
+        Me.Line20.X2 = 8.925!
+        Me.Line20.Y1 = 0!
+        Me.Line20.Y2 = 0.1965278!
+        '
+        'Line21
+        '
+        Me.Line21.Height = 0.1965278!
+        Me.Line21.Left = 9.614!
+        Me.Line21.LineWeight = 1.0!
+        Me.Line21.Name = "Line21"
+        Me.Line21.Top = 0!
+        Me.Line21.Width = 0!
+        Me.Line21.X1 = 9.614!
+        Me.Line21.X2 = 9.614!
+        Me.Line21.Y1 = 0!
+        Me.Line21.Y2 = 0.1965278!
+        '
+        'Line22
+        '
+        Me.Line22.Height = 0.1965278!
+        Me.Line22.Left = 10.318!
+        Me.Line22.LineWeight = 1.0!
+        Me.Line22.Name = "Line22"
+        Me.Line22.Top = 0!
+        Me.Line22.Width = 0!
+        Me.Line22.X1 = 10.318!
+        Me.Line22.X2 = 10.318!
+        Me.Line22.Y1 = 0!
+        Me.Line22.Y2 = 0.1965278!
+        '
+        'Line23
+        '
+        Me.Line23.Height = 0.1965278!
+        Me.Line23.Left = 1.575!
+        Me.Line23.LineWeight = 1.0!
+        Me.Line23.Name = "Line23"
+        Me.Line23.Top = 0!
+        Me.Line23.Width = 0!
+        Me.Line23.X1 = 1.575!
+        Me.Line23.X2 = 1.575!
+        Me.Line23.Y1 = 0.1965278!
+        Me.Line23.Y2 = 0!
+        '
+        'Line24
+        '
+        Me.Line24.Height = 0.1965278!
+        Me.Line24.Left = 1.18125!
+        Me.Line24.LineWeight = 1.0!
+        Me.Line24.Name = "Line24"
+        Me.Line24.Top = 0!
+        Me.Line24.Width = 0!
+        Me.Line24.X1 = 1.18125!
+        Me.Line24.X2 = 1.18125!
+        Me.Line24.Y1 = 0.1965278!
+        Me.Line24.Y2 = 0!
+        '
+        'Line25
+        '
+        Me.Line25.Height = 0.1965278!
+        Me.Line25.Left = 0!
+        Me.Line25.LineWeight = 1.0!
+        Me.Line25.Name = "Line25"
+        Me.Line25.Top = 0!
+        Me.Line25.Width = 0!
+        Me.Line25.X1 = 0!
+        Me.Line25.X2 = 0!
+        Me.Line25.Y1 = 0.1965278!
+        Me.Line25.Y2 = 0!
+        '
+        'PageHeader
+        '
+        Me.PageHeader.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label1, Me.Label2, Me.Label16, Me.Label17, Me.Label18, Me.Label27, Me.Label28, Me.Label29, Me.Label34, Me.Label35, Me.Label37, Me.Label38, Me.Label40, Me.Label41, Me.Label44, Me.Label8})
+        Me.PageHeader.Height = 0.3958333!
+        Me.PageHeader.Name = "PageHeader"
+        '
+        'Label1
+        '
+        Me.Label1.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label1.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label1.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label1.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label1.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label1.Height = 0.39375!
+        Me.Label1.HyperLink = Nothing
+        Me.Label1.Left = 0.5902778!
+        Me.Label1.Name = "Label1"
+        Me.Label1.Style = "background-color: rgb(255,255,255); font-size: 8.5pt; text-align: center; ddo-cha" &
+    "r-set: 186"
+        Me.Label1.Text = "Datums"
+        Me.Label1.Top = 0!
+        Me.Label1.Width = 0.6895834!
+        '
+        'Label2
+        '
+        Me.Label2.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label2.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label2.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label2.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label2.Height = 0.39375!
+        Me.Label2.HyperLink = Nothing
+        Me.Label2.Left = 1.279861!
+        Me.Label2.Name = "Label2"
+        Me.Label2.Style = "background-color: rgb(255,255,255); font-size: 8.5pt; text-align: center; ddo-cha" &
+    "r-set: 186"
+        Me.Label2.Text = "Kon- tēts"
+        Me.Label2.Top = 0!
+        Me.Label2.Width = 0.2951389!
+        '
+        'Label16
+        '
+        Me.Label16.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label16.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label16.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label16.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label16.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label16.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label16.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label16.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label16.Height = 0.39375!
+        Me.Label16.HyperLink = Nothing
+        Me.Label16.Left = 1.575!
+        Me.Label16.Name = "Label16"
+        Me.Label16.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label16.Text = "Dok. numurs"
+        Me.Label16.Top = 0!
+        Me.Label16.Width = 0.6888889!
+        '
+        'Label17
+        '
+        Me.Label17.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label17.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label17.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label17.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label17.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label17.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label17.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label17.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label17.Height = 0.39375!
+        Me.Label17.HyperLink = Nothing
+        Me.Label17.Left = 3.838889!
+        Me.Label17.Name = "Label17"
+        Me.Label17.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label17.Text = "Preces kods"
+        Me.Label17.Top = 0!
+        Me.Label17.Width = 0.7868056!
+        '
+        'Label18
+        '
+        Me.Label18.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label18.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label18.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label18.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label18.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label18.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label18.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label18.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label18.Height = 0.39375!
+        Me.Label18.HyperLink = Nothing
+        Me.Label18.Left = 2.263889!
+        Me.Label18.Name = "Label18"
+        Me.Label18.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label18.Text = "Klients"
+        Me.Label18.Top = 0!
+        Me.Label18.Width = 1.575!
+        '
+        'Label27
+        '
+        Me.Label27.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label27.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label27.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label27.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label27.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label27.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label27.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label27.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label27.Height = 0.39375!
+        Me.Label27.HyperLink = Nothing
+        Me.Label27.Left = 0!
+        Me.Label27.Name = "Label27"
+        Me.Label27.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label27.Text = "Unikālās k.nr."
+        Me.Label27.Top = 0!
+        Me.Label27.Width = 0.5902778!
+        '
+        'Label28
+        '
+        Me.Label28.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label28.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label28.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label28.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label28.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label28.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label28.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label28.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label28.Height = 0.1972222!
+        Me.Label28.HyperLink = Nothing
+        Me.Label28.Left = 9.614!
+        Me.Label28.Name = "Label28"
+        Me.Label28.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label28.Text = "Summa, Ls"
+        Me.Label28.Top = 0.197!
+        Me.Label28.Width = 0.7040001!
+        '
+        'Label29
+        '
+        Me.Label29.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label29.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label29.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label29.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label29.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label29.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label29.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label29.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label29.Height = 0.1972222!
+        Me.Label29.HyperLink = Nothing
+        Me.Label29.Left = 8.925!
+        Me.Label29.Name = "Label29"
+        Me.Label29.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label29.Text = "Daudzums"
+        Me.Label29.Top = 0.197!
+        Me.Label29.Width = 0.6888889!
+        '
+        'Label34
+        '
+        Me.Label34.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label34.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label34.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label34.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label34.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label34.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label34.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label34.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label34.Height = 0.1972222!
+        Me.Label34.HyperLink = Nothing
+        Me.Label34.Left = 8.231!
+        Me.Label34.Name = "Label34"
+        Me.Label34.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label34.Text = "Summa, Ls"
+        Me.Label34.Top = 0.197!
+        Me.Label34.Width = 0.6939989!
+        '
+        'Label35
+        '
+        Me.Label35.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label35.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label35.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label35.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label35.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label35.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label35.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label35.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label35.Height = 0.1972222!
+        Me.Label35.HyperLink = Nothing
+        Me.Label35.Left = 7.542!
+        Me.Label35.Name = "Label35"
+        Me.Label35.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label35.Text = "Daudzums"
+        Me.Label35.Top = 0.197!
+        Me.Label35.Width = 0.6888889!
+        '
+        'Label37
+        '
+        Me.Label37.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label37.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label37.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label37.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label37.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label37.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label37.Height = 0.1965278!
+        Me.Label37.HyperLink = Nothing
+        Me.Label37.Left = 8.925!
+        Me.Label37.Name = "Label37"
+        Me.Label37.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label37.Text = "I  z  s  n  i  e  g  t  s"
+        Me.Label37.Top = 0!
+        Me.Label37.Width = 1.393001!
+        '
+        'Label38
+        '
+        Me.Label38.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label38.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label38.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label38.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label38.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label38.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label38.Height = 0.1965278!
+        Me.Label38.HyperLink = Nothing
+        Me.Label38.Left = 7.542!
+        Me.Label38.Name = "Label38"
+        Me.Label38.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label38.Text = "S  a  ņ  e  m  t  s"
+        Me.Label38.Top = 0!
+        Me.Label38.Width = 1.383!
+        '
+        'Label40
+        '
+        Me.Label40.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label40.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label40.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label40.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label40.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label40.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label40.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label40.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label40.Height = 0.39375!
+        Me.Label40.HyperLink = Nothing
+        Me.Label40.Left = 4.625694!
+        Me.Label40.Name = "Label40"
+        Me.Label40.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label40.Text = "Preces nosaukums"
+        Me.Label40.Top = 0!
+        Me.Label40.Width = 1.870139!
+        '
+        'Label41
+        '
+        Me.Label41.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label41.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label41.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label41.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label41.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label41.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label41.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label41.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label41.Height = 0.39375!
+        Me.Label41.HyperLink = Nothing
+        Me.Label41.Left = 6.889583!
+        Me.Label41.Name = "Label41"
+        Me.Label41.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label41.Text = "Cena"
+        Me.Label41.Top = 0!
+        Me.Label41.Width = 0.6524173!
+        '
+        'Label44
+        '
+        Me.Label44.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label44.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label44.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label44.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label44.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label44.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label44.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label44.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label44.Height = 0.39375!
+        Me.Label44.HyperLink = Nothing
+        Me.Label44.Left = 6.495833!
+        Me.Label44.Name = "Label44"
+        Me.Label44.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label44.Text = "Mēr- vie- nība"
+        Me.Label44.Top = 0!
+        Me.Label44.Width = 0.39375!
+        '
+        'PageFooter
+        '
+        Me.PageFooter.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label3, Me.Line6, Me.Field3, Me.Label4, Me.Label5, Me.Field4})
+        Me.PageFooter.Height = 0.1979167!
+        Me.PageFooter.Name = "PageFooter"
+        '
+        'Label3
+        '
+        Me.Label3.Height = 0.1965278!
+        Me.Label3.HyperLink = Nothing
+        Me.Label3.Left = 5.873!
+        Me.Label3.Name = "Label3"
+        Me.Label3.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Label3.Text = "Label3"
+        Me.Label3.Top = 0!
+        Me.Label3.Width = 5.118055!
+        '
+        'Line6
+        '
+        Me.Line6.Height = 0!
+        Me.Line6.Left = 0!
+        Me.Line6.LineWeight = 1.0!
+        Me.Line6.Name = "Line6"
+        Me.Line6.Top = 0!
+        Me.Line6.Width = 10.991!
+        Me.Line6.X1 = 0!
+        Me.Line6.X2 = 10.991!
+        Me.Line6.Y1 = 0!
+        Me.Line6.Y2 = 0!
+        '
+        'Field3
+        '
+        Me.Field3.Height = 0.1576389!
+        Me.Field3.Left = 0.3152778!
+        Me.Field3.Name = "Field3"
+        Me.Field3.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Field3.SummaryFunc = GrapeCity.ActiveReports.SectionReportModel.SummaryFunc.Count
+        Me.Field3.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field3.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.PageCount
+        Me.Field3.Text = "Lpp."
+        Me.Field3.Top = 0!
+        Me.Field3.Width = 0.3145833!
+        '
+        'Label4
+        '
+        Me.Label4.Height = 0.1576389!
+        Me.Label4.HyperLink = Nothing
+        Me.Label4.Left = 0!
+        Me.Label4.Name = "Label4"
+        Me.Label4.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label4.Text = "Lpp."
+        Me.Label4.Top = 0!
+        Me.Label4.Width = 0.39375!
+        '
+        'Label5
+        '
+        Me.Label5.Height = 0.1576389!
+        Me.Label5.HyperLink = Nothing
+        Me.Label5.Left = 0.6298611!
+        Me.Label5.Name = "Label5"
+        Me.Label5.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label5.Text = ",kopā:"
+        Me.Label5.Top = 0!
+        Me.Label5.Width = 0.4722222!
+        '
+        'Field4
+        '
+        Me.Field4.Height = 0.1576389!
+        Me.Field4.Left = 1.102083!
+        Me.Field4.Name = "Field4"
+        Me.Field4.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Field4.SummaryFunc = GrapeCity.ActiveReports.SectionReportModel.SummaryFunc.Count
+        Me.Field4.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.PageCount
+        Me.Field4.Text = "Field4"
+        Me.Field4.Top = 0!
+        Me.Field4.Width = 0.2368056!
+        '
+        'Label8
+        '
+        Me.Label8.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label8.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label8.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label8.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label8.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label8.Height = 0.39375!
+        Me.Label8.HyperLink = Nothing
+        Me.Label8.Left = 10.318!
+        Me.Label8.Name = "Label8"
+        Me.Label8.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label8.Text = "Piezīmes"
+        Me.Label8.Top = 0!
+        Me.Label8.Width = 0.672999!
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.TextBox1.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.TextBox1.CanGrow = False
+        Me.TextBox1.DataField = "14"
+        Me.TextBox1.Height = 0.1965278!
+        Me.TextBox1.Left = 10.318!
+        Me.TextBox1.MultiLine = False
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.OutputFormat = resources.GetString("TextBox1.OutputFormat")
+        Me.TextBox1.Style = "font-size: 8.5pt; text-align: left; white-space: nowrap; ddo-char-set: 186"
+        Me.TextBox1.Text = "14"
+        Me.TextBox1.Top = 0!
+        Me.TextBox1.Width = 0.6729989!
+        '
+        'arpz02
+        '
+        Me.MasterReport = False
+        Me.PageSettings.Margins.Bottom = 0.5!
+        Me.PageSettings.Margins.Left = 0.5!
+        Me.PageSettings.Margins.Right = 0.5!
+        Me.PageSettings.Margins.Top = 0.5!
+        Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Landscape
+        Me.PageSettings.PaperHeight = 11.0!
+        Me.PageSettings.PaperWidth = 8.5!
+        Me.PrintWidth = 11.08417!
+        Me.ScriptLanguage = "VB.NET"
+        Me.Sections.Add(Me.ReportHeader)
+        Me.Sections.Add(Me.PageHeader)
+        Me.Sections.Add(Me.Detail)
+        Me.Sections.Add(Me.PageFooter)
+        Me.Sections.Add(Me.ReportFooter)
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule(resources.GetString("$this.StyleSheet"), "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'inherit'; font-style: inherit; font-variant: inherit; font-weight: bold" &
+            "; font-size: 16pt; font-size-adjust: inherit; font-stretch: inherit", "Heading1", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'Times New Roman'; font-style: italic; font-variant: inherit; font-weight: bo" &
+            "ld; font-size: 14pt; font-size-adjust: inherit; font-stretch: inherit", "Heading2", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'inherit'; font-style: inherit; font-variant: inherit; font-weight: bold; fo" &
+            "nt-size: 13pt; font-size-adjust: inherit; font-stretch: inherit", "Heading3", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("", "Heading4", "Normal"))
+        CType(Me.Field1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field15, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field27, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label31, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label32, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label26, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label42, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field20, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field23, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field24, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field25, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field26, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label43, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label17, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label18, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label27, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label28, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label29, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label34, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label35, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label37, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label38, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label40, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label41, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label44, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+
+    Private WithEvents Detail As GrapeCity.ActiveReports.SectionReportModel.Detail
+    Private WithEvents Field1 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field2 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field5 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field6 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field7 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field8 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field9 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field10 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field11 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field12 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field15 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field16 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field27 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents ReportHeader As GrapeCity.ActiveReports.SectionReportModel.ReportHeader
+    Private WithEvents Label6 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label7 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label9 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label10 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label12 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label31 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label32 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents ReportFooter As GrapeCity.ActiveReports.SectionReportModel.ReportFooter
+    Private WithEvents Label26 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Line7 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Label42 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Field20 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field23 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field24 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field25 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Field26 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Label43 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Line8 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line12 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line17 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line18 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line20 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line21 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line22 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line23 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line24 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Line25 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents PageHeader As GrapeCity.ActiveReports.SectionReportModel.PageHeader
+    Private WithEvents Label1 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label2 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label16 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label17 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label18 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label27 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label28 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label29 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label34 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label35 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label37 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label38 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label40 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label41 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label44 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents PageFooter As GrapeCity.ActiveReports.SectionReportModel.PageFooter
+    Private WithEvents Label3 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Line6 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Private WithEvents Field3 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Label4 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Label5 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents Field4 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private WithEvents Label8 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private WithEvents TextBox1 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+End Class

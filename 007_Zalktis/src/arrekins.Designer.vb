@@ -1,0 +1,1944 @@
+Partial Class arrekins
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+    ''' <summary>
+    ''' Required method for Designer support - do not modify
+    ''' the contents of this method with the code editor.
+    ''' </summary>
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(arrekins))
+        Me.Detail = New GrapeCity.ActiveReports.SectionReportModel.Detail()
+        Me.Field6 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field1 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field2 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field3 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field4 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field5 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field7 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field8 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field12 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Line2 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line87 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.ReportHeader = New GrapeCity.ActiveReports.SectionReportModel.ReportHeader()
+        Me.Label1 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label3 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line3 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label6 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label7 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label8 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label9 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label10 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label11 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label20 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label21 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label22 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label24 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label25 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label26 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label27 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label28 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label29 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label30 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label31 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label32 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label33 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label34 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label35 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label36 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label38 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label39 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label40 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label53 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label56 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label37 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label19 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line6 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line5 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line45 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label93 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.TextBox3 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox4 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Line4 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.TextBox5 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Line7 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line44 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label2 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Shape1 = New GrapeCity.ActiveReports.SectionReportModel.Shape()
+        Me.Label99 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label55 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label57 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label58 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label59 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label60 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label61 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label94 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label95 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line61 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line62 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line63 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line64 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line65 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line66 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line67 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line68 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line69 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line59 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.ReportFooter = New GrapeCity.ActiveReports.SectionReportModel.ReportFooter()
+        Me.TextBox6 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Label12 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label4 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Shape3 = New GrapeCity.ActiveReports.SectionReportModel.Shape()
+        Me.Label65 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label66 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label67 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label68 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label69 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label70 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label71 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label72 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label77 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label78 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label79 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label80 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label81 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label82 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label90 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Field10 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Field11 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Label96 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label97 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label98 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line46 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line47 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line49 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line50 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line51 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line52 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line54 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line82 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Field13 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.Label100 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label101 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label102 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label103 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Line53 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line48 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line56 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line57 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line58 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line55 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line83 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line84 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line85 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Line86 = New GrapeCity.ActiveReports.SectionReportModel.Line()
+        Me.Label105 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label106 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label107 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.TextBox1 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.TextBox2 = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
+        Me.RichTextBox1 = New GrapeCity.ActiveReports.SectionReportModel.RichTextBox()
+        Me.PageHeader = New GrapeCity.ActiveReports.SectionReportModel.PageHeader()
+        Me.PageFooter = New GrapeCity.ActiveReports.SectionReportModel.PageFooter()
+        Me.Label91 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Label92 = New GrapeCity.ActiveReports.SectionReportModel.Label()
+        Me.Picture1 = New GrapeCity.ActiveReports.SectionReportModel.Picture()
+        CType(Me.Field6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label20, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label21, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label22, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label24, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label25, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label26, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label27, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label28, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label29, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label30, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label31, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label32, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label33, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label34, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label35, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label36, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label38, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label39, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label40, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label53, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label56, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label37, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label19, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label93, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label99, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label55, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label57, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label58, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label59, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label60, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label61, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label94, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label95, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label65, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label66, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label67, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label68, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label69, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label70, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label71, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label72, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label77, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label78, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label79, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label80, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label81, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label82, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label90, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label96, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label97, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label98, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Field13, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label100, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label101, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label102, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label103, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label105, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label106, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label107, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label91, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Label92, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'Detail
+        '
+        Me.Detail.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Field6, Me.Field1, Me.Field2, Me.Field3, Me.Field4, Me.Field5, Me.Field7, Me.Field8, Me.Field12, Me.Line2, Me.Line87})
+        Me.Detail.Height = 0.1979167!
+        Me.Detail.KeepTogether = True
+        Me.Detail.Name = "Detail"
+        '
+        'Field6
+        '
+        Me.Field6.DataField = "2"
+        Me.Field6.Height = 0.1965278!
+        Me.Field6.Left = 0.2951389!
+        Me.Field6.Name = "Field6"
+        Me.Field6.Style = "font-size: 9pt; vertical-align: middle; ddo-char-set: 186"
+        Me.Field6.Text = "2"
+        Me.Field6.Top = 0!
+        Me.Field6.Width = 2.657639!
+        '
+        'Field1
+        '
+        Me.Field1.CanShrink = True
+        Me.Field1.DataField = "1"
+        Me.Field1.Height = 0.1965278!
+        Me.Field1.Left = 0!
+        Me.Field1.Name = "Field1"
+        Me.Field1.Style = "font-size: 9pt; text-align: center; vertical-align: middle; ddo-char-set: 186"
+        Me.Field1.Text = "1"
+        Me.Field1.Top = 0!
+        Me.Field1.Width = 0.2951389!
+        '
+        'Field2
+        '
+        Me.Field2.CanShrink = True
+        Me.Field2.DataField = "3"
+        Me.Field2.Height = 0.1965278!
+        Me.Field2.Left = 2.952778!
+        Me.Field2.Name = "Field2"
+        Me.Field2.Style = "font-size: 9pt; text-align: center; vertical-align: middle; ddo-char-set: 186"
+        Me.Field2.Text = "3"
+        Me.Field2.Top = 0!
+        Me.Field2.Width = 0.4923611!
+        '
+        'Field3
+        '
+        Me.Field3.DataField = "4"
+        Me.Field3.Height = 0.1965278!
+        Me.Field3.Left = 3.445139!
+        Me.Field3.Name = "Field3"
+        Me.Field3.OutputFormat = "0.####"
+        Me.Field3.Style = "font-size: 9pt; text-align: center; vertical-align: middle; ddo-char-set: 186"
+        Me.Field3.Text = "4"
+        Me.Field3.Top = 0!
+        Me.Field3.Width = 0.5902778!
+        '
+        'Field4
+        '
+        Me.Field4.DataField = "5"
+        Me.Field4.Height = 0.1965278!
+        Me.Field4.Left = 4.035417!
+        Me.Field4.Name = "Field4"
+        Me.Field4.OutputFormat = "0.00####"
+        Me.Field4.Style = "font-size: 9pt; text-align: center; vertical-align: middle; ddo-char-set: 186"
+        Me.Field4.Text = "5"
+        Me.Field4.Top = 0!
+        Me.Field4.Width = 0.5902778!
+        '
+        'Field5
+        '
+        Me.Field5.DataField = "6"
+        Me.Field5.Height = 0.1965278!
+        Me.Field5.Left = 4.625694!
+        Me.Field5.Name = "Field5"
+        Me.Field5.OutputFormat = "0.00"
+        Me.Field5.Style = "font-size: 9pt; text-align: right; vertical-align: middle; ddo-char-set: 186"
+        Me.Field5.Text = "6"
+        Me.Field5.Top = 0!
+        Me.Field5.Width = 0.6895834!
+        '
+        'Field7
+        '
+        Me.Field7.DataField = "7"
+        Me.Field7.Height = 0.1965278!
+        Me.Field7.Left = 5.315278!
+        Me.Field7.Name = "Field7"
+        Me.Field7.OutputFormat = "0;-0; "
+        Me.Field7.Style = "font-size: 9pt; text-align: center; vertical-align: middle; ddo-char-set: 186"
+        Me.Field7.Text = "7"
+        Me.Field7.Top = 0!
+        Me.Field7.Width = 0.4916667!
+        '
+        'Field8
+        '
+        Me.Field8.DataField = "8"
+        Me.Field8.Height = 0.1965278!
+        Me.Field8.Left = 5.806944!
+        Me.Field8.Name = "Field8"
+        Me.Field8.OutputFormat = "0.00"
+        Me.Field8.Style = "font-size: 9pt; text-align: right; vertical-align: middle; ddo-char-set: 186"
+        Me.Field8.Text = "8"
+        Me.Field8.Top = 0!
+        Me.Field8.Width = 0.6888889!
+        '
+        'Field12
+        '
+        Me.Field12.DataField = "9"
+        Me.Field12.Height = 0.1965278!
+        Me.Field12.Left = 6.495833!
+        Me.Field12.Name = "Field12"
+        Me.Field12.OutputFormat = "0.00;-0.00; "
+        Me.Field12.Style = "font-size: 8.5pt; text-align: right; vertical-align: middle; ddo-char-set: 186"
+        Me.Field12.Text = "9"
+        Me.Field12.Top = 0!
+        Me.Field12.Visible = False
+        Me.Field12.Width = 0.5909722!
+        '
+        'Line2
+        '
+        Me.Line2.Height = 0!
+        Me.Line2.Left = 0!
+        Me.Line2.LineWeight = 1.0!
+        Me.Line2.Name = "Line2"
+        Me.Line2.Top = 0!
+        Me.Line2.Width = 6.495833!
+        Me.Line2.X1 = 0.0!
+        Me.Line2.X2 = 6.495833!
+        Me.Line2.Y1 = 0!
+        Me.Line2.Y2 = 0!
+        '
+        'Line87
+        '
+        Me.Line87.Height = 0!
+        Me.Line87.Left = 6.495833!
+        Me.Line87.LineWeight = 1.0!
+        Me.Line87.Name = "Line87"
+        Me.Line87.Top = 0!
+        Me.Line87.Visible = False
+        Me.Line87.Width = 0.5909719!
+        Me.Line87.X1 = 7.086805!
+        Me.Line87.X2 = 6.495833!
+        Me.Line87.Y1 = 0!
+        Me.Line87.Y2 = 0!
+        '
+        'ReportHeader
+        '
+        Me.ReportHeader.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label1, Me.Label3, Me.Line3, Me.Label6, Me.Label7, Me.Label8, Me.Label9, Me.Label10, Me.Label11, Me.Label20, Me.Label21, Me.Label22, Me.Label24, Me.Label25, Me.Label26, Me.Label27, Me.Label28, Me.Label29, Me.Label30, Me.Label31, Me.Label32, Me.Label33, Me.Label34, Me.Label35, Me.Label36, Me.Label38, Me.Label39, Me.Label40, Me.Label53, Me.Label56, Me.Label37, Me.Label19, Me.Line6, Me.Line5, Me.Line45, Me.Label93, Me.TextBox3, Me.TextBox4, Me.Line4, Me.TextBox5, Me.Line7, Me.Line44, Me.Label2, Me.Picture1})
+        Me.ReportHeader.Height = 3.510417!
+        Me.ReportHeader.Name = "ReportHeader"
+        '
+        'Label1
+        '
+        Me.Label1.Height = 0.1965278!
+        Me.Label1.HyperLink = Nothing
+        Me.Label1.Left = 0!
+        Me.Label1.Name = "Label1"
+        Me.Label1.Style = "font-size: 12pt; text-align: center; ddo-char-set: 186"
+        Me.Label1.Text = "Rēķins Nr."
+        Me.Label1.Top = 0!
+        Me.Label1.Width = 7.086!
+        '
+        'Label3
+        '
+        Me.Label3.Height = 0.1972222!
+        Me.Label3.HyperLink = Nothing
+        Me.Label3.Left = 0!
+        Me.Label3.Name = "Label3"
+        Me.Label3.Style = "font-size: 12pt; text-align: center; ddo-char-set: 186"
+        Me.Label3.Text = "Label3"
+        Me.Label3.Top = 0.2362205!
+        Me.Label3.Width = 7.086806!
+        '
+        'Line3
+        '
+        Me.Line3.Height = 0!
+        Me.Line3.Left = 4.724!
+        Me.Line3.LineWeight = 1.0!
+        Me.Line3.Name = "Line3"
+        Me.Line3.Top = 0.8340001!
+        Me.Line3.Width = 2.362499!
+        Me.Line3.X1 = 4.724!
+        Me.Line3.X2 = 7.086499!
+        Me.Line3.Y1 = 0.8340001!
+        Me.Line3.Y2 = 0.8340001!
+        '
+        'Label6
+        '
+        Me.Label6.Height = 0.1965278!
+        Me.Label6.HyperLink = Nothing
+        Me.Label6.Left = 0!
+        Me.Label6.Name = "Label6"
+        Me.Label6.Style = "font-size: 9pt; font-weight: bold; text-decoration: underline; ddo-char-set: 186" &
+    ""
+        Me.Label6.Text = "Piegādātājs:"
+        Me.Label6.Top = 0.4923611!
+        Me.Label6.Width = 1.18125!
+        '
+        'Label7
+        '
+        Me.Label7.Height = 0.1972222!
+        Me.Label7.HyperLink = Nothing
+        Me.Label7.Left = 0!
+        Me.Label7.Name = "Label7"
+        Me.Label7.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label7.Text = "Nosaukums"
+        Me.Label7.Top = 0.637!
+        Me.Label7.Width = 0.7875!
+        '
+        'Label8
+        '
+        Me.Label8.Height = 0.1965278!
+        Me.Label8.HyperLink = Nothing
+        Me.Label8.Left = 0!
+        Me.Label8.Name = "Label8"
+        Me.Label8.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label8.Text = "Nodokļu maksātāja reģ.kods"
+        Me.Label8.Top = 0.8340001!
+        Me.Label8.Width = 1.672917!
+        '
+        'Label9
+        '
+        Me.Label9.Height = 0.1972222!
+        Me.Label9.HyperLink = Nothing
+        Me.Label9.Left = 0!
+        Me.Label9.Name = "Label9"
+        Me.Label9.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label9.Text = "PVN maksātāja reģ.numurs"
+        Me.Label9.Top = 1.031!
+        Me.Label9.Width = 1.672917!
+        '
+        'Label10
+        '
+        Me.Label10.Height = 0.2951389!
+        Me.Label10.HyperLink = Nothing
+        Me.Label10.Left = 0!
+        Me.Label10.Name = "Label10"
+        Me.Label10.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label10.Text = "Juridiskā adrese"
+        Me.Label10.Top = 1.228!
+        Me.Label10.Width = 0.9840278!
+        '
+        'Label11
+        '
+        Me.Label11.Height = 0.1970001!
+        Me.Label11.HyperLink = Nothing
+        Me.Label11.Left = 0!
+        Me.Label11.Name = "Label11"
+        Me.Label11.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label11.Text = "Izsniegšanas vietas adrese"
+        Me.Label11.Top = 1.523!
+        Me.Label11.Width = 1.653543!
+        '
+        'Label20
+        '
+        Me.Label20.Height = 0.1965278!
+        Me.Label20.HyperLink = Nothing
+        Me.Label20.Left = 1.673!
+        Me.Label20.Name = "Label20"
+        Me.Label20.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label20.Text = "Label20"
+        Me.Label20.Top = 0.8340001!
+        Me.Label20.Width = 3.051409!
+        '
+        'Label21
+        '
+        Me.Label21.Height = 0.1972222!
+        Me.Label21.HyperLink = Nothing
+        Me.Label21.Left = 1.673!
+        Me.Label21.Name = "Label21"
+        Me.Label21.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label21.Text = "Label21"
+        Me.Label21.Top = 1.031!
+        Me.Label21.Width = 3.051389!
+        '
+        'Label22
+        '
+        Me.Label22.Height = 0.2951389!
+        Me.Label22.HyperLink = Nothing
+        Me.Label22.Left = 0.984!
+        Me.Label22.Name = "Label22"
+        Me.Label22.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label22.Text = "Label22"
+        Me.Label22.Top = 1.228!
+        Me.Label22.Width = 3.740278!
+        '
+        'Label24
+        '
+        Me.Label24.Height = 0.1965278!
+        Me.Label24.HyperLink = Nothing
+        Me.Label24.Left = 0!
+        Me.Label24.Name = "Label24"
+        Me.Label24.Style = "font-size: 9pt; font-weight: bold; text-decoration: underline; ddo-char-set: 186" &
+    ""
+        Me.Label24.Text = "Saņēmējs:"
+        Me.Label24.Top = 1.810974!
+        Me.Label24.Width = 1.18125!
+        '
+        'Label25
+        '
+        Me.Label25.Height = 0.1972222!
+        Me.Label25.HyperLink = Nothing
+        Me.Label25.Left = 0!
+        Me.Label25.Name = "Label25"
+        Me.Label25.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label25.Text = "Nosaukums"
+        Me.Label25.Top = 1.945!
+        Me.Label25.Width = 0.7875!
+        '
+        'Label26
+        '
+        Me.Label26.Height = 0.1965278!
+        Me.Label26.HyperLink = Nothing
+        Me.Label26.Left = 0!
+        Me.Label26.Name = "Label26"
+        Me.Label26.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label26.Text = "Nodokļu maksātāja reģ.kods"
+        Me.Label26.Top = 2.142!
+        Me.Label26.Width = 1.672917!
+        '
+        'Label27
+        '
+        Me.Label27.Height = 0.1972222!
+        Me.Label27.HyperLink = Nothing
+        Me.Label27.Left = 0!
+        Me.Label27.Name = "Label27"
+        Me.Label27.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label27.Text = "PVN maksātāja reģ.numurs"
+        Me.Label27.Top = 2.339!
+        Me.Label27.Width = 1.672917!
+        '
+        'Label28
+        '
+        Me.Label28.Height = 0.2951389!
+        Me.Label28.HyperLink = Nothing
+        Me.Label28.Left = 0!
+        Me.Label28.Name = "Label28"
+        Me.Label28.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label28.Text = "Juridiskā adrese"
+        Me.Label28.Top = 2.536!
+        Me.Label28.Width = 0.9840278!
+        '
+        'Label29
+        '
+        Me.Label29.Height = 0.1968284!
+        Me.Label29.HyperLink = Nothing
+        Me.Label29.Left = 0.019!
+        Me.Label29.Name = "Label29"
+        Me.Label29.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label29.Text = "Saņemšanas vietas adrese"
+        Me.Label29.Top = 2.831!
+        Me.Label29.Width = 1.653543!
+        '
+        'Label30
+        '
+        Me.Label30.Height = 0.1965278!
+        Me.Label30.HyperLink = Nothing
+        Me.Label30.Left = 4.724!
+        Me.Label30.Name = "Label30"
+        Me.Label30.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.Label30.Text = "Bankas konta rekvizīti:"
+        Me.Label30.Top = 2.142!
+        Me.Label30.Width = 2.3625!
+        '
+        'Label31
+        '
+        Me.Label31.Height = 0.2958333!
+        Me.Label31.HyperLink = Nothing
+        Me.Label31.Left = 4.724!
+        Me.Label31.Name = "Label31"
+        Me.Label31.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.Label31.Text = "Nosaukums:"
+        Me.Label31.Top = 2.339!
+        Me.Label31.Width = 0.6940004!
+        '
+        'Label32
+        '
+        Me.Label32.Height = 0.1965278!
+        Me.Label32.HyperLink = Nothing
+        Me.Label32.Left = 4.724!
+        Me.Label32.Name = "Label32"
+        Me.Label32.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label32.Text = "Kods:"
+        Me.Label32.Top = 2.635!
+        Me.Label32.Width = 0.3930002!
+        '
+        'Label33
+        '
+        Me.Label33.Height = 0.1965278!
+        Me.Label33.HyperLink = Nothing
+        Me.Label33.Left = 4.724!
+        Me.Label33.Name = "Label33"
+        Me.Label33.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label33.Text = "Konts:"
+        Me.Label33.Top = 2.832!
+        Me.Label33.Width = 0.3930004!
+        '
+        'Label34
+        '
+        Me.Label34.Height = 0.2958333!
+        Me.Label34.HyperLink = Nothing
+        Me.Label34.Left = 5.418!
+        Me.Label34.Name = "Label34"
+        Me.Label34.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.Label34.Text = "Label34"
+        Me.Label34.Top = 2.339!
+        Me.Label34.Width = 1.669!
+        '
+        'Label35
+        '
+        Me.Label35.Height = 0.1965278!
+        Me.Label35.HyperLink = Nothing
+        Me.Label35.Left = 5.117!
+        Me.Label35.Name = "Label35"
+        Me.Label35.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.Label35.Text = "Label35"
+        Me.Label35.Top = 2.635!
+        Me.Label35.Width = 1.97!
+        '
+        'Label36
+        '
+        Me.Label36.Height = 0.1965278!
+        Me.Label36.HyperLink = Nothing
+        Me.Label36.Left = 5.117!
+        Me.Label36.Name = "Label36"
+        Me.Label36.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.Label36.Text = "Label36"
+        Me.Label36.Top = 2.832!
+        Me.Label36.Width = 1.989528!
+        '
+        'Label38
+        '
+        Me.Label38.Height = 0.1965278!
+        Me.Label38.HyperLink = Nothing
+        Me.Label38.Left = 1.673!
+        Me.Label38.Name = "Label38"
+        Me.Label38.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label38.Text = "Label38"
+        Me.Label38.Top = 2.142!
+        Me.Label38.Width = 3.051389!
+        '
+        'Label39
+        '
+        Me.Label39.Height = 0.1972222!
+        Me.Label39.HyperLink = Nothing
+        Me.Label39.Left = 1.673!
+        Me.Label39.Name = "Label39"
+        Me.Label39.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label39.Text = "Label39"
+        Me.Label39.Top = 2.339!
+        Me.Label39.Width = 3.051389!
+        '
+        'Label40
+        '
+        Me.Label40.Height = 0.2951389!
+        Me.Label40.HyperLink = Nothing
+        Me.Label40.Left = 0.984!
+        Me.Label40.Name = "Label40"
+        Me.Label40.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label40.Text = "Label40"
+        Me.Label40.Top = 2.536!
+        Me.Label40.Width = 3.740278!
+        '
+        'Label53
+        '
+        Me.Label53.Height = 0.1972222!
+        Me.Label53.HyperLink = Nothing
+        Me.Label53.Left = 0.01982176!
+        Me.Label53.Name = "Label53"
+        Me.Label53.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label53.Text = "Apmaksas termiņš un kārtība:"
+        Me.Label53.Top = 3.129686!
+        Me.Label53.Width = 1.771528!
+        '
+        'Label56
+        '
+        Me.Label56.Height = 0.1965278!
+        Me.Label56.HyperLink = Nothing
+        Me.Label56.Left = 0.01968504!
+        Me.Label56.Name = "Label56"
+        Me.Label56.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label56.Text = "Piezīmes:"
+        Me.Label56.Top = 3.307087!
+        Me.Label56.Width = 0.6299213!
+        '
+        'Label37
+        '
+        Me.Label37.Height = 0.1972222!
+        Me.Label37.HyperLink = Nothing
+        Me.Label37.Left = 0.7870001!
+        Me.Label37.Name = "Label37"
+        Me.Label37.Style = "font-size: 10pt; font-weight: bold; ddo-char-set: 186"
+        Me.Label37.Text = "Label37"
+        Me.Label37.Top = 1.945!
+        Me.Label37.Width = 6.299305!
+        '
+        'Label19
+        '
+        Me.Label19.Height = 0.1972222!
+        Me.Label19.HyperLink = Nothing
+        Me.Label19.Left = 0.7870001!
+        Me.Label19.Name = "Label19"
+        Me.Label19.Style = "font-size: 10pt; font-weight: bold; ddo-char-set: 186"
+        Me.Label19.Text = "Label19"
+        Me.Label19.Top = 0.637!
+        Me.Label19.Width = 6.299305!
+        '
+        'Line6
+        '
+        Me.Line6.Height = 0.948442!
+        Me.Line6.Left = 4.72441!
+        Me.Line6.LineWeight = 1.0!
+        Me.Line6.Name = "Line6"
+        Me.Line6.Top = 2.142!
+        Me.Line6.Width = 0.0005898476!
+        Me.Line6.X1 = 4.725!
+        Me.Line6.X2 = 4.72441!
+        Me.Line6.Y1 = 2.142!
+        Me.Line6.Y2 = 3.090442!
+        '
+        'Line5
+        '
+        Me.Line5.Height = 0.9770238!
+        Me.Line5.Left = 4.724!
+        Me.Line5.LineWeight = 1.0!
+        Me.Line5.Name = "Line5"
+        Me.Line5.Top = 0.8340001!
+        Me.Line5.Width = 0.00041008!
+        Me.Line5.X1 = 4.724!
+        Me.Line5.X2 = 4.72441!
+        Me.Line5.Y1 = 0.8340001!
+        Me.Line5.Y2 = 1.811024!
+        '
+        'Line45
+        '
+        Me.Line45.Height = 0!
+        Me.Line45.Left = 4.724!
+        Me.Line45.LineWeight = 1.0!
+        Me.Line45.Name = "Line45"
+        Me.Line45.Top = 2.142!
+        Me.Line45.Width = 2.362499!
+        Me.Line45.X1 = 4.724!
+        Me.Line45.X2 = 7.086499!
+        Me.Line45.Y1 = 2.142!
+        Me.Line45.Y2 = 2.142!
+        '
+        'Label93
+        '
+        Me.Label93.Height = 0.1972222!
+        Me.Label93.HyperLink = Nothing
+        Me.Label93.Left = 1.79135!
+        Me.Label93.Name = "Label93"
+        Me.Label93.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label93.Text = "Label93"
+        Me.Label93.Top = 3.129686!
+        Me.Label93.Width = 5.315278!
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Height = 0.1767716!
+        Me.TextBox3.Left = 0.6496063!
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.TextBox3.Text = "TextBox3"
+        Me.TextBox3.Top = 3.307087!
+        Me.TextBox3.Width = 6.456693!
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Height = 0.288!
+        Me.TextBox4.Left = 1.575!
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.TextBox4.Text = "TextBox4"
+        Me.TextBox4.Top = 1.523!
+        Me.TextBox4.Width = 3.149606!
+        '
+        'Line4
+        '
+        Me.Line4.Height = 0!
+        Me.Line4.Left = 0!
+        Me.Line4.LineWeight = 1.0!
+        Me.Line4.Name = "Line4"
+        Me.Line4.Top = 1.811024!
+        Me.Line4.Width = 7.086805!
+        Me.Line4.X1 = 0.0!
+        Me.Line4.X2 = 7.086805!
+        Me.Line4.Y1 = 1.811024!
+        Me.Line4.Y2 = 1.811024!
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Height = 0.259!
+        Me.TextBox5.Left = 1.574!
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.TextBox5.Text = "TextBox5"
+        Me.TextBox5.Top = 2.831!
+        Me.TextBox5.Width = 3.149606!
+        '
+        'Line7
+        '
+        Me.Line7.Height = 0!
+        Me.Line7.Left = 0!
+        Me.Line7.LineWeight = 1.0!
+        Me.Line7.Name = "Line7"
+        Me.Line7.Top = 3.090442!
+        Me.Line7.Width = 7.086805!
+        Me.Line7.X1 = 0.0!
+        Me.Line7.X2 = 7.086805!
+        Me.Line7.Y1 = 3.090442!
+        Me.Line7.Y2 = 3.090442!
+        '
+        'Line44
+        '
+        Me.Line44.Height = 0!
+        Me.Line44.Left = 0!
+        Me.Line44.LineWeight = 1.0!
+        Me.Line44.Name = "Line44"
+        Me.Line44.Top = 0.4923611!
+        Me.Line44.Width = 7.086805!
+        Me.Line44.X1 = 0.0!
+        Me.Line44.X2 = 7.086805!
+        Me.Line44.Y1 = 0.4923611!
+        Me.Line44.Y2 = 0.4923611!
+        '
+        'Label2
+        '
+        Me.Label2.Height = 0.9770001!
+        Me.Label2.HyperLink = Nothing
+        Me.Label2.Left = 4.744!
+        Me.Label2.Name = "Label2"
+        Me.Label2.Style = "font-size: 8.25pt; ddo-char-set: 186"
+        Me.Label2.Text = "Bankas rekvizīti:"
+        Me.Label2.Top = 0.8340001!
+        Me.Label2.Width = 2.363!
+        '
+        'Shape1
+        '
+        Me.Shape1.Height = 0.2951389!
+        Me.Shape1.Left = 6.496063!
+        Me.Shape1.Name = "Shape1"
+        Me.Shape1.RoundingRadius = New GrapeCity.ActiveReports.Controls.CornersRadius(9.999999!, Nothing, Nothing, Nothing, Nothing)
+        Me.Shape1.Top = 0!
+        Me.Shape1.Visible = False
+        Me.Shape1.Width = 0.5909722!
+        '
+        'Label99
+        '
+        Me.Label99.Height = 0.2951389!
+        Me.Label99.HyperLink = Nothing
+        Me.Label99.Left = 6.495276!
+        Me.Label99.Name = "Label99"
+        Me.Label99.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
+        Me.Label99.Text = Nothing
+        Me.Label99.Top = 0!
+        Me.Label99.Width = 0.5909722!
+        '
+        'Label55
+        '
+        Me.Label55.Height = 0.2951389!
+        Me.Label55.HyperLink = Nothing
+        Me.Label55.Left = 0.2951389!
+        Me.Label55.Name = "Label55"
+        Me.Label55.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label55.Text = "Pakalpojumu un preces nosaukums"
+        Me.Label55.Top = 0!
+        Me.Label55.Width = 2.657639!
+        '
+        'Label57
+        '
+        Me.Label57.Height = 0.2951389!
+        Me.Label57.HyperLink = Nothing
+        Me.Label57.Left = 2.952778!
+        Me.Label57.Name = "Label57"
+        Me.Label57.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label57.Text = "Mēr- vienība"
+        Me.Label57.Top = 0!
+        Me.Label57.Width = 0.4923611!
+        '
+        'Label58
+        '
+        Me.Label58.Height = 0.2951389!
+        Me.Label58.HyperLink = Nothing
+        Me.Label58.Left = 3.44514!
+        Me.Label58.Name = "Label58"
+        Me.Label58.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label58.Text = "Dau- dzums"
+        Me.Label58.Top = 0!
+        Me.Label58.Width = 0.5902778!
+        '
+        'Label59
+        '
+        Me.Label59.Height = 0.2951389!
+        Me.Label59.HyperLink = Nothing
+        Me.Label59.Left = 4.035418!
+        Me.Label59.Name = "Label59"
+        Me.Label59.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label59.Text = "Cena"
+        Me.Label59.Top = 0!
+        Me.Label59.Width = 0.5902778!
+        '
+        'Label60
+        '
+        Me.Label60.Height = 0.2951389!
+        Me.Label60.HyperLink = Nothing
+        Me.Label60.Left = 5.806944!
+        Me.Label60.Name = "Label60"
+        Me.Label60.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label60.Text = "Summa, Ls"
+        Me.Label60.Top = 0!
+        Me.Label60.Width = 0.6888889!
+        '
+        'Label61
+        '
+        Me.Label61.Height = 0.2951389!
+        Me.Label61.HyperLink = Nothing
+        Me.Label61.Left = 0!
+        Me.Label61.Name = "Label61"
+        Me.Label61.Style = "font-size: 9pt; text-align: center"
+        Me.Label61.Text = "Nr. P.K."
+        Me.Label61.Top = 0!
+        Me.Label61.Width = 0.2951389!
+        '
+        'Label94
+        '
+        Me.Label94.Height = 0.2951389!
+        Me.Label94.HyperLink = Nothing
+        Me.Label94.Left = 4.625693!
+        Me.Label94.Name = "Label94"
+        Me.Label94.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label94.Text = "Summa, Ls"
+        Me.Label94.Top = 0!
+        Me.Label94.Width = 0.6895834!
+        '
+        'Label95
+        '
+        Me.Label95.Height = 0.2951389!
+        Me.Label95.HyperLink = Nothing
+        Me.Label95.Left = 5.314961!
+        Me.Label95.Name = "Label95"
+        Me.Label95.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label95.Text = "Atlaide, %"
+        Me.Label95.Top = 0!
+        Me.Label95.Width = 0.4916667!
+        '
+        'Line61
+        '
+        Me.Line61.Height = 0.2951391!
+        Me.Line61.Left = 0!
+        Me.Line61.LineWeight = 1.0!
+        Me.Line61.Name = "Line61"
+        Me.Line61.Top = 0!
+        Me.Line61.Width = 0!
+        Me.Line61.X1 = 0!
+        Me.Line61.X2 = 0!
+        Me.Line61.Y1 = 0!
+        Me.Line61.Y2 = 0.2951391!
+        '
+        'Line62
+        '
+        Me.Line62.Height = 0.2951391!
+        Me.Line62.Left = 0.2952756!
+        Me.Line62.LineWeight = 1.0!
+        Me.Line62.Name = "Line62"
+        Me.Line62.Top = 0!
+        Me.Line62.Width = 0!
+        Me.Line62.X1 = 0.2952756!
+        Me.Line62.X2 = 0.2952756!
+        Me.Line62.Y1 = 0!
+        Me.Line62.Y2 = 0.2951391!
+        '
+        'Line63
+        '
+        Me.Line63.Height = 0.2951391!
+        Me.Line63.Left = 2.952756!
+        Me.Line63.LineWeight = 1.0!
+        Me.Line63.Name = "Line63"
+        Me.Line63.Top = 0!
+        Me.Line63.Width = 0!
+        Me.Line63.X1 = 2.952756!
+        Me.Line63.X2 = 2.952756!
+        Me.Line63.Y1 = 0!
+        Me.Line63.Y2 = 0.2951391!
+        '
+        'Line64
+        '
+        Me.Line64.Height = 0.2951391!
+        Me.Line64.Left = 3.445276!
+        Me.Line64.LineWeight = 1.0!
+        Me.Line64.Name = "Line64"
+        Me.Line64.Top = 0!
+        Me.Line64.Width = 0!
+        Me.Line64.X1 = 3.445276!
+        Me.Line64.X2 = 3.445276!
+        Me.Line64.Y1 = 0!
+        Me.Line64.Y2 = 0.2951391!
+        '
+        'Line65
+        '
+        Me.Line65.Height = 0.2951391!
+        Me.Line65.Left = 4.035433!
+        Me.Line65.LineWeight = 1.0!
+        Me.Line65.Name = "Line65"
+        Me.Line65.Top = 0!
+        Me.Line65.Width = 0!
+        Me.Line65.X1 = 4.035433!
+        Me.Line65.X2 = 4.035433!
+        Me.Line65.Y1 = 0!
+        Me.Line65.Y2 = 0.2951391!
+        '
+        'Line66
+        '
+        Me.Line66.Height = 0.2951391!
+        Me.Line66.Left = 4.645669!
+        Me.Line66.LineWeight = 1.0!
+        Me.Line66.Name = "Line66"
+        Me.Line66.Top = 0!
+        Me.Line66.Width = 0!
+        Me.Line66.X1 = 4.645669!
+        Me.Line66.X2 = 4.645669!
+        Me.Line66.Y1 = 0!
+        Me.Line66.Y2 = 0.2951391!
+        '
+        'Line67
+        '
+        Me.Line67.Height = 0.2951391!
+        Me.Line67.Left = 5.315355!
+        Me.Line67.LineWeight = 1.0!
+        Me.Line67.Name = "Line67"
+        Me.Line67.Top = 0!
+        Me.Line67.Width = 0!
+        Me.Line67.X1 = 5.315355!
+        Me.Line67.X2 = 5.315355!
+        Me.Line67.Y1 = 0!
+        Me.Line67.Y2 = 0.2951391!
+        '
+        'Line68
+        '
+        Me.Line68.Height = 0.2951391!
+        Me.Line68.Left = 5.806944!
+        Me.Line68.LineWeight = 1.0!
+        Me.Line68.Name = "Line68"
+        Me.Line68.Top = 0!
+        Me.Line68.Width = 0!
+        Me.Line68.X1 = 5.806944!
+        Me.Line68.X2 = 5.806944!
+        Me.Line68.Y1 = 0!
+        Me.Line68.Y2 = 0.2951391!
+        '
+        'Line69
+        '
+        Me.Line69.Height = 0.314961!
+        Me.Line69.Left = 6.495276!
+        Me.Line69.LineWeight = 1.0!
+        Me.Line69.Name = "Line69"
+        Me.Line69.Top = 0!
+        Me.Line69.Width = 9.202957E-05!
+        Me.Line69.X1 = 6.495276!
+        Me.Line69.X2 = 6.495368!
+        Me.Line69.Y1 = 0!
+        Me.Line69.Y2 = 0.314961!
+        '
+        'Line59
+        '
+        Me.Line59.Height = 0!
+        Me.Line59.Left = -3.72529E-09!
+        Me.Line59.LineWeight = 1.0!
+        Me.Line59.Name = "Line59"
+        Me.Line59.Top = 0!
+        Me.Line59.Width = 6.495834!
+        Me.Line59.X1 = -3.72529E-09!
+        Me.Line59.X2 = 6.495834!
+        Me.Line59.Y1 = 0!
+        Me.Line59.Y2 = 0!
+        '
+        'ReportFooter
+        '
+        Me.ReportFooter.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.TextBox6, Me.Label12, Me.Label4, Me.Shape3, Me.Label65, Me.Label66, Me.Label67, Me.Label68, Me.Label69, Me.Label70, Me.Label71, Me.Label72, Me.Label77, Me.Label78, Me.Label79, Me.Label80, Me.Label81, Me.Label82, Me.Label90, Me.Field10, Me.Field11, Me.Label96, Me.Label97, Me.Label98, Me.Line46, Me.Line47, Me.Line49, Me.Line50, Me.Line51, Me.Line52, Me.Line54, Me.Line82, Me.Field13, Me.Label100, Me.Label101, Me.Label102, Me.Label103, Me.Line53, Me.Line48, Me.Line56, Me.Line57, Me.Line58, Me.Line55, Me.Line83, Me.Line84, Me.Line85, Me.Line86, Me.Label105, Me.Label106, Me.Label107, Me.TextBox1, Me.TextBox2, Me.RichTextBox1})
+        Me.ReportFooter.Height = 2.493166!
+        Me.ReportFooter.Name = "ReportFooter"
+        '
+        'TextBox6
+        '
+        Me.TextBox6.DataField = "4"
+        Me.TextBox6.Height = 0.1965278!
+        Me.TextBox6.Left = 3.445276!
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.OutputFormat = "0.####"
+        Me.TextBox6.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.TextBox6.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.TextBox6.Text = "4"
+        Me.TextBox6.Top = 0!
+        Me.TextBox6.Width = 0.5901576!
+        '
+        'Label12
+        '
+        Me.Label12.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label12.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label12.Height = 0.1965278!
+        Me.Label12.HyperLink = Nothing
+        Me.Label12.Left = 5.807086!
+        Me.Label12.Name = "Label12"
+        Me.Label12.Style = "font-size: 9pt; font-style: italic; font-weight: normal; text-align: right; ddo-" &
+    "char-set: 186"
+        Me.Label12.Text = "Label12"
+        Me.Label12.Top = 0.9838583!
+        Me.Label12.Width = 0.6888889!
+        '
+        'Label4
+        '
+        Me.Label4.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label4.Height = 0.1965278!
+        Me.Label4.HyperLink = Nothing
+        Me.Label4.Left = 3.149606!
+        Me.Label4.Name = "Label4"
+        Me.Label4.Style = "font-size: 9pt; font-style: italic; font-weight: normal; ddo-char-set: 186"
+        Me.Label4.Text = "Label4"
+        Me.Label4.Top = 0.9838583!
+        Me.Label4.Width = 2.657639!
+        '
+        'Shape3
+        '
+        Me.Shape3.Height = 0.9840278!
+        Me.Shape3.Left = 6.495833!
+        Me.Shape3.Name = "Shape3"
+        Me.Shape3.RoundingRadius = New GrapeCity.ActiveReports.Controls.CornersRadius(9.999999!, Nothing, Nothing, Nothing, Nothing)
+        Me.Shape3.Top = 0!
+        Me.Shape3.Visible = False
+        Me.Shape3.Width = 0.5909722!
+        '
+        'Label65
+        '
+        Me.Label65.Height = 0.1965278!
+        Me.Label65.HyperLink = Nothing
+        Me.Label65.Left = 2.75625!
+        Me.Label65.Name = "Label65"
+        Me.Label65.Style = "font-size: 9pt; text-align: center; ddo-char-set: 186"
+        Me.Label65.Text = "Kopā:"
+        Me.Label65.Top = 0!
+        Me.Label65.Width = 0.4916667!
+        '
+        'Label66
+        '
+        Me.Label66.Height = 0.1965278!
+        Me.Label66.HyperLink = Nothing
+        Me.Label66.Left = 3.149606!
+        Me.Label66.Name = "Label66"
+        Me.Label66.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label66.Text = "Summa bez PVN"
+        Me.Label66.Top = 0.39375!
+        Me.Label66.Width = 2.657338!
+        '
+        'Label67
+        '
+        Me.Label67.Height = 0.1965278!
+        Me.Label67.HyperLink = Nothing
+        Me.Label67.Left = 5.806944!
+        Me.Label67.Name = "Label67"
+        Me.Label67.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.Label67.Text = "Label67"
+        Me.Label67.Top = 0.39375!
+        Me.Label67.Width = 0.6888889!
+        '
+        'Label68
+        '
+        Me.Label68.Height = 0.1972222!
+        Me.Label68.HyperLink = Nothing
+        Me.Label68.Left = 3.149306!
+        Me.Label68.Name = "Label68"
+        Me.Label68.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label68.Text = "Pievienotās vērtības nodoklis, 18 % PVN likme"
+        Me.Label68.Top = 0.5902778!
+        Me.Label68.Width = 2.657639!
+        '
+        'Label69
+        '
+        Me.Label69.Height = 0.1972222!
+        Me.Label69.HyperLink = Nothing
+        Me.Label69.Left = 5.806944!
+        Me.Label69.Name = "Label69"
+        Me.Label69.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.Label69.Text = "Label69"
+        Me.Label69.Top = 0.5902778!
+        Me.Label69.Width = 0.6888889!
+        '
+        'Label70
+        '
+        Me.Label70.Height = 0.1965278!
+        Me.Label70.HyperLink = Nothing
+        Me.Label70.Left = 3.149306!
+        Me.Label70.Name = "Label70"
+        Me.Label70.Style = "font-size: 9pt; font-weight: bold; ddo-char-set: 186"
+        Me.Label70.Text = "Kopējā summa"
+        Me.Label70.Top = 0.7875!
+        Me.Label70.Width = 2.657639!
+        '
+        'Label71
+        '
+        Me.Label71.Height = 0.1965278!
+        Me.Label71.HyperLink = Nothing
+        Me.Label71.Left = 5.806944!
+        Me.Label71.Name = "Label71"
+        Me.Label71.Style = "font-size: 9pt; font-weight: bold; text-align: right; ddo-char-set: 186"
+        Me.Label71.Text = "Label71"
+        Me.Label71.Top = 0.7875!
+        Me.Label71.Width = 0.6888889!
+        '
+        'Label72
+        '
+        Me.Label72.Height = 0.1972222!
+        Me.Label72.HyperLink = Nothing
+        Me.Label72.Left = 0!
+        Me.Label72.Name = "Label72"
+        Me.Label72.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label72.Text = "Kopējā summa (ar vārdiem):"
+        Me.Label72.Top = 0.192!
+        Me.Label72.Width = 1.672917!
+        '
+        'Label77
+        '
+        Me.Label77.Height = 0.1965278!
+        Me.Label77.HyperLink = Nothing
+        Me.Label77.Left = 0!
+        Me.Label77.Name = "Label77"
+        Me.Label77.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label77.Text = "Label77"
+        Me.Label77.Top = 1.496063!
+        Me.Label77.Width = 3.543056!
+        '
+        'Label78
+        '
+        Me.Label78.Height = 0.1965278!
+        Me.Label78.HyperLink = Nothing
+        Me.Label78.Left = 0!
+        Me.Label78.Name = "Label78"
+        Me.Label78.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label78.Text = "Label78"
+        Me.Label78.Top = 1.692591!
+        Me.Label78.Width = 3.543056!
+        '
+        'Label79
+        '
+        Me.Label79.Height = 0.1972222!
+        Me.Label79.HyperLink = Nothing
+        Me.Label79.Left = 0!
+        Me.Label79.Name = "Label79"
+        Me.Label79.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label79.Text = "Label79"
+        Me.Label79.Top = 1.889119!
+        Me.Label79.Width = 3.543056!
+        '
+        'Label80
+        '
+        Me.Label80.Height = 0.1965278!
+        Me.Label80.HyperLink = Nothing
+        Me.Label80.Left = 0!
+        Me.Label80.Name = "Label80"
+        Me.Label80.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label80.Text = "Label80"
+        Me.Label80.Top = 2.086341!
+        Me.Label80.Width = 3.543056!
+        '
+        'Label81
+        '
+        Me.Label81.Height = 0.1965278!
+        Me.Label81.HyperLink = Nothing
+        Me.Label81.Left = 3.543056!
+        Me.Label81.Name = "Label81"
+        Me.Label81.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label81.Text = "Label81"
+        Me.Label81.Top = 1.496063!
+        Me.Label81.Width = 3.54375!
+        '
+        'Label82
+        '
+        Me.Label82.Height = 0.1965278!
+        Me.Label82.HyperLink = Nothing
+        Me.Label82.Left = 3.543056!
+        Me.Label82.Name = "Label82"
+        Me.Label82.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label82.Text = "Label82"
+        Me.Label82.Top = 1.692591!
+        Me.Label82.Width = 3.54375!
+        '
+        'Label90
+        '
+        Me.Label90.Height = 0.1972222!
+        Me.Label90.HyperLink = Nothing
+        Me.Label90.Left = 5.806944!
+        Me.Label90.Name = "Label90"
+        Me.Label90.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.Label90.Text = "Label90"
+        Me.Label90.Top = 0.1965278!
+        Me.Label90.Width = 0.6888889!
+        '
+        'Field10
+        '
+        Me.Field10.DataField = "6"
+        Me.Field10.Height = 0.1965278!
+        Me.Field10.Left = 4.625694!
+        Me.Field10.Name = "Field10"
+        Me.Field10.OutputFormat = "0.00"
+        Me.Field10.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.Field10.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field10.Text = "6"
+        Me.Field10.Top = 0!
+        Me.Field10.Width = 0.6895834!
+        '
+        'Field11
+        '
+        Me.Field11.DataField = "8"
+        Me.Field11.Height = 0.1965278!
+        Me.Field11.Left = 5.806944!
+        Me.Field11.Name = "Field11"
+        Me.Field11.OutputFormat = "0.00"
+        Me.Field11.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.Field11.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field11.Text = "8"
+        Me.Field11.Top = 0!
+        Me.Field11.Width = 0.6888889!
+        '
+        'Label96
+        '
+        Me.Label96.Height = 0.1972222!
+        Me.Label96.HyperLink = Nothing
+        Me.Label96.Left = 3.149306!
+        Me.Label96.Name = "Label96"
+        Me.Label96.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label96.Text = "Uzcenojums/atlaide (+/-)"
+        Me.Label96.Top = 0.1965278!
+        Me.Label96.Width = 2.657639!
+        '
+        'Label97
+        '
+        Me.Label97.Height = 0.1972222!
+        Me.Label97.HyperLink = Nothing
+        Me.Label97.Left = 3.543056!
+        Me.Label97.Name = "Label97"
+        Me.Label97.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label97.Text = "Label97"
+        Me.Label97.Top = 1.889119!
+        Me.Label97.Width = 3.54375!
+        '
+        'Label98
+        '
+        Me.Label98.Height = 0.1965278!
+        Me.Label98.HyperLink = Nothing
+        Me.Label98.Left = 3.543056!
+        Me.Label98.Name = "Label98"
+        Me.Label98.Style = "font-size: 8.5pt; ddo-char-set: 186"
+        Me.Label98.Text = "Label98"
+        Me.Label98.Top = 2.086341!
+        Me.Label98.Width = 3.54375!
+        '
+        'Line46
+        '
+        Me.Line46.Height = 0!
+        Me.Line46.Left = 0!
+        Me.Line46.LineWeight = 1.0!
+        Me.Line46.Name = "Line46"
+        Me.Line46.Top = 0!
+        Me.Line46.Width = 6.495833!
+        Me.Line46.X1 = 0.0!
+        Me.Line46.X2 = 6.495833!
+        Me.Line46.Y1 = 0!
+        Me.Line46.Y2 = 0!
+        '
+        'Line47
+        '
+        Me.Line47.Height = 0.1965278!
+        Me.Line47.Left = 2.75625!
+        Me.Line47.LineWeight = 1.0!
+        Me.Line47.Name = "Line47"
+        Me.Line47.Top = 0!
+        Me.Line47.Width = 0!
+        Me.Line47.X1 = 2.75625!
+        Me.Line47.X2 = 2.75625!
+        Me.Line47.Y1 = 0.1965278!
+        Me.Line47.Y2 = 0!
+        '
+        'Line49
+        '
+        Me.Line49.Height = 0.7875!
+        Me.Line49.Left = 3.149306!
+        Me.Line49.LineWeight = 1.0!
+        Me.Line49.Name = "Line49"
+        Me.Line49.Top = 0.1965278!
+        Me.Line49.Width = 0!
+        Me.Line49.X1 = 3.149306!
+        Me.Line49.X2 = 3.149306!
+        Me.Line49.Y1 = 0.1965278!
+        Me.Line49.Y2 = 0.9840278!
+        '
+        'Line50
+        '
+        Me.Line50.Height = 0.1965278!
+        Me.Line50.Left = 4.035417!
+        Me.Line50.LineWeight = 1.0!
+        Me.Line50.Name = "Line50"
+        Me.Line50.Top = 0!
+        Me.Line50.Width = 0!
+        Me.Line50.X1 = 4.035417!
+        Me.Line50.X2 = 4.035417!
+        Me.Line50.Y1 = 0!
+        Me.Line50.Y2 = 0.1965278!
+        '
+        'Line51
+        '
+        Me.Line51.Height = 0.1965278!
+        Me.Line51.Left = 4.625694!
+        Me.Line51.LineWeight = 1.0!
+        Me.Line51.Name = "Line51"
+        Me.Line51.Top = 0!
+        Me.Line51.Width = 0!
+        Me.Line51.X1 = 4.625694!
+        Me.Line51.X2 = 4.625694!
+        Me.Line51.Y1 = 0!
+        Me.Line51.Y2 = 0.1965278!
+        '
+        'Line52
+        '
+        Me.Line52.Height = 0.1965278!
+        Me.Line52.Left = 5.315278!
+        Me.Line52.LineWeight = 1.0!
+        Me.Line52.Name = "Line52"
+        Me.Line52.Top = 0!
+        Me.Line52.Width = 0!
+        Me.Line52.X1 = 5.315278!
+        Me.Line52.X2 = 5.315278!
+        Me.Line52.Y1 = 0!
+        Me.Line52.Y2 = 0.1965278!
+        '
+        'Line54
+        '
+        Me.Line54.Height = 0.9840278!
+        Me.Line54.Left = 5.806944!
+        Me.Line54.LineWeight = 1.0!
+        Me.Line54.Name = "Line54"
+        Me.Line54.Top = 0!
+        Me.Line54.Width = 0!
+        Me.Line54.X1 = 5.806944!
+        Me.Line54.X2 = 5.806944!
+        Me.Line54.Y1 = 0!
+        Me.Line54.Y2 = 0.9840278!
+        '
+        'Line82
+        '
+        Me.Line82.Height = 0.1965278!
+        Me.Line82.Left = 3.445139!
+        Me.Line82.LineWeight = 1.0!
+        Me.Line82.Name = "Line82"
+        Me.Line82.Top = 0!
+        Me.Line82.Width = 0!
+        Me.Line82.X1 = 3.445139!
+        Me.Line82.X2 = 3.445139!
+        Me.Line82.Y1 = 0!
+        Me.Line82.Y2 = 0.1965278!
+        '
+        'Field13
+        '
+        Me.Field13.DataField = "9"
+        Me.Field13.Height = 0.1965278!
+        Me.Field13.Left = 6.495833!
+        Me.Field13.Name = "Field13"
+        Me.Field13.OutputFormat = "0.00;-0.00; "
+        Me.Field13.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Field13.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
+        Me.Field13.Text = "9"
+        Me.Field13.Top = 0!
+        Me.Field13.Visible = False
+        Me.Field13.Width = 0.5909722!
+        '
+        'Label100
+        '
+        Me.Label100.Height = 0.1972222!
+        Me.Label100.HyperLink = Nothing
+        Me.Label100.Left = 6.495833!
+        Me.Label100.Name = "Label100"
+        Me.Label100.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Label100.Text = Nothing
+        Me.Label100.Top = 0.1965278!
+        Me.Label100.Width = 0.5909722!
+        '
+        'Label101
+        '
+        Me.Label101.Height = 0.1965278!
+        Me.Label101.HyperLink = Nothing
+        Me.Label101.Left = 6.495833!
+        Me.Label101.Name = "Label101"
+        Me.Label101.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Label101.Text = Nothing
+        Me.Label101.Top = 0.39375!
+        Me.Label101.Width = 0.5909722!
+        '
+        'Label102
+        '
+        Me.Label102.Height = 0.1972222!
+        Me.Label102.HyperLink = Nothing
+        Me.Label102.Left = 6.495833!
+        Me.Label102.Name = "Label102"
+        Me.Label102.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Label102.Text = Nothing
+        Me.Label102.Top = 0.5902778!
+        Me.Label102.Width = 0.5909722!
+        '
+        'Label103
+        '
+        Me.Label103.Height = 0.1965278!
+        Me.Label103.HyperLink = Nothing
+        Me.Label103.Left = 6.495833!
+        Me.Label103.Name = "Label103"
+        Me.Label103.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Label103.Text = Nothing
+        Me.Label103.Top = 0.7875!
+        Me.Label103.Width = 0.5909722!
+        '
+        'Line53
+        '
+        Me.Line53.Height = 0.9840278!
+        Me.Line53.Left = 6.495833!
+        Me.Line53.LineWeight = 1.0!
+        Me.Line53.Name = "Line53"
+        Me.Line53.Top = 0!
+        Me.Line53.Width = 0!
+        Me.Line53.X1 = 6.495833!
+        Me.Line53.X2 = 6.495833!
+        Me.Line53.Y1 = 0!
+        Me.Line53.Y2 = 0.9840278!
+        '
+        'Line48
+        '
+        Me.Line48.Height = 0!
+        Me.Line48.Left = 2.75625!
+        Me.Line48.LineWeight = 1.0!
+        Me.Line48.Name = "Line48"
+        Me.Line48.Top = 0.1965278!
+        Me.Line48.Width = 3.739583!
+        Me.Line48.X1 = 2.75625!
+        Me.Line48.X2 = 6.495833!
+        Me.Line48.Y1 = 0.1965278!
+        Me.Line48.Y2 = 0.1965278!
+        '
+        'Line56
+        '
+        Me.Line56.Height = 0!
+        Me.Line56.Left = 3.149306!
+        Me.Line56.LineWeight = 1.0!
+        Me.Line56.Name = "Line56"
+        Me.Line56.Top = 0.39375!
+        Me.Line56.Width = 3.346527!
+        Me.Line56.X1 = 3.149306!
+        Me.Line56.X2 = 6.495833!
+        Me.Line56.Y1 = 0.39375!
+        Me.Line56.Y2 = 0.39375!
+        '
+        'Line57
+        '
+        Me.Line57.Height = 0!
+        Me.Line57.Left = 3.149306!
+        Me.Line57.LineWeight = 1.0!
+        Me.Line57.Name = "Line57"
+        Me.Line57.Top = 0.5902778!
+        Me.Line57.Width = 3.346527!
+        Me.Line57.X1 = 3.149306!
+        Me.Line57.X2 = 6.495833!
+        Me.Line57.Y1 = 0.5902778!
+        Me.Line57.Y2 = 0.5902778!
+        '
+        'Line58
+        '
+        Me.Line58.Height = 0!
+        Me.Line58.Left = 3.149306!
+        Me.Line58.LineWeight = 1.0!
+        Me.Line58.Name = "Line58"
+        Me.Line58.Top = 0.7875!
+        Me.Line58.Width = 3.346527!
+        Me.Line58.X1 = 3.149306!
+        Me.Line58.X2 = 6.495833!
+        Me.Line58.Y1 = 0.7875!
+        Me.Line58.Y2 = 0.7875!
+        '
+        'Line55
+        '
+        Me.Line55.Height = 0!
+        Me.Line55.Left = 3.149306!
+        Me.Line55.LineWeight = 1.0!
+        Me.Line55.Name = "Line55"
+        Me.Line55.Top = 0.9840278!
+        Me.Line55.Width = 3.346527!
+        Me.Line55.X1 = 3.149306!
+        Me.Line55.X2 = 6.495833!
+        Me.Line55.Y1 = 0.9840278!
+        Me.Line55.Y2 = 0.9840278!
+        '
+        'Line83
+        '
+        Me.Line83.Height = 0!
+        Me.Line83.Left = 6.495833!
+        Me.Line83.LineWeight = 1.0!
+        Me.Line83.Name = "Line83"
+        Me.Line83.Top = 0.1965278!
+        Me.Line83.Visible = False
+        Me.Line83.Width = 0.5909719!
+        Me.Line83.X1 = 6.495833!
+        Me.Line83.X2 = 7.086805!
+        Me.Line83.Y1 = 0.1965278!
+        Me.Line83.Y2 = 0.1965278!
+        '
+        'Line84
+        '
+        Me.Line84.Height = 0!
+        Me.Line84.Left = 6.495833!
+        Me.Line84.LineWeight = 1.0!
+        Me.Line84.Name = "Line84"
+        Me.Line84.Top = 0.39375!
+        Me.Line84.Visible = False
+        Me.Line84.Width = 0.5909719!
+        Me.Line84.X1 = 6.495833!
+        Me.Line84.X2 = 7.086805!
+        Me.Line84.Y1 = 0.39375!
+        Me.Line84.Y2 = 0.39375!
+        '
+        'Line85
+        '
+        Me.Line85.Height = 0!
+        Me.Line85.Left = 6.495833!
+        Me.Line85.LineWeight = 1.0!
+        Me.Line85.Name = "Line85"
+        Me.Line85.Top = 0.5902778!
+        Me.Line85.Visible = False
+        Me.Line85.Width = 0.5909719!
+        Me.Line85.X1 = 6.495833!
+        Me.Line85.X2 = 7.086805!
+        Me.Line85.Y1 = 0.5902778!
+        Me.Line85.Y2 = 0.5902778!
+        '
+        'Line86
+        '
+        Me.Line86.Height = 0!
+        Me.Line86.Left = 6.495833!
+        Me.Line86.LineWeight = 1.0!
+        Me.Line86.Name = "Line86"
+        Me.Line86.Top = 0.7875!
+        Me.Line86.Visible = False
+        Me.Line86.Width = 0.5909719!
+        Me.Line86.X1 = 6.495833!
+        Me.Line86.X2 = 7.086805!
+        Me.Line86.Y1 = 0.7875!
+        Me.Line86.Y2 = 0.7875!
+        '
+        'Label105
+        '
+        Me.Label105.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label105.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label105.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label105.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label105.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label105.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label105.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label105.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label105.Height = 0.2958333!
+        Me.Label105.HyperLink = Nothing
+        Me.Label105.Left = 0!
+        Me.Label105.Name = "Label105"
+        Me.Label105.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label105.Text = "Label105"
+        Me.Label105.Top = 1.20023!
+        Me.Label105.Visible = False
+        Me.Label105.Width = 5.806944!
+        '
+        'Label106
+        '
+        Me.Label106.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label106.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label106.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label106.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label106.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label106.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label106.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label106.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label106.Height = 0.2958333!
+        Me.Label106.HyperLink = Nothing
+        Me.Label106.Left = 5.806944!
+        Me.Label106.Name = "Label106"
+        Me.Label106.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
+        Me.Label106.Text = "Label106"
+        Me.Label106.Top = 1.20023!
+        Me.Label106.Visible = False
+        Me.Label106.Width = 0.6888889!
+        '
+        'Label107
+        '
+        Me.Label107.Border.BottomColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label107.Border.BottomStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label107.Border.LeftColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label107.Border.LeftStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label107.Border.RightColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label107.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label107.Border.TopColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label107.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
+        Me.Label107.Height = 0.2958333!
+        Me.Label107.HyperLink = Nothing
+        Me.Label107.Left = 6.495833!
+        Me.Label107.Name = "Label107"
+        Me.Label107.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
+        Me.Label107.Text = "Label107"
+        Me.Label107.Top = 1.20023!
+        Me.Label107.Visible = False
+        Me.Label107.Width = 0.5909722!
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Height = 0.07874008!
+        Me.TextBox1.Left = 0!
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Style = "font-family: Microsoft Sans Serif; font-size: 8.25pt; ddo-char-set: 186"
+        Me.TextBox1.Text = "TextBox1"
+        Me.TextBox1.Top = 2.263446!
+        Me.TextBox1.Width = 7.086615!
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Height = 0.07874008!
+        Me.TextBox2.Left = 0!
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Style = "font-family: Tahoma; font-size: 6pt; ddo-char-set: 186"
+        Me.TextBox2.Text = "TextBox2"
+        Me.TextBox2.Top = 2.354331!
+        Me.TextBox2.Width = 3.083!
+        '
+        'RichTextBox1
+        '
+        Me.RichTextBox1.AutoReplaceFields = True
+        Me.RichTextBox1.Font = New GrapeCity.ActiveReports.Document.Drawing.Font("Arial", 10.0!)
+        Me.RichTextBox1.Height = 0.2400001!
+        Me.RichTextBox1.Html = Nothing
+        Me.RichTextBox1.Left = 0.02!
+        Me.RichTextBox1.Name = "RichTextBox1"
+        Me.RichTextBox1.RTF = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "{\*\generator Msftedit" &
+    " 5.41.21.2510;}\viewkind4\uc1\pard\sa200\sl276\slmult1\lang9\fs20 RichTextBox1\p" &
+    "ar" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "}"
+        Me.RichTextBox1.Top = 0.389!
+        Me.RichTextBox1.Width = 3.129!
+        '
+        'PageHeader
+        '
+        Me.PageHeader.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label60, Me.Label95, Me.Label94, Me.Label59, Me.Label58, Me.Label57, Me.Label55, Me.Label61, Me.Line68, Me.Label99, Me.Shape1, Me.Line59, Me.Line62, Me.Line63, Me.Line64, Me.Line65, Me.Line66, Me.Line67, Me.Line69, Me.Line61})
+        Me.PageHeader.Height = 0.2916667!
+        Me.PageHeader.Name = "PageHeader"
+        '
+        'PageFooter
+        '
+        Me.PageFooter.Controls.AddRange(New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.Label91, Me.Label92})
+        Me.PageFooter.Height = 0.1666667!
+        Me.PageFooter.Name = "PageFooter"
+        '
+        'Label91
+        '
+        Me.Label91.Height = 0.1666667!
+        Me.Label91.HyperLink = Nothing
+        Me.Label91.Left = 0!
+        Me.Label91.Name = "Label91"
+        Me.Label91.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label91.Text = Nothing
+        Me.Label91.Top = 0!
+        Me.Label91.Width = 2.75625!
+        '
+        'Label92
+        '
+        Me.Label92.Height = 0.1666667!
+        Me.Label92.HyperLink = Nothing
+        Me.Label92.Left = 3.149306!
+        Me.Label92.Name = "Label92"
+        Me.Label92.Style = "font-size: 9pt; ddo-char-set: 186"
+        Me.Label92.Text = Nothing
+        Me.Label92.Top = 0!
+        Me.Label92.Width = 0.7875!
+        '
+        'Picture1
+        '
+        Me.Picture1.Height = 0.479!
+        Me.Picture1.ImageBase64String = ""
+        Me.Picture1.Left = 0!
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.SizeMode = GrapeCity.ActiveReports.SectionReportModel.SizeModes.Zoom
+        Me.Picture1.Top = 0!
+        Me.Picture1.Width = 1.746!
+        '
+        'arrekins
+        '
+        Me.PageSettings.Margins.Bottom = 0.5!
+        Me.PageSettings.Margins.Left = 0.7480315!
+        Me.PageSettings.Margins.Right = 0.0!
+        Me.PageSettings.Margins.Top = 0.5!
+        Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Portrait
+        Me.PageSettings.PaperHeight = 11.0!
+        Me.PageSettings.PaperWidth = 8.5!
+        Me.PrintWidth = 7.160761!
+        Me.ScriptLanguage = "VB.NET"
+        Me.Sections.Add(Me.ReportHeader)
+        Me.Sections.Add(Me.PageHeader)
+        Me.Sections.Add(Me.Detail)
+        Me.Sections.Add(Me.PageFooter)
+        Me.Sections.Add(Me.ReportFooter)
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule(resources.GetString("$this.StyleSheet"), "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'inherit'; font-style: inherit; font-variant: inherit; font-weight: bol" &
+                    "d; font-size: 16pt; font-size-adjust: inherit; font-stretch: inherit", "Heading1", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'Times New Roman'; font-style: italic; font-variant: inherit; font-we" &
+                    "ight: bold; font-size: 14pt; font-size-adjust: inherit; font-stretch: inherit", "Heading2", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: 'inherit'; font-style: inherit; font-variant: inherit; font-weight: bol" &
+                    "d; font-size: 13pt; font-size-adjust: inherit; font-stretch: inherit", "Heading3", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("", "Heading4", "Normal"))
+        CType(Me.Field6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label20, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label21, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label22, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label24, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label25, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label26, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label27, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label28, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label29, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label30, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label31, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label32, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label33, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label34, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label35, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label36, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label38, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label39, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label40, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label53, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label56, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label37, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label19, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label93, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label99, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label55, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label57, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label58, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label59, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label60, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label61, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label94, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label95, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label65, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label66, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label67, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label68, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label69, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label70, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label71, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label72, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label77, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label78, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label79, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label80, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label81, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label82, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label90, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label96, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label97, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label98, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Field13, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label100, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label101, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label102, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label103, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label105, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label106, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label107, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label91, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Label92, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class arunirekinsArApmaksu
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnuSistema As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFileOpen As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFileBar3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents KalkulatorsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuvirsgr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHronologiskais_zurnals As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnukontapgr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuvirsg As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu14 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuna As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnupvn As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu12 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuparametrinodokliem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu15 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuklientapgr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuklientuapgr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnusasaite As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnubanka As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnukase As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnurekini As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuavanss As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnukvitssar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnukomunalarekinvediba As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_0 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnugrâmatojumi As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnumu As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnurekins As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UniversālaisRēķinsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuw As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuvalkurss As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NoliktavaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrečuGrupuSarakstsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrečuUnPakalpojumuSarakstsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecepšuSarakstsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ĀPavadzīmeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NoliktavasDokuemntiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
