@@ -7,6 +7,7 @@ using System.Text;
 using System.Text.Json;
 using Zalktis_C.Models.telema;
 using Zalktis_C.Models.videds;
+using AuthDataModels = Zalktis_C.Models.telema.AuthDataModels;
 
 namespace Zalktis_C
 {

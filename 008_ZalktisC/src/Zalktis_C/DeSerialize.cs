@@ -1,4 +1,3 @@
-using EInvoice.Peppol.Validators.Xsd;
 using System;
 using System.Collections.Generic;
 using UblSharp;

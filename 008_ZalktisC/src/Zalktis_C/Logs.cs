@@ -3,7 +3,7 @@ using System.Net.Http;
 using System.Text;
 using Newtonsoft.Json;
 using Zalktis_C.Models;
-using Citi;
+using static Zalktis_C.Citi;
 
 namespace Zalktis_C
 {

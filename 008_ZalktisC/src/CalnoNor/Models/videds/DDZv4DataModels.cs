@@ -5,7 +5,7 @@ using System.Collections.Generic;
 using System.ComponentModel.DataAnnotations;
 using System.CodeDom.Compiler;
 
-namespace CalnoNor.Models.videds
+namespace Zalktis_C.cls_Zalktis_VID_Eds
 {
     public class DDZv4DataModels
     {

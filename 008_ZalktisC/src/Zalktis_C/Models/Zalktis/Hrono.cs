@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using CalnoNor.Models.Bribezo;
 
 namespace Zalktis_C.Models.Zalktis
 { 
