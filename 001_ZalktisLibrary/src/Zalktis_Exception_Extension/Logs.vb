@@ -73,7 +73,7 @@ Public Class Logs
             looeData.licInfo3 = Convert.ToString(Licenzija(2))
 
             looeData.OsName = Environment.OSVersion.ToString()
-            looeData.ReleaseID = Zalktis_C.MachineInfo.GetMachineReleaseID
+            looeData.ReleaseID = Zalktis_C.Class2.GetMachineReleaseID
             ' Example: "{Width=1920, Height=1080}".
             looeData.MonSize = Windows.Forms.Screen.PrimaryScreen.Bounds.Size.ToString
             looeData.AppPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName.ToString & ".exe"
@@ -145,7 +145,7 @@ Public Class Logs
     Private Async Shared Sub WritetoLogdb(er As ExceptionData)
         Try
 
-            Dim url As String = "https://reports.example/api/v1/Zalktis/"
+            Dim url As String = If(System.Configuration.ConfigurationManager.AppSettings("ErrorLogUrl"), "https://reports.example/api/v1/Zalktis/")
             url = url & "ErrMsg"
 
             Dim jsonString As String = JsonConvert.SerializeObject(er)
@@ -178,7 +178,7 @@ Public Class Logs
             er.LicInfo1 = LicInfo1
             er.LicInfo2 = LicInfo2
             er.MachineID = Zalktis_C.Citi.Dažādi.GetMachineGuid()
-            Dim url As String = "https://reports.example/api/v1/Zalktis/"
+            Dim url As String = If(System.Configuration.ConfigurationManager.AppSettings("ErrorLogUrl"), "https://reports.example/api/v1/Zalktis/")
             url = url & "StaticMsg"
 
             Dim jsonString As String = JsonConvert.SerializeObject(er)
@@ -213,7 +213,7 @@ Public Class Logs
             er.userName = Zalktis_C.Citi.Dažādi.IegutLietotajVardu
             er.machineID = Zalktis_C.Citi.Dažādi.GetMachineGuid
             er.iPAdrese = " "
-            Dim url As String = "https://reports.example/api/v1/Zalktis/"
+            Dim url As String = If(System.Configuration.ConfigurationManager.AppSettings("ErrorLogUrl"), "https://reports.example/api/v1/Zalktis/")
             url = url & "LicRegMsg"
 
             Dim jsonString As String = JsonConvert.SerializeObject(er)

@@ -177,7 +177,7 @@ Public Class Logs
     End Sub
 
     Private Shared Async Sub WritetoLogdb(ByVal er As ExceptionData)
-        Dim url As String = "https://errors.example/api/v1/Zalktis/"
+        Dim url As String = If(System.Configuration.ConfigurationManager.AppSettings("ErrorLogUrl"), "https://errors.example/api/v1/Zalktis/")
         url += "ErrMsg"
 
         Try
@@ -215,7 +215,7 @@ Public Class Logs
             LicReg.MachineID = Zalktis_C.Citi.Dažādi.GetMachineGuid
             LicReg.IPAdrese = "ip"
 
-            Dim url As String = "https://errors.example/api/v1/Zalktis/"
+            Dim url As String = If(System.Configuration.ConfigurationManager.AppSettings("ErrorLogUrl"), "https://errors.example/api/v1/Zalktis/")
             url += "LicRegMsg"
 
         Try

@@ -67,6 +67,7 @@ namespace Zalktis_C
             AuthAnswerDataModels authAnswerDataModel = new AuthAnswerDataModels();
             try
             {
+                string edsUrl = (System.Configuration.ConfigurationManager.AppSettings["VidEdsUrl"] ?? "https://eds.vid.gov.lv").TrimEnd('/');
                 using (HttpClient httpClient = new HttpClient())
                 {
                     using (HttpRequestMessage request = new HttpRequestMessage())
@@ -75,9 +76,9 @@ namespace Zalktis_C
                         stringContent.Headers.ContentType = MediaTypeHeaderValue.Parse("application/json");
                         request.Content = stringContent;
                         request.Method = new HttpMethod("POST");                       
-                        request.RequestUri = new Uri("https://eds.vid.gov.lv/api/doc/ddzv4", UriKind.RelativeOrAbsolute);
+                        request.RequestUri = new Uri(edsUrl + "/api/doc/ddzv4", UriKind.RelativeOrAbsolute);
 
-                        httpClient.BaseAddress = new Uri("https://eds.vid.gov.lv");
+                        httpClient.BaseAddress = new Uri(edsUrl);
                         httpClient.DefaultRequestHeaders.Accept.Clear();
                         httpClient.DefaultRequestHeaders.Accept.Add(new MediaTypeWithQualityHeaderValue("application/json"));
                         httpClient.DefaultRequestHeaders.TryAddWithoutValidation("Content-Type", "application/json; charset=utf-8");

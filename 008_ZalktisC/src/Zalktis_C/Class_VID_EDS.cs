@@ -16,6 +16,7 @@ namespace Zalktis_C
                 System.Net.ServicePointManager.SecurityProtocol =
  System.Net.SecurityProtocolType.SystemDefault;
 
+                string edsUrl = (System.Configuration.ConfigurationManager.AppSettings["VidEdsUrl"] ?? "https://eds.vid.gov.lv").TrimEnd('/');
                 using (HttpClient httpclient = new HttpClient())
                 {
                     using (var httpRequest = new HttpRequestMessage())
@@ -26,8 +27,8 @@ namespace Zalktis_C
                         httpRequest.Content = requestcontent;
 
                         httpRequest.Method = new HttpMethod("POST");
-                        httpRequest.RequestUri = new Uri("https://eds.vid.gov.lv/api/doc/ddzv4", UriKind.RelativeOrAbsolute);
-                        httpclient.BaseAddress = new Uri("https://eds.vid.gov.lv");
+                        httpRequest.RequestUri = new Uri(edsUrl + "/api/doc/ddzv4", UriKind.RelativeOrAbsolute);
+                        httpclient.BaseAddress = new Uri(edsUrl);
 
                         httpclient.DefaultRequestHeaders.Accept.Clear();
                         httpclient.DefaultRequestHeaders.Accept.Add(new MediaTypeWithQualityHeaderValue("application/json"));

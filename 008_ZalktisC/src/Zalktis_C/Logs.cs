@@ -169,7 +169,7 @@ namespace Zalktis_C
             try
             {
                 string URL;
-                URL = @"https://errorlog.example/api/v1/Zalktis/";
+                URL = System.Configuration.ConfigurationManager.AppSettings["ErrorLogUrl"] ?? @"https://errorlog.example/api/v1/Zalktis/";
 
                 URL += "ErrMsg";
 

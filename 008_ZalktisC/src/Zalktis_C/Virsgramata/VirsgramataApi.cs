@@ -18,7 +18,7 @@ namespace Zalktis_C.Virsgramata
 
             try
             {
-                string apiUrl = "https://registry-lookup.example/api/v1/GetNameFromURN/";
+                string apiUrl = System.Configuration.ConfigurationManager.AppSettings["RegistryLookupUrl"] ?? "https://registry-lookup.example/api/v1/GetNameFromURN/";
                 var client = new System.Net.Http.HttpClient();
                 var httpContent = new
              System.Net.Http.StringContent(System.Text.Json.JsonSerializer
