@@ -47,8 +47,8 @@ namespace FastReport.Preview
             if (buttons.HasFlag(PreviewButtons.Print)) toolbar.Items.Add("Drukāt", null, (s, e) => report?.Print());
             if (buttons.HasFlag(PreviewButtons.Zoom))
             {
-                toolbar.Items.Add("+", null, (s, e) => { zoom = Math.Min(4, zoom * 1.25f); Relayout(); });
-                toolbar.Items.Add("-", null, (s, e) => { zoom = Math.Max(0.25f, zoom / 1.25f); Relayout(); });
+                toolbar.Items.Add("Palielināt", null, (s, e) => { zoom = Math.Min(4, zoom * 1.25f); Relayout(); });
+                toolbar.Items.Add("Samazināt", null, (s, e) => { zoom = Math.Max(0.25f, zoom / 1.25f); Relayout(); });
             }
             if (buttons.HasFlag(PreviewButtons.Close)) toolbar.Items.Add("Aizvērt", null, (s, e) => FindForm()?.Close());
         }

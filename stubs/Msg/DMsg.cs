@@ -65,6 +65,7 @@ namespace Msg
                     pirmā = poga;
                 }
                 forma.AcceptButton = pirmā;
+                forma.ActiveControl = pirmā;
                 forma.CancelButton = pēdējā;
 
                 forma.ShowDialog(Form.ActiveForm);
