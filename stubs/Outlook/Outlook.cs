@@ -1,10 +1,11 @@
 // Stand-in for Microsoft.Office.Interop.Outlook (Outlook's COM interop), which cannot run here:
 // Application.CreateItem gives a MailItem, and MailItem.Send writes the mail with its attachments
-// as an .eml file (through MimeKit) into the folder named by the environment variable
-// ZALKTIS_OUTLOOK_DIR; when it is not set, into "Outlook" under the user's local application data
-// folder (…/Zalktis/Outlook). The folder is created when missing.
+// as an .eml file (through MimeKit) into the folder named by the appSettings key "OutlookFolder";
+// when it is not set, into Zalktis/Outlook under the user's local application data folder. The
+// folder is created when missing.
 using System;
 using System.Collections.Generic;
+using System.Configuration;
 using System.IO;
 using MimeKit;
 
@@ -34,7 +35,7 @@ namespace Microsoft.Office.Interop.Outlook
 
         private static string Folder()
         {
-            string mape = Environment.GetEnvironmentVariable("ZALKTIS_OUTLOOK_DIR");
+            string mape = ConfigurationManager.AppSettings["OutlookFolder"];
             if (string.IsNullOrEmpty(mape))
                 mape = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Zalktis", "Outlook");
             return mape;
