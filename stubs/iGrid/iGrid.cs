@@ -7,6 +7,7 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
+using System.Drawing.Drawing2D;
 using System.Globalization;
 using System.Windows.Forms;
 
@@ -397,19 +398,25 @@ namespace TenTec.Windows.iGridLib
             return true;
         }
 
-        /// <summary>Paints a group row: its row text across the row.</summary>
-        internal void PaintGroupRow(Graphics g, Rectangle bounds, int row)
+        /// <summary>Paints a cell of a group row: its part of the row text drawn across the row.</summary>
+        internal bool PaintGroupCell(Graphics g, Rectangle cell, int row)
         {
-            if (row >= Rows.Count || Rows.fList[row].Type == iGRowType.Normal) return;
+            if (row < 0 || row >= Rows.Count || Rows.fList[row].Type == iGRowType.Normal) return false;
             iGRow item = Rows.fList[row];
-            int width = View.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - View.HorizontalScrollingOffset;
-            var rect = new Rectangle(bounds.Left, bounds.Top, Math.Max(width, 0), bounds.Height - 1);
             Color back = Effective(item, -1, s => s.BackColor);
-            using (var brush = new SolidBrush(back.IsEmpty ? View.DefaultCellStyle.BackColor : back)) g.FillRectangle(brush, rect);
+            using (var brush = new SolidBrush(back.IsEmpty ? View.DefaultCellStyle.BackColor : back)) g.FillRectangle(brush, cell);
+            using (var pen = new Pen(View.GridColor)) g.DrawLine(pen, cell.Left, cell.Bottom - 1, cell.Right, cell.Bottom - 1);
+            int left = View.RowHeadersVisible ? View.RowHeadersWidth : 0;
+            var text = new Rectangle(left + 2 + 10 * item.Level - View.HorizontalScrollingOffset, cell.Top,
+                View.Columns.GetColumnsWidth(DataGridViewElementStates.Visible), cell.Height);
             Color fore = Effective(item, -1, s => s.ForeColor);
-            rect.Inflate(-2 - 10 * item.Level, 0);
-            TextRenderer.DrawText(g, CellText(item, -1), Effective(item, -1, s => s.Font) ?? View.Font, rect,
-                fore.IsEmpty ? View.DefaultCellStyle.ForeColor : fore, TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.EndEllipsis);
+            GraphicsState state = g.Save();
+            g.SetClip(cell);
+            using (var brush = new SolidBrush(fore.IsEmpty ? View.DefaultCellStyle.ForeColor : fore))
+            using (var format = new StringFormat(StringFormatFlags.NoWrap) { LineAlignment = StringAlignment.Center })
+                g.DrawString(CellText(item, -1), Effective(item, -1, s => s.Font) ?? View.Font, brush, text, format);
+            g.Restore(state);
+            return true;
         }
 
         // ---- shared helpers ----
@@ -618,17 +625,12 @@ namespace TenTec.Windows.iGridLib
         protected override void OnCellPainting(DataGridViewCellPaintingEventArgs e)
         {
             base.OnCellPainting(e);
+            if (e.ColumnIndex >= 0 && fGrid.PaintGroupCell(e.Graphics, e.CellBounds, e.RowIndex)) { e.Handled = true; return; }
             if (!fGrid.IsCheckCell(e.RowIndex, e.ColumnIndex, out bool isChecked)) return;
             e.PaintBackground(e.ClipBounds, (e.State & DataGridViewElementStates.Selected) != 0);
             var box = new Rectangle(e.CellBounds.Left + (e.CellBounds.Width - 13) / 2, e.CellBounds.Top + (e.CellBounds.Height - 13) / 2, 13, 13);
             ControlPaint.DrawCheckBox(e.Graphics, box, isChecked ? ButtonState.Checked | ButtonState.Flat : ButtonState.Flat);
             e.Handled = true;
-        }
-
-        protected override void OnRowPostPaint(DataGridViewRowPostPaintEventArgs e)
-        {
-            base.OnRowPostPaint(e);
-            fGrid.PaintGroupRow(e.Graphics, e.RowBounds, e.RowIndex);
         }
 
         protected override void OnCellClick(DataGridViewCellEventArgs e)
@@ -765,7 +767,7 @@ namespace TenTec.Windows.iGridLib
                 var rect = new Rectangle(column.Left + 2, 0, column.Width - 4, Height);
                 iGContentAlignment align = col.fFooterCell.TextAlign != iGContentAlignment.NotSet ? col.fFooterCell.TextAlign
                     : fGrid.Effective(null, col.fIndex, s => s.TextAlign);
-                TextFormatFlags flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis
+                TextFormatFlags flags = TextFormatFlags.VerticalCenter
                     | (align == iGContentAlignment.MiddleRight || align == iGContentAlignment.TopRight || align == iGContentAlignment.BottomRight ? TextFormatFlags.Right
                     : align == iGContentAlignment.MiddleCenter || align == iGContentAlignment.TopCenter || align == iGContentAlignment.BottomCenter ? TextFormatFlags.HorizontalCenter
                     : TextFormatFlags.Left);
