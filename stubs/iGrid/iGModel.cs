@@ -120,7 +120,7 @@ namespace TenTec.Windows.iGridLib
 
         public IEnumerator GetEnumerator() { return fList.GetEnumerator(); }
 
-        /// <summary>The index of a column given by key, by index or as a column; -1 stays -1 (row text).</summary>
+        /// <summary>The index of a column given by key, by index or as a column; for a cell, -1 is the row text.</summary>
         internal int IndexOf(object col, bool mustExist)
         {
             if (col is iGCol c) return c.fIndex;
@@ -128,7 +128,7 @@ namespace TenTec.Windows.iGridLib
             if (key == null)
             {
                 int index = Convert.ToInt32(col);
-                if (mustExist && (index < 0 || index >= fList.Count)) throw new ArgumentOutOfRangeException(nameof(col), index, "No column at this index.");
+                if (index < (mustExist ? 0 : -1) || index >= fList.Count) throw new ArgumentOutOfRangeException(nameof(col), index, "No column at this index.");
                 return index;
             }
             foreach (iGCol item in fList) if (item.Key == key) return item.fIndex;

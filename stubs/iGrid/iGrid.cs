@@ -177,7 +177,9 @@ namespace TenTec.Windows.iGridLib
         public event iGCellMouseEnterLeaveEventHandler CellMouseEnter;
         /// <summary>Columns are not moved by dragging here (DataGridView column reordering stays off),
         /// so the drag this event asks about never starts.</summary>
+#pragma warning disable CS0067
         public event iGColHdrStartDragEventHandler ColHdrStartDrag;
+#pragma warning restore CS0067
         public event EventHandler CurCellChanged;
 
         void ISupportInitialize.BeginInit() { }
