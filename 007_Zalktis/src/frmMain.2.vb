@@ -153,7 +153,103 @@ ErrorHandler:
 
     End Sub
 
-    Sub mnuHelpAbout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuHronologiskais_zurnals_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHronologiskais_zurnals.Click
+
+        ParaditF(frmhrono)
+
+    End Sub
+
+    Sub mnukontapgr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnukontapgr.Click
+
+        ParaditF(frmkontapgr)
+
+    End Sub
+
+    Sub mnuklientapgr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuklientapgr.Click
+
+        ParaditF(frmklientapgr)
+
+    End Sub
+
+    Sub mnuklientuapgr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuklientuapgr.Click
+
+        ParaditF(frmklientuapgr)
+
+    End Sub
+
+    Sub mnubanka_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnubanka.Click
+
+        ParaditF(frmbankaAR)
+
+    End Sub
+
+    Sub mnukase_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnukase.Click
+
+        ParaditF(frmkasear)
+
+    End Sub
+
+    Sub mnuavanss_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuavanss.Click
+
+        ParaditF(Frmavans)
+
+    End Sub
+
+    Sub mnukvitssar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnukvitssar.Click
+
+        ParaditF(frmkvitsSarakstiIzvele)
+
+    End Sub
+
+    Sub mnukomunalarekinvediba_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnukomunalarekinvediba.Click
+
+        ParaditF(frmkomunalrek)
+
+    End Sub
+
+    Sub mnugrâmatojumi_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnugrâmatojumi.Click
+
+        ParaditF(frmgrama)
+
+    End Sub
+
+    Sub mnumu_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnumu.Click
+
+        ParaditF(frmmu)
+
+    End Sub
+
+    Sub mnudarbin_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnudarbin.Click
+
+        ParaditF(frmdarbinieks)
+
+    End Sub
+
+    Sub mnudarbalaiks_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnudarbalaiks.Click
+
+        ParaditF(frmalgastabelej1)
+
+    End Sub
+
+    Sub mnualgusar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnualgusar.Click
+
+        ParaditF(frmalgusar_saraksti)
+
+    End Sub
+
+    Sub mnukontuplans_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnukontuplans.Click
+
+        ParaditF(frmkontuplans)
+
+    End Sub
+
+    Sub mnuauton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuauton.Click
+
+        ParaditF(frmdokautonumuracija)
+
+    End Sub
+
+    Sub mnuHelpAbout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpAbout.Click
 
         ParaditF(frmAbout)
 
@@ -193,24 +289,24 @@ ErrorHandler:
 
     End Sub
 
-    Sub mnuWindowArrangeIcons_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuWindowArrangeIcons_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuWindowArrangeIcons.Click
         Me.LayoutMdi(System.Windows.Forms.MdiLayout.ArrangeIcons)
     End Sub
 
-    Sub mnuWindowTileVertical_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuWindowTileVertical_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuWindowTileVertical.Click
         Me.LayoutMdi(System.Windows.Forms.MdiLayout.TileVertical)
     End Sub
 
-    Sub mnuWindowTileHorizontal_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuWindowTileHorizontal_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuWindowTileHorizontal.Click
         Me.LayoutMdi(System.Windows.Forms.MdiLayout.TileHorizontal)
     End Sub
 
-    Sub mnuWindowCascade_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuWindowCascade_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuWindowCascade.Click
         Me.LayoutMdi(System.Windows.Forms.MdiLayout.Cascade)
     End Sub
 
 
-    Private Sub frmMain_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmMain_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 10:         On Error GoTo ErrorHandler
 
 
@@ -240,7 +336,7 @@ ErrorHandler:
 9590:       Err.Clear()
     End Sub
 
-    Private Sub frmMain_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub frmMain_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
 10:         On Error GoTo ErrorHandler
 
 
@@ -267,7 +363,7 @@ ErrorHandler:
     Private Sub mnuna_Click(sender As Object, e As EventArgs) Handles mnuna.Click
     End Sub
 
-    Private Sub ÂToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ÂToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÂToolStripMenuItem.Click
 
         Dim ceļš = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "zalktis.chm")
         If Not System.IO.File.Exists(ceļš) Then
@@ -356,14 +452,14 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub mnuLogi_Click(sender As Object, e As EventArgs)
+    Private Sub mnuLogi_Click(sender As Object, e As EventArgs) Handles mnuLogi.Click
 
     End Sub
 
-    Private Sub frmMain_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub frmMain_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
     End Sub
 
-    Private Sub frmMain_Load(sender As Object, e As EventArgs)
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim Linenumber As Integer = 60
         Dim SQL As String
         Dim Info As DateTime
@@ -521,7 +617,7 @@ ErrorHandler:
         ParaditF(New frmunirekins)
     End Sub
 
-    Private Sub frmMain_Shown(sender As Object, e As EventArgs)
+    Private Sub frmMain_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ParaditF(frmSplash)
     End Sub
 
@@ -543,22 +639,22 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub DatuImportsNoTaviRēķiniToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoTaviRēķiniToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoTaviRēķiniToolStripMenuItem.Click
 
         ParaditF(frmDatuImportsNoTaviRekini)
 
     End Sub
 
-    Private Sub DatuImportsNoHorizonToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoHorizonToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoHorizonToolStripMenuItem.Click
 
         ParaditF(frmDatuImportsNoHorizon)
     End Sub
 
-    Private Sub ĀjiParolesUnToTiesībasToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ĀjiParolesUnToTiesībasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ĀjiParolesUnToTiesībasToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub ParolesMaiņaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ParolesMaiņaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ParolesMaiņaToolStripMenuItem.Click
         Dim st As String = String.Empty
         Try
 
@@ -588,7 +684,7 @@ ErrorHandler:
         End Try
     End Sub
 
-    Private Sub LietotājiToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LietotājiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LietotājiToolStripMenuItem.Click
 
         Try
             If Zalktis_DB.LoginData.CheckLoma(Sistēmdati.LietID) <> Loma.Administrators Then

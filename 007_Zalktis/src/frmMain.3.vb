@@ -2,7 +2,7 @@ Partial Friend Class frmMain
     Inherits Form
 
 #Region "Log Files"
-    Private Sub LietotājuAutentifikācijasŽurnālsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LietotājuAutentifikācijasŽurnālsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LietotājuAutentifikācijasŽurnālsToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmlietotajuAutZurn)
         Catch ex As Exception
@@ -10,7 +10,7 @@ Partial Friend Class frmMain
         End Try
     End Sub
 
-    Private Sub LietotājuDatuIzmaiņuŽurnālsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LietotājuDatuIzmaiņuŽurnālsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LietotājuDatuIzmaiņuŽurnālsToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmlietotajuDatuIzmZurn)
         Catch ex As Exception
@@ -26,7 +26,7 @@ Partial Friend Class frmMain
     ''' string, so renaming a handler leaves the logged name stale unless the string is changed
     ''' with it.
     ''' </summary>
-    Private Sub DatuImportsNoObratecToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoObratecToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoObratecToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoObratec)
         Catch ex As Exception
@@ -37,7 +37,7 @@ Partial Friend Class frmMain
     End Sub
 
 
-    Private Sub DatuImportsNoMozelloToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoMozelloToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoMozelloToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoMozello)
         Catch ex As Exception
@@ -46,7 +46,7 @@ Partial Friend Class frmMain
     End Sub
 
 
-    Private Sub DaturēķinuImportsNoCostPocketToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DaturēķinuImportsNoCostPocketToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaturēķinuImportsNoCostPocketToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoCostPocket)
         Catch ex As Exception
@@ -54,7 +54,7 @@ Partial Friend Class frmMain
         End Try
     End Sub
 
-    Private Sub DatuImportsNoPayTraqToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoPayTraqToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoPayTraqToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoPayTaq)
         Catch ex As Exception
@@ -66,29 +66,29 @@ Partial Friend Class frmMain
 #End Region
 
 #Region "Citas informācijas"
-    Private Sub ReģistrsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ReģistrsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReģistrsToolStripMenuItem.Click
         Call Zalktis_Citi.Dažādi.ParaditF(frmierlog)
     End Sub
 
-    Private Sub PamataInformācijaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PamataInformācijaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PamataInformācijaToolStripMenuItem.Click
         Call Zalktis_Citi.Dažādi.ParaditF(frmierlogpamatinfo)
     End Sub
 
 #End Region
 
-    Private Sub DatuImportsNoUniFiedPostToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoUniFiedPostToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoUniFiedPostToolStripMenuItem.Click
         Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoUniFiedPost)
     End Sub
 
-    Private Sub SistēmaNr1ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SistēmaNr1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SistemaNr1ToolStripMenuItem.Click
         Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoSis01)
     End Sub
 
-    Private Sub DatuImportsNoWooCommerceToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatuImportsNoWooCommerceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatuImportsNoWooCommerceToolStripMenuItem.Click
         Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoWooCommerce)
     End Sub
 
-    Private Sub SistēmaNrToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SistēmaNrToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SistemaNr2ToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoSis02)
         Catch ex As Exception
@@ -99,7 +99,7 @@ Partial Friend Class frmMain
         End Try
     End Sub
 
-    Private Sub InformācijasPanelisToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub InformācijasPanelisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformācijasPanelisToolStripMenuItem.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmInfoPanel)
         Catch ex As Exception
@@ -109,7 +109,7 @@ Partial Friend Class frmMain
 
 
 
-    Private Sub mnuImportsnoEstionia12xmlfile_Click(sender As Object, e As EventArgs)
+    Private Sub mnuImportsnoEstionia12xmlfile_Click(sender As Object, e As EventArgs) Handles mnuImportsnoEstionia12xmlfile.Click
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmDatuImportsNoEstonia12xml)
         Catch ex As Exception
