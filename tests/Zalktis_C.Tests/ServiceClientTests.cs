@@ -135,9 +135,15 @@ namespace Zalktis_C.Tests
 
             Assert.Equal(true, services.Get("logged"));
             string folder = Path.Combine(services.DataFolder, "ErrorLog");
-            for (int i = 0; i < 100 && !(Directory.Exists(folder) && Directory.GetFiles(folder).Any()); i++) Thread.Sleep(100);
-            JObject record = JObject.Parse(File.ReadAllText(Directory.GetFiles(folder).Single()));
-            Assert.Equal("Pārbaudes kļūda", (string)record["ExMessage"]);
+            JObject record = null;
+            for (int i = 0; i < 100 && record == null; i++)
+            {
+                Thread.Sleep(100);
+                record = Directory.Exists(folder)
+                    ? Directory.GetFiles(folder).Select(f => JObject.Parse(File.ReadAllText(f))).FirstOrDefault(r => (string)r["ExMessage"] == "Pārbaudes kļūda")
+                    : null;
+            }
+            Assert.NotNull(record);
             Assert.Equal(Environment.MachineName, (string)record["MachineName"]);
         }
     }

@@ -361,7 +361,7 @@ namespace Zalktis_C
             intvalue = intvalue.Replace(",", ".");
             if (intvalue.Contains("."))
             {
-                cents = intvalue.Substring(intvalue.IndexOf(".") + 1);
+                cents = intvalue.Substring(intvalue.IndexOf(".") + 1).PadRight(2, '0');
                 intvalue = intvalue.Remove(intvalue.IndexOf("."));
             }
             // A negative value leaves "-" in the text and int.Parse in GetWords throws.
@@ -385,7 +385,7 @@ namespace Zalktis_C
             // number with its comma reaches GetWords and fails to parse.
             if (intvalue.Contains("."))
             {
-                cents = intvalue.Substring(intvalue.IndexOf(".") + 1);
+                cents = intvalue.Substring(intvalue.IndexOf(".") + 1).PadRight(2, '0');
                 intvalue = intvalue.Remove(intvalue.IndexOf("."));
             }
             string result = GetWords(intvalue) + " Dollars";
