@@ -58,7 +58,7 @@ namespace Lorlarex.EInvoicing
             var text = new StringBuilder();
             using (XmlWriter writer = XmlWriter.Create(text, new XmlWriterSettings { Indent = true, OmitXmlDeclaration = true }))
             {
-                Serializer.Serialize(writer, Document);
+                Serializer.Serialize(writer, Document, Document.Xmlns);
             }
             return text.ToString();
         }
