@@ -27,23 +27,25 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub WriteStaticTodb_PostsTheValueToTheLogService()
-        services.Run(AddressOf PostStatic)
+    Public Sub WriterExceptionLogRecord_PostsTheErrorToTheLogService()
+        services.Run(AddressOf LogError)
 
         Dim folder As String = Path.Combine(services.DataFolder, "ErrorLog")
         Dim record As JObject = Nothing
         For i As Integer = 1 To 100
             Thread.Sleep(100)
             If Directory.Exists(folder) Then
-                record = Directory.GetFiles(folder, "staticmsg-*").Select(Function(f) JObject.Parse(File.ReadAllText(f))).FirstOrDefault()
+                record = Directory.GetFiles(folder, "errmsg-*").Select(Function(f) JObject.Parse(File.ReadAllText(f))).FirstOrDefault()
             End If
             If record IsNot Nothing Then Exit For
         Next
         Assert.NotNull(record)
-        Assert.Equal("Zalktis|2025.2.547|7|Datubāzes izmērs", record("App").ToString() & "|" & record("AppVersion").ToString() & "|" & record("LauksID").ToString() & "|" & record("Vertiba").ToString())
+        Assert.Equal("Pārbaudes kļūda", record("ExMessage").ToString())
+        Assert.Contains("Saglabājot rēķinu", record("UserMessage").ToString())
+        Assert.Equal(Environment.MachineName, record("MachineName").ToString())
     End Sub
 
-    Private Shared Sub PostStatic()
-        Logs.WriteStaticTodb("Zalktis", "2025.2.547", 1, 2, 7, "Datubāzes izmērs")
+    Private Shared Sub LogError()
+        Logs.WriterExceptionLogRecord(New InvalidOperationException("Pārbaudes kļūda"), "Saglabājot rēķinu", Logs.Channels.File_Db_Nepaz)
     End Sub
 End Class
