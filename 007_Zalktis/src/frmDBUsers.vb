@@ -118,10 +118,10 @@ Public Class frmDBUsers
             Dim OldLoma As String = Loma.ToString()
             ' Keeps the role from before the dialogs, for the last-administrator check.
             Dim OldLoma1 As Integer = Loma
-            Result = Zalktis_C.InputDialogs.InputBox("Vārda labojums", "Lūdzu ievadiet labojumu vārdam, ja tas ir nepieciešams", Vards)
+            Result = Zalktis_C.ClassBoxes.InputBox("Vārda labojums", "Lūdzu ievadiet labojumu vārdam, ja tas ir nepieciešams", Vards)
             ' Cancelling any dialog leaves the method before anything is saved.
             If Result <> Windows.Forms.DialogResult.OK Then Exit Sub 'Tad, ja nospiests kaut kas cits
-            Result = Zalktis_C.InputDialogs.InputBox("Uzvārda labojums", "Lūdzu ievadiet labojumu uzvārdam, ja tas ir nepieciešams", Uzvards)
+            Result = Zalktis_C.ClassBoxes.InputBox("Uzvārda labojums", "Lūdzu ievadiet labojumu uzvārdam, ja tas ir nepieciešams", Uzvards)
             If Result <> Windows.Forms.DialogResult.OK Then Exit Sub 'Tad, ja nospiests kaut kas cits
             ' The option order matches role codes 0, 1, 2.
             Result = Zalktis_C.ClassInputBox.ComboInputBox("Lomas labojums", "Lūdzu ievadiet labojumu, ja tas ir nepieciešams", Loma, New String() {"Slēgts", "Administrators", "Parasts lietotājs"})
@@ -211,7 +211,7 @@ Public Class frmDBUsers
                 Exit Sub
             End If
             Dim LastEmail As String = CStr(Me.IGrid1.Cells(Me.IGrid1.CurRow.Index, "EMail").Value)
-            Select Case Zalktis_C.InputDialogs.InputBox("Email adreses nomaiņa",
+            Select Case Zalktis_C.ClassBoxes.InputBox("Email adreses nomaiņa",
                                      Environment.NewLine + "Vai tiešām jums nepieciešams email adresi nomainīt?" + Environment.NewLine +
                                      "Iesaku to darīt tikai divos gadījumos, ja vairs nepastāv vecā e-pasta adrese" + Environment.NewLine +
                                      "vai lai izlabotu kļūdu e-pasta adresē", LastEmail)
@@ -257,7 +257,7 @@ Public Class frmDBUsers
                 ShowMessage(ZalktisVersija(), Environment.NewLine + "Nav izvēlēts konkrēts lietotājs labošanai!", MsgButtons.OK, MsgIcons.Error, "")
                 Exit Sub
             End If
-            ResultB = Zalktis_C.InputDialogs.InputBox("Paroles nomaiņa",
+            ResultB = Zalktis_C.ClassBoxes.InputBox("Paroles nomaiņa",
                                      Environment.NewLine + "Ievadiet jaunu paroli lietotājam " + CStr(Me.IGrid1.Cells(Me.IGrid1.CurRow.Index, "Vards").Value) + CStr(Me.IGrid1.Cells(Me.IGrid1.CurRow.Index, "Uzvards").Value) + "!" + Environment.NewLine +
                                      "Parolē nedrīkst ievadīt tukšu simbolu. " + Environment.NewLine +
                                      "Paroles garumam ir jābūt vismaz ar 5-20 burtiem, cipariem vai simboliem", ResultText)
@@ -266,7 +266,7 @@ Public Class frmDBUsers
 
                 ' CheckPassword must pass before UpdatePSW is called, so a rejected password is
                 ' never stored.
-                If Zalktis_C.PasswordRules.CheckPassword(ResultText) = False Then
+                If Zalktis_C.Class2.CheckPassword(ResultText) = False Then
                     ShowMessage(ZalktisVersija(), Environment.NewLine + "Jūsu ievadītā parole nav derīga!" + Environment.NewLine +
                                 "Lūdzu ņemt vērā ieteikumu paroles veidošanā!" + Environment.NewLine +
                                 "Mēģiniet vēlreiz izveidot paroli!", MsgButtons.OK, MsgIcons.Error, "")

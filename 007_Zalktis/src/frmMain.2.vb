@@ -371,6 +371,7 @@ ErrorHandler:
             Exit Sub
 
         End If
+        Try
         Dim hp As New Process
 
         Dim FileName = New ProcessStartInfo(ceļš)
@@ -378,6 +379,10 @@ ErrorHandler:
         FileName.WindowStyle = ProcessWindowStyle.Maximized
         hp.StartInfo = FileName
         hp.Start()
+        Catch ex As Exception
+            ' No program on this computer opens the help file.
+            ErrorSystem.KludaEx("Rokasgrāmata: " & ceļš, ex)
+        End Try
 
     End Sub
 
@@ -659,7 +664,7 @@ ErrorHandler:
         Try
 
 
-            Dim dlgResult As DialogResult = Class3.InputBox(Me.Text, "Ievadiet jaunu paroli!" & Environment.NewLine & "Parolē nedrīkst ievadīt tukšu simbolu. " & Environment.NewLine & "Paroles garumam ir jābūt vismaz ar 5-20 burtiem, cipariem vai simboliem", st)
+            Dim dlgResult As DialogResult = ClassBoxes.InputBox(Me.Text, "Ievadiet jaunu paroli!" & Environment.NewLine & "Parolē nedrīkst ievadīt tukšu simbolu. " & Environment.NewLine & "Paroles garumam ir jābūt vismaz ar 5-20 burtiem, cipariem vai simboliem", st)
 
             If dlgResult = DialogResult.OK Then
 

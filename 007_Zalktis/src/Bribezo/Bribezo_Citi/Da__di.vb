@@ -9,7 +9,7 @@ Imports System.Net
 Imports System.Net.Mail
 
 
-Namespace Global.Bribezo.Bribezo_Citi
+Namespace Zalktis_Citi
     Friend Class ComboIeraksts
 
         Private iID As Integer
@@ -110,7 +110,7 @@ Namespace Global.Bribezo.Bribezo_Citi
 
 End Namespace
 
-Namespace Global.Bribezo.Bribezo_Citi
+Namespace Zalktis_Citi
     Friend Class SHA
 
         Public Shared Function GenerateSHA256String(ByVal inputString As String) As String
@@ -142,7 +142,7 @@ Namespace Global.Bribezo.Bribezo_Citi
 
 End Namespace
 
-Namespace Global.Bribezo.Bribezo_Citi
+Namespace Zalktis_Citi
     Class EMailSystem
 
         Shared Function SendEmailWithAttachments(ByVal SMTPServerNr As Integer, ByVal ToEMailAdress1 As String,
@@ -162,49 +162,49 @@ Namespace Global.Bribezo.Bribezo_Citi
             Try
                 Dim aizvietojums() As String
                 If SMTPServerNr = 9997 Then
-                    aizvietojums = Bribezo.Bribezo_DB.DatuIegūšana.GetMultiKeyValues({"Epasts-Adrese", "Epasts-ServeraAdrese", "Epasts-ServeraPorts", "Epasts-lietotajaparole", "Epasts-Enable-SSL", "Epasts-lietotajvards"})
+                    aizvietojums = Zalktis_DB.DatuIegūšana.GetMultiKeyValues({"Epasts-Adrese", "Epasts-ServeraAdrese", "Epasts-ServeraPorts", "Epasts-lietotajaparole", "Epasts-Enable-SSL", "Epasts-lietotajvards"})
                     FromEmailAdress = aizvietojums(0)
                     ReplyToEmailAdress = aizvietojums(0)
                     SMTPServer = aizvietojums(1)
-                    EMailPort = Bribezo_Library.Conversions.Val(aizvietojums(2))
+                    EMailPort = Zalktis_Library.Conversions.Val(aizvietojums(2))
                     EMailFromUserPass = aizvietojums(3)
-                    If Bribezo_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
+                    If Zalktis_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
                         SMTPSecurity = SecureSocketOptions.None
                     End If
                     EMailFromUserName = aizvietojums(5)
                 End If
                 If SMTPServerNr = 9998 Then
-                    aizvietojums = Bribezo.Bribezo_DB.DatuIegūšana.GetMultiKeyValues({"Epasts-Adrese", "Epasts-ServeraAdrese", "Epasts-ServeraPorts", "Epasts-lietotajaparole", "Epasts-Enable-SSL", "Epasts-lietotajvards"})
+                    aizvietojums = Zalktis_DB.DatuIegūšana.GetMultiKeyValues({"Epasts-Adrese", "Epasts-ServeraAdrese", "Epasts-ServeraPorts", "Epasts-lietotajaparole", "Epasts-Enable-SSL", "Epasts-lietotajvards"})
                     FromEmailAdress = aizvietojums(0)
                     ReplyToEmailAdress = ""
                     SMTPServer = aizvietojums(1)
-                    EMailPort = Bribezo_Library.Conversions.Val(aizvietojums(2))
+                    EMailPort = Zalktis_Library.Conversions.Val(aizvietojums(2))
                     EMailFromUserPass = aizvietojums(3)
-                    If Bribezo_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
+                    If Zalktis_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
                         SMTPSecurity = SecureSocketOptions.None
                     End If
                     EMailFromUserName = aizvietojums(5)
                 End If
                 If SMTPServerNr = 9999 Then
-                    aizvietojums = Bribezo.Bribezo_DB.DatuIegūšana.GetMultiKeyValues({"Lic-Epasts-Adrese", "Lic-Epasts-ServeraAdrese", "Lic-Epasts-ServeraPorts", "Lic-Epasts-lietotajaparole", "Lic-Epasts-Enable-SSL", "Lic-Epasts-lietotajvards"})
+                    aizvietojums = Zalktis_DB.DatuIegūšana.GetMultiKeyValues({"Lic-Epasts-Adrese", "Lic-Epasts-ServeraAdrese", "Lic-Epasts-ServeraPorts", "Lic-Epasts-lietotajaparole", "Lic-Epasts-Enable-SSL", "Lic-Epasts-lietotajvards"})
                     FromEmailAdress = aizvietojums(0)
                     ReplyToEmailAdress = "SIA Bribezo Programmas"
                     SMTPServer = aizvietojums(1)
-                    EMailPort = Bribezo_Library.Conversions.Val(aizvietojums(2))
+                    EMailPort = Zalktis_Library.Conversions.Val(aizvietojums(2))
                     EMailFromUserPass = aizvietojums(3)
-                    If Bribezo_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
+                    If Zalktis_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
                         SMTPSecurity = SecureSocketOptions.None
                     End If
                     EMailFromUserName = aizvietojums(5)
                 End If
                 If SMTPServerNr = 1000 Then
-                    aizvietojums = Bribezo.Bribezo_DB.DatuIegūšana.GetMultiKeyValues({"frmoptio-Epasts-Adrese", "frmoptio-Epasts-ServeraAdrese", "frmoptio-Epasts-ServeraPorts", "frmoptio-Epasts-lietotajaparole", "frmoptio-Epasts-Enable-SSL", "frmoptio-Epasts-lietotajvards"})
+                    aizvietojums = Zalktis_DB.DatuIegūšana.GetMultiKeyValues({"frmoptio-Epasts-Adrese", "frmoptio-Epasts-ServeraAdrese", "frmoptio-Epasts-ServeraPorts", "frmoptio-Epasts-lietotajaparole", "frmoptio-Epasts-Enable-SSL", "frmoptio-Epasts-lietotajvards"})
                     FromEmailAdress = aizvietojums(0)
                     ReplyToEmailAdress = ""
                     SMTPServer = aizvietojums(1)
-                    EMailPort = Bribezo_Library.Conversions.Val(aizvietojums(2))
+                    EMailPort = Zalktis_Library.Conversions.Val(aizvietojums(2))
                     EMailFromUserPass = aizvietojums(3)
-                    If Bribezo_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
+                    If Zalktis_Library.Conversions.Val(aizvietojums(4)) <> 1 Then
                         SMTPSecurity = SecureSocketOptions.None
                     End If
                     EMailFromUserName = aizvietojums(5)
