@@ -86,6 +86,14 @@ Module Module1
     ''' </summary>
     Friend Sistēmdati As New Datins
 
+    ''' <summary>
+    ''' The kinds of build Sistēmdati.DemoID names (Main sets 1 for the demo build).
+    ''' </summary>
+    Public Enum ProgrammTips
+        Demo = 1
+        Apmācību = 2
+    End Enum
+
     Public Enum IenIzdevTips
         Ieņēmums = 0
         Izdevums = 1
