@@ -510,7 +510,7 @@ ErrorHandler:
 
         If Int(My.Application.Info.Version.Build / 2) <> My.Application.Info.Version.Build / 2 Then
             Linenumber = 1301
-            SQL = My.Application.Info.DirectoryPath & CStr(IIf(Strings.Left(My.Application.Info.DirectoryPath, 1) = "/", String.Empty, "/")) & "zalktis.exe"
+            SQL = System.IO.Path.Combine(My.Application.Info.DirectoryPath, My.Application.Info.AssemblyName & ".exe")
             Linenumber = 1302
 
             Info = FileDateTime(SQL)
