@@ -262,12 +262,12 @@ Server_Err_Label:
         Try
             Dim registry_key As Microsoft.Win32.RegistryKey
             If Not Environment.Is64BitOperatingSystem Then
-                Return Convert.ToString(My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Cryptography").GetValue("MachineGuid"))
+                Return Convert.ToString(My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Cryptography")?.GetValue("MachineGuid"))
             Else
                 ' On 64-bit Windows the 64-bit registry view is opened explicitly, so a 32-bit
                 ' process reads the real key instead of the WOW6432Node copy.
                 registry_key = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64).OpenSubKey("SOFTWARE\\Microsoft\\Cryptography")
-                Return Convert.ToString(registry_key.GetValue("MachineGuid"))
+                Return Convert.ToString(registry_key?.GetValue("MachineGuid"))
             End If
         Catch ex As Exception
             Cursor.Current = Cursors.Default
