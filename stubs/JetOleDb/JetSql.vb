@@ -48,6 +48,7 @@ Namespace Global.System.Data.OleDb
                     If w.Count > 4 AndAlso Up(t(w(1))) = "INDEX" AndAlso Up(t(w(3))) = "ON" Then Return "DROP INDEX " & t(w(2)).Text
                     Return Join(t, 0, t.Count)
             End Select
+            RewriteInsertSelect(t)
             RewriteTop(t)
             RewriteOperators(t)
             RewriteFunctions(t)
@@ -226,6 +227,34 @@ Namespace Global.System.Data.OleDb
             Next
             Return count
         End Function
+
+        ''' <summary>INSERT INTO t SELECT a, b ... without a column list: Access fills the columns of
+        ''' the same names, SQLite the columns in order, so the names are listed for SQLite.</summary>
+        Private Shared Sub RewriteInsertSelect(t As List(Of Tok))
+            Dim w = Words(t)
+            If w.Count < 5 OrElse Up(t(w(0))) <> "INSERT" OrElse Up(t(w(1))) <> "INTO" OrElse Up(t(w(3))) <> "SELECT" Then Exit Sub
+            Dim names As New List(Of String)
+            Dim last As String = Nothing
+            Dim depth = 0
+            For p = 4 To w.Count
+                Dim x = If(p < w.Count, t(w(p)), Nothing)
+                If x IsNot Nothing AndAlso x.Kind = K.Sym AndAlso x.Text = "(" Then depth += 1
+                If x IsNot Nothing AndAlso x.Kind = K.Sym AndAlso x.Text = ")" Then depth -= 1
+                If depth > 0 Then Continue For
+                If x Is Nothing OrElse (x.Kind = K.Sym AndAlso x.Text = ",") OrElse Up(x) = "FROM" Then
+                    ' SELECT * or an expression with no name of its own: left to SQLite.
+                    If last Is Nothing OrElse last = "*" Then Exit Sub
+                    names.Add(last)
+                    last = Nothing
+                    If x Is Nothing OrElse Up(x) = "FROM" Then Exit For
+                ElseIf x.Kind = K.Name OrElse x.Kind = K.Quoted OrElse (x.Kind = K.Sym AndAlso x.Text = "*") Then
+                    last = x.Text
+                Else
+                    last = Nothing
+                End If
+            Next
+            t.Insert(w(2) + 1, New Tok(K.Sym, " (" & String.Join(", ", names) & ")"))
+        End Sub
 
         ''' <summary>SELECT [DISTINCT] TOP n ... becomes SELECT [DISTINCT] ... LIMIT n.</summary>
         Private Shared Sub RewriteTop(t As List(Of Tok))
