@@ -31,6 +31,9 @@ namespace GrapeCity.ActiveReports.Export.Pdf.Section
             using (var pdf = new PdfDocument())
             {
                 pdf.Info.Title = document.Name ?? "";
+                // Under Mono the deflate streams PDFsharp writes come out unfinished, so nothing is compressed.
+                pdf.Options.NoCompression = true;
+                pdf.Options.CompressContentStreams = false;
                 foreach (var page in document.Pages)
                 {
                     var p = pdf.AddPage();

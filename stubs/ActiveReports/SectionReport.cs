@@ -460,7 +460,7 @@ namespace GrapeCity.ActiveReports
                 item.Text = t.Text ?? "";
             float h = rect.Height;
             if (box != null && box.CanShrink && string.IsNullOrEmpty(item.Text)) h = 0;
-            else if ((box == null || box.CanGrow) && item.Wrap && item.Angle == 0)
+            else if (box != null && box.CanGrow && item.Wrap)
                 h = Math.Max(h, PageRenderer.MeasureHeight(item.Text, look, rect.Width));
             item.Bounds = new RectangleF(rect.X, rect.Y, rect.Width, h);
             band.Items.Add(item);
