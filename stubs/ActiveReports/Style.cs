@@ -68,6 +68,7 @@ namespace GrapeCity.ActiveReports
                 string key = part.Substring(0, colon).Trim().ToLowerInvariant();
                 string value = part.Substring(colon + 1).Trim();
                 string v = value.ToLowerInvariant();
+                if (v.Trim('\'', '"') == "inherit") continue;
                 switch (key)
                 {
                     case "font-family": FontFamily = value.Trim('\'', '"'); break;
