@@ -113,8 +113,7 @@ Namespace Global.System.Data.OleDb
             End Using
         End Sub
 
-        ''' <summary>"Tables" (TABLE_NAME, TABLE_TYPE "TABLE") and "Columns" (TABLE_NAME,
-        ''' COLUMN_NAME, ORDINAL_POSITION, DATA_TYPE as declared, IS_NULLABLE) of the open file.</summary>
+        ''' <summary>"Tables": TABLE_NAME and TABLE_TYPE ("TABLE") of each table in the open file.</summary>
         Public Overrides Function GetSchema(collectionName As String) As DataTable
             If Sqlite Is Nothing Then Throw New InvalidOperationException("Invalid operation. The connection is closed.")
             Dim result As New DataTable(collectionName)
@@ -133,22 +132,6 @@ Namespace Global.System.Data.OleDb
                     result.Columns.Add("TABLE_TYPE")
                     For Each table In tables
                         result.Rows.Add(table, "TABLE")
-                    Next
-                Case "COLUMNS"
-                    result.Columns.Add("TABLE_NAME")
-                    result.Columns.Add("COLUMN_NAME")
-                    result.Columns.Add("ORDINAL_POSITION", GetType(Integer))
-                    result.Columns.Add("DATA_TYPE")
-                    result.Columns.Add("IS_NULLABLE", GetType(Boolean))
-                    For Each table In tables
-                        Using c = Sqlite.CreateCommand()
-                            c.CommandText = "PRAGMA table_info([" & table & "])"
-                            Using r = c.ExecuteReader()
-                                While r.Read()
-                                    result.Rows.Add(table, r.GetString(1), CInt(r.GetInt64(0)) + 1, r.GetString(2), r.GetInt64(3) = 0)
-                                End While
-                            End Using
-                        End Using
                     Next
                 Case Else
                     Throw New ArgumentException("The requested collection (" & collectionName & ") is not defined.")

@@ -398,6 +398,10 @@ Kļūda:
 9040:   Err.Clear()
     End Function
 
+    Friend Shared Function CRUD(ByVal Avots As String, ByVal sql As String) As Integer
+        Return CRUD(Avots, sql, New String() {}, New Object() {})
+    End Function
+
     ''' <summary>
     ''' ExecuteNonQuery needs DBcnn to be open already, as OpenAccessDBConnection leaves it.
     ''' </summary>

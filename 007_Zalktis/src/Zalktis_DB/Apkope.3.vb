@@ -1,5 +1,5 @@
-Imports Zalktis.DatuIegūšana
-Imports Zalktis.DatuIevade
+Imports Zalktis.Zalktis_DB.DatuIegūšana
+Imports Zalktis.Zalktis_DB.DatuIevade
 Imports VistaDB.Provider
 
 Namespace Zalktis_DB

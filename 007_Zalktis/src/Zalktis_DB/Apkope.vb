@@ -7,6 +7,26 @@ Partial Friend Class Apkope
         Call DBreference()
 
     End Sub
+
+    ''' <summary>
+    ''' Opens DBcnn on the company database the program works with when it is not open.
+    ''' </summary>
+    Private Shared Sub DBreference()
+        If DBcnn.State <> ConnectionState.Open Then Zalktis_DAL.DAL.OpenAccessDBConnection("Apkope.DBreference", Sistēmdati.DBFails)
+    End Sub
+
+    ''' <summary>
+    ''' True when the open Access file is a Zalktis company database: it holds the tables that
+    ''' every job reads (Atslega with the database version, the journal, accounts and persons).
+    ''' </summary>
+    Private Shared Function DBkontroleMSAccess() As Boolean
+        Dim Tabulas As DataTable = DBcnn.GetSchema("Tables")
+        For Each Tabula In {"Atslega", "Hrono", "Hronokont", "Account", "Personal"}
+            If Tabulas.Select("TABLE_NAME = '" & Tabula & "'").Length = 0 Then Return False
+        Next
+        Return True
+    End Function
+
     ''' <summary>
     ''' Returns False unless the configured engine's update reports success; AzureDB is sent to the
     ''' error handler.

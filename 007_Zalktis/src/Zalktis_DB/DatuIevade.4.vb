@@ -211,7 +211,7 @@ Kluda:
                     'Ja pirmo reizi rēķinu vai likmes ievadām DB, pievienojam ierakstu datu bāzē
                     DBUpdateCmd.CommandText = "INSERT INTO Piesaiste " &
                         "(PayHronoID,  InvoiceHronoID, PiesaisteSumma, Raditizdruka, Laiks, LietotajsID) VALUES (" &
-                         PayHronoID & ", " & InvoiceHronoID & ", " & xmlCiparuParbaude(Apalot(PiesaisteSumma)) & ", " &
+                         PayHronoID & ", " & InvoiceHronoID & ", " & Dažādi.xmlCiparuParbaude(Dažādi.Apalot(PiesaisteSumma)) & ", " &
                          RaditIzdruka & ", #" & Laiks.ToString("MM\/dd\/yyyy ") & " 03:00:00 PM#, " & LietotajsID & ")"
 
 
@@ -232,7 +232,7 @@ Kluda:
                     DBUpdateCmd.CommandText = " UPDATE Piesaiste " &
                         " SET PayHronoID = " & PayHronoID & ", " &
                         " InvoiceHronoID = " & InvoiceHronoID & ", " &
-                        " PiesaisteSumma = " & xmlCiparuParbaude(Apalot(PiesaisteSumma)) & ", " &
+                        " PiesaisteSumma = " & Dažādi.xmlCiparuParbaude(Dažādi.Apalot(PiesaisteSumma)) & ", " &
                         " RaditIzdruka = " & RaditIzdruka & ", " &
                         " Laiks = #" & Laiks.ToString("MM\/dd\/yyyy") & " 03:00:00 PM#, " &
                         " LietotajsID =" & LietotajsID & "  WHERE PiesaisteID = " & PiesaisteID

@@ -2,7 +2,7 @@ Imports Zalktis.Zalktis_Citi
 Imports System.Data.OleDb
 Imports System.Globalization
 
-Imports Zalktis.Zalktis_DB.Zalktis_DBKlases
+Imports Zalktis.Zalktis_Citi.Dažādi
 
 Namespace Zalktis_DB
 Partial Friend Class DatuIevade

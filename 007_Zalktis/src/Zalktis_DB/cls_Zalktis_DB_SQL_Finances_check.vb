@@ -39,7 +39,7 @@ ErrorHandler:
 120:        If kods = "" Then Exit Function
 130:        Using Komanda As New OleDbCommand("", DBcnn)
 131:            '131.a
-140:            Komanda.CommandText = $"SELECT ProjektsID FROM Projekts WHERE Kods = '{kods.sql_txt}'"
+140:            Komanda.CommandText = $"SELECT ProjektsID FROM Projekts WHERE Kods = '{Dažādi.sql_txt(kods)}'"
 150:            Dim reader As OleDbDataReader = Komanda.ExecuteReader
 160:            If reader.Read Then
 170:                ProjektsKodsEksiste = reader("ProjektsID")
@@ -182,9 +182,9 @@ ErrorHandler:
 130:    Using Komanda As New OleDbCommand("", DBcnn)
 131:        '131.a
 135:        If Vards = "" Then
-140:            meklēšanasteikums = $"SELECT PersonalID FROM Personal WHERE Name = '{Nosaukums.sql_txt.Replace("'", "''")}'"
+140:            meklēšanasteikums = $"SELECT PersonalID FROM Personal WHERE Name = '{Dažādi.sql_txt(Nosaukums).Replace("'", "''")}'"
 141:        Else
-142:            meklēšanasteikums = $"SELECT PersonalID FROM Personal WHERE Name = '{Nosaukums.sql_txt.Replace("'", "''")}'  AND Vards = '{Vards.sql_txt.Replace("'", "''")}'"
+142:            meklēšanasteikums = $"SELECT PersonalID FROM Personal WHERE Name = '{Dažādi.sql_txt(Nosaukums).Replace("'", "''")}'  AND Vards = '{Dažādi.sql_txt(Vards).Replace("'", "''")}'"
 143:        End If
 149:        Komanda.CommandText = meklēšanasteikums
 150:        Dim reader As OleDbDataReader = Komanda.ExecuteReader
@@ -207,7 +207,7 @@ ErrorHandler:
     ''' <param name="VardsUzvards">Vārds Uzvārds, zem kāda saglabāts</param>
     Friend Shared Function PrivateKlientsNosaukumsEksiste(VardsUzvards As String) As Integer
         Try
-            VardsUzvards = VardsUzvards.sql_txt.Trim
+            VardsUzvards = Dažādi.sql_txt(VardsUzvards).Trim
             If VardsUzvards = "" Then Exit Function
             ' Splits on single spaces. The first word is matched as Vards and the second as Name,
             ' and any further words are ignored. A single word has no second element, so the catch
