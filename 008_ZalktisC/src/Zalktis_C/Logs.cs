@@ -3,7 +3,7 @@ using System.Net.Http;
 using System.Text;
 using Newtonsoft.Json;
 using Zalktis_C.Models;
-using Citi;
+using static Zalktis_C.Citi;
 
 namespace Zalktis_C
 {
@@ -169,7 +169,7 @@ namespace Zalktis_C
             try
             {
                 string URL;
-                URL = @"https://errorlog.example/api/v1/Zalktis/";
+                URL = System.Configuration.ConfigurationManager.AppSettings["ErrorLogUrl"] ?? @"https://errorlog.example/api/v1/Zalktis/";
 
                 URL += "ErrMsg";
 
