@@ -218,9 +218,18 @@ namespace VistaDB.Provider
             return Regex.Replace(s, @"(?<![\[\w@])VALUES\b(?!\s*\()", "[Values]", RegexOptions.IgnoreCase);
         }
 
+        /// <summary>A command on a closed connection opens it for its own run (the program's
+        /// callers rely on that); true when it did so.</summary>
+        private bool OpenIfClosed()
+        {
+            if (_connection == null) throw new InvalidOperationException("The command has no connection.");
+            if (_connection.Sqlite != null) return false;
+            _connection.Open();
+            return true;
+        }
+
         private SqliteCommand SqliteCommand(string sql)
         {
-            if (_connection?.Sqlite == null) throw new InvalidOperationException("The connection is not open.");
             var c = _connection.Sqlite.CreateCommand();
             c.CommandText = sql;
             c.CommandTimeout = CommandTimeout;
@@ -238,10 +247,18 @@ namespace VistaDB.Provider
                 using (var c = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = file }.ConnectionString)) c.Open();
                 return 0;
             }
-            var n = 0;
-            foreach (var s in Statements())
-                using (var c = SqliteCommand(s)) n += Math.Max(0, c.ExecuteNonQuery());
-            return n;
+            var opened = OpenIfClosed();
+            try
+            {
+                var n = 0;
+                foreach (var s in Statements())
+                    using (var c = SqliteCommand(s)) n += Math.Max(0, c.ExecuteNonQuery());
+                return n;
+            }
+            finally
+            {
+                if (opened) _connection.Close();
+            }
         }
 
         public override object ExecuteScalar()
@@ -254,8 +271,9 @@ namespace VistaDB.Provider
 
         public new VistaDBDataReader ExecuteReader(CommandBehavior behavior)
         {
+            var opened = OpenIfClosed();
             var c = SqliteCommand(string.Join(";", Statements()));
-            return new VistaDBDataReader(c, c.ExecuteReader(behavior));
+            return new VistaDBDataReader(c, c.ExecuteReader(behavior), opened ? _connection : null);
         }
 
         protected override DbDataReader ExecuteDbDataReader(CommandBehavior behavior) => ExecuteReader(behavior);
@@ -266,11 +284,13 @@ namespace VistaDB.Provider
     {
         private readonly SqliteCommand _command;
         private readonly SqliteDataReader _inner;
+        private readonly VistaDBConnection _closeConnection;
 
-        internal VistaDBDataReader(SqliteCommand command, SqliteDataReader inner)
+        internal VistaDBDataReader(SqliteCommand command, SqliteDataReader inner, VistaDBConnection closeConnection)
         {
             _command = command;
             _inner = inner;
+            _closeConnection = closeConnection;
         }
 
         private bool IsInt(int i)
@@ -314,6 +334,7 @@ namespace VistaDB.Provider
             if (_inner.IsClosed) return;
             _inner.Close();
             _command.Dispose();
+            _closeConnection?.Close();
         }
 
         protected override void Dispose(bool disposing)

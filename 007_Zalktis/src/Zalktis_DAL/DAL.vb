@@ -608,7 +608,8 @@ Kļūda:
 9040:   Err.Clear()
     End Function
     ''' <summary>
-    ''' Returns an unopened connection built from cnnstring. Avots is used only in the error log.
+    ''' Returns an unopened connection built from cnnstring, or from Sistēmdati.DBVistaDBcnn (the open
+    ''' VistaDB company database) when none is given. Avots is used only in the error log.
     ''' </summary>
     Private Shared Function GetVistaDBConnection(ByVal Avots As String, Optional ByVal cnnstring As String = "") As VistaDB.Provider.VistaDBConnection
         'ZALKTIS1.APISANA 10
@@ -618,7 +619,7 @@ Kļūda:
 100:    Dim zalktisVistaDBConnection As VistaDB.Provider.VistaDBConnection = New VistaDB.Provider.VistaDBConnection
 
         'algoritms
-140:    zalktisVistaDBConnection.ConnectionString = cnnstring
+140:    zalktisVistaDBConnection.ConnectionString = If(cnnstring = "", Sistēmdati.DBVistaDBcnn, cnnstring)
 
 160:    Return zalktisVistaDBConnection
 
