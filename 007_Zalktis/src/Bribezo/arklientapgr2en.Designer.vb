@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class arklientapgr2en
     Inherits GrapeCity.ActiveReports.SectionReport
@@ -802,4 +801,3 @@ Partial Public Class arklientapgr2en
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
     End Sub
 End Class
-End Namespace

@@ -1,10 +1,9 @@
 Imports Zalktis
-Imports Bribezo.Bribezo_DB.DatuIegūšana
-Imports Bribezo.Bribezo_Citi
-Imports Bribezo.Bribezo_Citi.Dažādi
-Imports Bribezo.Bribezo_Citi.ErrorSystem
+Imports Zalktis.Zalktis_DB.DatuIegūšana
+Imports Zalktis.Zalktis_Citi
+Imports Zalktis.Zalktis_Citi.Dažādi
+Imports Zalktis.Zalktis_Citi.ErrorSystem
 
-Namespace Global.Bribezo
 Public Class arklientapgr2en
     ''' <summary>
     ''' The command runs on the shared DBcnn connection. FetchData disposes it after the last
@@ -47,12 +46,12 @@ Public Class arklientapgr2en
 120:    Me.Label7.Text = "Register. No: " & GetAtslega("NMR")
 130:    Me.Label8.Text = "Adress: " & GetAtslega("Adressstreet") & ", " & GetAtslega("Adresscity") & ", " &
                          GetAtslega("PostalID") & ", telefons:" & GetAtslega("Phone")
-140:    Me.Label3.Text = BribezoVersija()
+140:    Me.Label3.Text = ZalktisVersija()
 
 150:    Me.Label10.Text = VecākForma.IGrid3.Cells(0, 0).Text
 160:    Me.Label11.Text = VecākForma.Command1.Tag
 170:    Me.Label14.Text = "Place: " & GetAtslega("Adresscity")
-180:    Me.Label15.Text = "Date: " & Bribezo_C.Citi.DateConvert.DateToEnglishExentedText(Now())
+180:    Me.Label15.Text = "Date: " & Zalktis_C.Citi.DateConvert.DateToEnglishExentedText(Now())
 
 190:    Me.Label16.Text = GetAtslega("Company") & ", registration number " & GetAtslega("NMR") & ", " & If(ParakstitajsID = 2, "", AktaParaksts & " authorised to sign, ") & " from one side and " & VecākForma.IGrid3.Cells(0, 0).Text & ", registration number " & VecākForma.IGrid3.Tag & ", _________________ authorised to sign, from other side reconcile account statement of period from " & VecākForma.DateTimePicker1.Value.ToString("dd.MM.yyyy.") & " until " & VecākForma.DateTimePicker2.Value.ToString("dd.MM.yyyy.") & " un balance at " & DateAdd("d", 1, VecākForma.DateTimePicker2.Value).ToString("dd.MM.yyyy.") & " and state that:"
 200:    Me.Label20.Text = "Data from " & VecākForma.IGrid3.Cells(0, 0).Text & " side"
@@ -179,4 +178,3 @@ ErrorHandler:
     End Sub
 
 End Class
-End Namespace
