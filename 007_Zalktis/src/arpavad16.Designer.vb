@@ -6,6 +6,11 @@ Imports GrapeCity.ActiveReports.SectionReportModel
 Partial Public Class arpavad16
     Inherits GrapeCity.ActiveReports.SectionReport
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(arpavad16))

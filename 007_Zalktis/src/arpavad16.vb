@@ -74,6 +74,8 @@ Partial Public Class arpavad16
     Private WithEvents TextBox5 As GrapeCity.ActiveReports.SectionReportModel.TextBox
     Private WithEvents Label43 As GrapeCity.ActiveReports.SectionReportModel.Label
     Private WithEvents Label44 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Private VecakForma As frmpz15
+
     ''' <summary>
     ''' Stores the form whose controls and grid cells uzstadijumi reads. Call this before
     ''' uzstadijumi.

@@ -12,7 +12,7 @@ Partial Public Class arpz14
     ''' Called once per detail row; ma is the grid row to read, so an empty grid ends data on the
     ''' first call. Item name takes the cell's displayed text, other fields its value.
     ''' </summary>
-    Private Sub Arpz14_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub Arpz14_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
         ' 10:
         On Error GoTo Err_
         ' 20:
@@ -63,7 +63,7 @@ Err_:
     ''' <summary>
     ''' The first call turns mb from 0 into 1 and then 2, so pages show 2, 3, 4 and so on.
     ''' </summary>
-    Private Sub arpz14_PageEnd(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub arpz14_PageEnd(ByVal sender As Object, ByVal e As EventArgs) Handles Me.PageEnd
         ' 10:
         On Error GoTo Err_
         ' 20:
@@ -100,7 +100,7 @@ Err_:
     ''' <summary>
     ''' Page setup is applied before any row is fetched.
     ''' </summary>
-    Private Sub arpz14_ReportStart(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub arpz14_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
         ' 10:
         On Error GoTo Err_
         ' 100:

@@ -61,7 +61,7 @@ Partial Public Class arpz14
     ''' 0, and CInt rounds a fraction to an integer. Multiplying by 0.3937 gives inches, the unit of
     ''' ActiveReports margins, so a setting of 3 gives a margin of 1.1811.
     ''' </summary>
-    Private Sub arpz14_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub arpz14_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Label9
 11:     Dim twips As Decimal
 

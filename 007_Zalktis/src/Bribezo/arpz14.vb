@@ -2,7 +2,6 @@ Imports Zalktis
 Imports GrapeCity.ActiveReports
 Imports GrapeCity.ActiveReports.Document.Section
 
-Namespace Global.Bribezo
 Partial Public Class arpz14
     Inherits GrapeCity.ActiveReports.SectionReport
 
@@ -21,4 +20,3 @@ Partial Public Class arpz14
 
 End Class
 
-End Namespace
