@@ -15,6 +15,10 @@ Partial Public Class arpavad10
     ''' </summary>
     Private Vecākforma As frmpz15
 
+    Public Function UzstadVecākformu(ByVal f As Form) As Boolean
+        Vecākforma = f
+    End Function
+
     Private WithEvents Label3 As GrapeCity.ActiveReports.SectionReportModel.Label
     Private WithEvents Label5 As GrapeCity.ActiveReports.SectionReportModel.Label
     Private WithEvents Label16 As GrapeCity.ActiveReports.SectionReportModel.Label

@@ -19,6 +19,10 @@ Partial Public Class arpavad11
     ''' </summary>
     Private Vecakforma As frmpz15
 
+    Public Function UzstVecakForma(ByVal f As Form) As Boolean
+        Vecakforma = f
+    End Function
+
     Private WithEvents Label3 As GrapeCity.ActiveReports.SectionReportModel.Label
     Private WithEvents Label5 As GrapeCity.ActiveReports.SectionReportModel.Label
     Private WithEvents Label16 As GrapeCity.ActiveReports.SectionReportModel.Label

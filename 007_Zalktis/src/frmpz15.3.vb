@@ -44,49 +44,49 @@ Partial Friend Class frmpz15
             End If
 
 60:         If colins = IGrid1.Cols("Daudzums").Index Then
-61:             IGrid1.Cells(rowis, "Summa").Value = (CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "Cena").Value)).Apalot
-62:             IGrid1.Cells(rowis, "Summaaratl").Value = (CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D).Apalot
-63:             IGrid1.Cells(rowis, "SummaLVL").Value = (CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL).Apalot
-64:             IGrid1.Cells(rowis, "NolSumma").Value = (CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "NolCena").Value)).Apalot
+61:             IGrid1.Cells(rowis, "Summa").Value = Apalot(CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "Cena").Value))
+62:             IGrid1.Cells(rowis, "Summaaratl").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D)
+63:             IGrid1.Cells(rowis, "SummaLVL").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL)
+64:             IGrid1.Cells(rowis, "NolSumma").Value = Apalot(CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "NolCena").Value))
 65:
             End If
 
 70:         If colins = IGrid1.Cols("Cena").Index Or
                 colins = IGrid1.Cols("CenasCombo").Index Then
-71:             IGrid1.Cells(rowis, "Summa").Value = (CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "Cena").Value)).Apalot
-72:             IGrid1.Cells(rowis, "Summaaratl").Value = (CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D).Apalot
-73:             IGrid1.Cells(rowis, "SummaLVL").Value = (CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL).Apalot
+71:             IGrid1.Cells(rowis, "Summa").Value = Apalot(CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "Cena").Value))
+72:             IGrid1.Cells(rowis, "Summaaratl").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D)
+73:             IGrid1.Cells(rowis, "SummaLVL").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL)
 74:
             End If
 
 80:         If colins = IGrid1.Cols("Summa").Index Then
-81:             IGrid1.Cells(rowis, "Cena").Value = (CDec(IGrid1.Cells(rowis, "Summa").Value) / CDec(IGrid1.Cells(rowis, "Daudzums").Value) * 10000).Apalot * 0.0001D
-82:             IGrid1.Cells(rowis, "Summaaratl").Value = (CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D).Apalot
-83:             IGrid1.Cells(rowis, "SummaLVL").Value = (CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL).Apalot
+81:             IGrid1.Cells(rowis, "Cena").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summa").Value) / CDec(IGrid1.Cells(rowis, "Daudzums").Value) * 10000) * 0.0001D
+82:             IGrid1.Cells(rowis, "Summaaratl").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D)
+83:             IGrid1.Cells(rowis, "SummaLVL").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL)
 84:
             End If
 
 90:         If colins = IGrid1.Cols("Atlaide").Index Then
-91:             IGrid1.Cells(rowis, "Summaaratl").Value = (CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D).Apalot
-92:             IGrid1.Cells(rowis, "SummaLVL").Value = (CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL).Apalot
+91:             IGrid1.Cells(rowis, "Summaaratl").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summa").Value) - CDec(IGrid1.Cells(rowis, "Summa").Value) * CDec(IGrid1.Cells(rowis, "Atlaide").Value) * 0.01D)
+92:             IGrid1.Cells(rowis, "SummaLVL").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL)
 93:
             End If
 
 100:        If colins = IGrid1.Cols("Summaaratl").Index Then
-101:            IGrid1.Cells(rowis, "Summa").Value = (CDec(IGrid1.Cells(rowis, "Summaaratl").Value) / ((100 - CDec(IGrid1.Cells(rowis, "Atlaide").Value)) * 0.01D)).Apalot
-102:            IGrid1.Cells(rowis, "Cena").Value = (CDec(IGrid1.Cells(rowis, "Summa").Value) / CDec(IGrid1.Cells(rowis, "Daudzums").Value) * 10000).Apalot * 0.0001D
-103:            IGrid1.Cells(rowis, "SummaLVL").Value = (CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL).Apalot
+101:            IGrid1.Cells(rowis, "Summa").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summaaratl").Value) / ((100 - CDec(IGrid1.Cells(rowis, "Atlaide").Value)) * 0.01D))
+102:            IGrid1.Cells(rowis, "Cena").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summa").Value) / CDec(IGrid1.Cells(rowis, "Daudzums").Value) * 10000) * 0.0001D
+103:            IGrid1.Cells(rowis, "SummaLVL").Value = Apalot(CDec(IGrid1.Cells(rowis, "Summaaratl").Value) * kursLVL)
 104:
             End If
 
 110:        If colins = IGrid1.Cols("NolCena").Index Or
                 colins = IGrid1.Cols("Combo").Index Then
-111:            IGrid1.Cells(rowis, "NolSumma").Value = (CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "NolCena").Value)).Apalot
+111:            IGrid1.Cells(rowis, "NolSumma").Value = Apalot(CDec(IGrid1.Cells(rowis, "Daudzums").Value) * CDec(IGrid1.Cells(rowis, "NolCena").Value))
 112:
             End If
 
 120:        If colins = IGrid1.Cols("NolSumma").Index Then
-121:            IGrid1.Cells(rowis, "NolCena").Value = (CDec(IGrid1.Cells(rowis, "NolSumma").Value) / CDec(IGrid1.Cells(rowis, "Daudzums").Value) * 10000).Apalot * 0.0001D
+121:            IGrid1.Cells(rowis, "NolCena").Value = Apalot(CDec(IGrid1.Cells(rowis, "NolSumma").Value) / CDec(IGrid1.Cells(rowis, "Daudzums").Value) * 10000) * 0.0001D
 122:
             End If
 
@@ -112,8 +112,8 @@ Partial Friend Class frmpz15
 360:
             Else
 370:            If Not (CInt(IGrid2.Cells("rindaPVN", "Postenis").Value) = -1) Then
-380:                IGrid2.Cells("rindaPVN", "SummaVAL").Value = (CDec(IGrid2.Cells("rindaPVN", "Postenis").Value) / 100 * CDec(IGrid2.Cells("rindaNeto", "SummaVAL").Value)).Apalot
-381:                IGrid2.Cells("rindaPVN", "SummaLVL").Value = (CDec(IGrid2.Cells("rindaPVN", "SummaVAL").Value) * kursLVL).Apalot
+380:                IGrid2.Cells("rindaPVN", "SummaVAL").Value = Apalot(CDec(IGrid2.Cells("rindaPVN", "Postenis").Value) / 100 * CDec(IGrid2.Cells("rindaNeto", "SummaVAL").Value))
+381:                IGrid2.Cells("rindaPVN", "SummaLVL").Value = Apalot(CDec(IGrid2.Cells("rindaPVN", "SummaVAL").Value) * kursLVL)
 390:
                 End If
 
@@ -127,7 +127,7 @@ Partial Friend Class frmpz15
             ' Callers such as Command2 set the wait cursor, so it is restored here before the
             ' error is logged.
             Me.Cursor = Cursors.Default
-            zEx.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(zEx, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -174,7 +174,7 @@ Partial Friend Class frmpz15
         Catch ex As System.Exception
             ' The wait cursor set at the start would otherwise stay on after a failure.
             Me.Cursor = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -194,7 +194,7 @@ Partial Friend Class frmpz15
 100:        Igrid1ColPartijaKontrole()
         Catch ex As System.Exception
             Me.Cursor = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Partial Friend Class frmpz15
 70:         Text2.Text = GetDokumentaNumuru(10, "")
         Catch ex As System.Exception
             Cursor.Current = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -289,7 +289,7 @@ Partial Friend Class frmpz15
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -303,7 +303,7 @@ Partial Friend Class frmpz15
 50:         frmtekstusagatves.Combo1.SelectedIndex = 8
         Catch ex As System.Exception
             Cursor.Current = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -316,7 +316,7 @@ Partial Friend Class frmpz15
 50:         frmtekstusagatves.Combo1.SelectedIndex = 9
         Catch ex As System.Exception
             Cursor.Current = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -329,7 +329,7 @@ Partial Friend Class frmpz15
 50:         frmtekstusagatves.Combo1.SelectedIndex = 10
         Catch ex As System.Exception
             Me.Cursor = Cursors.Default
-            ex.WriterExceptionLogRecord("", Channels.FileDbPaz)
+            WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
 

@@ -14,7 +14,7 @@ Partial Class frmpz15
     ''' postings are applied. Any exception ends the load at the step reached and is only logged, so
     ''' the form stays open as far as it got.
     ''' </summary>
-    Private Sub frmpz15_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub frmpz15_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
         Dim klaida As Integer
         Dim CustomerTable As DataTable     'definē tabulu kurā ir klienti
         Dim CustomerTable2 As DataTable    'definē tabulu kurā ir pārvadātāji
