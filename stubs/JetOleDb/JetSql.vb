@@ -410,6 +410,12 @@ Namespace Global.System.Data.OleDb
             Return Convert.ToDecimal(value, Globalization.CultureInfo.InvariantCulture)
         End Function
 
+        ''' <summary>A whole number as SQLite's integer, other numbers as its double.</summary>
+        Private Shared Function SqliteNumber(value As Decimal) As Object
+            If value = Decimal.Truncate(value) AndAlso Math.Abs(value) < Long.MaxValue Then Return CLng(value)
+            Return CDbl(value)
+        End Function
+
         Private Shared Function DatePart(value As Object, part As Func(Of DateTime, Integer)) As Object
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return DBNull.Value
             Dim d = StoredDate(value)
@@ -513,7 +519,7 @@ Namespace Global.System.Data.OleDb
             Inherits Global.Mono.Data.Sqlite.SqliteFunction
             Public Overrides Function Invoke(args As Object()) As Object
                 If TypeOf args(0) Is DBNull Then Return DBNull.Value
-                Return CDbl(Math.Round(Number(args(0)), 4))
+                Return SqliteNumber(Math.Round(Number(args(0)), 4))
             End Function
         End Class
 
@@ -541,7 +547,7 @@ Namespace Global.System.Data.OleDb
             Inherits Global.Mono.Data.Sqlite.SqliteFunction
             Public Overrides Function Invoke(args As Object()) As Object
                 If TypeOf args(0) Is DBNull Then Return DBNull.Value
-                Return CDbl(Math.Round(Number(args(0)), If(args.Length > 1, CInt(Number(args(1))), 0), MidpointRounding.ToEven))
+                Return SqliteNumber(Math.Round(Number(args(0)), If(args.Length > 1, CInt(Number(args(1))), 0), MidpointRounding.ToEven))
             End Function
         End Class
 
@@ -556,9 +562,7 @@ Namespace Global.System.Data.OleDb
             End Sub
             Public Overrides Function Final(contextData As Object) As Object
                 If contextData Is Nothing Then Return DBNull.Value
-                Dim total = CDec(contextData)
-                If total = Decimal.Truncate(total) AndAlso Math.Abs(total) < Long.MaxValue Then Return CLng(total)
-                Return CDbl(total)
+                Return SqliteNumber(CDec(contextData))
             End Function
         End Class
 

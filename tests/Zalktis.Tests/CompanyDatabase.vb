@@ -1,0 +1,67 @@
+''' <summary>
+''' A fresh company database for each test: made from the shipped schema script with the README's
+''' command (sqlite3 file.zal &lt; 007_Zalktis/src/Data/Zalktis.sql) and opened the way the program
+''' opens one (DAL.OpenAccessDBConnection on the shared DBcnn).
+''' </summary>
+Public MustInherit Class CompanyDatabase
+    Implements IDisposable
+
+    Protected ReadOnly DataFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "zalktis-" & Guid.NewGuid().ToString("N") & ".zal")
+
+    Protected Sub New()
+        RunSqlite(DataFile, IO.File.ReadAllText(RepositoryFile("007_Zalktis/src/Data/Zalktis.sql")))
+        Sistēmdati.DBrežīms = ZalktisDBType.AccessDB
+        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
+    End Sub
+
+    Friend Shared Function RepositoryFile(relativePath As String) As String
+        Dim folder = New IO.FileInfo(GetType(CompanyDatabase).Assembly.Location).Directory
+        While Not IO.File.Exists(IO.Path.Combine(folder.FullName, relativePath))
+            folder = folder.Parent
+        End While
+        Return IO.Path.Combine(folder.FullName, relativePath)
+    End Function
+
+    Friend Shared Sub RunSqlite(file As String, script As String)
+        Dim start As New ProcessStartInfo("sqlite3", """" & file & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
+        Using p = Process.Start(start)
+            p.StandardInput.Write(script)
+            p.StandardInput.Close()
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs work as the program runs: in an application domain that no test runner entered, so
+    ''' My.Application.Info is Zalktis's own (its version, its folder). The work opens DataFile
+    ''' there with OpenProgramDatabase and hands values back through SetData.
+    ''' </summary>
+    Protected Function RunAsProgram(work As CrossAppDomainDelegate) As AppDomain
+        Dim bin = IO.Path.GetDirectoryName(GetType(CompanyDatabase).Assembly.Location)
+        Dim domain = AppDomain.CreateDomain("Zalktis", Nothing, New AppDomainSetup With {.ApplicationBase = bin})
+        domain.SetData("DataFile", DataFile)
+        domain.DoCallBack(work)
+        Return domain
+    End Function
+
+    Protected Shared Sub OpenProgramDatabase()
+        Sistēmdati.DBrežīms = ZalktisDBType.AccessDB
+        DAL.OpenAccessDBConnection("tests", CStr(AppDomain.CurrentDomain.GetData("DataFile")))
+    End Sub
+
+    ''' <summary>A journal entry (Hrono with one Hronokont line) written through DAL.CRUD.</summary>
+    Protected Shared Sub AddEntry(datums As Date, debets As String, kredits As String, summa As Decimal, Optional valuta As String = "EUR", Optional personalID As Integer = 1)
+        DAL.CRUD("tests", "INSERT INTO Hrono (Kontets, Tips, Datums, DocName, Docnr, PersonalID, Valutaskods, Pamatojums, Fadr, Kadr, GadaID, SagDatums, ProjektsID) " &
+                 "VALUES (1, 0, ?, 'Rēķins', '1', ?, ?, '', '', '', 1, ?, -1)", {"@Datums", "@PersonalID", "@Valuta", "@SagDatums"}, {datums, personalID, valuta, datums})
+        Dim hronoID = DAL.SelectScalar("tests", "SELECT @@IDENTITY")
+        DAL.CRUD("tests", "INSERT INTO Hronokont (HronoID, DKonts, Ddaudzums, KKonts, PreceID, SummaLVL, Summa, [Text], Tips, Rezerve1, Rezerve2, Rezerve3, Cena, PVN, Partija, AkcizeMarka) " &
+                 "VALUES (?, ?, 0, ?, '', ?, ?, '', 0, '', '', '', 0, '', '', '')", {"@HronoID", "@DKonts", "@KKonts", "@SummaLVL", "@Summa"}, {hronoID, debets, kredits, summa, summa})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DBcnn.Close()
+        IO.File.Delete(DataFile)
+    End Sub
+
+End Class
