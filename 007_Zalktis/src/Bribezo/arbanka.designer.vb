@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class arbanka
     Inherits GrapeCity.ActiveReports.SectionReport
@@ -710,4 +709,3 @@ Partial Public Class arbanka
     Friend WithEvents Line6 As GrapeCity.ActiveReports.SectionReportModel.Line
     Friend WithEvents ReportInfo1 As GrapeCity.ActiveReports.SectionReportModel.ReportInfo
 End Class
-End Namespace

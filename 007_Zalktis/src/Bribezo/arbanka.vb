@@ -2,10 +2,9 @@ Imports Zalktis
 Imports GrapeCity.ActiveReports
 Imports System.Drawing.Printing
 Imports GrapeCity.ActiveReports.Extensibility
-Imports Bribezo.Bribezo_DB
-Imports Bribezo.Bribezo_Citi
+Imports Zalktis.Zalktis_DB
+Imports Zalktis.Zalktis_Citi
 
-Namespace Global.Bribezo
 ''' <summary>
 ''' Reads its account, currency and dates directly from frmbankaAR, so that form must still hold its
 ''' values while the report runs.
@@ -34,7 +33,7 @@ Public Class arbanka
 
 130:    Label9.Text = DatuIegūšana.GetAtslega("Company")
 140:    Label10.Text = DatuIegūšana.GetAtslega("NMR")
-150:    Label3.Text = Dažādi.BribezoVersija()
+150:    Label3.Text = Dažādi.ZalktisVersija()
 160:    Label11.Text = frmbankaAR.Combo1.Text
 170:    Label19.Text = frmbankaAR.Combo1.Tag
 
@@ -147,4 +146,3 @@ Label99:
     End Sub
 
 End Class
-End Namespace
