@@ -62,7 +62,7 @@ Partial Class frmkomunalrek
         '
         'ToolStripButton1
         '
-        Me.ToolStripButton1.Image = Global.ikonas.NewDocumentHS
+        Me.ToolStripButton1.Image = Global.Zalktis.ikonas.NewDocumentHS
         Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton1.Name = "ToolStripButton1"
         Me.ToolStripButton1.Size = New System.Drawing.Size(62, 22)
@@ -70,7 +70,7 @@ Partial Class frmkomunalrek
         '
         'ToolStripButton2
         '
-        Me.ToolStripButton2.Image = Global.ikonas.FillDownHS
+        Me.ToolStripButton2.Image = Global.Zalktis.ikonas.FillDownHS
         Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.ToolStripButton2.Size = New System.Drawing.Size(61, 22)
@@ -78,7 +78,7 @@ Partial Class frmkomunalrek
         '
         'ToolStripButton3
         '
-        Me.ToolStripButton3.Image = Global.ikonas.CheckGrammarHS
+        Me.ToolStripButton3.Image = Global.Zalktis.ikonas.CheckGrammarHS
         Me.ToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Size = New System.Drawing.Size(131, 22)
