@@ -38,11 +38,11 @@ Friend Class frmpz01
         Saistit(Konti, "<visi noliktavu konti>", "SELECT Konts AS ID, Konts + '  ' + Nosaukums AS Nosaukums FROM Account WHERE Sinan = 1 AND Tips = 4 ORDER BY Konts")
         If Klienti IsNot Nothing Then Saistit(Klienti, "<visi klienti>", "SELECT PersonalID AS ID, Name + ' ' + Vards AS Nosaukums FROM Personal WHERE Tips < 5 ORDER BY Name, Vards")
         If Preces IsNot Nothing Then Saistit(Preces, "<visas preces>", "SELECT PreceID AS ID, PreceID + ' - ' + Nosaukums AS Nosaukums FROM Prece WHERE PakPreGru = 2 OR PakPreGru = 3 ORDER BY PreceID")
-        Saistit(Grupas, "<visas grupas>", "SELECT PreceID AS ID, Nosaukums FROM Prece WHERE PakPreGru = 1 ORDER BY Nosaukums")
+        If Grupas IsNot Nothing Then Saistit(Grupas, "<visas grupas>", "SELECT PreceID AS ID, Nosaukums FROM Prece WHERE PakPreGru = 1 ORDER BY Nosaukums")
     End Sub
 
     Private Shared Sub Saistit(Saraksts As ComboBox, Visi As String, sql As String)
-        Dim tabula As DataTable = DAL.GetDataTable(Saraksts.FindForm().Name, sql)
+        Dim tabula As DataTable = DAL.GetDataTable(Saraksts.Name, sql)
         Dim rinda As DataRow = tabula.NewRow()
         rinda("Nosaukums") = Visi
         tabula.Rows.InsertAt(rinda, 0)
@@ -96,7 +96,7 @@ Friend Class frmpz01
         If Grupas.SelectedIndex > 0 Then
             sql &= " AND Paklautiba = ?" : vardi.Add("@Paklautiba") : vertibas.Add(Convert.ToString(Grupas.SelectedValue))
         End If
-        Return DAL.GetDataTable(Grupas.FindForm().Name, sql & " ORDER BY PreceID", vardi.ToArray, vertibas.ToArray)
+        Return DAL.GetDataTable(Grupas.Name, sql & " ORDER BY PreceID", vardi.ToArray, vertibas.ToArray)
     End Function
 
     ''' <summary>
