@@ -13,7 +13,7 @@ Partial Public Class arpavad10
     ''' Called once per detail row. lc is the grid row to print next and only advances after a row
     ''' is filled, so an empty grid ends the report on the first call.
     ''' </summary>
-    Private Sub arpavad10_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpavad10_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 30:     eArgs.EOF = False
 41:     Select Case DataAvots
@@ -65,7 +65,7 @@ Kluda:
     ''' <summary>
     ''' The footer labels are rewritten at the end of each page from Label5 and the ld counter.
     ''' </summary>
-    Private Sub arpavad10_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpavad10_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Kluda
 30:     If ld = 0 Then ld = 1
 31:     ld += 1
@@ -82,7 +82,7 @@ Kluda:
 9040:   Err.Clear()
     End Sub
 
-    Private Sub arpavad10_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpavad10_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kluda
 100:    arf.arSetPortrets(Me)
 9000:   Exit Sub

@@ -42,7 +42,7 @@ Partial Friend Class Frmrekins
     ''' last, so its handler sees every list populated. Any exception jumps to the Catch, which
     ''' skips the remaining steps, including that click.
     ''' </summary>
-    Private Sub Frmrekins_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Frmrekins_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
 
             ' Holds the Prece sort column chosen by key

@@ -130,7 +130,7 @@ ErrorHandler:
     ''' rate. Edits to Debets or Kredits trigger no recalculation. A change reaching
     ''' UzliktPVNnoklusējumakontējumu is followed by a full recalculation from the rate.
     ''' </summary>
-    Private Sub IGrid2_AfterCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGrid2_AfterCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid2.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 
 20:     If e.RowIndex = IGrid2.Cols("SummaBIL").Index And e.ColIndex = IGrid2.Cols("SummaVAL").Index Then
@@ -159,7 +159,7 @@ ErrorHandler:
     ''' Rows 1 and 3 hold totals that Aprekinat overwrites, so their cells are locked against
     ''' editing. The row 0 rate cell is locked as well, since only row 2 uses a rate.
     ''' </summary>
-    Private Sub IGrid2_RequestEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGRequestEditEventArgs)
+    Private Sub IGrid2_RequestEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGRequestEditEventArgs) Handles IGrid2.RequestEdit
 10:     On Error GoTo ErrorHandler
 
 100:    If e.ColIndex = IGrid2.Cols("Postenis").Index And e.RowIndex = 0 Then e.DoDefault = False
@@ -189,7 +189,7 @@ ErrorHandler:
     ''' 8 and 9 take a stored price. Any other type keeps the price already in the row. When several
     ''' goods share a name, only the first row read is used.
     ''' </summary>
-    Private Sub IGrid1_AfterCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGrid1_AfterCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid1.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 
 20:     Using nPreceCmd As New OleDbCommand("", DBcnn)
@@ -287,7 +287,7 @@ ErrorHandler:
     ''' can be selected like an address. The typed text is saved before Items.Clear and written
     ''' back, so the current choice survives the rebuild.
     ''' </summary>
-    Private Sub cbx_Klients_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbx_Klients_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbx_Klients.SelectedIndexChanged
 10:     On Error GoTo ErrorHandler
 
         Dim nPartnersID As Integer

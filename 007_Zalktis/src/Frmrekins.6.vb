@@ -13,7 +13,7 @@ Partial Friend Class Frmrekins
 
     Public WithEvents tb_DocNr As System.Windows.Forms.TextBox
 
-    Private Sub btn_FastPrint_Click(sender As Object, e As EventArgs)
+    Private Sub btn_FastPrint_Click(sender As Object, e As EventArgs) Handles btn_FastPrint.Click
 10:     Try
 20:         Dim mn As Integer = 0
 30:         Dim gi As Decimal = 0
@@ -115,7 +115,7 @@ Partial Friend Class Frmrekins
     ''' Outlook. Val turns non-numeric text into 0. Any other value passes every check and builds
     ''' the PDF, but no send branch runs.
     ''' </summary>
-    Private Sub btn_SendEmail_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SendEmail_Click(sender As Object, e As EventArgs) Handles btn_SendEmail.Click
 
 5:      On Error GoTo Label9040
 10:     Dim RekinaEpasts As String = ""
@@ -322,11 +322,11 @@ Label9040:
 
     End Sub
 
-    Private Sub btn_Settings_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Settings_Click(sender As Object, e As EventArgs) Handles btn_Settings.Click
         Dažādi.ParaditF(frmrekins_uzst)
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
             ' The value is set before frmjklienti is shown.
             ID_StarpFormu_Pārnese = -1
@@ -346,7 +346,7 @@ Label9040:
     ''' PDF/A-1a rather than PDF 1.7, and on success files a copy of the sent PDF before writing the
     ''' journal entry.
     ''' </summary>
-    Private Sub btn_spec_Click(sender As Object, e As EventArgs)
+    Private Sub btn_spec_Click(sender As Object, e As EventArgs) Handles btn_spec.Click
 
         Try
 10:         Dim RekinaEpasts As String = ""

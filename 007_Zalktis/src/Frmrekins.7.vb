@@ -3,7 +3,7 @@ Partial Friend Class Frmrekins
 
     Public WithEvents txt_Note As TextBox
 
-    Private Sub btn_riki_Click(sender As Object, e As EventArgs)
+    Private Sub btn_riki_Click(sender As Object, e As EventArgs) Handles btn_riki.Click
         Try
             ' Conversion applies only to a stored document of type 8, the only type the e-invoice
             ' export accepts as a sales invoice. In any other case the button hides itself and
@@ -30,7 +30,7 @@ Partial Friend Class Frmrekins
             Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "Pārvert par Unirekinu. HronoID=" & hronoidentifikācija, Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
     End Sub
-    Private Sub cbx_Klients_LostFocus(sender As Object, e As EventArgs)
+    Private Sub cbx_Klients_LostFocus(sender As Object, e As EventArgs) Handles cbx_Klients.LostFocus
         ' When focus leaves with no client chosen, the first client is selected. The empty-client
         ' check in the export therefore stops only when the list has no items.
         If cbx_Klients.SelectedIndex = -1 Then
@@ -38,11 +38,11 @@ Partial Friend Class Frmrekins
         End If
     End Sub
 
-    Private Sub cbx_Klients_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cbx_Klients_KeyDown(sender As Object, e As KeyEventArgs) Handles cbx_Klients.KeyDown
         cbx_Klients.DroppedDown = False
     End Sub
 
-    Private Sub btn_EInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub btn_EInvoice_Click(sender As Object, e As EventArgs) Handles btn_EInvoice.Click
         ' The setting key is built from the 1-based bank choice, so index 0 reads
         ' "frmrekins_erek_bankas_account1" and no selection reads suffix 0. This runs before the
         ' Try, so an exception here is not logged by this handler.
@@ -302,7 +302,7 @@ Partial Friend Class Frmrekins
         cb_InvoiceTips.DroppedDown = False
     End Sub
 
-    Private Sub cb_Project_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cb_Project_KeyDown(sender As Object, e As KeyEventArgs) Handles cb_Project.KeyDown
         cb_Project.DroppedDown = False
     End Sub
 End Class

@@ -9,7 +9,7 @@ Partial Public Class arpavad10
     ''' / 0.702804). In January–June 2014 an EUR total of 100 is shown as about 70.28 LVL (100 *
     ''' 0.702804).
     ''' </summary>
-    Private Sub arpavad10_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpavad10_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 
 10:     On Error GoTo ErrorHandler
 

@@ -19,7 +19,7 @@ Partial Public Class arpavad11
     ''' October–December 2013 and EUR documents dated January–June 2014. For example, 70.2804 LVL /
     ''' 0.702804 = 100.00 EUR.
     ''' </summary>
-    Private Sub arpavad11_DataInitialize(sender As System.Object, e As System.EventArgs)
+    Private Sub arpavad11_DataInitialize(sender As System.Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 40:     Dim top As Decimal

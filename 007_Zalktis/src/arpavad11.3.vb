@@ -15,7 +15,7 @@ Partial Public Class arpavad11
     ''' Each call fills one record from grid row le, then advances le; EOF is set once le passes the
     ''' last row, so 3 rows give EOF on the fourth call.
     ''' </summary>
-    Private Sub arpavad11_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpavad11_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 20:
 30:     eArgs.EOF = False
@@ -68,7 +68,7 @@ Kluda:
 9040:   Err.Clear()
     End Sub
 
-    Private Sub arpavad11_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpavad11_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Kluda
 20:
 30:     If lf = 0 Then
@@ -95,7 +95,7 @@ Kluda:
         DataAvots = Nothing
     End Sub
 
-    Private Sub arpavad11_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpavad11_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kluda
 100:    arDruka.arSetPortrets(Me)
 

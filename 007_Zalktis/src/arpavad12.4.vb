@@ -17,7 +17,7 @@ Partial Public Class arpavad12
     ''' EUR (70.28 LVL / 0.702804 = 100.00 EUR). For EUR documents dated January to June 2014, it is
     ''' also shown in LVL.
     ''' </summary>
-    Private Sub arpavad12_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpavad12_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Err_
 
 40:     Dim dec As Decimal

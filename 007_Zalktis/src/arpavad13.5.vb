@@ -27,7 +27,7 @@ Partial Public Class arpavad13
     Private WithEvents Image1 As GrapeCity.ActiveReports.SectionReportModel.Picture
 
     '****************************************************************************
-    Private Sub arpavad13_DataInitialize(sender As System.Object, e As System.EventArgs)
+    Private Sub arpavad13_DataInitialize(sender As System.Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Error_
 
 40:
@@ -146,7 +146,7 @@ Error_:
 
     End Sub
     '****************************************************************************
-    Private Sub arpavad13_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpavad13_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
         'Atkarībā no formas, kura lietota, kas izsauca šo formu, aizpilda nepieciešamos datus par precēm.
 10:     On Error GoTo Error_
 20:
@@ -205,7 +205,7 @@ Error_:
 
     End Sub
     '****************************************************************************
-    Private Sub arpavad13_PageEnd(sender As Object, e As System.EventArgs)
+    Private Sub arpavad13_PageEnd(sender As Object, e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Error_
 20:
 30:     If lj = 0 Then
@@ -233,7 +233,7 @@ Error_:
 
     End Sub
     '****************************************************************************
-    Private Sub arpavad13_ReportStart(sender As System.Object, e As System.EventArgs)
+    Private Sub arpavad13_ReportStart(sender As System.Object, e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Error_
 
 100:    arDruka.arSetPortrets(Me)

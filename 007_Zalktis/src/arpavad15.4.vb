@@ -11,7 +11,7 @@ Partial Public Class arpavad15
     ''' January to June 2014, at 0.702804 LVL per euro. For example, 100 LVL / 0.702804 prints
     ''' 142.29 EUR.
     ''' </summary>
-    Private Sub arpavad15_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpavad15_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:         On Error GoTo Kluda
 40:         Dim topav As Decimal
 50:         topav = CInt(Val(Zalktis_DB.DatuIegūšana.GetAtslega("pz-briva-augsa-cm")))

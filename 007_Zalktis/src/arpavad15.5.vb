@@ -11,7 +11,7 @@ Partial Public Class arpavad15
     ''' Called once per detail row; lm is the row cursor, and setting EOF to True ends the report
     ''' once lm passes the last grid row.
     ''' </summary>
-    Private Sub arpavad15_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpavad15_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorYYY
 20:
 30:     eArgs.EOF = False
@@ -62,7 +62,7 @@ ErrorYYY:
     ''' <summary>
     ''' On the first page end, ln goes from 0 to 1 to 2, so Label92 shows 2.
     ''' </summary>
-    Private Sub arpavad11_PageEnd(sender As Object, e As System.EventArgs)
+    Private Sub arpavad11_PageEnd(sender As Object, e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Error_Renamed
 20:
 
@@ -94,7 +94,7 @@ Error_Renamed:
 
 #Region "ReportStart"
     Dim lm, ln As Integer
-    Private Sub arpavad11_ReportStart(sender As Object, e As System.EventArgs)
+    Private Sub arpavad11_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo Error_Renamed
 100:    Zalktis.Zalktis_Citi.arDruka.arSetPortrets(Me)

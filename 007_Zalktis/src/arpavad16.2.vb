@@ -11,7 +11,7 @@ Partial Public Class arpavad16
     ''' mh is Static, so it keeps counting across page ends of this report instance; on the first
     ''' page end it goes 0 to 1 to 2.
     ''' </summary>
-    Private Sub arpavad11_PageEnd(sender As Object, e As EventArgs)
+    Private Sub arpavad11_PageEnd(sender As Object, e As EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Error_Renamed
 
 20:     Static mh As Integer
@@ -43,7 +43,7 @@ Error_Renamed:
 
     End Sub
 
-    Private Sub arpavad11_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpavad11_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Error_Renamed
 
 100:    arDruka.arSetPortrets(Me)

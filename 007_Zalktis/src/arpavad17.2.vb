@@ -36,32 +36,6 @@ Partial Public Class arpavad17
     Private WithEvents Label30 As GrapeCity.ActiveReports.SectionReportModel.Label
     Private WithEvents Label42 As GrapeCity.ActiveReports.SectionReportModel.Label
 
-    Private Property Label3 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label5 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label16 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label17 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label18 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label20 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label21 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label22 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label23 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label34 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label35 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label36 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label38 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label39 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label40 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label41 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label37 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label19 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label60 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label67 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label68 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label69 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label71 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label83 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label84 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private Property Label85 As GrapeCity.ActiveReports.SectionReportModel.Label
 
 	''' <summary>
 	''' The field is typed frmpz15, so the form passed in must be one. Any other form type fails the

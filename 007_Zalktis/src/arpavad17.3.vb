@@ -69,7 +69,7 @@ Partial Public Class arpavad17
     ''' empty or not a number gives 0, so the margin becomes 0. The fields must be added here,
     ''' before FetchData fills them by name.
     ''' </summary>
-    Private Sub arpavad17_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpavad17_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo kluda
 40:
 50:     Dim mm As Decimal = CInt(Val(Zalktis_DB.DatuIegūšana.GetAtslega("pz-briva-augsa-cm")))
@@ -188,7 +188,7 @@ kluda:
     ''' detail. An empty grid therefore ends on the first call and prints no goods lines. The price
     ''' keeps two to six decimals, so 1.5 prints as "1.50" and 1.234567 stays as it is.
     ''' </summary>
-    Private Sub arpavad17_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpavad17_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo kluda
 20:
 30:     eArgs.EOF = False
@@ -221,7 +221,7 @@ kluda:
     ''' id starts at 0, is set to 1 and then incremented, so it is 2 after the first page end, then
     ''' 3, and so on. The continuation caption repeats Label5's text.
     ''' </summary>
-    Private Sub arpavad17_PageEnd(sender As Object, e As EventArgs)
+    Private Sub arpavad17_PageEnd(sender As Object, e As EventArgs) Handles Me.PageEnd
 10:     On Error GoTo kluda
 20:
 30:     If id = 0 Then id = 1
@@ -245,7 +245,7 @@ kluda:
     ''' <summary>
     ''' Page setup is applied at report start, before any section is laid out.
     ''' </summary>
-    Private Sub arpavad17_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpavad17_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo kluda
 100:    Call Zalktis_Citi.arDruka.arSetPortrets(Me)
 9000:   Exit Sub

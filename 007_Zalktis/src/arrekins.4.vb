@@ -11,7 +11,7 @@ Partial Public Class arrekins
     ''' January to June 2014 show LVL (the total multiplied by it). For example, 100.00 EUR gives
     ''' 70.28 LVL.
     ''' </summary>
-    Private Sub arrekins_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub arrekins_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 31:     Dim Augšā As Decimal

@@ -8,57 +8,57 @@ Imports GrapeCity.ActiveReports.Extensibility.Rendering
 Partial Public Class arrekins
     Inherits GrapeCity.ActiveReports.SectionReport
 
-    Friend WithEvents Label70 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label71 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label72 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label77 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label78 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label79 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label80 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label81 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label82 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label90 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Field10 As ActiveReports.SectionReportModel.TextBox
-    Friend WithEvents Field11 As ActiveReports.SectionReportModel.TextBox
-    Friend WithEvents Label96 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label97 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label98 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Line46 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line47 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line49 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line50 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line51 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line52 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line54 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line82 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Field13 As ActiveReports.SectionReportModel.TextBox
-    Friend WithEvents Label100 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label101 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label102 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label103 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Line53 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line48 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line56 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line57 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line58 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line55 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line83 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line84 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line85 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Line86 As ActiveReports.SectionReportModel.Line
-    Friend WithEvents Label105 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label106 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label107 As ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label70 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label71 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label72 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label77 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label78 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label79 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label80 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label81 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label82 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label90 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Field10 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Field11 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Label96 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label97 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label98 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line46 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line47 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line49 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line50 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line51 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line52 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line54 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line82 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Field13 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents Label100 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label101 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label102 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label103 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Line53 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line48 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line56 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line57 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line58 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line55 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line83 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line84 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line85 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Line86 As GrapeCity.ActiveReports.SectionReportModel.Line
+    Friend WithEvents Label105 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label106 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label107 As GrapeCity.ActiveReports.SectionReportModel.Label
     ''' <summary>
     ''' The page header and page footer sections repeat on every page, unlike the report header and
     ''' footer, which print once per report.
     ''' </summary>
-    Friend WithEvents PageHeader As ActiveReports.SectionReportModel.PageHeader
-    Friend WithEvents PageFooter As ActiveReports.SectionReportModel.PageFooter
-    Friend WithEvents Label91 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label92 As ActiveReports.SectionReportModel.Label
-    Friend WithEvents TextBox1 As ActiveReports.SectionReportModel.TextBox
-    Friend WithEvents TextBox6 As ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents PageHeader As GrapeCity.ActiveReports.SectionReportModel.PageHeader
+    Friend WithEvents PageFooter As GrapeCity.ActiveReports.SectionReportModel.PageFooter
+    Friend WithEvents Label91 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents Label92 As GrapeCity.ActiveReports.SectionReportModel.Label
+    Friend WithEvents TextBox1 As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Friend WithEvents TextBox6 As GrapeCity.ActiveReports.SectionReportModel.TextBox
 
     ''' <summary>
     ''' Declared with Dim at class level, so it is Private to this class. It stays Nothing until

@@ -10,7 +10,7 @@ Partial Public Class arrekins1
     ''' 2013 and January to June 2014, converted at 0.702804 LVL per euro. For example, 100.00 LVL /
     ''' 0.702804 gives 142.29 EUR.
     ''' </summary>
-    Private Sub arrekins1_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arrekins1_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo DataInitialize_Error
         '
 30:     Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Portrait

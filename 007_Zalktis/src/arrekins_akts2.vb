@@ -31,7 +31,7 @@ Partial Public Class arrekins_akts2
         Dim IR() As String
         ' IR(0) is printed as the company name and IR(1) as its registration number, so the result
         ' needs at least two entries.
-        IR = Zalktis.Zalktis_DB.DatuIegūšana.GetMultiKeyValues("Company", "NMR")
+        IR = Zalktis.Zalktis_DB.DatuIegūšana.GetMultiKeyValues({"Company", "NMR"})
 42:     Using DB As New OleDbCommand("", DBcnn)
 43:
 700:        Label3.Text = VecākForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Zalktis.Zalktis_Citi.Dažādi.Menesii(VecākForma.DateTimePicker1.Value.Month)

@@ -13,7 +13,7 @@ Partial Public Class arunirekins
   ''' <summary>
   ''' Sets page orientation before data is read. Errors are logged and the report still runs.
   ''' </summary>
-  Private Sub arunirekins_ReportStart(sender As Object, e As EventArgs)
+  Private Sub arunirekins_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
     '10:
     On Error GoTo ErrorHandler
     '100:
@@ -33,7 +33,7 @@ ErrorHandler:
   ''' gives 1.1811. Any error jumps to the handler, so the steps after it keep their designer
   ''' values.
   ''' </summary>
-  Private Sub arunirekins_DataInitialize(sender As Object, e As EventArgs)
+  Private Sub arunirekins_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
     Dim summa As Decimal
     Dim p_kopa As Decimal
     '10:
@@ -459,7 +459,7 @@ ErrorHandler:
   ''' ip is the next IGrid1 row to emit. Only this handler advances it, so rows come out once each
   ''' in grid order. An empty grid gives EOF on the first call and no detail rows.
   ''' </summary>
-  Private Sub arunirekins_FetchData(sender As Object, eArgs As FetchEventArgs)
+  Private Sub arunirekins_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
     '10:
     On Error GoTo ErrorHandler
     '20:

@@ -23,7 +23,7 @@ Partial Friend Class Frmrekins
     ''' anything is written. Only after every check passes does it save the header, posting lines,
     ''' discount, VAT and transport details.
     ''' </summary>
-    Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
 
 10:
         ' The numeric labels are what Erl reports to ErrorSystem.Kluda, so keep them on the steps;
@@ -492,7 +492,7 @@ Kļūda:
     ''' Builds the report for the chosen template index and shows it in frmpirmsdruka. What each
     ''' index means comes from the order of the cb_PrintTemplate items.
     ''' </summary>
-    Private Sub btn_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Print.Click
 10:
         On Error GoTo Kļūda
 20:

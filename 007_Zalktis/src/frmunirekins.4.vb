@@ -225,7 +225,7 @@ ErrorHandler:
   ''' Editing a sum recalculates without resetting VAT amounts or accounts. Editing an account needs
   ''' no recalculation.
   ''' </summary>
-  Private Sub IGrid2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+  Private Sub IGrid2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid2.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 
     '''Aprēķinām, ja labo visu kreiso daļu
@@ -250,7 +250,7 @@ ErrorHandler:
   ''' Row 3 holds the totals, so its accounts cannot be edited. Item labels and base-currency sums
   ''' are always derived, so they are locked in every row.
   ''' </summary>
-  Private Sub IGrid2_RequestEdit(sender As Object, e As TenTec.Windows.iGridLib.iGRequestEditEventArgs)
+  Private Sub IGrid2_RequestEdit(sender As Object, e As TenTec.Windows.iGridLib.iGRequestEditEventArgs) Handles IGrid2.RequestEdit
 10:     On Error GoTo ErrorHandler
 
 120:    If e.ColIndex = IGrid2.Cols("Postenis").Index Then e.DoDefault = False
@@ -270,7 +270,7 @@ ErrorHandler:
   ''' recalculates. A product lookup already runs the calculation once with the price column. The
   ''' general call below then runs it again for the edited column.
   ''' </summary>
-  Private Sub IGrid1_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+  Private Sub IGrid1_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid1.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 
 20:     Using SQL As New OleDb.OleDbCommand("", DBcnn)
@@ -368,7 +368,7 @@ ErrorHandler:
     Call Zalktis_Citi.Dažādi.AutoComplete(Me.Combo5, e, True)
   End Sub
 
-  Private Sub ComboBox1_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub ComboBox1_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyUp
     Call Zalktis_Citi.Dažādi.AutoComplete(Me.ComboBox1, e, False)
   End Sub
 

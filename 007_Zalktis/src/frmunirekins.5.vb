@@ -25,10 +25,10 @@ Partial Class frmunirekins
     ''' first (Tips 10 under the own PersonalID, or Tips 2). Then come the client's own row and the
     ''' rows whose Tips1 is the client ID. The "***" entries are headers, not addresses.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 10:     On Error GoTo Kludas
 11:     If Me.ComboBox1.SelectedIndex = -1 Then Exit Sub
-20:     Using CMD As New System.Data.OleDb.OleDbCommand("", DBcnn())
+20:     Using CMD As New System.Data.OleDb.OleDbCommand("", DBcnn)
 21:
 25:
 26:
@@ -54,13 +54,13 @@ Partial Class frmunirekins
 160:        RS.Close()
 560:        Me.Combo8.Items.Add("***Klienta adreses***")
 570:        Me.Combo9.Items.Add("***Klienta adreses***")
-600:        CMD.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & IegūtComboIerakstsID(Me.ComboBox1)
+600:        CMD.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & ComboIeraksts.IegūtComboIerakstsID(Me.ComboBox1)
 601:        RS = CMD.ExecuteReader
 602:        RS.Read()
 610:        Me.Combo8.Items.Add(RS("Adressstreet") & ", " & RS("Adresscity") & ", " & RS("Pastaindekss"))
 620:        Me.Combo9.Items.Add(RS("Adressstreet") & ", " & RS("Adresscity") & ", " & RS("Pastaindekss"))
 630:        RS.Close()
-700:        CMD.CommandText = "SELECT * FROM Personal WHERE Tips1 = " & IegūtComboIerakstsID(Me.ComboBox1)
+700:        CMD.CommandText = "SELECT * FROM Personal WHERE Tips1 = " & ComboIeraksts.IegūtComboIerakstsID(Me.ComboBox1)
 701:        RS = CMD.ExecuteReader
 710:        While RS.Read
 720:            Me.Combo8.Items.Add(RS("Adressstreet") & ", " & RS("Adresscity") & ", " & RS("Pastaindekss"))
@@ -92,7 +92,7 @@ Kludas:
         On Error GoTo Kludas
 20:     Dim Hronoident As Integer
         Dim I, ii As Integer
-30:     Using CMD As New System.Data.OleDb.OleDbCommand("", DBcnn())
+30:     Using CMD As New System.Data.OleDb.OleDbCommand("", DBcnn)
 40:
 100:        Me.Combo101.Text = Me.Combo101.Text.Trim
 101:        If Me.Combo101.Text = "" Then
@@ -138,7 +138,7 @@ Kludas:
             '-------------------------------------
             'Pārbauda, vai Šis klients/piegādātājs, pie kura mēs pirkām/pārdevām ir Aktīvs
 341:        If Val(DatuIegūšana.GetAtslega("frmrekins-aktivs")) = 1 Then '
-342:            CMD.CommandText = "SELECT Aktivs FROM Personal WHERE PersonalID =" & IegūtComboIerakstsID(Me.ComboBox1)
+342:            CMD.CommandText = "SELECT Aktivs FROM Personal WHERE PersonalID =" & ComboIeraksts.IegūtComboIerakstsID(Me.ComboBox1)
 343:            RS = CMD.ExecuteReader
 344:            If RS.Read Then
 345:                If CInt(RS("Aktivs")) <> 1 Then
@@ -172,11 +172,11 @@ Kludas:
 660:        If CInt(Me.IGrid2.Rows(0).Tag) <> -1 Then '-1 nozīmē, ka jauna rinda, tāpēc nevajag
 670:            If Me.IGrid2.Cells(0, "Debets").Text = "" Then Me.IGrid2.Cells(0, "Debets").Value = ""
 680:            If Me.IGrid2.Cells(0, "Kredits").Text = "" Then Me.IGrid2.Cells(0, "Kredits").Value = ""
-681:            If KontsEksiste(Me.IGrid2.Cells(0, "Debets").Value) = False Then
+681:            If DatuPārbaude.KontsEksiste(Me.IGrid2.Cells(0, "Debets").Value) = False Then
 682:                MessageBox.Show("Nav ievadīts PVN kontējumam debeta konts!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 683:                Exit Function
                 End If
-685:            If KontsEksiste(Me.IGrid2.Cells(0, "Kredits").Value) = False Then
+685:            If DatuPārbaude.KontsEksiste(Me.IGrid2.Cells(0, "Kredits").Value) = False Then
 686:                MessageBox.Show("Nav ievadīts PVN kontējumam kredīta konts!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 687:                Exit Function
                 End If
@@ -186,11 +186,11 @@ Kludas:
 700:        If CInt(Me.IGrid2.Rows(1).Tag) <> -1 Then '-1 nozīmē, ka jauna rinda, tāpēc nevajag
 710:            If Me.IGrid2.Cells(1, "Debets").Text = "" Then Me.IGrid2.Cells(1, "Debets").Value = ""
 720:            If Me.IGrid2.Cells(1, "Kredits").Text = "" Then Me.IGrid2.Cells(1, "Kredits").Value = ""
-731:            If KontsEksiste(Me.IGrid2.Cells(1, "Debets").Value) = False Then
+731:            If DatuPārbaude.KontsEksiste(Me.IGrid2.Cells(1, "Debets").Value) = False Then
 742:                MessageBox.Show("Nav ievadīts PVN kontējumam debeta konts!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 753:                Exit Function
                 End If
-775:            If KontsEksiste(Me.IGrid2.Cells(1, "Kredits").Value) = False Then
+775:            If DatuPārbaude.KontsEksiste(Me.IGrid2.Cells(1, "Kredits").Value) = False Then
 786:                MessageBox.Show("Nav ievadīts PVN kontējumam kredīta konts!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 797:                Exit Function
                 End If
@@ -200,25 +200,25 @@ Kludas:
 802:        If CInt(Me.IGrid2.Rows(2).Tag) <> -1 Then '-1 nozīmē, ka jauna rinda, tāpēc nevajag
 803:            If Me.IGrid2.Cells(2, "Debets").Text = "" Then Me.IGrid2.Cells(2, "Debets").Value = ""
 804:            If Me.IGrid2.Cells(2, "Kredits").Text = "" Then Me.IGrid2.Cells(2, "Kredits").Value = ""
-805:            If KontsEksiste(Me.IGrid2.Cells(2, "Debets").Value) = False Then
+805:            If DatuPārbaude.KontsEksiste(Me.IGrid2.Cells(2, "Debets").Value) = False Then
 806:                MessageBox.Show("Nav ievadīts PVN kontējumam debeta konts!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 807:                Exit Function
                 End If
-809:            If KontsEksiste(Me.IGrid2.Cells(2, "Kredits").Value) = False Then
+809:            If DatuPārbaude.KontsEksiste(Me.IGrid2.Cells(2, "Kredits").Value) = False Then
 810:                MessageBox.Show("Nav ievadīts PVN kontējumam kredīta konts!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 820:                Exit Function
                 End If
 840:
             End If
             'Pārbauda vai datums nav ASV...........
-900:        If IrBloketsDatums(Me.DateTimePicker1.Value) = True Then
+900:        If DatuPārbaude.IrBloketsDatums(Me.DateTimePicker1.Value) = True Then
 920:            MessageBox.Show("Nav iespējams iegrāmatojums noblokētā laika periodā." & vbNewLine & "Parametru izmainīšanai skatieties Administratora rīkos !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 930:            Exit Function
             End If
 1000:       System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
 1120:       For I = 0 To Me.IGrid1.Rows.Count - 1
-1130:           If KontsEksiste(Me.IGrid1.Cells(I, "Debets").Value) = False Then
+1130:           If DatuPārbaude.KontsEksiste(Me.IGrid1.Cells(I, "Debets").Value) = False Then
 1140:               MessageBox.Show("Nav norādīts debeta konts no kontu plāna preču sarakstā!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 1141:               Me.IGrid1.SetCurCell(I, "SummaBIL")
 1150:               Exit Function
@@ -226,7 +226,7 @@ Kludas:
 1170:
             Next
 1200:       For I = 0 To Me.IGrid1.Rows.Count - 1
-1210:           If KontsEksiste(Me.IGrid1.Cells(I, "Kredits").Value) = False Then
+1210:           If DatuPārbaude.KontsEksiste(Me.IGrid1.Cells(I, "Kredits").Value) = False Then
 1220:               MessageBox.Show("Nav norādīts kredīta konts no kontu plāna preču sarakstā!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 1221:               Me.IGrid1.SetCurCell(I, "Debets")
 1230:               Exit Function
@@ -314,7 +314,7 @@ Kludas:
 9040:   ErrorSystem.Kluda(Me.Name, "Private Function Saglabāt", Erl, Err.Number, Err.Source, Err.Description)
     End Function
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 'Grāmatot
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click 'Grāmatot
         Try
             ' Pārbūvēttabulu runs whether or not Saglabāt saved anything.
             Saglabāt()
@@ -326,14 +326,14 @@ Kludas:
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 'P. Zīmogs
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUzstadijumi.Click 'P. Zīmogs
         Try
             ParaditF(frmrekins_uzst)
         Catch ex As Exception
             ErrorSystem.KludaEx("", ex)
         End Try
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim Result As Integer
         Dim ArrayInfo(2) As Decimal
 

@@ -11,7 +11,7 @@ Partial Friend Class frmunirekins
     ''' customer's address is always checked first. The sender address is checked only for the
     ''' built-in mailer.
     ''' </summary>
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 5:      On Error GoTo Error_
 
 10:     Dim Epasts As String = ""
@@ -167,7 +167,7 @@ Error_:
     ''' Prints directly without showing the preview form. The report variant is chosen the same way
     ''' as in Button4_Click.
     ''' </summary>
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
 
         Dim frm As New frmpirmsdruka
 
@@ -226,7 +226,7 @@ Error_:
     ''' Shows the invoice in the preview form. A zero payment sum uses arunirekins, and any other
     ''' sum uses arunirekinsArApmaksu.
     ''' </summary>
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Dim frm As New frmpirmsdruka
 
         Dim Arekd1 As New arunirekins

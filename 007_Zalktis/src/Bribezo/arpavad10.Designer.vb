@@ -1,7 +1,6 @@
 Imports Zalktis
 Imports GrapeCity.ActiveReports.SectionReportModel
 
-Namespace Global.Bribezo
 Partial Public Class arpavad10
     Inherits GrapeCity.ActiveReports.SectionReport
 
@@ -22,9 +21,7 @@ Partial Public Class arpavad10
     Private WithEvents Line25 As Line
     Private WithEvents ReportHeader As ReportHeader
     Private WithEvents Label2 As Label
-    Private WithEvents Label3 As Label
     Private WithEvents Label4 As Label
-    Private WithEvents Label5 As Label
     Private WithEvents Line3 As Line
     Private WithEvents Label6 As Label
     Private WithEvents Label7 As Label
@@ -36,13 +33,6 @@ Partial Public Class arpavad10
     Private WithEvents Label13 As Label
     Private WithEvents Label14 As Label
     Private WithEvents Label15 As Label
-    Private WithEvents Label16 As Label
-    Private WithEvents Label17 As Label
-    Private WithEvents Label18 As Label
-    Private WithEvents Label20 As Label
-    Private WithEvents Label21 As Label
-    Private WithEvents Label22 As Label
-    Private WithEvents Label23 As Label
     Private WithEvents Label24 As Label
     Private WithEvents Label25 As Label
     Private WithEvents Label26 As Label
@@ -53,38 +43,20 @@ Partial Public Class arpavad10
     Private WithEvents Label31 As Label
     Private WithEvents Label32 As Label
     Private WithEvents Label33 As Label
-    Private WithEvents Label34 As Label
-    Private WithEvents Label35 As Label
-    Private WithEvents Label36 As Label
-    Private WithEvents Label38 As Label
-    Private WithEvents Label39 As Label
-    Private WithEvents Label40 As Label
-    Private WithEvents Label41 As Label
     Private WithEvents Label42 As Label
     Private WithEvents Label43 As Label
     Private WithEvents Label44 As Label
     Private WithEvents Label45 As Label
     Private WithEvents Label46 As Label
     Private WithEvents Label47 As Label
-    Private WithEvents Label48 As Label
-    Private WithEvents Label49 As Label
-    Private WithEvents Label50 As Label
-    Private WithEvents Label51 As Label
-    Private WithEvents Label52 As Label
     Private WithEvents Label53 As Label
-    Private WithEvents Label54 As Label
     Private WithEvents Label56 As Label
-    Private WithEvents Label37 As Label
-    Private WithEvents Label19 As Label
     Private WithEvents Label55 As Label
     Private WithEvents Label57 As Label
     Private WithEvents Label58 As Label
     Private WithEvents Label59 As Label
-    Private WithEvents Label60 As Label
-    Private WithEvents Label61 As Label
     Private WithEvents Line10 As Line
     Private WithEvents Line11 As Line
     Private WithEvents Line12 As Line
     Private WithEvents Line13 As Line
 End Class
-End Namespace

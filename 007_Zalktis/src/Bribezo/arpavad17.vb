@@ -2,13 +2,9 @@ Imports Zalktis
 Imports System.Drawing.Printing
 Imports GrapeCity.ActiveReports.Document.Section
 Imports GrapeCity.ActiveReports
-Imports EaseWinControl
 
-Namespace Global.Bribezo
 Partial Public Class arpavad17
     Inherits GrapeCity.ActiveReports.SectionReport
-
-    Dim IzdrukasVeidlapasKods As Integer = 15
 
     Public Sub New()
         InitializeComponent()
@@ -22,4 +18,3 @@ Partial Public Class arpavad17
     End Sub
 
 End Class
-End Namespace

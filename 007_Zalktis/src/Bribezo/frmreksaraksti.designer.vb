@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmreksaraksti
     Inherits System.Windows.Forms.Form
@@ -615,4 +614,3 @@ Partial Class frmreksaraksti
     Friend WithEvents cms_EInvoice_SendEmail As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cms_EInvoice_SendEmailWithpdf As System.Windows.Forms.ToolStripMenuItem
 End Class
-End Namespace

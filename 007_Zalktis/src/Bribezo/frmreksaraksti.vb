@@ -1,10 +1,9 @@
 Imports Zalktis
 Imports System.IO
 Imports System.Xml
-Imports Bribezo.Bribezo_DB
-Imports Bribezo.Bribezo_DAL
+Imports Zalktis.Zalktis_DB
+Imports Zalktis.Zalktis_DAL
 
-Namespace Global.Bribezo
 Friend Class frmreksaraksti
 
     Public Sub New()
@@ -24,9 +23,9 @@ Friend Class frmreksaraksti
 		' The selected items are read before any check. A SelectedIndex of -1 in either combo
 		' throws here and ends up in the error handler, which returns Nothing. Load sets both to
 		' 0, and the cbx_Project handlers reset -1 back to 0 to keep this precondition.
-		Dim aģents As Bribezo_Citi.ComboIeraksts = cbx_Agent.Items(cbx_Agent.SelectedIndex)
+		Dim aģents As Zalktis_Citi.ComboIeraksts = cbx_Agent.Items(cbx_Agent.SelectedIndex)
 22:
-		Dim projekts As Bribezo_Citi.ComboIeraksts = cbx_Project.Items(cbx_Project.SelectedIndex)
+		Dim projekts As Zalktis_Citi.ComboIeraksts = cbx_Project.Items(cbx_Project.SelectedIndex)
 30:
 		' Hronokont lines of Tips 1 or 2 add up to Neto, and Tips 3 lines add up to PVN. Bruto is
 		' their sum in SummaLVL, and BrutoVAL is the same sum over Summa. For example, lines of
@@ -102,7 +101,7 @@ Friend Class frmreksaraksti
 		Exit Function
 L0:
 9040:
-		Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Function sqlapr", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+		Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Function sqlapr", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 	End Function
 
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
@@ -117,16 +116,16 @@ L0:
             If Me.igr_Klients.Cells(0, 0).Text.Contains("Bribezo Programmas") And Me.cbx_Project.Text.Contains("Bribezo Programmas") Then
                 Dim mervaiiespējamslicencēties As Boolean
                 mervaiiespējamslicencēties = True
-                If InStr(Bribezo_DB.DatuIegūšana.GetAtslega("Company"), "Bribezo Programmas") = 0 Then
+                If InStr(Zalktis_DB.DatuIegūšana.GetAtslega("Company"), "Bribezo Programmas") = 0 Then
                     mervaiiespējamslicencēties = False
                 End If
-                If Not Bribezo_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\bribezolicence.doc") Then
+                If Not Zalktis_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\bribezolicence.doc") Then
                     mervaiiespējamslicencēties = False
                 End If
-                If Not Bribezo_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\welvadexlicence.doc") Then
+                If Not Zalktis_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\welvadexlicence.doc") Then
                     mervaiiespējamslicencēties = False
                 End If
-                If mervaiiespējamslicencēties Then Bribezo_Citi.Dažādi.ParaditF(frmreksarakstiLic)
+                If mervaiiespējamslicencēties Then Zalktis_Citi.Dažādi.ParaditF(frmreksarakstiLic)
                 cbx_InvoicesTypes.SelectedIndex = 0
                 Exit Sub
             End If
@@ -182,7 +181,7 @@ L0:
             Next
             igr_InvoiceTable.EndUpdate()
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "Command4_Click", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "Command4_Click", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -219,7 +218,7 @@ L0:
         cbx_InvoicesTypes.SelectedIndex = 0
 
 121:
-        cbx_Agent.Items.Add(New Bribezo_Citi.ComboIeraksts(0, "<visi aģenti>"))
+        cbx_Agent.Items.Add(New Zalktis_Citi.ComboIeraksts(0, "<visi aģenti>"))
 
 500:
         igr_Klients.Cols.Add("0", "0")
@@ -252,7 +251,7 @@ L0:
             ' agent combo's index 0 entry was added above.
             If CInt(dr("Tips")) = 4 Then
 600:
-                cbx_Agent.Items.Add(New Bribezo_Citi.ComboIeraksts(CInt(dr("PersonalID")), CStr(dr("Name")) & " " & CStr(dr("Vards"))))
+                cbx_Agent.Items.Add(New Zalktis_Citi.ComboIeraksts(CInt(dr("PersonalID")), CStr(dr("Name")) & " " & CStr(dr("Vards"))))
 620:
             End If
 630:
@@ -267,12 +266,12 @@ L0:
         Vaicājums = "SELECT ProjektsID, Kods, Nosaukums FROM Projekts ORDER BY Kods"
         rezultats = DAL.GetDataTable(Me.Name, Vaicājums)
 643:
-        cbx_Project.Items.Add(New Bribezo_Citi.ComboIeraksts(0, "<visi projekti>"))
+        cbx_Project.Items.Add(New Zalktis_Citi.ComboIeraksts(0, "<visi projekti>"))
 
 644:
         For Each dr As DataRow In rezultats.Rows
 645:
-            cbx_Project.Items.Add(New Bribezo_Citi.ComboIeraksts(CInt(dr("ProjektsID")), CStr(dr("Kods")) & " (" & CStr(dr("Nosaukums")) & ")"))
+            cbx_Project.Items.Add(New Zalktis_Citi.ComboIeraksts(CInt(dr("ProjektsID")), CStr(dr("Kods")) & " (" & CStr(dr("Nosaukums")) & ")"))
 647:
         Next
 
@@ -413,7 +412,7 @@ L0:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda("frmreksaraksti_Load", "Form_Load", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda("frmreksaraksti_Load", "Form_Load", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 
     End Sub
 
@@ -427,7 +426,7 @@ L0:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "btn_New_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "btn_New_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub btn_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Edit.Click
@@ -436,14 +435,14 @@ L0:
 20:
         If Not IsNothing(igr_InvoiceTable.CurRow) Then
 30:
-            Bribezo_Citi.Dažādi.AtvertGramatojumu(igr_InvoiceTable.Cells(igr_InvoiceTable.CurRow.Index, "1").Value, True)
+            Zalktis_Citi.Dažādi.AtvertGramatojumu(igr_InvoiceTable.Cells(igr_InvoiceTable.CurRow.Index, "1").Value, True)
 40:
         End If
 9010:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "btn_Edit_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "btn_Edit_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub btn_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Copy.Click
@@ -452,14 +451,14 @@ L0:
 20:
         If Not IsNothing(igr_InvoiceTable.CurRow) Then
 30:
-            Bribezo_Citi.Dažādi.AtvertGramatojumu(igr_InvoiceTable.Cells(igr_InvoiceTable.CurRow.Index, "1").Value, False)
+            Zalktis_Citi.Dažādi.AtvertGramatojumu(igr_InvoiceTable.Cells(igr_InvoiceTable.CurRow.Index, "1").Value, False)
 40:
         End If
 9010:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "btn_Copy_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "btn_Copy_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub btn_Storno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Storno.Click
@@ -486,7 +485,7 @@ L0:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "btn_Storno_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "btn_Storno_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     ' Ātri drukāt    
@@ -521,7 +520,7 @@ L0:
         Exit Sub
 L0:
 230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "btn_FastPrint_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "btn_FastPrint_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub Menu_RekinuSarakstsxls_Click(sender As Object, e As EventArgs) Handles Menu_RekinuSarakstsxls.Click
@@ -537,14 +536,14 @@ L0:
             " ON d.AgentsID = b.PersonalID"
 
 50:
-        Bribezo_Citi.Dažādi.EksportsuzxlsX(Vaicājums, "Rekinusaraksti")
+        Zalktis_Citi.Dažādi.EksportsuzxlsX(Vaicājums, "Rekinusaraksti")
 9200:
         Exit Sub
 L0:
 9220:
         Cursor = Cursors.Default
 9230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Menu_RekinuSarakstsxls_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Menu_RekinuSarakstsxls_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9240:
         Err.Clear()
     End Sub
@@ -603,14 +602,14 @@ L0:
         End Select
 
 140:
-        Bribezo_Citi.Dažādi.EksportsuzxlsX(nosacijums, "izverstaisRekinusaraksts")
+        Zalktis_Citi.Dažādi.EksportsuzxlsX(nosacijums, "izverstaisRekinusaraksts")
 9200:
         Exit Sub
 L0:
 9220:
         Cursor = Cursors.Default
 9230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Menu_IzverstaisRekSarakstsxls_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Menu_IzverstaisRekSarakstsxls_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9240:
         Err.Clear()
     End Sub
@@ -632,14 +631,14 @@ L0:
                     " FROM (" & vaicajums & ")" &
                     " GROUP BY Agents"
 50:
-        Bribezo_Citi.Dažādi.EksportsuzxlsX(vaicajums, "Agentuapgrozijumi")
+        Zalktis_Citi.Dažādi.EksportsuzxlsX(vaicajums, "Agentuapgrozijumi")
 9200:
         Exit Sub
 L0:
 9220:
         Cursor = Cursors.Default
 9230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Menu_AgentuApgrozijumi_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Menu_AgentuApgrozijumi_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9240:
         Err.Clear()
     End Sub
@@ -669,7 +668,7 @@ L0:
 150:
         Cursor = Cursors.Default
 170:
-        Bribezo_Citi.Dažādi.ParaditF(PrintPreviewWindow)
+        Zalktis_Citi.Dažādi.ParaditF(PrintPreviewWindow)
 200:
 210:
 220:
@@ -677,7 +676,7 @@ L0:
         Exit Sub
 L0:
 230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Menu_RekinuSaraksts_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Menu_RekinuSaraksts_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub Menu_RekSarArDaudzumiem_Click(sender As Object, e As EventArgs) Handles Menu_RekSarArDaudzumiem.Click
@@ -704,18 +703,18 @@ L0:
 150:
         Cursor = Cursors.Default
 170:
-        Bribezo_Citi.Dažādi.ParaditF(PrintPreviewWindow)
+        Zalktis_Citi.Dažādi.ParaditF(PrintPreviewWindow)
 250:
         Exit Sub
 L0:
 230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "MeMenu_IzverstaisRekSarakstsxls_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "MeMenu_IzverstaisRekSarakstsxls_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 
     End Sub
 
 
     Private Sub ComboBox1_KeyUp(sender As Object, e As KeyEventArgs) Handles cbx_Project.KeyUp
-        Bribezo_Citi.Dažādi.AutoComplete(cbx_Project, e, False)
+        Zalktis_Citi.Dažādi.AutoComplete(cbx_Project, e, False)
     End Sub
 
     Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs) Handles cbx_Project.LostFocus
@@ -738,24 +737,24 @@ L0:
 10:
         On Error GoTo L0
 20:
-        Bribezo_Citi.Dažādi.ParaditF(New Frmrekins())
+        Zalktis_Citi.Dažādi.ParaditF(New Frmrekins())
 9010:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Menu_New_Rekins_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Menu_New_Rekins_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub Menu_New_UnivRekins_Click(sender As Object, e As EventArgs) Handles Menu_New_UnivRekins.Click
 10:
         On Error GoTo L0
 20:
-        Bribezo_Citi.Dažādi.ParaditF(New frmunirekins())
+        Zalktis_Citi.Dažādi.ParaditF(New frmunirekins())
 9010:
         Exit Sub
 L0:
 9040:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Menu_New_UnivRekins_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Menu_New_UnivRekins_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub Manu_RekSaraskstsArApmaksasDatumiem_Click(sender As Object, e As EventArgs) Handles Manu_RekSaraskstsArApmaksasDatumiem.Click
@@ -780,7 +779,7 @@ L0:
         PrintPreviewWindow.Viewer1.Document = DocRepeat.Document
 
 170:
-        Bribezo_Citi.Dažādi.ParaditF(PrintPreviewWindow)
+        Zalktis_Citi.Dažādi.ParaditF(PrintPreviewWindow)
 
 200:
         Cursor = Cursors.Default
@@ -791,7 +790,7 @@ L0:
 5220:
         Cursor = Cursors.Default
 5230:
-        Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Manu_RekSaraskstsArApmaksasDatumiem_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Manu_RekSaraskstsArApmaksasDatumiem_Click", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
     End Sub
 
     Private Sub IGrid1_CellClick(sender As Object, e As TenTec.Windows.iGridLib.iGCellClickEventArgs) Handles igr_InvoiceTable.CellClick
@@ -808,16 +807,16 @@ L0:
                     ' "_dokumenti\<HronoID>_01.pdf". For example, "base.vdb" with HronoID 1234
                     ' gives "base_dokumenti\1234_01.pdf". A cell value of exactly "file:" takes
                     ' this branch.
-                    If Bribezo_Citi.Dažādi.ExistFile(Sistēmdati.DBFails.Substring(0, Sistēmdati.DBFails.Length - 4) & "_dokumenti\" & igr_InvoiceTable.Cells(e.RowIndex, "1").Value.ToString & "_01.pdf") Then
+                    If Zalktis_Citi.Dažādi.ExistFile(Sistēmdati.DBFails.Substring(0, Sistēmdati.DBFails.Length - 4) & "_dokumenti\" & igr_InvoiceTable.Cells(e.RowIndex, "1").Value.ToString & "_01.pdf") Then
                         System.Diagnostics.Process.Start(Sistēmdati.DBFails.Substring(0, Sistēmdati.DBFails.Length - 4) & "_dokumenti\" & igr_InvoiceTable.Cells(e.RowIndex, "1").Value.ToString & "_01.pdf")
                     Else
-                        Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Dokuments nav atrasts!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+                        Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Dokuments nav atrasts!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                     End If
                 End If
             End If
         Catch ex As Exception
             Cursor = Cursors.Default
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
         Finally
             Cursor = Cursors.Default
         End Try
@@ -825,32 +824,32 @@ L0:
 
     Private Sub Menu_RekinaEksportsUzUnifiedPost_Click(sender As Object, e As EventArgs) Handles menu_AtzimetoRekEksportsUzUnifiedPost.Click
         If IsNothing(igr_InvoiceTable.CurRow) Then
-            Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Nav izvēlēts rēķins eksportam uz Unifiedpost sistēmu!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+            Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Nav izvēlēts rēķins eksportam uz Unifiedpost sistēmu!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
             Exit Sub
         End If
         Try
 
             ' FitekEinvoiceProxy konfigurācijas nolasījums no Windows Reģstra.
             Dim _FitekEinvoiceProxyRegFolder As String = "SOFTWARE\FitekEinvoiceProxy"
-            Dim _FitekEinvoiceProxyRegNmrName As String = Bribezo_DB.DatuIegūšana.GetAtslega("NMR")
+            Dim _FitekEinvoiceProxyRegNmrName As String = Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
             Dim _FitekEinvoiceProxyOutPutFolder As String
             ' 1) Pārbauda, vai eksistē RegNr apakšatslēga
-            If Bribezo_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder & "\" & _FitekEinvoiceProxyRegNmrName, "RegNr") = _FitekEinvoiceProxyRegNmrName Then
-                _FitekEinvoiceProxyOutPutFolder = Bribezo_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder & "\" & _FitekEinvoiceProxyRegNmrName, "SourceFolder")
+            If Zalktis_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder & "\" & _FitekEinvoiceProxyRegNmrName, "RegNr") = _FitekEinvoiceProxyRegNmrName Then
+                _FitekEinvoiceProxyOutPutFolder = Zalktis_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder & "\" & _FitekEinvoiceProxyRegNmrName, "SourceFolder")
                 ' 2) Ja ne, tad meklē RegNr galvenajā atslēgā ("SOFTWARE\Fitekeinvoiceproxy")
-            ElseIf Bribezo_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder, "RegNr") = _FitekEinvoiceProxyRegNmrName Then
-                _FitekEinvoiceProxyOutPutFolder = Bribezo_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder, "SourceFolder")
+            ElseIf Zalktis_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder, "RegNr") = _FitekEinvoiceProxyRegNmrName Then
+                _FitekEinvoiceProxyOutPutFolder = Zalktis_C.Citi.Dažādi.GetValuesRegistry(_FitekEinvoiceProxyRegFolder, "SourceFolder")
                 ' 3) Nav atrasts ne galvenajā atslēgā, ne RegNr apakšatslēgā.
             Else
                 _FitekEinvoiceProxyOutPutFolder = ""
             End If
 
             If _FitekEinvoiceProxyOutPutFolder = "" Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Nevar atrast iestatījumus Einvoice rēķinu nosūtīšanai!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Nevar atrast iestatījumus Einvoice rēķinu nosūtīšanai!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
-            If Not Bribezo_Citi.Dažādi.ExistDir(_FitekEinvoiceProxyOutPutFolder) Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "FitekEinvoiceProxy uzstādījumos ir norādīta nosūtīšanas mape, kas nepastāv!" & Environment.NewLine & "Nevar nolasīt Einvoice rēķinus no neeksistējošās mapes!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+            If Not Zalktis_Citi.Dažādi.ExistDir(_FitekEinvoiceProxyOutPutFolder) Then
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "FitekEinvoiceProxy uzstādījumos ir norādīta nosūtīšanas mape, kas nepastāv!" & Environment.NewLine & "Nevar nolasīt Einvoice rēķinus no neeksistējošās mapes!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
 
             End If
@@ -859,17 +858,17 @@ L0:
             Dim OutPutFile As String
 
             If IsNothing(igr_InvoiceTable.CurRow) Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Nav izvēlēts konkrēts rēķins eksportam ?", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Nav izvēlēts konkrēts rēķins eksportam ?", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
 
-            If Windows.Forms.DialogResult.No = Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Vai izveidot eksportējamo failu xml un nodot UnifiedPost Gateway?", Msg.DMsg.MsgButtons.YesNo, Msg.DMsg.MsgIcons.Question, "") Then Exit Sub
+            If Windows.Forms.DialogResult.No = Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Vai izveidot eksportējamo failu xml un nodot UnifiedPost Gateway?", Msg.DMsg.MsgButtons.YesNo, Msg.DMsg.MsgIcons.Question, "") Then Exit Sub
 
             ' The XML is always built at this fixed path first and then copied to the gateway
             ' folder. Deleting it beforehand keeps a leftover from a previous export from being
             ' reused.
-            OutPutFile = Bribezo_Citi.FailuSistēma.DatubazeMape & "\Log\UnifiedPost_rekins.xml"
-            If Bribezo_Citi.Dažādi.ExistFile(OutPutFile) Then File.Delete(OutPutFile)
+            OutPutFile = Zalktis_Citi.FailuSistēma.DatubazeMape & "\Log\UnifiedPost_rekins.xml"
+            If Zalktis_Citi.Dažādi.ExistFile(OutPutFile) Then File.Delete(OutPutFile)
 
             Dim Dt As DataTable = DAL.GetDataTable(Name, "SELECT * FROM Hrono, Hronokont, Personal " &
                     " WHERE Hrono.HronoID=Hronokont.HronoID and " &
@@ -878,7 +877,7 @@ L0:
 
             If Dt.Rows.Count > 0 Then
             Else
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Neksistē tāds rēķins!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.None, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Neksistē tāds rēķins!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.None, "")
                 Exit Sub
             End If
 
@@ -886,7 +885,7 @@ L0:
             ' are read under table-qualified column names. Hrono.Tips 9 is the incoming-invoice
             ' type, which this export refuses.
             If Convert.ToDecimal(Dt.Rows(0)("Hrono.Tips")) = 9 Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Tas ir ienākošais rēķins, to nevar eksportēt!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.None, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Tas ir ienākošais rēķins, to nevar eksportēt!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.None, "")
                 Exit Sub
             End If
 
@@ -931,16 +930,16 @@ L0:
             writer.WriteStartElement("Invoice") 'Tag Invoice
             writer.WriteAttributeString("regNumber", Convert.ToString(Dt.Rows(0)("NmrNr")))
             writer.WriteAttributeString("invoiceId", "1")
-            writer.WriteAttributeString("sellerRegnumber", Bribezo_DB.DatuIegūšana.GetAtslega("NMR"))
+            writer.WriteAttributeString("sellerRegnumber", Zalktis_DB.DatuIegūšana.GetAtslega("NMR"))
             ' The global id is the NMR key with the HronoID appended directly, with no separator.
             ' An NMR of "X" and HronoID 57 give "X57".
-            writer.WriteAttributeString("invoiceGlobUniqId", Bribezo_DB.DatuIegūšana.GetAtslega("NMR") & Convert.ToString(Dt.Rows(0)("Hrono.HronoID")))
+            writer.WriteAttributeString("invoiceGlobUniqId", Zalktis_DB.DatuIegūšana.GetAtslega("NMR") & Convert.ToString(Dt.Rows(0)("Hrono.HronoID")))
             writer.WriteStartElement("InvoiceParties")
             writer.WriteStartElement("SellerParty")
-            writer.WriteElementString("UniqueCode", Bribezo_DB.DatuIegūšana.GetAtslega("NMR"))
-            writer.WriteElementString("Name", Bribezo_DB.DatuIegūšana.GetAtslega("Company"))
-            writer.WriteElementString("RegNumber", Bribezo_DB.DatuIegūšana.GetAtslega("NMR"))
-            writer.WriteElementString("VATRegNumber", Bribezo_DB.DatuIegūšana.GetAtslega("PVN"))
+            writer.WriteElementString("UniqueCode", Zalktis_DB.DatuIegūšana.GetAtslega("NMR"))
+            writer.WriteElementString("Name", Zalktis_DB.DatuIegūšana.GetAtslega("Company"))
+            writer.WriteElementString("RegNumber", Zalktis_DB.DatuIegūšana.GetAtslega("NMR"))
+            writer.WriteElementString("VATRegNumber", Zalktis_DB.DatuIegūšana.GetAtslega("PVN"))
             writer.WriteEndElement() 'end Seller
             writer.WriteStartElement("BuyerParty")
             writer.WriteElementString("Name", Convert.ToString(Dt.Rows(0)("Name")) & " " & Convert.ToString(Dt.Rows(0)("Vards")))
@@ -987,7 +986,7 @@ L0:
             writer.WriteElementString("PayerName", Convert.ToString(Dt.Rows(0)("Name")) & " " & Convert.ToString(Dt.Rows(0)("Vards")))
             writer.WriteElementString("PaymentId", "")
             writer.WriteElementString("PayToAccount", "")
-            writer.WriteElementString("PayToName", Bribezo_DB.DatuIegūšana.GetAtslega("Company"))
+            writer.WriteElementString("PayToName", Zalktis_DB.DatuIegūšana.GetAtslega("Company"))
             writer.WriteEndElement() 'end PaymentInfo
             writer.WriteEndElement() 'end tag Invoice
             writer.WriteStartElement("Footer")
@@ -1013,9 +1012,9 @@ L0:
             File.Copy(OutPutFile, _FitekEinvoiceProxyOutPutFile)
             Dt.Clear()
             Dt.Dispose()
-            Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Fails sagatavots un ievietots UnifiedPost Gateway izejošā mapē!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.None, "")
+            Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Fails sagatavots un ievietots UnifiedPost Gateway izejošā mapē!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.None, "")
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "Menu_RekinaEksportsUzUnifiedPost_Click", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "Menu_RekinaEksportsUzUnifiedPost_Click", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -1024,13 +1023,13 @@ L0:
         Try
             ' Licence mailing runs only with the per-user folder key set, the company marker in
             ' the company key, and both licence .doc files beside the executable.
-            If Bribezo_DB.DatuIegūšana.GetAtslegaByUserID("Lic-Dokumenti-Mape") = "" Then
+            If Zalktis_DB.DatuIegūšana.GetAtslegaByUserID("Lic-Dokumenti-Mape") = "" Then
                 Exit Sub
             End If
-            If InStr(Bribezo_DB.DatuIegūšana.GetAtslega("Company"), "Bribezo Programmas") = 0 Then Exit Sub
-            If Not Bribezo_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\bribezolicence.doc") Then Exit Sub
-            If Not Bribezo_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\welvadexlicence.doc") Then Exit Sub
-            licencesdokumentumape = Bribezo_DB.DatuIegūšana.GetAtslegaByUserID("Lic-Dokumenti-Mape")
+            If InStr(Zalktis_DB.DatuIegūšana.GetAtslega("Company"), "Bribezo Programmas") = 0 Then Exit Sub
+            If Not Zalktis_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\bribezolicence.doc") Then Exit Sub
+            If Not Zalktis_Citi.Dažādi.ExistFile(AppDomain.CurrentDomain.BaseDirectory & "\welvadexlicence.doc") Then Exit Sub
+            licencesdokumentumape = Zalktis_DB.DatuIegūšana.GetAtslegaByUserID("Lic-Dokumenti-Mape")
             Dim licencesreqnumber As Integer
             licencesreqnumber = 0
             Dim licencesextdokumentumape As String
@@ -1039,7 +1038,7 @@ L0:
             Dim rez As System.Windows.Forms.DialogResult = DialogResult.None
 
 200:
-            If Not Bribezo_Citi.Dažādi.ExistDir(licencesextdokumentumape) Then
+            If Not Zalktis_Citi.Dažādi.ExistDir(licencesextdokumentumape) Then
 210:
 220:
                 MkDir(licencesextdokumentumape)
@@ -1049,7 +1048,7 @@ L0:
             ' Only *.edoc files count. The prompt is skipped entirely when the folder holds none.
             Dim licenceextfails() As String = Directory.GetFiles(licencesextdokumentumape, "*.edoc")
             If licenceextfails.Length > 0 Then
-                rez = Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Ir sagatavoti " & licenceextfails.Length & " edoc faili ar parakstītām licencēm, kurus vajag izsūtīt." & Environment.NewLine & "Tagad izsūtīt? Var arī vēlāk izsūtīt.", Msg.DMsg.MsgButtons.YesNo, Msg.DMsg.MsgIcons.Question, "")
+                rez = Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Ir sagatavoti " & licenceextfails.Length & " edoc faili ar parakstītām licencēm, kurus vajag izsūtīt." & Environment.NewLine & "Tagad izsūtīt? Var arī vēlāk izsūtīt.", Msg.DMsg.MsgButtons.YesNo, Msg.DMsg.MsgIcons.Question, "")
             Else
                 Exit Sub
             End If
@@ -1084,8 +1083,8 @@ L0:
                         ' Declining any single file, or any failed send, exits the whole loop.
                         ' Files not yet processed stay in the folder and are offered the next time
                         ' the form is shown.
-                        If Windows.Forms.DialogResult.Yes = Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Vai sūtīt parakstītu licences failu " & Environment.NewLine & "klientam: " & klientavards & Environment.NewLine & "Licences numurs: " & rekinagads & "-" & rekinanr & Environment.NewLine & "Epasts: " & Correspondent & " ?", Msg.DMsg.MsgButtons.YesNo, Msg.DMsg.MsgIcons.Question, "") Then
-                            If Bribezo_Citi.EMailSystem.SendEmailWithAttachments(9997, Correspondent, "", Bribezo_DB.DatuIegūšana.GetAtslega("Kopijas-uz-Epasts-Adresi"), "", "Licences un pz.Nr." & rekinagads & "-" & rekinanr, "Labdien! " & Environment.NewLine & ": Nosūtam pielikumā ar drošo elektronisko parakstu parakstītu failu ar licenci un  pavadzīmi." & Environment.NewLine & " SIA Bribezo Programmas", Edoc, "") Then
+                        If Windows.Forms.DialogResult.Yes = Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Vai sūtīt parakstītu licences failu " & Environment.NewLine & "klientam: " & klientavards & Environment.NewLine & "Licences numurs: " & rekinagads & "-" & rekinanr & Environment.NewLine & "Epasts: " & Correspondent & " ?", Msg.DMsg.MsgButtons.YesNo, Msg.DMsg.MsgIcons.Question, "") Then
+                            If Zalktis_Citi.EMailSystem.SendEmailWithAttachments(9997, Correspondent, "", Zalktis_DB.DatuIegūšana.GetAtslega("Kopijas-uz-Epasts-Adresi"), "", "Licences un pz.Nr." & rekinagads & "-" & rekinanr, "Labdien! " & Environment.NewLine & ": Nosūtam pielikumā ar drošo elektronisko parakstu parakstītu failu ar licenci un  pavadzīmi." & Environment.NewLine & " SIA Bribezo Programmas", Edoc, "") Then
 
                                 Dim menesaMape As String
 
@@ -1099,9 +1098,9 @@ L0:
                                 File.Move(Edoc, Path.Combine(menesaMape, Path.GetFileName(Edoc)))
                                 DatuIevade.AddEPastsZurnals(licencesreqnumber, Correspondent, "Licence,pz.Nr." & rekinagads & "-" & rekinanr, -1)
 
-                                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Šī vēstule jau ir izsūtīta!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Information, "")
+                                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Šī vēstule jau ir izsūtīta!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Information, "")
                             Else
-                                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "E-vēstule ar rēķinu nav izsūtīta! Pārtraukta izsūtīšana!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+                                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-vēstule ar rēķinu nav izsūtīta! Pārtraukta izsūtīšana!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                                 Exit Sub
                             End If
                         Else
@@ -1112,7 +1111,7 @@ L0:
             End If
 
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "frmreksaraksti_Shown", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "frmreksaraksti_Shown", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
     End Sub
 
@@ -1151,14 +1150,14 @@ L0:
 
             Return -1
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "GetPersonalIDByCustomerID_OR_VATID", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "GetPersonalIDByCustomerID_OR_VATID", Zalktis_Ex.Logs.Channels.FileDbPaz)
             Return -1
         End Try
     End Function
 
     Private Sub Cms_EInvoice_ImportFile_Click(sender As Object, e As EventArgs) Handles cms_EInvoice_ImportFile.Click
         Try
-            Dim UBLData9500 As Bribezo_C.Models.UBL.UBLMessageData = DataFromImportUBLInvoiceFile()
+            Dim UBLData9500 As Zalktis_C.Models.UBL.UBLMessageData = DataFromImportUBLInvoiceFile()
             If UBLData9500 Is Nothing Then Exit Sub
             Dim cLienta_Red_number As String = ""
             Dim cLienta_PVN_number As String = ""
@@ -1175,14 +1174,14 @@ L0:
                 If UBLData9500.Customer_EndpointID_schemeID = "9939" Then cLienta_PVN_number = UBLData9500.Customer_EndpointID.Trim
             End If
             If cLienta_Red_number = String.Empty AndAlso cLienta_PVN_number = String.Empty Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "Trūkst pircēja reģ.nr. un PVN reģ.numurs!" & Environment.NewLine & "Importēšana tiek pārtraukta.", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Warning, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Trūkst pircēja reģ.nr. un PVN reģ.numurs!" & Environment.NewLine & "Importēšana tiek pārtraukta.", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Warning, "")
                 Exit Sub
             End If
 
             ' Only the registration number is compared with this database's NMR key. A buyer
             ' identified only by a VAT number does not pass this check.
-            If cLienta_Red_number <> Bribezo_DB.DatuIegūšana.GetAtslega("NMR") Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "E-rēķinu nevar importēt!" & Environment.NewLine & "E-rēķina failā norādītais pircējs nav šīs Bribezo datubāzes lietotājs!" & Environment.NewLine & "Importa e-rēķinā kā pircējs ir " & UBLData9500.Customer_CompanyName & ", " & Environment.NewLine & "Reģ. numurs: " & cLienta_Red_number, Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+            If cLienta_Red_number <> Zalktis_DB.DatuIegūšana.GetAtslega("NMR") Then
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķinu nevar importēt!" & Environment.NewLine & "E-rēķina failā norādītais pircējs nav šīs Bribezo datubāzes lietotājs!" & Environment.NewLine & "Importa e-rēķinā kā pircējs ir " & UBLData9500.Customer_CompanyName & ", " & Environment.NewLine & "Reģ. numurs: " & cLienta_Red_number, Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
 
@@ -1197,12 +1196,12 @@ L0:
                 PieņemošāKLIENTARednumurs = UBLData9500.Supplier_CompanyVATID.Trim
             End If
             If PieņemošāKLIENTARednumurs = String.Empty Then
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "E-rēķins nav importēts!" & Environment.NewLine & "E-rēķina failā nav norādīts klienta EndPointID!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķins nav importēts!" & Environment.NewLine & "E-rēķina failā nav norādīts klienta EndPointID!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
             If PieņemošāKLIENTARednumurs.ToLower.StartsWith("lv") Then PieņemošāKLIENTARednumurs = PieņemošāKLIENTARednumurs.Substring(2)
 
-            Dim PersonalID As Integer = Bribezo_DB.DatuPārbaude.KlientsNMREksiste(PieņemošāKLIENTARednumurs)
+            Dim PersonalID As Integer = Zalktis_DB.DatuPārbaude.KlientsNMREksiste(PieņemošāKLIENTARednumurs)
             ' A supplier with no matching registration number is created from the file's name and
             ' numbers. A repeated import of the same supplier then finds that record.
             If PersonalID = -1 Then
@@ -1239,35 +1238,35 @@ L0:
             Dim HronoNr As Integer = DatuIevade.AddGramatojumsData(gramatojumsdata9005)
             If HronoNr = -1 Then
 
-                Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "E-rēķins nav importēts!" & Environment.NewLine & "", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķins nav importēts!" & Environment.NewLine & "", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
-            Msg.DMsg.ShowMessage(Bribezo_Citi.Dažādi.BribezoVersija, "E-rēķins importēts veiksmīgi!" & Environment.NewLine &
+            Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķins importēts veiksmīgi!" & Environment.NewLine &
                                  "Ieimportētais e-rēķins tiek atvērts uz labošanu!" & Environment.NewLine &
                                 "Var arī bez labošanas apskatīt un aizvērt.", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Information, "")
 
-            Bribezo_Citi.Dažādi.AtvertGramatojumu(HronoNr, True)
+            Zalktis_Citi.Dažādi.AtvertGramatojumu(HronoNr, True)
 
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
 
     End Sub
 
-    Private Function PZRekvizitiDataList(ByVal UBLData As Bribezo_C.Models.UBL.UBLMessageData) As List(Of PZrekvizitiData)
+    Private Function PZRekvizitiDataList(ByVal UBLData As Zalktis_C.Models.UBL.UBLMessageData) As List(Of PZrekvizitiData)
         Try
 
             Dim pzrekviz As New List(Of PZrekvizitiData)
             Return pzrekviz
 
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
             Return Nothing
         End Try
 
     End Function
 
-    Private Function HronoKontsDataList(ByVal UBLData As Bribezo_C.Models.UBL.UBLMessageData) As List(Of HronokontData)
+    Private Function HronoKontsDataList(ByVal UBLData As Zalktis_C.Models.UBL.UBLMessageData) As List(Of HronokontData)
         Try
             Dim hronokontdata As New List(Of HronokontData)
             Dim _PM As Decimal = 0.0
@@ -1276,7 +1275,7 @@ L0:
             Dim tdOmniva As DataTable = Nothing
             Dim _MervienibaLV As String = ""
             Dim KčInvoiceLine As HronokontData
-            For Each item As Bribezo_C.Models.UBL.UBLMessageDataLine In UBLData.Lines
+            For Each item As Zalktis_C.Models.UBL.UBLMessageDataLine In UBLData.Lines
 
                 Dim pErsonaLine As New HronokontData
                 ' Apostrophes are doubled so a unit code containing one stays inside the string
@@ -1297,8 +1296,8 @@ L0:
                 pErsonaLine.PreceID = "0"
                 ' Both amount columns get the same line amount. No conversion from the document
                 ' currency takes place.
-                pErsonaLine.SummaLVL = Bribezo_Citi.Dažādi.Apalot(item.LineExtensionAmount)
-                pErsonaLine.Summa = Bribezo_Citi.Dažādi.Apalot(item.LineExtensionAmount)
+                pErsonaLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
+                pErsonaLine.Summa = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
                 pErsonaLine.Text = Convert.ToString(item.Name)
                 pErsonaLine.Tips = 1
                 ' A charge amount is stored only for allowances (indicator 2 from LinesData).
@@ -1328,9 +1327,9 @@ L0:
             KčInvoiceLine.PreceID = "0"
             ' The VAT line's amount is the invoice's tax-inclusive total minus its tax-exclusive
             ' total, not a sum over the lines. For example, 121.00 − 100.00 gives 21.00.
-            KčInvoiceLine.SummaLVL = Bribezo_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
+            KčInvoiceLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
 
-            KčInvoiceLine.Summa = Bribezo_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
+            KčInvoiceLine.Summa = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
 
             ' Both Text and PVN get "-1" when the last line's tax category is O or E. Otherwise
             ' they get the last non-zero line percent, with a dot decimal, e.g. 21 becomes "21"
@@ -1350,19 +1349,19 @@ L0:
             Return hronokontdata
 
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
             Return Nothing
         End Try
 
     End Function
 
-    Private Function DataFromImportUBLInvoiceFile() As Bribezo_C.Models.UBL.UBLMessageData
+    Private Function DataFromImportUBLInvoiceFile() As Zalktis_C.Models.UBL.UBLMessageData
         Try
-            Dim Invoice As UblSharp.InvoiceType = Bribezo_UBL.UBL.GetUBLInvoiceTypeFromXmlFile()
+            Dim Invoice As UblSharp.InvoiceType = Zalktis_UBL.UBL.GetUBLInvoiceTypeFromXmlFile()
 
 
             If Invoice Is Nothing Then Return Nothing
-            Dim res As New Bribezo_C.Models.UBL.UBLMessageData
+            Dim res As New Zalktis_C.Models.UBL.UBLMessageData
 
             ' Any missing element read without a count check throws and is logged, and the import
             ' is dropped with a Nothing result. This covers due date, legal entity, tax total and
@@ -1452,21 +1451,21 @@ L0:
 
             Return res
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
             Return Nothing
         End Try
     End Function
 
-    Private Function LinesData(ByVal Invoice As UblSharp.InvoiceType) As List(Of Bribezo_C.Models.UBL.UBLMessageDataLine)
+    Private Function LinesData(ByVal Invoice As UblSharp.InvoiceType) As List(Of Zalktis_C.Models.UBL.UBLMessageDataLine)
         Try
-            Dim _lines As New List(Of Bribezo_C.Models.UBL.UBLMessageDataLine)
-            Dim _l As Bribezo_C.Models.UBL.UBLMessageDataLine
+            Dim _lines As New List(Of Zalktis_C.Models.UBL.UBLMessageDataLine)
+            Dim _l As Zalktis_C.Models.UBL.UBLMessageDataLine
 
             ' Any line missing an element read here (item id, tax category, price) throws. The
             ' whole list then becomes Nothing, not just that line.
             For Each item As UblSharp.CommonAggregateComponents.InvoiceLineType In Invoice.InvoiceLine
 
-                _l = New Bribezo_C.Models.UBL.UBLMessageDataLine
+                _l = New Zalktis_C.Models.UBL.UBLMessageDataLine
                 _l.LineID = item.ID.Value
 
                 _l.SellersItemIdentification = item.Item.SellersItemIdentification.ID.Value
@@ -1502,7 +1501,7 @@ L0:
             Return _lines
 
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
             Return Nothing
         End Try
 
@@ -1522,19 +1521,18 @@ L0:
 
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
-        Dim vvrr As New Bribezo_C.Models.Virsgramata.URRequest_DataModel
-        Dim vvrr1 As New Bribezo_C.Models.Virsgramata.UR_DataModel
-        Dim lic = Bribezo_Citi.FailuSistēma.LicInfoInRegister(Bribezo_Citi.FailuSistēma.ProgName.Bribezo, My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
+        Dim vvrr As New Zalktis_C.Models.Virsgramata.URRequest_DataModel
+        Dim vvrr1 As New Zalktis_C.Models.Virsgramata.UR_DataModel
+        Dim lic = Zalktis_Citi.FailuSistēma.LicInfoInRegister(Zalktis_Citi.FailuSistēma.ProgName.Zalktis, My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
         vvrr.AppVersion = My.Application.Info.Version.ToString
-        vvrr.MachineID = Bribezo_Citi.FailuSistēma.GetMachineGuid()
+        vvrr.MachineID = Zalktis_Citi.FailuSistēma.GetMachineGuid()
         vvrr.LicInfo1 = lic(0)
         vvrr.LicInfo2 = lic(1)
         vvrr.licInfo3 = lic(2)
         vvrr.URNR = "40003000000"
-        vvrr1 = Bribezo_C.Virsgramata.VirsgramataApi.GetURData(vvrr)
+        vvrr1 = Zalktis_C.Virsgramata.VirsgramataApi.GetURData(vvrr)
         MessageBox.Show(vvrr1.Name)
     End Sub
 
 
 End Class
-End Namespace

@@ -2,83 +2,14 @@ Option Strict Off
 Option Explicit On
 Imports Zalktis
 Imports TenTec.Windows.iGridLib
-Imports Bribezo.Bribezo_DB
-Imports Bribezo.Bribezo_Citi
+Imports Zalktis.Zalktis_DB
+Imports Zalktis.Zalktis_Citi
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
-Namespace Global.Bribezo
 Partial Friend Class frmunirekins
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Load sets this to -1 at the same moment Label5 shows "Jauns", so -1 goes with the new,
-    ''' unsaved state of the form.
-    ''' </summary>
-    Public hronoidentifikācija As Integer
-    ''' <summary>
-    ''' Load sets this to True every time the form opens.
-    ''' </summary>
-    Private JauninatKlientuSarakstu As Boolean
 
-    ''' <summary>
-    ''' Holds the invoice titles read from keys frmrekins-nosaukums-01 to -10. If none of them are
-    ''' set, it falls back to the single title "Rēķins".
-    ''' </summary>
-    Public WithEvents Combo101 As System.Windows.Forms.ComboBox
-    ''' <summary>
-    ''' Load clicks this button last, after every list and grid is filled. It does not run if the
-    ''' load fails.
-    ''' </summary>
-    Public WithEvents Command2 As System.Windows.Forms.Button
-    ''' <summary>
-    ''' Index 0 is "ar pārskaitījumu" and index 1 is "skaidrā naudā". Code that reads SelectedIndex
-    ''' depends on this order.
-    ''' </summary>
-    Public WithEvents Combo5 As System.Windows.Forms.ComboBox
-    ''' <summary>
-    ''' Load always opens on the first tab.
-    ''' </summary>
-    Public WithEvents SSTab1 As System.Windows.Forms.TabControl
-    ''' <summary>
-    ''' The balance currency is added first, then the codes from Nauda. The text is then set to the
-    ''' balance currency, so it is the default.
-    ''' </summary>
-    Public WithEvents Combo3 As System.Windows.Forms.ComboBox
-    ''' <summary>
-    ''' Filled with the distinct Hrono.Rezerve1 values in sorted order. GROUP BY removes the
-    ''' duplicates.
-    ''' </summary>
-    Public WithEvents Combo1 As System.Windows.Forms.ComboBox
-    Public WithEvents Label5 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Always has 4 fixed rows. Rows 0-2 have Tag -1 and get account drop-downs. Row 3 is the total
-    ''' and has no account cells. Header pressing is off, so sorting cannot reorder these rows.
-    ''' </summary>
-    Friend WithEvents IGrid2 As TenTec.Windows.iGridLib.iGrid
-    ''' <summary>
-    ''' Item grid, addressed by column keys. The PVN% cell stores an integer rate, with -1 for
-    ''' "neapliek". The text comes from PVNLikmes1..N and the value is CInt(Val(text)). For example,
-    ''' "21" stores 21, but "5.5" shows "5.5 %" and stores 6. If PVNLikmjuSkaits is missing or 0,
-    ''' the loop adds nothing and only -1 is offered. Debets and Kredits store the account code
-    ''' (ComboPreferValue) and list only accounts in the balance currency. Nosaukums offers product
-    ''' names only, with no value.
-    ''' </summary>
-    Friend WithEvents IGrid1 As TenTec.Windows.iGridLib.iGrid
-    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
-    ''' <summary>
-    ''' Starts unchecked, so by default the date holds no value even though it is set to Now.
-    ''' </summary>
-    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
-    ''' <summary>
-    ''' Item 0 is "Neizvēlēts projekts" with ItemData -1. Every later item carries its ProjektsID as
-    ''' ItemData.
-    ''' </summary>
-    Public WithEvents ComboBox3 As System.Windows.Forms.ComboBox
-    ''' <summary>
-    ''' Print variants 1-3, defaulting to the first.
-    ''' </summary>
-    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
 
     ''' <summary>
     ''' Error reporting passes Erl, which gives the last numbered label reached. Removing or
@@ -86,7 +17,7 @@ Partial Friend Class frmunirekins
     ''' Each reader must be closed before the next ExecuteReader on the same connection, or that
     ''' call fails.
     ''' </summary>
-    Private Sub frmrekins_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub frmrekins_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
 30:     hronoidentifikācija = -1
 31:     JauninatKlientuSarakstu = True
@@ -464,4 +395,3 @@ ErrorHandler:
     End Sub
 
 End Class
-End Namespace
