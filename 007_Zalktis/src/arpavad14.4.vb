@@ -6,6 +6,9 @@ Imports Zalktis.Zalktis_Citi
 Partial Public Class arpavad14
     Inherits GrapeCity.ActiveReports.SectionReport
 
+    Dim lk%
+    Dim ll%
+
     ''' <summary>
     ''' Reads the top margin from the "pz-briva-augsa-cm" key in centimetres and converts it to
     ''' inches at 0.3937 per cm, so 3 cm gives 1.1811. CInt rounds the value to a whole number of

@@ -363,7 +363,7 @@ Kluda:
     Private Sub arpavad10_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kluda
 
-100:    arDruka.arSetPortrets(Me)
+100:    arSetPortrets(Me)
 9000:   Exit Sub
 
 Kluda:

@@ -2,9 +2,11 @@ Imports Zalktis
 Imports System.Drawing.Printing
 Imports GrapeCity.ActiveReports.Document.Section
 Imports GrapeCity.ActiveReports
+Imports EaseWinControl
 
 Partial Public Class arpavad17
     Inherits GrapeCity.ActiveReports.SectionReport
+
 
     Public Sub New()
         InitializeComponent()

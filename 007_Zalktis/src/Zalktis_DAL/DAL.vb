@@ -398,6 +398,10 @@ Kļūda:
 9040:   Err.Clear()
     End Function
 
+    Friend Shared Function CRUD(ByVal Avots As String, ByVal sql As String) As Integer
+        Return CRUD(Avots, sql, New String() {}, New Object() {})
+    End Function
+
     ''' <summary>
     ''' ExecuteNonQuery needs DBcnn to be open already, as OpenAccessDBConnection leaves it.
     ''' </summary>
@@ -604,7 +608,8 @@ Kļūda:
 9040:   Err.Clear()
     End Function
     ''' <summary>
-    ''' Returns an unopened connection built from cnnstring. Avots is used only in the error log.
+    ''' Returns an unopened connection built from cnnstring, or from Sistēmdati.DBVistaDBcnn (the open
+    ''' VistaDB company database) when none is given. Avots is used only in the error log.
     ''' </summary>
     Private Shared Function GetVistaDBConnection(ByVal Avots As String, Optional ByVal cnnstring As String = "") As VistaDB.Provider.VistaDBConnection
         'ZALKTIS1.APISANA 10
@@ -614,7 +619,7 @@ Kļūda:
 100:    Dim zalktisVistaDBConnection As VistaDB.Provider.VistaDBConnection = New VistaDB.Provider.VistaDBConnection
 
         'algoritms
-140:    zalktisVistaDBConnection.ConnectionString = cnnstring
+140:    zalktisVistaDBConnection.ConnectionString = If(cnnstring = "", Sistēmdati.DBVistaDBcnn, cnnstring)
 
 160:    Return zalktisVistaDBConnection
 
