@@ -117,7 +117,7 @@ kluda:
 10:     On Error GoTo kluda
 
 
-100:    arDruka.arSetPortrets(Me)
+100:    arSetPortrets(Me)
 
 9000:   Exit Sub
 kluda:
