@@ -6,8 +6,7 @@ Public Class frmAbout
 
     Private Sub frmAbout_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label1.Text = Zalktis_Citi.Dažādi.ZalktisVersija()
-        Label2.Text = My.Application.Info.Description & Environment.NewLine & My.Application.Info.Copyright & Environment.NewLine & Environment.NewLine &
-            "Programmas versija: " & My.Application.Info.Version.ToString() & Environment.NewLine &
+        Label2.Text = "Programmas versija: " & My.Application.Info.Version.ToString() & Environment.NewLine &
             "Programmas ceļš: " & My.Application.Info.DirectoryPath & Environment.NewLine &
             "Net.Framework: " & Environment.Version.ToString() & Environment.NewLine &
             "OS: " & Environment.OSVersion.ToString() & Environment.NewLine & Environment.NewLine &
