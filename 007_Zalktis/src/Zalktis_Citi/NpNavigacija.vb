@@ -154,11 +154,11 @@ Server_Err_Label:
     ''' <summary>
     ''' The folder is built on the system drive, e.g. a system directory of "C:\Windows\system32"
     ''' gives "C:\Datubaze". The return value is assigned first, so the path is still returned if a
-    ''' later step fails and is logged. Where there is no system directory (Mono) it is "\Datubaze".
+    ''' later step fails and is logged. Where there is no system directory (Mono) it is in the user's home.
     ''' </summary>
     Friend Shared Function DatubazeMape() As String
 10:     On Error GoTo Server_Err_Label
-100:    DatubazeMape = If(Environment.SystemDirectory = "", "", Environment.SystemDirectory.Substring(0, 1) + ":") + "\Datubaze"
+100:    DatubazeMape = If(Environment.SystemDirectory = "", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Datubaze"), Environment.SystemDirectory.Substring(0, 1) + ":\Datubaze")
 110:    If Not (System.IO.Directory.Exists(DatubazeMape)) Then
             ' BUILTIN\Users gets full control only when the folder is newly created here; an
             ' existing folder keeps its access rules.
