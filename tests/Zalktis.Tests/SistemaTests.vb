@@ -130,37 +130,37 @@ Public Class SistemaTests
                     If Galvenā Is Nothing OrElse Not Galvenā.Visible OrElse Galvenā.MdiChildren.Length = 0 Then Exit Sub
                     Solis.Stop()
                     Try
-                    Dim Fails = CStr(AppDomain.CurrentDomain.GetData("DataFile"))
-                    Dim Splash = Global.Zalktis.My.MyProject.Forms.frmSplash
-                    Splash.AtvērtDatubāzi(Fails, "anna@example.lv", "cita")
-                    Splash.AtvērtDatubāzi(Fails, "anna@example.lv", Parole)
-                    Splash.Close()
-                    LoginData.UpdatePSW(Sistēmdati.LietID, "Jauna123")
-                    For Each Konts In {"2310", "6110"}
-                        DAL.CRUD("tests", "INSERT INTO Account (Konts, Nosaukums, Valuta, Sinan, Tips, KontsSlegums, KontsTips, Aktivs) VALUES (?, ?, 'EUR', 1, 0, 0, 0, 1)", {"@Konts", "@Nosaukums"}, {Konts, Konts})
-                    Next
-                    Dim Klients = DatuIevade.AddPersonal(-1, "SIA Klients", "", "", "", "", "", "", "", "", "", "", 0, 0, "", "", 0, "", "", 1, "", "", 1, 0, 0)
-                    Dim Datums = Date.Today.AddHours(10)
-                    Dim HronoID = DatuIevade.AddHrono("tests", -1, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
-                    Dim KontID = DatuIevade.AddHronoKont(-1, HronoID, "2310", 0, "6110", "", 100D, 100D, "", 0, "", "", "", 0, "", "", "")
-                    DatuIevade.AddHrono("tests", HronoID, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
-                    DatuIevade.AddHronoKont(KontID, HronoID, "2310", 0, "6110", "", 120D, 120D, "", 0, "", "", "", 0, "", "", "")
-                    Izvēlne(Galvenā, "mnuFileOpen").PerformClick()
-                    Global.Zalktis.My.MyProject.Forms.frmSplash.AtvērtDatubāzi(Fails, "anna@example.lv", "Jauna123")
-                    Global.Zalktis.My.MyProject.Forms.frmSplash.Close()
-                    AppDomain.CurrentDomain.SetData("HronoID", HronoID)
+                        Dim Fails = CStr(AppDomain.CurrentDomain.GetData("DataFile"))
+                        Dim Splash = Global.Zalktis.My.MyProject.Forms.frmSplash
+                        Splash.AtvērtDatubāzi(Fails, "anna@example.lv", "cita")
+                        Splash.AtvērtDatubāzi(Fails, "anna@example.lv", Parole)
+                        Splash.Close()
+                        LoginData.UpdatePSW(Sistēmdati.LietID, "Jauna123")
+                        For Each Konts In {"2310", "6110"}
+                            DAL.CRUD("tests", "INSERT INTO Account (Konts, Nosaukums, Valuta, Sinan, Tips, KontsSlegums, KontsTips, Aktivs) VALUES (?, ?, 'EUR', 1, 0, 0, 0, 1)", {"@Konts", "@Nosaukums"}, {Konts, Konts})
+                        Next
+                        Dim Klients = DatuIevade.AddPersonal(-1, "SIA Klients", "", "", "", "", "", "", "", "", "", "", 0, 0, "", "", 0, "", "", 1, "", "", 1, 0, 0)
+                        Dim Datums = Date.Today.AddHours(10)
+                        Dim HronoID = DatuIevade.AddHrono("tests", -1, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
+                        Dim KontID = DatuIevade.AddHronoKont(-1, HronoID, "2310", 0, "6110", "", 100D, 100D, "", 0, "", "", "", 0, "", "", "")
+                        DatuIevade.AddHrono("tests", HronoID, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
+                        DatuIevade.AddHronoKont(KontID, HronoID, "2310", 0, "6110", "", 120D, 120D, "", 0, "", "", "", 0, "", "", "")
+                        Izvēlne(Galvenā, "mnuFileOpen").PerformClick()
+                        Global.Zalktis.My.MyProject.Forms.frmSplash.AtvērtDatubāzi(Fails, "anna@example.lv", "Jauna123")
+                        Global.Zalktis.My.MyProject.Forms.frmSplash.Close()
+                        AppDomain.CurrentDomain.SetData("HronoID", HronoID)
 
-                    Izvēlne(Galvenā, Environment.GetEnvironmentVariable("ZALKTIS_LOGS")).PerformClick()
-                    Dim Logs = Galvenā.ActiveMdiChild
-                    Dim Režģis = CType(Logs.Controls.Find("IGrid1", True)(0), TenTec.Windows.iGridLib.iGrid)
-                    AppDomain.CurrentDomain.SetData("Rindas", Enumerable.Range(0, Režģis.Rows.Count).Select(Function(r) String.Join("|", Enumerable.Range(0, Režģis.Cols.Count).Select(Function(k) Convert.ToString(Režģis.Cells(r, k).Value)))).ToArray())
-                    If Environment.GetEnvironmentVariable("ZALKTIS_DRUKAT") = "1" Then
-                        CType(Logs.Controls.Find("Button2", True)(0), Windows.Forms.Button).PerformClick()
-                        Dim Skats = CType(Galvenā.ActiveMdiChild, frmpirmsdruka)
-                        AppDomain.CurrentDomain.SetData("Druka", Skats.Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToArray())
-                    End If
+                        Izvēlne(Galvenā, Environment.GetEnvironmentVariable("ZALKTIS_LOGS")).PerformClick()
+                        Dim Logs = Galvenā.ActiveMdiChild
+                        Dim Režģis = CType(Logs.Controls.Find("IGrid1", True)(0), TenTec.Windows.iGridLib.iGrid)
+                        AppDomain.CurrentDomain.SetData("Rindas", Enumerable.Range(0, Režģis.Rows.Count).Select(Function(r) String.Join("|", Enumerable.Range(0, Režģis.Cols.Count).Select(Function(k) Convert.ToString(Režģis.Cells(r, k).Value)))).ToArray())
+                        If Environment.GetEnvironmentVariable("ZALKTIS_DRUKAT") = "1" Then
+                            CType(Logs.Controls.Find("Button2", True)(0), Windows.Forms.Button).PerformClick()
+                            Dim Skats = CType(Galvenā.ActiveMdiChild, frmpirmsdruka)
+                            AppDomain.CurrentDomain.SetData("Druka", Skats.Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToArray())
+                        End If
                     Finally
-                    Galvenā.Close()
+                        Galvenā.Close()
                     End Try
                 End Sub
             Solis.Start()
