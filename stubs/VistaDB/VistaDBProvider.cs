@@ -214,8 +214,7 @@ namespace VistaDB.Provider
             s = Regex.Replace(s, @"\(\s*MAX\s*\)", "", RegexOptions.IgnoreCase);
             if (Regex.IsMatch(s, @"^CREATE\s+TABLE\b", RegexOptions.IgnoreCase))
                 s = Regex.Replace(s, @"(?<!\[)\b(N?VARCHAR|N?CHAR|N?TEXT)\b(?!\])(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase);
-            // VALUES names a column when no list of values follows it.
-            return Regex.Replace(s, @"(?<![\[\w@])VALUES\b(?!\s*\()", "[Values]", RegexOptions.IgnoreCase);
+            return s;
         }
 
         /// <summary>A command on a closed connection opens it for its own run (the program's

@@ -1,13 +1,49 @@
 ''' <summary>
-''' The Access SQL forms the program sends, run through its own data code (DAL, Apkope.SQLizpilde)
-''' on a company database: each group fails when the stand-in stops translating one of them.
+''' The Access SQL forms the program sends, run on a company database through OleDb commands on
+''' the shared DBcnn as the program runs them: each group fails when the stand-in stops
+''' translating one of them (with an exception, where DAL would open its error window).
 ''' </summary>
 <Collection("Database")>
 Public Class AccessSqlTests
     Inherits CompanyDatabase
 
-    Private Shared Function Scalar(sql As String) As Object
-        Return DAL.SelectScalar("tests", sql)
+    Private Shared Function Scalar(sql As String, ParamArray values As Object()) As Object
+        Using cmd = DBcnn.CreateCommand()
+            cmd.CommandText = sql
+            For Each v In values
+                cmd.Parameters.AddWithValue("@p", v)
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Run(sql As String, ParamArray values As Object()) As Integer
+        Using cmd = DBcnn.CreateCommand()
+            cmd.CommandText = sql
+            For Each v In values
+                cmd.Parameters.AddWithValue("@p", v)
+            Next
+            Return cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    ''' <summary>The rows as a DataTable is filled from them: names, field types and values.</summary>
+    Private Shared Function Query(sql As String) As DataTable
+        Dim dt As New DataTable
+        Using cmd = DBcnn.CreateCommand()
+            cmd.CommandText = sql
+            Using r = cmd.ExecuteReader()
+                For i = 0 To r.FieldCount - 1
+                    dt.Columns.Add(r.GetName(i), r.GetFieldType(i))
+                Next
+                While r.Read()
+                    Dim values(r.FieldCount - 1) As Object
+                    r.GetValues(values)
+                    dt.Rows.Add(values)
+                End While
+            End Using
+        End Using
+        Return dt
     End Function
 
     <Fact>
@@ -17,7 +53,7 @@ Public Class AccessSqlTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Hrono WHERE Datums > #2024-01-31# AND Datums < #01/31/2024 23:59:59 PM#")))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Hrono WHERE Datums <= #01/31/2024 11:59:59 PM# AND Datums >= #01/31/2024 00:00:00 AM#")))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Hrono WHERE Datums < #1/31/2024 2:59 PM#")))
-        Assert.Equal(1, CInt(DAL.SelectScalar("tests", "SELECT COUNT(*) FROM Hrono WHERE Datums BETWEEN ? AND ?", {"@No", "@Lidz"}, {New Date(2024, 1, 31), New Date(2024, 1, 31, 15, 0, 0)})))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Hrono WHERE Datums BETWEEN ? AND ?", New Date(2024, 1, 31), New Date(2024, 1, 31, 15, 0, 0))))
         Assert.Equal(New Date(2024, 1, 31, 15, 0, 0), Scalar("SELECT Datums FROM Hrono"))
     End Sub
 
@@ -25,17 +61,18 @@ Public Class AccessSqlTests
     Public Sub DateFunctionsReadTheStoredDates()
         AddEntry(New Date(2024, 1, 31, 15, 0, 0), "2310", "6110", 1D)
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Hrono WHERE YEAR(Datums) = '2024' AND MONTH(Datums) = 1 AND DAY(Datums) = 31")))
-        Assert.Equal(1, CInt(DAL.SelectScalar("tests", "SELECT COUNT(*) FROM Hrono WHERE YEAR(Datums) = ?", {"@Gads"}, {"2024"})))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Hrono WHERE YEAR(Datums) = ?", "2024")))
         Assert.Equal("01/31/2024", Scalar("SELECT FORMAT(Datums, ""MM\/DD\/YYYY"") FROM Hrono"))
         Assert.Equal("202401|31012024|20240131|15:00", Scalar("SELECT FORMAT(Datums, 'YYYYMM') & '|' & FORMAT(Datums,'DDMMYYYY') & '|' & format(Datums,'yyyyMMdd') & '|' & FORMAT(Datums, 'hh:mm') FROM Hrono"))
     End Sub
 
     <Fact>
     Public Sub ParametersTakeTheirValuesByPosition()
-        DAL.CRUD("tests", "INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES (@c, @b, @a)", {"@a", "@b", "@c"}, {"K1", "Nosaukums", "P"})
+        Run("INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES (@c, ?, @a)", "K1", "Nosaukums", "P")
         Assert.Equal("P", Scalar("SELECT Piezimes FROM Projekts WHERE Kods = 'K1'"))
-        ' A name used twice in the text takes one value.
-        Assert.Equal(1, CInt(DAL.SelectScalar("tests", "SELECT COUNT(*) FROM Projekts WHERE Kods = @k OR Nosaukums = @k", {"@k"}, {"K1"})))
+        ' A name used twice in the text takes one value; True is Access's -1.
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Projekts WHERE Kods = @k OR Nosaukums = @k", "K1")))
+        Assert.Equal(-1D, Scalar("SELECT ? + 0", True))
     End Sub
 
     <Fact>
@@ -53,11 +90,11 @@ Public Class AccessSqlTests
     <Fact>
     Public Sub TextJoinsAndComparesAsInAccess()
         For Each vards In {"Bērzs", "apple", "Ābols"}
-            DAL.CRUD("tests", "INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES (?, ?, '')", {"@Kods", "@Nosaukums"}, {vards, "SIA " & vards})
+            Run("INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES (?, ?, '')", vards, "SIA " & vards)
         Next
         Assert.Equal("SIA Ābols (Ābols)", Scalar("SELECT Nosaukums + ' (' + Kods + ')' FROM Projekts WHERE Kods = 'ābols'"))
-        Assert.Equal("Ābols-", Scalar("SELECT Kods & '-' FROM Projekts WHERE Nosaukums LIKE '%ĀBO%'"))
-        Dim dt = DAL.GetDataTable("tests", "SELECT Kods FROM Projekts ORDER BY Kods")
+        Assert.Equal("Ābols-", Scalar("SELECT Kods & '-' FROM Projekts WHERE Nosaukums LIKE '%āBO%'"))
+        Dim dt = Query("SELECT Kods FROM Projekts ORDER BY Kods")
         Assert.Equal({"Ābols", "apple", "Bērzs"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kods"))).ToArray())
     End Sub
 
@@ -66,22 +103,30 @@ Public Class AccessSqlTests
         AddEntry(New Date(2024, 1, 1), "2310", "6110", 0.1D)
         AddEntry(New Date(2024, 1, 2), "2310", "6110", 0.2D)
         AddEntry(New Date(2024, 1, 3), "2310", "6110", 0.3D)
-        Assert.Equal(2, DAL.GetDataTable("tests", "SELECT TOP 2 HronoID FROM Hrono ORDER BY HronoID").Rows.Count)
+        Assert.Equal(2, Query("SELECT TOP 2 HronoID FROM Hrono ORDER BY HronoID").Rows.Count)
         Assert.Equal(0.3D, Scalar("SELECT Summa FROM Hronokont WHERE HronoID IN (SELECT TOP 1 HronoID FROM Hrono ORDER BY Datums DESC)"))
 
-        Dim dt = DAL.GetDataTable("tests", "SELECT 0 AS Suma FROM Hrono WHERE HronoID = 1 UNION ALL SELECT SUM(SummaLVL) AS Suma FROM Hronokont")
+        Dim dt = Query("SELECT 0 AS Suma FROM Hrono WHERE HronoID = 1 UNION ALL SELECT SUM(SummaLVL) AS Suma FROM Hronokont")
         Assert.Equal(GetType(Decimal), dt.Columns("Suma").DataType)
         Assert.Equal(0.6D, dt.Rows(1)("Suma"))
     End Sub
 
     <Fact>
+    Public Sub SumsAddMoneyToTheCent()
+        AddEntry(New Date(2024, 1, 1), "2310", "6110", 0.01D)
+        AddEntry(New Date(2024, 1, 2), "2310", "6110", 100000000000000D)
+        AddEntry(New Date(2024, 1, 3), "2310", "6110", -100000000000000D)
+        Assert.Equal(0.01D, Scalar("SELECT SUM(SummaLVL) FROM Hronokont"))
+    End Sub
+
+    <Fact>
     Public Sub InsertsGiveTheirIdentityAndJoinsNameSharedColumnsByTable()
         AddEntry(New Date(2024, 1, 1), "2310", "6110", 1D)
-        DAL.CRUD("tests", "INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES ('P1', 'P', '')")
-        DAL.CRUD("tests", "INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES ('P2', 'P', '')")
+        Run("INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES ('P1', 'P', '')")
+        Run("INSERT INTO Projekts (Kods, Nosaukums, Piezimes) VALUES ('P2', 'P', '')")
         Assert.Equal(2, CInt(Scalar("SELECT @@IDENTITY")))
 
-        Dim dt = DAL.GetDataTable("tests", "SELECT * FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID")
+        Dim dt = Query("SELECT * FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID")
         Assert.Equal(1, dt.Rows(0)("Hrono.HronoID"))
         Assert.Equal(1, dt.Rows(0)("Hronokont.HronoID"))
         Assert.Equal(0, dt.Rows(0)("Hronokont.Tips"))
@@ -95,27 +140,28 @@ Public Class AccessSqlTests
                          "ALTER TABLE Jauna ADD COLUMN Datums Date NOT NULL", "ALTER TABLE Jauna ADD COLUMN Ir YESNO", "ALTER TABLE Jauna ADD COLUMN Piezimes MEMO",
                          "INSERT INTO Jauna (Nosaukums, Summa, Datums, Ir, Piezimes) VALUES ('Ābols', 1.25, #02/29/2024#, True, '007')",
                          "ALTER TABLE Jauna ADD COLUMN Skaits INTEGER NOT NULL", "UPDATE Jauna SET Skaits = 0",
-                         "ALTER TABLE Jauna ALTER COLUMN Nosaukums TEXT(100) NOT NULL", "ALTER TABLE Jauna DROP COLUMN Ir",
+                         "ALTER TABLE Jauna ALTER COLUMN Nosaukums TEXT(100) NOT NULL", "ALTER TABLE Jauna ALTER COLUMN Skaits CURRENCY NOT NULL",
+                         "ALTER TABLE Jauna DROP COLUMN Ir",
                          "DROP INDEX JaunaIDIndex ON Jauna", "ALTER TABLE Jauna DROP CONSTRAINT JaunaRelacija"}
-            Apkope.SQLizpilde(komanda, "tests")
+            Run(komanda)
         Next
-        Dim row = DAL.GetDataTable("tests", "SELECT * FROM Jauna WHERE Nosaukums = 'ĀBOLS'").Rows(0)
+        Dim row = Query("SELECT * FROM Jauna WHERE Nosaukums = 'ĀBOLS'").Rows(0)
         Assert.Equal({"JaunaID", "Nosaukums", "Summa", "Datums", "Piezimes", "Skaits"}, row.Table.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray())
-        Assert.Equal({CObj(1), "Ābols", 1.25D, New Date(2024, 2, 29), "007", 0}, row.ItemArray)
-        Assert.Equal(1, Apkope.SQLizpilde("INSERT INTO Jauna (Nosaukums, Summa, Datums, Piezimes, Skaits) VALUES ('Bērzs', 0, #03/01/2024#, '', 0)", "tests"))
+        Assert.Equal({CObj(1), "Ābols", 1.25D, New Date(2024, 2, 29), "007", 0D}, row.ItemArray)
+        Assert.Equal(1, Run("INSERT INTO Jauna (Nosaukums, Summa, Datums, Piezimes, Skaits) VALUES ('Bērzs', 0, #03/01/2024#, '', 0)"))
         Assert.Equal(2, CInt(Scalar("SELECT @@IDENTITY")))
     End Sub
 
     <Fact>
     Public Sub TransactionsCommitOrRollBack()
-        Apkope.SQLizpilde("BEGIN TRANSACTION", "tests")
-        DatuIevade.SetAtslega("Company", "SIA Atcelts")
-        Apkope.SQLizpilde("ROLLBACK TRANSACTION", "tests")
-        Assert.Equal("", DatuIegūšana.GetAtslega("Company"))
-        Apkope.SQLizpilde("BEGIN TRANSACTION", "tests")
-        DatuIevade.SetAtslega("Company", "SIA Paliek")
-        Apkope.SQLizpilde("COMMIT TRANSACTION", "tests")
-        Assert.Equal("SIA Paliek", DatuIegūšana.GetAtslega("Company"))
+        Run("BEGIN TRANSACTION")
+        Run("INSERT INTO Atslega ([Key], [Value]) VALUES ('Company', 'SIA Atcelts')")
+        Run("ROLLBACK TRANSACTION")
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Atslega WHERE Key = 'Company'")))
+        Run("BEGIN TRANSACTION")
+        Run("INSERT INTO Atslega ([Key], [Value]) VALUES ('Company', 'SIA Paliek')")
+        Run("COMMIT TRANSACTION")
+        Assert.Equal("SIA Paliek", Scalar("SELECT Value FROM Atslega WHERE Key = 'Company'"))
     End Sub
 
 End Class

@@ -50,13 +50,25 @@ Public MustInherit Class CompanyDatabase
         DAL.OpenAccessDBConnection("tests", CStr(AppDomain.CurrentDomain.GetData("DataFile")))
     End Sub
 
-    ''' <summary>A journal entry (Hrono with one Hronokont line) written through DAL.CRUD.</summary>
+    ''' <summary>A journal entry: a Hrono row with one Hronokont line, as the program writes them.</summary>
     Protected Shared Sub AddEntry(datums As Date, debets As String, kredits As String, summa As Decimal, Optional valuta As String = "EUR", Optional personalID As Integer = 1)
-        DAL.CRUD("tests", "INSERT INTO Hrono (Kontets, Tips, Datums, DocName, Docnr, PersonalID, Valutaskods, Pamatojums, Fadr, Kadr, GadaID, SagDatums, ProjektsID) " &
-                 "VALUES (1, 0, ?, 'Rēķins', '1', ?, ?, '', '', '', 1, ?, -1)", {"@Datums", "@PersonalID", "@Valuta", "@SagDatums"}, {datums, personalID, valuta, datums})
-        Dim hronoID = DAL.SelectScalar("tests", "SELECT @@IDENTITY")
-        DAL.CRUD("tests", "INSERT INTO Hronokont (HronoID, DKonts, Ddaudzums, KKonts, PreceID, SummaLVL, Summa, [Text], Tips, Rezerve1, Rezerve2, Rezerve3, Cena, PVN, Partija, AkcizeMarka) " &
-                 "VALUES (?, ?, 0, ?, '', ?, ?, '', 0, '', '', '', 0, '', '', '')", {"@HronoID", "@DKonts", "@KKonts", "@SummaLVL", "@Summa"}, {hronoID, debets, kredits, summa, summa})
+        Using cmd = DBcnn.CreateCommand()
+            cmd.CommandText = "INSERT INTO Hrono (Kontets, Tips, Datums, DocName, Docnr, PersonalID, Valutaskods, Pamatojums, Fadr, Kadr, GadaID, SagDatums, ProjektsID) " &
+                              "VALUES (1, 0, ?, 'Rēķins', '1', ?, ?, '', '', '', 1, ?, -1)"
+            cmd.Parameters.AddWithValue("@Datums", datums)
+            cmd.Parameters.AddWithValue("@PersonalID", personalID)
+            cmd.Parameters.AddWithValue("@Valuta", valuta)
+            cmd.Parameters.AddWithValue("@SagDatums", datums)
+            cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "INSERT INTO Hronokont (HronoID, DKonts, Ddaudzums, KKonts, PreceID, SummaLVL, Summa, [Text], Tips, Rezerve1, Rezerve2, Rezerve3, Cena, PVN, Partija, AkcizeMarka) " &
+                              "SELECT @@IDENTITY, ?, 0, ?, '', ?, ?, '', 0, '', '', '', 0, '', '', ''"
+            cmd.Parameters.AddWithValue("@DKonts", debets)
+            cmd.Parameters.AddWithValue("@KKonts", kredits)
+            cmd.Parameters.AddWithValue("@SummaLVL", summa)
+            cmd.Parameters.AddWithValue("@Summa", summa)
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

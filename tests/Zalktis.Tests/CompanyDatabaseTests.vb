@@ -88,16 +88,19 @@ Public Class CompanyDatabaseTests
     End Sub
 
     <Fact>
-    Public Sub ZdbMakesAVistaDBCompanyDatabaseThatDalWorksOn()
+    Public Sub ZdbCopiesTheCompanyDatabaseIntoANewVistaDBFileThatDalWorksOn()
         Dim vdb = DataFile & ".vdb6"
         Assert.True(Zalktis_ZDB.CreateVDB(vdb))
         Assert.True(Zalktis_ZDB.UpdateVDBwRelax(vdb))
+        Assert.True(Zalktis_ZDB.ExportAllTablesFromAccessToVistaDB(DataFile, vdb))
         Sistēmdati.DBrežīms = ZalktisDBType.VistaDB
         Sistēmdati.DBVistaDBcnn = "Data Source = '" & vdb & "'; Open Mode = SingleProcessReadWrite;"
         Try
-            Assert.Equal(1, DAL.CRUD("tests", "INSERT INTO Atslega (Keyy, Valuee) VALUES (@Keyy, @Valuee)", {"@Keyy", "@Valuee"}, {"versija", "530"}))
-            Assert.Equal("530", DAL.SelectScalar("tests", "SELECT Valuee FROM Atslega WHERE Keyy = @Keyy", {"@Keyy"}, {"VERSIJA"}))
-            Assert.Equal(GetType(Integer), DAL.GetDataTable("tests", "SELECT * FROM Atslega").Columns("AtslegaID").DataType)
+            Assert.Equal("547", DAL.SelectScalar("tests", "SELECT Valuee FROM Atslega WHERE Keyy = @Keyy", {"@Keyy"}, {"VERSIJA"}))
+            Assert.Equal(1, DAL.CRUD("tests", "UPDATE Account SET Nosaukums = @Nosaukums WHERE Konts = @Konts", {"@Nosaukums", "@Konts"}, {"Plāns", "0"}))
+            Dim konti = DAL.GetDataTable("tests", "SELECT AccountID, Nosaukums FROM Account")
+            Assert.Equal(GetType(Integer), konti.Columns("AccountID").DataType)
+            Assert.Equal("Plāns", konti.Rows(0)("Nosaukums"))
         Finally
             Sistēmdati.DBrežīms = ZalktisDBType.AccessDB
         End Try
