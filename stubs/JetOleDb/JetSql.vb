@@ -339,13 +339,8 @@ Namespace Global.System.Data.OleDb
             Dim table = t(w(2)).Text
             Dim action = Up(t(w(3)))
             Dim p = 4
-            If Up(t(w(p))) = "CONSTRAINT" Then
-                If action = "DROP" OrElse w.Count < 7 Then Return ""
-                Dim kind = Up(t(w(p + 2)))
-                If kind <> "PRIMARY" AndAlso kind <> "UNIQUE" Then Return ""
-                Dim open = w.First(Function(i) i > w(p + 2) AndAlso t(i).Text = "(")
-                Return "CREATE UNIQUE INDEX " & t(w(p + 1)).Text & " ON " & table & " " & Join(t, open, Closing(t, open) + 1)
-            End If
+            ' A dropped relation has nothing to drop in SQLite, which keeps none.
+            If action = "DROP" AndAlso Up(t(w(p))) = "CONSTRAINT" Then Return ""
             If Up(t(w(p))) = "COLUMN" Then p += 1
             Select Case action
                 Case "ADD"
