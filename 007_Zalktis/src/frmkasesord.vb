@@ -242,6 +242,8 @@ Friend Class frmkasesord
     ''' is reported.
     ''' </summary>
     Private Sub Aprekinat(paziņot As Boolean)
+        ' The date and account change while Load is still building the grid.
+        If IGrid1.Cols.Count = 0 Then Exit Sub
         Try
             Dim kurss As Decimal = DatuIegūšana.Valkurss(Label18.Text, DateTimePicker1.Value)
             Label3.Text = CStr(kurss)
