@@ -1,5 +1,5 @@
 ' The members of the invoice window that its callers and its own code use and no piece held: the "+",
-' "-" and "N" buttons, the client lists that JauninatKlientuSarakstu asks to be (re)filled, and the
+' "-" and "N" buttons, the client card and text template buttons, the client lists that JauninatKlientuSarakstu asks to be (re)filled, and the
 ' switch to editing a loaded entry (Dažādi.AtvertGramatojumu). Written after the universal invoice
 ' window frmunirekins, which holds the same members for its own controls.
 Partial Friend Class Frmrekins
@@ -53,9 +53,36 @@ kluda:
     End Sub
 
     ''' <summary>
+    ''' Opens the client card of the chosen client (a new one when none is chosen); the client list
+    ''' reloads on the next activation.
+    ''' </summary>
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+        Try
+            ID_StarpFormu_Pārnese = If(cbx_Klients.SelectedValue Is Nothing, -1, CInt(cbx_Klients.SelectedValue))
+            Dažādi.ParaditF(frmjklienti)
+            JauninatKlientuSarakstu = True
+        Catch ex As Exception
+            ErrorSystem.KludaEx("Rēķina ievades klienta kartīte", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The text template window, opened on the templates of the list beside the button: payment
+    ''' terms (8), vehicle number (9), driver (10).
+    ''' </summary>
+    Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click, Command7.Click, Command8.Click
+        Try
+            Dažādi.ParaditF(frmtekstusagatves)
+            frmtekstusagatves.Combo1.SelectedIndex = If(eventSender Is Command5, 8, If(eventSender Is Command7, 9, 10))
+        Catch ex As Exception
+            ErrorSystem.KludaEx("Rēķina ievades teksta sagataves", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The client, carrier and agent lists reload only when flagged (on opening and after the client
-    ''' card window); the rate and the transport text templates refresh on every activation. The client list
-    ''' starts with a blank row of ID -1, the value the save refuses.
+    ''' card window); the rate and the text templates refresh on every activation, keeping the
+    ''' typed texts. The client list starts with a blank row of ID -1, the value the save refuses.
     ''' </summary>
     Private Sub Frmrekins_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 10:     On Error GoTo ErrorHandler
@@ -95,6 +122,15 @@ kluda:
         End If
 
 1300:   Label1.Text = DatuIegūšana.Valkurss(cb_CurrencyCode.Text, DateTimePicker1.Value)
+
+1400:   Teksts = cb_ApmaksasKartiba.Text
+1410:   cb_ApmaksasKartiba.Items.Clear()
+1420:   For i = 0 To Tekstu_Sagatves_Daudzums - 1
+1430:       tmpID = Trim(DatuIegūšana.GetAtslega("txtrekinsapmaksa" & Trim(Str(i))))
+1440:       If tmpID <> "" Then cb_ApmaksasKartiba.Items.Add(tmpID)
+1450:   Next i
+1460:   If cb_ApmaksasKartiba.Items.Count = 0 Then cb_ApmaksasKartiba.Items.Add(" ")
+1470:   cb_ApmaksasKartiba.Text = Teksts
 
 1500:   Teksts = Combo12.Text
 1510:   Combo12.Items.Clear()
