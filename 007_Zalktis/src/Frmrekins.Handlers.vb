@@ -93,8 +93,8 @@ kluda:
 90:     If JauninatKlientuSarakstu = True Then
 91:         JauninatKlientuSarakstu = False
 100:        Dim KlientaID As Object = cbx_Klients.SelectedValue
-110:        Dim PārvadātājaID As Integer = If(cbx_Carrier.SelectedIndex = -1, -1, ComboIeraksts.IegūtComboIerakstsID(cbx_Carrier))
-120:        Dim AģentaID As Integer = If(cb_Agent.SelectedIndex = -1, -1, ComboIeraksts.IegūtComboIerakstsID(cb_Agent))
+110:        Dim PārvadātājaID As Integer = ComboIeraksts.IegūtComboIerakstsID(cbx_Carrier)
+120:        Dim AģentaID As Integer = ComboIeraksts.IegūtComboIerakstsID(cb_Agent)
 
 1000:       Dim Klienti As DataTable = Zalktis_DAL.DAL.GetDataTable(Me.Name, "SELECT PersonalID, Name + ' ' + Vards AS CustomerName, Tips FROM Personal WHERE Tips < 5 ORDER BY Name, Vards")
 1010:       cbx_Carrier.Items.Clear()
