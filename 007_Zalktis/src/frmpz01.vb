@@ -145,7 +145,7 @@ Friend Class frmpz01
             For k As Integer = 0 To 3
                 Dim daudzums As Decimal = vertibas(k * 2), summa As Decimal = vertibas(k * 2 + 1)
                 IGrid1.Cells(r, 3 + k * 3).Value = daudzums
-                IGrid1.Cells(r, 4 + k * 3).Value = IIf(daudzums = 0, 0D, Apalot(summa / daudzums * 10000) * 0.0001D)
+                IGrid1.Cells(r, 4 + k * 3).Value = If(daudzums = 0, 0D, Apalot(summa / daudzums * 10000) * 0.0001D)
                 IGrid1.Cells(r, 5 + k * 3).Value = summa
             Next
         Next

@@ -77,10 +77,10 @@ Friend Class frmpz03
             IGrid1.Cells(i, 5).Value = (Convert.ToString(p(6)) & " " & Convert.ToString(p(7))).Trim
             IGrid1.Cells(i, 6).Value = kods
             IGrid1.Cells(i, 7).Value = CStr(preces(kods)("Nosaukums"))
-            IGrid1.Cells(i, 8).Value = IIf(daudzums = 0, 0D, Apalot(CDec(n(12)) / daudzums * 10000) * 0.0001D)
+            IGrid1.Cells(i, 8).Value = If(daudzums = 0, 0D, Apalot(CDec(n(12)) / daudzums * 10000) * 0.0001D)
             IGrid1.Cells(i, 9).Value = daudzums
             IGrid1.Cells(i, 10).Value = CDec(n(12))
-            IGrid1.Cells(i, 11).Value = IIf(daudzums = 0, 0D, Apalot(CDec(p(12)) / daudzums * 10000) * 0.0001D)
+            IGrid1.Cells(i, 11).Value = If(daudzums = 0, 0D, Apalot(CDec(p(12)) / daudzums * 10000) * 0.0001D)
             IGrid1.Cells(i, 12).Value = daudzums
             IGrid1.Cells(i, 13).Value = CDec(p(12))
         Next

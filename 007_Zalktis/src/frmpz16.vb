@@ -43,13 +43,14 @@ Friend Class frmpz16
                     Check1.Checked = CInt(r("Kontets")) = 1
                 End Using
                 cmd.Parameters.Clear()
-                ' The product line is saved first, then the materials, then the additional costs.
+                ' The product line (Tips 1) is saved first, then the materials and the additional costs
+                ' (Tips 4, leaving their accounts at cost as the write-off lines of frmpz15 do).
                 cmd.CommandText = "SELECT Hronokont.Tips AS KTips, Hronokont.PreceID AS Kods, Mervieniba, DDaudzums, Cena, SummaLVL, DKonts, KKonts FROM Hronokont LEFT JOIN Prece ON Hronokont.PreceID = Prece.PreceID WHERE HronoID = ? ORDER BY HronokontID"
                 cmd.Parameters.AddWithValue("@HronoID", IDE)
                 Using r As OleDbDataReader = cmd.ExecuteReader
                     Dim pirma As Boolean = True
                     While r.Read
-                        If CInt(r("KTips")) = 2 Then
+                        If CInt(r("KTips")) = 4 And CStr(r("Kods")) = "0" Then
                             IGrid1.Cells(1, "6").Value = CDec(r("SummaLVL"))
                             IzveletiesKontu(cbPapaildIzmaksuKonts, CStr(r("KKonts")))
                             Continue While
@@ -74,10 +75,10 @@ Friend Class frmpz16
             End Using
             Dim daudzums As Decimal = CDec(IGrid1.Cells(1, "3").Value)
             For i As Integer = 3 To IGrid1.Rows.Count - 1
-                IGrid1.Cells(i, "7").Value = IIf(daudzums = 0, 0D, CDec(IGrid1.Cells(i, "3").Value) / daudzums)
+                IGrid1.Cells(i, "7").Value = If(daudzums = 0, 0D, CDec(IGrid1.Cells(i, "3").Value) / daudzums)
             Next
             Dim izejvielas As Decimal = IzejvieluSumma()
-            PapildizmaksasProc = IIf(izejvielas = 0, 0D, CDec(IGrid1.Cells(1, "6").Value) / izejvielas * 100)
+            PapildizmaksasProc = If(izejvielas = 0, 0D, CDec(IGrid1.Cells(1, "6").Value) / izejvielas * 100)
             IGrid1.Cols.AutoWidth()
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -201,7 +202,7 @@ Friend Class frmpz16
         Dim izejvielas As Decimal = IzejvieluSumma()
         IGrid1.Cells(1, "6").Value = Apalot(izejvielas * PapildizmaksasProc / 100)
         IGrid1.Cells(1, "5").Value = izejvielas + CDec(IGrid1.Cells(1, "6").Value)
-        IGrid1.Cells(1, "4").Value = IIf(daudzums = 0, 0D, Apalot(CDec(IGrid1.Cells(1, "5").Value) / daudzums * 10000) * 0.0001D)
+        IGrid1.Cells(1, "4").Value = If(daudzums = 0, 0D, Apalot(CDec(IGrid1.Cells(1, "5").Value) / daudzums * 10000) * 0.0001D)
     End Sub
 
     ''' <summary>
@@ -260,7 +261,7 @@ Friend Class frmpz16
             End If
             If r = 1 And e.ColIndex = IGrid1.Cols("6").Index Then
                 Dim izejvielas As Decimal = IzejvieluSumma()
-                PapildizmaksasProc = IIf(izejvielas = 0, 0D, CDec(IGrid1.Cells(1, "6").Value) / izejvielas * 100)
+                PapildizmaksasProc = If(izejvielas = 0, 0D, CDec(IGrid1.Cells(1, "6").Value) / izejvielas * 100)
             End If
             Parrekinat()
             IGrid1.Cols.AutoWidth()
@@ -335,10 +336,10 @@ Friend Class frmpz16
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             DatuIevade.AddHronoKont(-1, hronoID, CStr(Val(Combo3.Text)).Trim, CDec(IGrid1.Cells(1, "3").Value), starpkonts, CStr(IGrid1.Cells(1, "1").Value), CDec(IGrid1.Cells(1, "5").Value), CDec(IGrid1.Cells(1, "5").Value), "", 1, "", "", "", CDbl(CDec(IGrid1.Cells(1, "4").Value)), "", "", "")
             For i As Integer = 3 To IGrid1.Rows.Count - 1
-                DatuIevade.AddHronoKont(-1, hronoID, starpkonts, CDec(IGrid1.Cells(i, "3").Value), CStr(Val(Combo1.Text)).Trim, CStr(IGrid1.Cells(i, "1").Value), CDec(IGrid1.Cells(i, "5").Value), CDec(IGrid1.Cells(i, "5").Value), "", 1, "", "", "", CDbl(CDec(IGrid1.Cells(i, "4").Value)), "", "", "")
+                DatuIevade.AddHronoKont(-1, hronoID, starpkonts, CDec(IGrid1.Cells(i, "3").Value), CStr(Val(Combo1.Text)).Trim, CStr(IGrid1.Cells(i, "1").Value), CDec(IGrid1.Cells(i, "5").Value), CDec(IGrid1.Cells(i, "5").Value), "", 4, "", "", "", CDbl(CDec(IGrid1.Cells(i, "4").Value)), "", "", "")
             Next
             If CDec(IGrid1.Cells(1, "6").Value) <> 0 Then
-                DatuIevade.AddHronoKont(-1, hronoID, starpkonts, 0, CStr(Val(cbPapaildIzmaksuKonts.Text)).Trim, "0", CDec(IGrid1.Cells(1, "6").Value), CDec(IGrid1.Cells(1, "6").Value), "Papildizmaksas", 2, "", "", "", 0, "", "", "")
+                DatuIevade.AddHronoKont(-1, hronoID, starpkonts, 0, CStr(Val(cbPapaildIzmaksuKonts.Text)).Trim, "0", CDec(IGrid1.Cells(1, "6").Value), CDec(IGrid1.Cells(1, "6").Value), "Papildizmaksas", 4, "", "", "", 0, "", "", "")
             End If
             If Val(GetAtslega("frmgrama-karta-radit")) = 1 Then
                 MessageBox.Show("Grāmatojums saglabāts !" & vbNewLine & "Reģistrēts ar unik. kārtas nr. " & hronoID, "", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -4,7 +4,8 @@ Imports VB = Microsoft.VisualBasic
 ''' <summary>
 ''' Pārcenošanas akts (Hrono.Tips 16): goods moved from the warehouse of Combo1 to the one of Combo3
 ''' at a new price, their average price raised by a markup and VAT. The goods pass through the
-''' intermediate account in Text3 at their old value; the markup is credited to the account in
+''' intermediate account in Text3 at their old value (the move out saved as Hronokont.Tips 4,
+''' as frmpz15 saves its write-off lines); the markup is credited to the account in
 ''' Text4 and the VAT to the one in Text5, both debited to the receiving warehouse with the goods'
 ''' code, so its average price becomes the new one. Columns: "1" code, "2" goods (value PreceID,
 ''' shown by name), "3" unit, "4" quantity, "5" price, "6" amount, "7" markup %, "8" markup,
@@ -39,8 +40,8 @@ Friend Class frmpz17
                 End Using
                 IGrid1.Rows.Clear()
                 cmd.Parameters.Clear()
-                ' Per goods line: the move out of the warehouse (Tips 1, credit the warehouse), the
-                ' move in (Tips 1, debit), the markup (Tips 2) and the VAT (Tips 3).
+                ' Per goods line: the move out of the warehouse at its price (Tips 4, like the write-off
+                ' lines of frmpz15), the move in (Tips 1), the markup (Tips 2) and the VAT (Tips 3).
                 cmd.CommandText = "SELECT Hronokont.Tips AS KTips, Hronokont.PreceID AS Kods, Mervieniba, DDaudzums, Cena, SummaLVL, DKonts, KKonts FROM Hronokont LEFT JOIN Prece ON Hronokont.PreceID = Prece.PreceID WHERE HronoID = ? ORDER BY HronokontID"
                 cmd.Parameters.AddWithValue("@HronoID", IDE)
                 Dim n As Integer = -1
@@ -48,10 +49,8 @@ Friend Class frmpz17
                     While r.Read
                         Select Case CInt(r("KTips"))
                             Case 1
-                                If CStr(r("KKonts")) = Text3.Text Then
-                                    IzveletiesKontu(Combo3, CStr(r("DKonts")))
-                                    Continue While
-                                End If
+                                IzveletiesKontu(Combo3, CStr(r("DKonts")))
+                            Case 4
                                 Text3.Text = CStr(r("DKonts"))
                                 IzveletiesKontu(Combo1, CStr(r("KKonts")))
                                 n = IGrid1.Rows.Add().Index
@@ -64,7 +63,6 @@ Friend Class frmpz17
                                 IGrid1.Cells(n, "8").Value = 0D
                                 IGrid1.Cells(n, "9").Value = 0D
                             Case 2
-                                IzveletiesKontu(Combo3, CStr(r("DKonts")))
                                 Text4.Text = CStr(r("KKonts"))
                                 IGrid1.Cells(n, "8").Value = CDec(r("SummaLVL"))
                             Case 3
@@ -76,7 +74,7 @@ Friend Class frmpz17
             End Using
             For i As Integer = 0 To IGrid1.Rows.Count - 1
                 Dim summa As Decimal = CDec(IGrid1.Cells(i, "6").Value)
-                IGrid1.Cells(i, "7").Value = IIf(summa = 0, 0D, Apalot(CDec(IGrid1.Cells(i, "8").Value) / summa * 100))
+                IGrid1.Cells(i, "7").Value = If(summa = 0, 0D, Apalot(CDec(IGrid1.Cells(i, "8").Value) / summa * 100))
             Next
             PievienotKopaRindu()
             Parrekinat(-1, -1)
@@ -178,7 +176,7 @@ Friend Class frmpz17
             Dim summa As Decimal = Apalot(CDec(IGrid1.Cells(rowis, "4").Value) * CDec(IGrid1.Cells(rowis, "5").Value))
             IGrid1.Cells(rowis, "6").Value = summa
             If colins = IGrid1.Cols("8").Index Then
-                IGrid1.Cells(rowis, "7").Value = IIf(summa = 0, 0D, Apalot(CDec(IGrid1.Cells(rowis, "8").Value) / summa * 100))
+                IGrid1.Cells(rowis, "7").Value = If(summa = 0, 0D, Apalot(CDec(IGrid1.Cells(rowis, "8").Value) / summa * 100))
             Else
                 IGrid1.Cells(rowis, "8").Value = Apalot(summa * CDec(IGrid1.Cells(rowis, "7").Value) / 100)
             End If
@@ -190,7 +188,7 @@ Friend Class frmpz17
         For i As Integer = 0 To kopa - 1
             IGrid1.Cells(i, "10").Value = CDec(IGrid1.Cells(i, "6").Value) + CDec(IGrid1.Cells(i, "8").Value) + CDec(IGrid1.Cells(i, "9").Value)
             Dim daudzums As Decimal = CDec(IGrid1.Cells(i, "4").Value)
-            IGrid1.Cells(i, "11").Value = IIf(daudzums = 0, 0D, Apalot(CDec(IGrid1.Cells(i, "10").Value) / daudzums * 10000) * 0.0001D)
+            IGrid1.Cells(i, "11").Value = If(daudzums = 0, 0D, Apalot(CDec(IGrid1.Cells(i, "10").Value) / daudzums * 10000) * 0.0001D)
             kopsummas(0) += CDec(IGrid1.Cells(i, "6").Value)
             kopsummas(1) += CDec(IGrid1.Cells(i, "8").Value)
             kopsummas(2) += CDec(IGrid1.Cells(i, "9").Value)
@@ -302,7 +300,7 @@ Friend Class frmpz17
                 Dim daudzums As Decimal = CDec(IGrid1.Cells(i, "4").Value)
                 Dim summa As Decimal = CDec(IGrid1.Cells(i, "6").Value)
                 Dim cena As Double = CDbl(CDec(IGrid1.Cells(i, "5").Value))
-                DatuIevade.AddHronoKont(-1, hronoID, Text3.Text, daudzums, no, kods, summa, summa, "", 1, "", "", "", cena, "", "", "")
+                DatuIevade.AddHronoKont(-1, hronoID, Text3.Text, daudzums, no, kods, summa, summa, "", 4, "", "", "", cena, "", "", "")
                 DatuIevade.AddHronoKont(-1, hronoID, uz, daudzums, Text3.Text, kods, summa, summa, "", 1, "", "", "", cena, "", "", "")
                 If CDec(IGrid1.Cells(i, "8").Value) <> 0 Then DatuIevade.AddHronoKont(-1, hronoID, uz, 0, Text4.Text, kods, CDec(IGrid1.Cells(i, "8").Value), CDec(IGrid1.Cells(i, "8").Value), "Uzcenojums", 2, "", "", "", 0, "", "", "")
                 If CDec(IGrid1.Cells(i, "9").Value) <> 0 Then DatuIevade.AddHronoKont(-1, hronoID, uz, 0, Text5.Text, kods, CDec(IGrid1.Cells(i, "9").Value), CDec(IGrid1.Cells(i, "9").Value), "PVN", 3, "", "", "", 0, "", "", "")
