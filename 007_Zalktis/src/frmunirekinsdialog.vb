@@ -62,10 +62,12 @@ Friend Class frmunirekinsdialog
             IGrid2.Cells(IGrid2.Rows.Count - 1, "Dokuments").Value = Convert.ToString(r("DocName")) & " " & Convert.ToString(r("Rezerve1")) & " " & Convert.ToString(r("DocNr"))
             IGrid2.Cells(IGrid2.Rows.Count - 1, "Summa").Value = CDec(r("Kopsumma"))
         Next
+        IGrid2_CurCellChanged(IGrid2, EventArgs.Empty)
     End Sub
 
     ''' <summary>
-    ''' A chosen payment's sum is offered as the amount to link.
+    ''' A chosen payment's sum is offered as the amount to link (also for the row the filled list
+    ''' starts on).
     ''' </summary>
     Private Sub IGrid2_CurCellChanged(sender As Object, e As EventArgs) Handles IGrid2.CurCellChanged
         If Not IsNothing(IGrid2.CurRow) Then txt_Summa.Text = CDec(IGrid2.Cells(IGrid2.CurRow.Index, "Summa").Value).ToString("0.00")

@@ -23,7 +23,18 @@ Public Class InvoiceTests
     End Property
 
     Public Sub New()
+        ' The invoice windows open inside the main window, whose start shows the database list
+        ' (frmSplash), which closes the connection: the company database is opened again after it,
+        ' as a user opens one.
         Formas.frmMain.Show()
+        Application.DoEvents()
+        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            s.Close()
+        Next
+        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
+        ' The code database (units of measure) lies next to the program, here next to the tests.
+        Module1.ConnectienStringForCode = Module1.ConnectienStringForCode.Substring(0, Module1.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
+            IO.Path.Combine(IO.Path.GetDirectoryName(GetType(InvoiceTests).Assembly.Location), "kodi.vdb6")
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
         Sistēmdati.LietID = 1
@@ -38,11 +49,13 @@ Public Class InvoiceTests
         DatuIevade.SetAtslega("frmpzpar-izejppr-kredatlaide", "6110")
         DatuIevade.SetAtslega("frmpzpar-izejppr-kredpvn21", "5721")
         DatuIevade.SetAtslega("frmpzpar-izejppr-kredpvn12", "5721")
+        DatuIevade.AddPersonal(-1, "SIA Zalktis tests", "Rīga", "Brīvības 1", "", "", "", "", "", "40000000001", "", "", 2, 0, "", "", 0, "", "LV-1050", 0, "", "", 1, 0, 0)
         DatuIevade.AddAccount("2310", "Pircēju parādi", "EUR", 1, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("2620", "Norēķinu konts bankā", "EUR", 1, 2, "", "", 0, 0, 1)
         DatuIevade.AddAccount("6110", "Ieņēmumi no pakalpojumiem", "EUR", 1, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("5721", "PVN", "EUR", 1, 0, "", "", 0, 0, 1)
         Klients = DatuIevade.AddPersonal(-1, "SIA Pircējs", "Rīga", "Iela 1", "", "", "", "", "", "40001234567", "LV40001234567", "", 0, 0, "gramatvediba@pircejs.lv", "", 0, "", "LV-1001", 0, "", "", 1, 0, 0)
+        Ziņas.Teksti.Clear()
     End Sub
 
     Public Shadows Sub Dispose() Implements IDisposable.Dispose
@@ -50,6 +63,7 @@ Public Class InvoiceTests
             f.Close()
             f.Dispose()
         Next
+        Formas.frmMain = Nothing
         Ziņas.Dispose()
         MyBase.Dispose()
     End Sub
@@ -340,8 +354,8 @@ Public Class InvoiceTests
 
     ''' <summary>
     ''' Answers the modal dialogs the code shows while a test runs, keeping their texts: a WinForms
-    ''' timer, which ticks inside the dialog's own message loop, closes each with Yes when it asks
-    ''' a question and with OK otherwise.
+    ''' timer, which ticks inside the dialog's own message loop, presses Yes when it asks a question
+    ''' and its first button otherwise.
     ''' </summary>
     Private Class Ziņojumi
         Implements IDisposable
@@ -355,7 +369,9 @@ Public Class InvoiceTests
                 Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
                 If teksts Is Nothing Then teksts = String.Join(Environment.NewLine, Vadīklas(f).OfType(Of Label)().Select(Function(l) l.Text))
                 Teksti.Add(teksts)
-                f.DialogResult = If(Vadīklas(f).OfType(Of Button)().Any(Function(b) b.DialogResult = DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
+                Dim pogas = Vadīklas(f).OfType(Of Button)().ToList()
+                Dim poga = If(pogas.FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text = "Yes"), pogas.FirstOrDefault())
+                If poga Is Nothing Then f.DialogResult = DialogResult.OK Else poga.PerformClick()
             Next
         End Sub
 
