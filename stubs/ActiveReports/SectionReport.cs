@@ -1,10 +1,11 @@
 // Stand-in for the ActiveReports section report engine (GrapeCity.ActiveReports.SectionReport): a plain engine
 // that runs a report the way the program's reports expect. Run raises ReportStart and DataInitialize, then
-// FetchData until a handler leaves EOF True (it starts True for each call), and lays the sections out on pages
-// in order: report header, page header, group headers (a new group each time the GroupHeader's DataField
-// changes), detail, group footers, report footer, page footer; then PageEnd. TextBoxes show their DataField
-// from Fields, or a summary (Sum or Count; GrandTotal, SubTotal reset by its SummaryGroup, PageTotal,
-// PageCount); ReportInfo shows page numbers. A SubReport runs its report inside its section.
+// FetchData until a handler leaves EOF True (it starts True for each call; a report with no FetchData handler
+// prints its detail once), and lays the sections out on pages in order: report header, page header, group
+// headers (a new group each time the GroupHeader's DataField changes), detail, group footers, report footer,
+// page footer; then PageEnd. TextBoxes show their DataField from Fields, or a summary (Sum or Count; GrandTotal,
+// SubTotal reset by its SummaryGroup, PageTotal, PageCount); ReportInfo shows page numbers. A SubReport runs its
+// report inside its section.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -108,6 +109,8 @@ namespace GrapeCity.ActiveReports
 
         internal void OnReportStart() => ReportStart?.Invoke(this, EventArgs.Empty);
         internal void OnDataInitialize() => DataInitialize?.Invoke(this, EventArgs.Empty);
+        /// <summary>A report with no FetchData handler is unbound: its detail prints once.</summary>
+        internal bool Unbound => FetchData == null;
         internal void OnFetchData(FetchEventArgs e) => FetchData?.Invoke(this, e);
         internal void OnPageEnd() => PageEnd?.Invoke(this, EventArgs.Empty);
     }
@@ -174,6 +177,7 @@ namespace GrapeCity.ActiveReports
             {
                 var e = new SectionReport.FetchEventArgs();
                 _report.OnFetchData(e);
+                if (_report.Unbound && rows == 0) e.EOF = false;
                 if (e.EOF) break;
                 var now = _report.Fields.Snapshot();
                 var newKeys = _groups.Select(g => string.IsNullOrEmpty(g.DataField) || !now.TryGetValue(g.DataField, out var k) ? null : k).ToArray();
