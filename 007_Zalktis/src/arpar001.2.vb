@@ -13,7 +13,7 @@ Partial Public Class arpar001
     ''' a are escaped so they print as the literal word "gada" rather than acting as format codes.
     ''' The month name is appended after the day.
     ''' </summary>
-    Private Sub arpar001_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpar001_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 50:     Me.Label154.Text = "Mērvienība: " & Module1.Sistēmdati.BilancesValuta
@@ -116,7 +116,7 @@ ErrorHandler:
     ''' <summary>
     ''' Sets the page to portrait before any data is laid out.
     ''' </summary>
-    Private Sub arpar01_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpar01_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    Zalktis.Zalktis_Citi.arDruka.arSetPortrets(Me)
 9000:   Exit Sub

@@ -22,6 +22,11 @@ Public Class arpar001_atsifr
         MyBase.Dispose(disposing)
     End Sub
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PageHeader1 = New GrapeCity.ActiveReports.SectionReportModel.PageHeader

@@ -17,6 +17,11 @@ Partial Public Class arpar001v3_atsifr
     'NOTE: The following procedure is required by the ActiveReports Designer
     'It can be modified using the ActiveReports Designer.
     'Do not modify it using the code editor.
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PageHeader1 = New GrapeCity.ActiveReports.SectionReportModel.PageHeader()

@@ -50,7 +50,7 @@ Partial Public Class arpar011v2
     ''' the wrong place or to 0. The handler is not bound with a Handles clause, so it runs only if
     ''' attached to the report's DataInitialize event elsewhere.
     ''' </summary>
-    Private Sub arpar011v2_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpar011v2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 
 10:     On Error GoTo ErrorHandler
 50:     Label154.Text = "Mērvienība: " & Sistēmdati.BilancesValuta
@@ -210,7 +210,7 @@ ErrorHandler:
     ''' Sets page orientation through arDruka before any section is laid out. Like DataInitialize,
     ''' this has no Handles clause and must be attached to the ReportStart event elsewhere.
     ''' </summary>
-    Private Sub arpar011v2_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpar011v2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    arDruka.arSetPortrets(Me)

@@ -14,6 +14,11 @@ Partial Public Class arpar011v2_atsifr
     Private WithEvents PageHeader1 As GrapeCity.ActiveReports.SectionReportModel.PageHeader
     Private WithEvents Detail1 As GrapeCity.ActiveReports.SectionReportModel.Detail
     Private WithEvents PageFooter1 As GrapeCity.ActiveReports.SectionReportModel.PageFooter
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PageHeader1 = New GrapeCity.ActiveReports.SectionReportModel.PageHeader()

@@ -11,7 +11,7 @@ Partial Public Class arpar11
   ''' with vbCrLf, and the doubled quotes print as plain quote marks. Fields "1" to "8" are added by
   ''' name, in that order, on every run of this handler.
   ''' </summary>
-  Private Sub arpar11_DataInitialize(sender As Object, e As EventArgs)
+  Private Sub arpar11_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10: On Error GoTo ErrorHF
 200: Label10.Text = frmpar11.DateTimePicker1.Value.Year.ToString
 

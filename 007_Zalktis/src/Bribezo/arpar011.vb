@@ -1,94 +1,15 @@
 Imports Zalktis
-Imports Bribezo.Bribezo_Citi
-Imports Bribezo.Bribezo_DB
 
-Namespace Global.Bribezo
 Partial Public Class arpar011
     Inherits GrapeCity.ActiveReports.SectionReport
 
-    ''' <summary>
-    ''' Each statement line uses two labels, one for grid column "5" and one for column "6". Label
-    ''' numbers don't show the pairing or the column: for rows "4" and "6" the higher-numbered label
-    ''' gets column "5". Follow the assignments in DataInitialize when moving fields.
-    ''' </summary>
-    Friend WithEvents Label130 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label141 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label152 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label154 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label158 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label164 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label169 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label170 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label173 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label176 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label179 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label182 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label185 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label188 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label191 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label197 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label203 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label209 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label212 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label218 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label221 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label227 As GrapeCity.ActiveReports.SectionReportModel.Label
-    ''' <summary>
-    ''' Label312 gets the period for each picker: the year, a literal "gada" (the backslashes stop
-    ''' those letters being read as format specifiers), the day, then the text Dažādi.Menesis
-    ''' returns for the month number. The two dates are joined by " - ".
-    ''' </summary>
-    Friend WithEvents Label312 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label388 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label1 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label2 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label3 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label4 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label5 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label6 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label7 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label9 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label10 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label11 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label12 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label13 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label14 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label15 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label16 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label18 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label19 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label22 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label23 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label25 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Friend WithEvents Label26 As GrapeCity.ActiveReports.SectionReportModel.Label
-    ''' <summary>
-    ''' These labels are Private, unlike the ones above, so only this class can set them.
-    ''' </summary>
-    Private WithEvents Label27 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label28 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label31 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label33 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label36 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label37 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label40 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label41 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label44 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label45 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label48 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label49 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label52 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label53 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label56 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label57 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label60 As GrapeCity.ActiveReports.SectionReportModel.Label
-    Private WithEvents Label61 As GrapeCity.ActiveReports.SectionReportModel.Label
 
     ''' <summary>
     ''' Fills the header and the two amount columns of every statement line. It reads frmpar011
     ''' through the form's default instance, so the two DateTimePickers and IGrid1 must be filled on
     ''' that same instance before the report runs.
     ''' </summary>
-    Private Sub arpar011_DataInitialize(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub arpar011_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Errs
 
 50:     Label154.Text = "Mērvienība: " & Sistēmdati.BilancesValuta
@@ -213,7 +134,7 @@ Partial Public Class arpar011
 1360:   Label61.Text = frmpar011.IGrid1.Cells("20", "6").Text
 
 1500:
-1510:   Label388.Text = Dažādi.BribezoVersija()
+1510:   Label388.Text = Dažādi.ZalktisVersija()
 
 9000:   Exit Sub
 ' Erl returns the last numbered label reached, which is why every statement carries a number. An
@@ -227,7 +148,7 @@ Errs:
     ''' Page setup goes through arDruka.arSetPortrets. If it fails, the error is logged and the
     ''' report keeps its designed layout.
     ''' </summary>
-    Private Sub arpar011_ReportStart(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub arpar011_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Errs
 100:    arDruka.arSetPortrets(Me)
 9000:   Exit Sub
@@ -238,4 +159,3 @@ Errs:
 9040:   Err.Clear()
     End Sub
 End Class
-End Namespace

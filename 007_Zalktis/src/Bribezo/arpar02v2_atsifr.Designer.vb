@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class arpar02v2_atsifr
     Inherits GrapeCity.ActiveReports.SectionReport
@@ -13,6 +12,11 @@ Partial Public Class arpar02v2_atsifr
     Private WithEvents PageHeader1 As GrapeCity.ActiveReports.SectionReportModel.PageHeader
     Private WithEvents Detail1 As GrapeCity.ActiveReports.SectionReportModel.Detail
     Private WithEvents PageFooter1 As GrapeCity.ActiveReports.SectionReportModel.PageFooter
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
 		Me.PageHeader1 = New GrapeCity.ActiveReports.SectionReportModel.PageHeader()
@@ -379,4 +383,3 @@ Partial Public Class arpar02v2_atsifr
     Private WithEvents Line2 As GrapeCity.ActiveReports.SectionReportModel.Line
     Private WithEvents TextBox7 As GrapeCity.ActiveReports.SectionReportModel.TextBox
 End Class
-End Namespace

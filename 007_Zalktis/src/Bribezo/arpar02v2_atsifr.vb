@@ -2,7 +2,6 @@ Imports Zalktis
 Imports GrapeCity.ActiveReports
 Imports GrapeCity.ActiveReports.SectionReportModel
 Imports System.Data.OleDb
-Namespace Global.Bribezo
 Public Class arpar02v2_atsifr
 
 
@@ -23,11 +22,11 @@ Public Class arpar02v2_atsifr
 56:     Dim DTkopa As Decimal
 
         'uzņēmuma nosaukums
-100:    Label158.Text = Bribezo_DB.DatuIegūšana.GetAtslega("Company")
+100:    Label158.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company")
         'uzņēmuma reģ. nr.
-110:    Label152.Text = "Reģ.Nr. " & Bribezo_DB.DatuIegūšana.GetAtslega("NMR")
+110:    Label152.Text = "Reģ.Nr. " & Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
         'pārskata periods
-120:    Label312.Text = "Pārskata periods: " & frmpar02v2.DateTimePicker1.Value.ToString("yyyy.\g\a\d\a dd.") & Bribezo_Citi.Dažādi.Menesis(frmpar02v2.DateTimePicker1.Value.Month) & " - " & frmpar02v2.DateTimePicker2.Value.ToString("yyyy.\g\a\d\a dd.") & Bribezo_Citi.Dažādi.Menesis(frmpar02v2.DateTimePicker2.Value.Month)
+120:    Label312.Text = "Pārskata periods: " & frmpar02v2.DateTimePicker1.Value.ToString("yyyy.\g\a\d\a dd.") & Zalktis_Citi.Dažādi.Menesis(frmpar02v2.DateTimePicker1.Value.Month) & " - " & frmpar02v2.DateTimePicker2.Value.ToString("yyyy.\g\a\d\a dd.") & Zalktis_Citi.Dažādi.Menesis(frmpar02v2.DateTimePicker2.Value.Month)
 
 
 150:    DB2est.CommandText = ("Select * FROM Parskats, Parskchild, Account  WHERE Parskatkods=250 " & _
@@ -48,20 +47,20 @@ Public Class arpar02v2_atsifr
 540:        If InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "A") > 0 Then
 550:            If InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "D") > 0 Then
 560:                If InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "+") > 0 Then
-570:                    Summa(i) = Bribezo_DB.DatuIegūšana.Saldoapr("DTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
+570:                    Summa(i) = Zalktis_DB.DatuIegūšana.Saldoapr("DTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
 580:                ElseIf InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "-") > 0 Then
-590:                    Summa(i) = -Bribezo_DB.DatuIegūšana.Saldoapr("DTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
+590:                    Summa(i) = -Zalktis_DB.DatuIegūšana.Saldoapr("DTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
 600:                End If
 610:            ElseIf InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "K") > 0 Then
 620:                If InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "+") > 0 Then
-630:                    Summa(i) = Bribezo_DB.DatuIegūšana.Saldoapr("KTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
+630:                    Summa(i) = Zalktis_DB.DatuIegūšana.Saldoapr("KTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
 640:                ElseIf InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "-") > 0 Then
-650:                    Summa(i) = -Bribezo_DB.DatuIegūšana.Saldoapr("KTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
+650:                    Summa(i) = -Zalktis_DB.DatuIegūšana.Saldoapr("KTA", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
 660:                End If
 670:            End If
 680:        ElseIf InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "S") > 0 Then
-690:            DTkopa = Bribezo_DB.DatuIegūšana.Saldoapr("DTB", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
-710:            Dim KTkopa As Decimal = Bribezo_DB.DatuIegūšana.Saldoapr("KTB", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
+690:            DTkopa = Zalktis_DB.DatuIegūšana.Saldoapr("DTB", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
+710:            Dim KTkopa As Decimal = Zalktis_DB.DatuIegūšana.Saldoapr("KTB", DB2reader.Item("Parskkonts"), datums1, datums2, "Ls", -1)
 720:            If InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "D") > 0 Then
 730:                If InStr(UCase(CStr(DB2reader.Item("Skaitisana"))), "+") > 0 Then
 740:                    Summa(i) = IIf(DTkopa > KTkopa, DTkopa - KTkopa, 0)
@@ -104,7 +103,7 @@ Public Class arpar02v2_atsifr
 ' After an error the rows read so far stay in the arrays, and the fields are not added if the
 ' error happens before that step.
 EndSub:
-9010:   Bribezo_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "arpar02v2_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+9010:   Zalktis_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "arpar02v2_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
 
     End Sub
@@ -159,7 +158,7 @@ EndSub:
 9000:   Exit Sub
 
 EndSub:
-9010:   Bribezo_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "arpar02v1_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+9010:   Zalktis_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "arpar02v1_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
 
     End Sub
@@ -171,13 +170,12 @@ EndSub:
     Private Sub arpar02v2_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo EndSub
 
-100:    Bribezo_Citi.arDruka.arSetPortrets(Me)
+100:    Zalktis_Citi.arDruka.arSetPortrets(Me)
 
 9000:   Exit Sub
 EndSub:
-9030:   Bribezo_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "ReportStart", Erl(), Err.Number, Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "ReportStart", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
 
 End Class
-End Namespace

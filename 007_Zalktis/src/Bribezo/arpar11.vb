@@ -1,6 +1,5 @@
 Imports Zalktis
 Imports GrapeCity.ActiveReports.Document
-Namespace Global.Bribezo
 Partial Public Class arpar11
     Inherits GrapeCity.ActiveReports.SectionReport
 
@@ -13,7 +12,7 @@ Partial Public Class arpar11
     ''' Copies one grid row per call into fields 1–8. With 3 rows, calls fetch rows 0–2 and the
     ''' fourth sets EOF, so an empty grid prints no rows.
     ''' </summary>
-    Private Sub arpar11_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpar11_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo err_
 
 30:     eArgs.EOF = False
@@ -37,24 +36,23 @@ Partial Public Class arpar11
 9000:   Exit Sub
 ' Setting EOF after logging stops fetching instead of retrying the failing row.
 err_:
-9030:   Bribezo_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 
 9060:   eArgs.EOF = True
 
     End Sub
 
-    Private Sub arpar11_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpar11_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo err_
 
-100:    Call Bribezo_Citi.arDruka.arSetPortrets(Me)
+100:    Call Zalktis_Citi.arDruka.arSetPortrets(Me)
 
 9000:   Exit Sub
 ' The error is logged and cleared, and the report keeps its current page setup.
 err_:
-9030:   Bribezo_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "ReportStart", Erl, Err.Number, Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "ReportStart", Erl, Err.Number, Err.Source, Err.Description)
 
 9040:   Call Err.Clear()
 
     End Sub
 End Class
-End Namespace
