@@ -3,12 +3,11 @@ Partial Public Class arbiedribas_bilance_2022
 
     ''' <summary>
     ''' Fills every label from the key store and from the grid on frmbiedribas_bilance_2022. The
-    ''' form must be open and its grid filled before the report runs. There is no Handles clause, so
-    ''' this runs only if it is attached to DataInitialize with AddHandler. The period line uses
+    ''' form must be open and its grid filled before the report runs. The period line uses
     ''' escaped letters for literal text: 31 Dec 2022 gives "2022.gada 31." followed by the month
     ''' text from Menesis(12).
     ''' </summary>
-    Private Sub arbiedribas_bilance_2022_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub arbiedribas_bilance_2022_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 
 10:     On Error GoTo Label1
 100:    Label154.Text = "Mērvienība: " & Sistēmdati.BilancesValuta
@@ -160,10 +159,9 @@ Label1:
     End Sub
 
     ''' <summary>
-    ''' There is no Handles clause, so this runs only if it is attached to ReportStart with
-    ''' AddHandler. Any error is logged and cleared, and the report still goes on to render.
+    ''' Any error is logged and cleared, and the report still goes on to render.
     ''' </summary>
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs)
+    Private Sub ar_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10: On Error GoTo Label1
 100:  Zalktis_Citi.arDruka.arSetPortrets(Me)
 

@@ -47,8 +47,7 @@ Partial Public Class arpar011v2
     ''' columns keyed "5" and "6". Each row prints as a pair of labels, the column "5" value and the
     ''' column "6" value. The numbered lines are not decoration: Erl() in the handler reports the
     ''' last numbered line reached, so removing or duplicating numbers makes the error log point to
-    ''' the wrong place or to 0. The handler is not bound with a Handles clause, so it runs only if
-    ''' attached to the report's DataInitialize event elsewhere.
+    ''' the wrong place or to 0.
     ''' </summary>
     Private Sub arpar011v2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 
@@ -207,8 +206,7 @@ ErrorHandler:
 9040:   Err.Clear()
     End Sub
     ''' <summary>
-    ''' Sets page orientation through arDruka before any section is laid out. Like DataInitialize,
-    ''' this has no Handles clause and must be attached to the ReportStart event elsewhere.
+    ''' Sets page orientation through arDruka before any section is laid out.
     ''' </summary>
     Private Sub arpar011v2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler

@@ -208,7 +208,7 @@ ErrorHandler:
             Me.SetBounds(0, 0, 716, 455)
         End If
 
-        DateTimePicker1.Value = DateAdd(DateInterval.Day, (1 - Day(Now)), Now)
+        DateTimePicker1.Value = DateAdd(DateInterval.Day, (1 - DateAndTime.Day(Now)), Now)
 
         IGrid1.Rows.Clear()
         IGrid1.Cols.Clear()

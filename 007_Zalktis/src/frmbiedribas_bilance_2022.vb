@@ -79,64 +79,64 @@ Friend Class frmbiedribas_bilance_2022
                 ' Each leaf row gets the sum for its line code, which is passed both as a number
                 ' and as text, and the two codes must match. Subtotal rows such as A1-2, A2-1,
                 ' P0-1-3 and the section rows are not fetched here because Parekinat derives them.
-                IGrid1.Cells("A1-1", MeneserVirs).Value = Atskrindsumma(240, 100, "100",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-1", MeneserVirs).Value = Atskrindsumma(240, 100, "100", "", Datums1k, Datums2k)
                 iecnum = 110
-                IGrid1.Cells("A1-2-1", MeneserVirs).Value = Atskrindsumma(240, 200, "200",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-2-1", MeneserVirs).Value = Atskrindsumma(240, 200, "200", "", Datums1k, Datums2k)
                 iecnum = 120
-                IGrid1.Cells("A1-2-2", MeneserVirs).Value = Atskrindsumma(240, 300, "300",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-2-2", MeneserVirs).Value = Atskrindsumma(240, 300, "300", "", Datums1k, Datums2k)
                 iecnum = 121
-                IGrid1.Cells("A1-2-3", MeneserVirs).Value = Atskrindsumma(240, 320, "320",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-2-3", MeneserVirs).Value = Atskrindsumma(240, 320, "320", "", Datums1k, Datums2k)
 
                 iecnum = 130
-                IGrid1.Cells("A1-3-1", MeneserVirs).Value = Atskrindsumma(240, 400, "400",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-3-1", MeneserVirs).Value = Atskrindsumma(240, 400, "400", "", Datums1k, Datums2k)
                 iecnum = 131
-                IGrid1.Cells("A1-3-2", MeneserVirs).Value = Atskrindsumma(240, 420, "420",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-3-2", MeneserVirs).Value = Atskrindsumma(240, 420, "420", "", Datums1k, Datums2k)
                 iecnum = 140
-                IGrid1.Cells("A1-3-3", MeneserVirs).Value = Atskrindsumma(240, 500, "500",, Datums1k, Datums2k)
+                IGrid1.Cells("A1-3-3", MeneserVirs).Value = Atskrindsumma(240, 500, "500", "", Datums1k, Datums2k)
 
                 iecnum = 150
-                IGrid1.Cells("A2-1-1", MeneserVirs).Value = Atskrindsumma(240, 600, "600",, Datums1k, Datums2k)
+                IGrid1.Cells("A2-1-1", MeneserVirs).Value = Atskrindsumma(240, 600, "600", "", Datums1k, Datums2k)
                 iecnum = 170
-                IGrid1.Cells("A2-1-2", MeneserVirs).Value = Atskrindsumma(240, 700, "700",, Datums1k, Datums2k)
+                IGrid1.Cells("A2-1-2", MeneserVirs).Value = Atskrindsumma(240, 700, "700", "", Datums1k, Datums2k)
 
                 iecnum = 180
-                IGrid1.Cells("A2-2", MeneserVirs).Value = Atskrindsumma(240, 800, "800",, Datums1k, Datums2k)
+                IGrid1.Cells("A2-2", MeneserVirs).Value = Atskrindsumma(240, 800, "800", "", Datums1k, Datums2k)
                 iecnum = 181
-                IGrid1.Cells("A2-3", MeneserVirs).Value = Atskrindsumma(240, 820, "820",, Datums1k, Datums2k)
+                IGrid1.Cells("A2-3", MeneserVirs).Value = Atskrindsumma(240, 820, "820", "", Datums1k, Datums2k)
 
                 iecnum = 190
-                IGrid1.Cells("A2-4", MeneserVirs).Value = Atskrindsumma(240, 900, "900",, Datums1k, Datums2k)
+                IGrid1.Cells("A2-4", MeneserVirs).Value = Atskrindsumma(240, 900, "900", "", Datums1k, Datums2k)
                 iecnum = 200
-                IGrid1.Cells("A2-5", MeneserVirs).Value = Atskrindsumma(240, 1000, "1000",, Datums1k, Datums2k)
+                IGrid1.Cells("A2-5", MeneserVirs).Value = Atskrindsumma(240, 1000, "1000", "", Datums1k, Datums2k)
 
                 iecnum = 210
-                IGrid1.Cells("P0-1-1", MeneserVirs).Value = Atskrindsumma(240, 2000, "2000",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-1-1", MeneserVirs).Value = Atskrindsumma(240, 2000, "2000", "", Datums1k, Datums2k)
                 iecnum = 220
-                IGrid1.Cells("P0-1-2", MeneserVirs).Value = Atskrindsumma(240, 2100, "2100",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-1-2", MeneserVirs).Value = Atskrindsumma(240, 2100, "2100", "", Datums1k, Datums2k)
                 iecnum = 230
-                IGrid1.Cells("P0-1-3-1", MeneserVirs).Value = Atskrindsumma(240, 2210, "2210",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-1-3-1", MeneserVirs).Value = Atskrindsumma(240, 2210, "2210", "", Datums1k, Datums2k)
                 iecnum = 231
-                IGrid1.Cells("P0-1-3-2", MeneserVirs).Value = Atskrindsumma(240, 2220, "2220",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-1-3-2", MeneserVirs).Value = Atskrindsumma(240, 2220, "2220", "", Datums1k, Datums2k)
 
                 iecnum = 240
-                IGrid1.Cells("P0-2-1", MeneserVirs).Value = Atskrindsumma(240, 2300, "2300",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-2-1", MeneserVirs).Value = Atskrindsumma(240, 2300, "2300", "", Datums1k, Datums2k)
                 iecnum = 250
-                IGrid1.Cells("P0-2-2", MeneserVirs).Value = Atskrindsumma(240, 2400, "2400",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-2-2", MeneserVirs).Value = Atskrindsumma(240, 2400, "2400", "", Datums1k, Datums2k)
                 iecnum = 251
-                IGrid1.Cells("P0-2-3", MeneserVirs).Value = Atskrindsumma(240, 2420, "2420",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-2-3", MeneserVirs).Value = Atskrindsumma(240, 2420, "2420", "", Datums1k, Datums2k)
 
 
                 iecnum = 260
-                IGrid1.Cells("P0-3-1", MeneserVirs).Value = Atskrindsumma(240, 2500, "2500",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-3-1", MeneserVirs).Value = Atskrindsumma(240, 2500, "2500", "", Datums1k, Datums2k)
                 iecnum = 270
-                IGrid1.Cells("P0-3-2", MeneserVirs).Value = Atskrindsumma(240, 2600, "2600",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-3-2", MeneserVirs).Value = Atskrindsumma(240, 2600, "2600", "", Datums1k, Datums2k)
                 iecnum = 271
-                IGrid1.Cells("P0-3-3", MeneserVirs).Value = Atskrindsumma(240, 2620, "2620",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-3-3", MeneserVirs).Value = Atskrindsumma(240, 2620, "2620", "", Datums1k, Datums2k)
                 iecnum = 280
-                IGrid1.Cells("P0-3-4", MeneserVirs).Value = Atskrindsumma(240, 2700, "2700",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-3-4", MeneserVirs).Value = Atskrindsumma(240, 2700, "2700", "", Datums1k, Datums2k)
 
                 iecnum = 300
-                IGrid1.Cells("P0-4", MeneserVirs).Value = Atskrindsumma(240, 2900, "2900",, Datums1k, Datums2k)
+                IGrid1.Cells("P0-4", MeneserVirs).Value = Atskrindsumma(240, 2900, "2900", "", Datums1k, Datums2k)
             Next
             ' Totals are computed after both passes so they reflect the newly fetched leaves.
             Parekinat()

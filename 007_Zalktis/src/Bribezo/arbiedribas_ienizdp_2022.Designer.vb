@@ -1,7 +1,6 @@
 Imports Zalktis
 Imports GrapeCity.ActiveReports
 Imports GrapeCity.ActiveReports.Document.Section
-Namespace Global.Bribezo
 Partial Public Class arbiedribas_ienizdp_2022
     Inherits GrapeCity.ActiveReports.SectionReport
 
@@ -19,4 +18,3 @@ Partial Public Class arbiedribas_ienizdp_2022
     End Sub
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMUzurnals
 #Region "Windows Form Designer generated code "
@@ -143,4 +142,3 @@ Partial Class frmMUzurnals
     Friend WithEvents ToolStripButton2 As ToolStripButton
 #End Region
 End Class
-End Namespace

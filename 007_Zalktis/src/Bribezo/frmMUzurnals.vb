@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 ''' <summary>
 ''' Monthly income and expense journal form, shown as a child of frmMain.
 ''' </summary>
@@ -128,7 +127,7 @@ Friend Class frmMUzurnals
 1137:       Rezultats = komanda.ExecuteReader()
 
 1138:       Do While Rezultats.Read()
-1139:           IGrid1.Cells(0, "7").Value = CDec(IGrid1.Cells(0, "7").Value) + Bribezo_DB.DatuIegūšana.Saldoapr("DTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1) - Bribezo_DB.DatuIegūšana.Saldoapr("KTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1)
+1139:           IGrid1.Cells(0, "7").Value = CDec(IGrid1.Cells(0, "7").Value) + Zalktis_DB.DatuIegūšana.Saldoapr("DTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1) - Zalktis_DB.DatuIegūšana.Saldoapr("KTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1)
 
 1141:       Loop
 
@@ -139,7 +138,7 @@ Friend Class frmMUzurnals
 1145:       Rezultats = komanda.ExecuteReader()
 
 1146:       Do While Rezultats.Read()
-1147:           IGrid1.Cells(0, "9").Value = CDec(IGrid1.Cells(0, "9").Value) + Bribezo_DB.DatuIegūšana.Saldoapr("DTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1) - Bribezo_DB.DatuIegūšana.Saldoapr("KTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1)
+1147:           IGrid1.Cells(0, "9").Value = CDec(IGrid1.Cells(0, "9").Value) + Zalktis_DB.DatuIegūšana.Saldoapr("DTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1) - Zalktis_DB.DatuIegūšana.Saldoapr("KTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1)
 
 1148:       Loop
 
@@ -150,7 +149,7 @@ Friend Class frmMUzurnals
 1152:       Rezultats = komanda.ExecuteReader()
 
 1153:       Do While Rezultats.Read()
-1154:           IGrid1.Cells(0, "11").Value = CDec(IGrid1.Cells(0, "11").Value) + Bribezo_DB.DatuIegūšana.Saldoapr("DTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1) - Bribezo_DB.DatuIegūšana.Saldoapr("KTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1)
+1154:           IGrid1.Cells(0, "11").Value = CDec(IGrid1.Cells(0, "11").Value) + Zalktis_DB.DatuIegūšana.Saldoapr("DTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1) - Zalktis_DB.DatuIegūšana.Saldoapr("KTS", CStr(Rezultats("Parskkonts")), DateTimePicker1.Value, DateTimePicker1.Value, "Ls", -1)
 
 1155:       Loop
 
@@ -193,7 +192,7 @@ Friend Class frmMUzurnals
 ' in this method should stay unique.
 Kluda:
 9020:   Me.Cursor = Cursors.Default
-9030:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Sub Command1_Click", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Sub Command1_Click", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
 
@@ -241,7 +240,7 @@ Kluda:
 9000:   Exit Function
 Kluda:
 9020:   Me.Cursor = Cursors.Default
-9030:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Function Aprekinatsub1", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Function Aprekinatsub1", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
 
     End Function
@@ -317,7 +316,7 @@ Kluda:
 9000:   Exit Sub
 Kluda:
 9020:   Me.Cursor = Cursors.Default
-9030:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Form_Load", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_Load", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
 
@@ -338,13 +337,13 @@ Kluda:
 40:         If IsNumeric(e.NewText) Then
                 ' Rounded before commit, so the cell never holds more precision than Apalot
                 ' leaves.
-                e.NewValue = Bribezo_Citi.Dažādi.Apalot(CDec(e.NewText))
+                e.NewValue = Zalktis_Citi.Dažādi.Apalot(CDec(e.NewText))
             End If
 50:     End If
 9000:   Exit Sub
 Kluda:
 9020:   Me.Cursor = Cursors.Default
-9030:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "iGrid1_BeforeCommitEdit", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
+9030:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "iGrid1_BeforeCommitEdit", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
 
@@ -379,15 +378,14 @@ Kluda:
 
 160:    Cursor.Current = Cursors.Default
 
-170:    Bribezo_Citi.Dažādi.ParaditF(forma)
-171:    Bribezo_Citi.Dažādi.ParaditF(forma2)
+170:    Zalktis_Citi.Dažādi.ParaditF(forma)
+171:    Zalktis_Citi.Dažādi.ParaditF(forma2)
 
 
 9000:   Exit Sub
 
 Kluda:
 10000:  Cursor.Current = Cursors.Default
-10030:  Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "ToolStripButton2_Click", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
+10030:  Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "ToolStripButton2_Click", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 End Class
-End Namespace
