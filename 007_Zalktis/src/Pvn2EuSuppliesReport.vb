@@ -3,7 +3,7 @@ Imports Zalktis.Zalktis_Citi
 
 ''' <summary>
 ''' Report for the PVN2 annex. The header and footer are filled once in DataInitialize, and detail
-''' rows are read from the frmpvn07.IGridPVN2 grid in FetchData.
+''' rows are read from the VatReportForm.IGridPVN2 grid in FetchData.
 ''' </summary>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class Pvn2EuSuppliesReport
@@ -117,9 +117,14 @@ Public Class Pvn2EuSuppliesReport
     'NOTE: The following procedure is required by the ActiveReports Designer
     'It can be modified using the ActiveReports Designer.
     'Do not modify it using the code editor.
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Pvn2ReportResources))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Pvn2EuSuppliesReport))
         Me.Detail = New GrapeCity.ActiveReports.SectionReportModel.Detail()
         Me.ColumnOneText = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
         Me.ColumnTwoText = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
@@ -1661,12 +1666,12 @@ Public Class Pvn2EuSuppliesReport
 390:    Me.Label143.Text = Mid(nr, 12, 1)
 400:    Me.Label142.Text = Mid(nr, 13, 1)
 
-410:    Me.Label122.Text = Mid(frmpvn07.ComboBox1.Text, 1, 1)
-420:    Me.Label123.Text = Mid(frmpvn07.ComboBox1.Text, 2, 1)
-430:    Me.Label124.Text = Mid(frmpvn07.ComboBox1.Text, 3, 1)
-440:    Me.Label125.Text = Mid(frmpvn07.ComboBox1.Text, 4, 1)
-460:    Me.Label127.Text = Mid((frmpvn07.ComboBox2.SelectedIndex + 1).ToString("00"), 1, 1)
-470:    Me.Label128.Text = Mid((frmpvn07.ComboBox2.SelectedIndex + 1).ToString("00"), 2, 1)
+410:    Me.Label122.Text = Mid(VatReportForm.ComboBox1.Text, 1, 1)
+420:    Me.Label123.Text = Mid(VatReportForm.ComboBox1.Text, 2, 1)
+430:    Me.Label124.Text = Mid(VatReportForm.ComboBox1.Text, 3, 1)
+440:    Me.Label125.Text = Mid(VatReportForm.ComboBox1.Text, 4, 1)
+460:    Me.Label127.Text = Mid((VatReportForm.ComboBox2.SelectedIndex + 1).ToString("00"), 1, 1)
+470:    Me.Label128.Text = Mid((VatReportForm.ComboBox2.SelectedIndex + 1).ToString("00"), 2, 1)
 
 651:    If CInt(Val(DatuIegūšana.GetAtslega("atbildigapersona"))) = 0 Then
 660:        Me.Label389.Text = "/" & DatuIegūšana.GetAtslega("DirektorsAmats") & " " & DatuIegūšana.GetAtslega("Direktors") & "/"
@@ -1701,14 +1706,14 @@ BeigasDataInitialize:
 
 30:     eArgs.EOF = False
 
-50:     If rindaskaits > frmpvn07.IGridPVN2.Rows.Count - 1 Then
+50:     If rindaskaits > VatReportForm.IGridPVN2.Rows.Count - 1 Then
 60:         eArgs.EOF = True
 70:         Exit Sub
         End If
-110:    Me.Fields("1").Value = frmpvn07.IGridPVN2.Cells(rindaskaits, "ValstsKods").Value
-120:    Me.Fields("2").Value = frmpvn07.IGridPVN2.Cells(rindaskaits, "PvnNr").Value
-130:    Me.Fields("3").Value = frmpvn07.IGridPVN2.Cells(rindaskaits, "Summa").Value
-140:    Me.Fields("4").Value = frmpvn07.IGridPVN2.Cells(rindaskaits, "K").Value
+110:    Me.Fields("1").Value = VatReportForm.IGridPVN2.Cells(rindaskaits, "ValstsKods").Value
+120:    Me.Fields("2").Value = VatReportForm.IGridPVN2.Cells(rindaskaits, "PvnNr").Value
+130:    Me.Fields("3").Value = VatReportForm.IGridPVN2.Cells(rindaskaits, "Summa").Value
+140:    Me.Fields("4").Value = VatReportForm.IGridPVN2.Cells(rindaskaits, "K").Value
 
 150:    rindaskaits = rindaskaits + 1
 

@@ -12,7 +12,7 @@ Partial Friend Class VatReportForm
     ''' numeric line labels let Erl() tell ErrorSystem.Kluda which statement failed. An existing
     ''' file is never overwritten: the user must pick a new name.
     ''' </summary>
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         'Saglabā rādijuma rezultātus
 10:     On Error GoTo Errorhand7
 11:     If CInt(ComboBox1.Text) < 2013 Then

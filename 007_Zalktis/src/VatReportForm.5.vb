@@ -15,7 +15,7 @@ Partial Class VatReportForm
     ''' Rows.Add appends at the end, so Rows.Count - 1 is always the new row; every default below
     ''' targets it.
     ''' </summary>
-    Private Sub Command2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Command2_Click(sender As System.Object, e As System.EventArgs) Handles Command2.Click
 10:     On Error GoTo L0
 20:     IGridPVN1I.Rows.Add()
 21:     IGridPVN1I.Cells.Item(IGridPVN1I.Rows.Count - 1, "1").Value = ""
@@ -38,7 +38,7 @@ L0:
     ''' This only toggles visibility. Whatever is typed in TextBox1 and TextBox2 stays in place
     ''' while they are hidden.
     ''' </summary>
-    Private Sub CheckBox2_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox2.CheckedChanged
 10:     On Error GoTo L0
 100:    If CheckBox2.Checked = False Then
 110:        Label4.Visible = False
@@ -61,7 +61,7 @@ L0:
     ''' This removes only the current row, without asking for confirmation. With no current row the
     ''' user gets a message and nothing changes.
     ''' </summary>
-    Private Sub Command3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Command3_Click(sender As System.Object, e As System.EventArgs) Handles Command3.Click
 10:     On Error GoTo L0
 20:     If IsNothing(IGridPVN1I.CurRow) = True Then
 30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -77,7 +77,7 @@ L0:
     ''' <summary>
     ''' Column "1" keeps its width. Every other edited column is resized to fit its content.
     ''' </summary>
-    Private Sub IGridPVN1I_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN1I_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGridPVN1I.AfterCommitEdit
 10:     On Error GoTo L0
 100:    If IGridPVN1I.Cols(e.ColIndex).Key <> "1" Then IGridPVN1I.Cols(e.ColIndex).AutoWidth()
 9560:   Exit Sub
@@ -90,7 +90,7 @@ L0:
     ''' Columns are matched by position (3, 4, 7), not by key. Reordering the columns changes which
     ''' cells get rounded or parsed as dates.
     ''' </summary>
-    Private Sub IGridPVN1I_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN1I_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGridPVN1I.BeforeCommitEdit
 10:     On Error GoTo L0
 100:    If e.ColIndex = 3 Or e.ColIndex = 4 Then
 110:        If IsNumeric(e.NewText) = True Then
@@ -112,7 +112,7 @@ L0:
 9590:   ErrorSystem.Kluda("frmpvn07", "IGridPVN1I_BeforeCommitEdit", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 10:     On Error GoTo L0
 100:    MessageBox.Show("Aprēķināt komanda aprēķina visu informāciju uzreiz visos pielikumos." & Chr(13) & Chr(10) & _
                         "Tad varat pārbaudīt visus pielikumus un ja nepieciešams, pielabot." & Chr(13) & Chr(10) & _
@@ -128,7 +128,7 @@ L0:
     ''' The same add pattern is used here, plus PersonalID set to -1 and row heights refit after the
     ''' defaults are filled.
     ''' </summary>
-    Private Sub Button2_Click(eventSender As System.Object, eventArgs As System.EventArgs)
+    Private Sub Button2_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles Button2.Click
 10:     On Error GoTo L0
 20:     PersonalIncomeGrid.Rows.Add()
 21:     PersonalIncomeGrid.Cells.Item(PersonalIncomeGrid.Rows.Count - 1, "1").Value = ""
@@ -147,7 +147,7 @@ L0:
 9590:   ErrorSystem.Kluda("frmpvn07", "Button2_Click", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
-    Private Sub Button1_Click(eventSender As System.Object, eventArgs As System.EventArgs)
+    Private Sub Button1_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles Button1.Click
 10:     On Error GoTo L0
 20:     If IsNothing(PersonalIncomeGrid.CurRow) = True Then
 30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -160,7 +160,7 @@ L0:
 9590:   ErrorSystem.Kluda("frmpvn07", "Button1_Click", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
-    Private Sub IGridPVN1III_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN1III_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles PersonalIncomeGrid.AfterCommitEdit
 10:     On Error GoTo L0
 100:    PersonalIncomeGrid.Cols(e.ColIndex).AutoWidth()
 9560:   Exit Sub
@@ -173,7 +173,7 @@ L0:
     ''' This handler has no On Error, so a failed CDec or CDate leaves the event without being
     ''' logged through ErrorSystem.
     ''' </summary>
-    Private Sub IGridPVN1III_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN1III_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles PersonalIncomeGrid.BeforeCommitEdit
         If e.ColIndex = 7 Then
             If IsDate(e.NewText) = True Then
                 e.NewValue = CDate(e.NewText)
@@ -194,13 +194,13 @@ L0:
     ''' <summary>
     ''' Column "3" is left out of the width refit here. This handler also has no error handling.
     ''' </summary>
-    Private Sub IGridPVN1II_AfterCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN1II_AfterCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles PaymentsGrid.AfterCommitEdit
         If PaymentsGrid.Cols(e.ColIndex).Key <> "3" Then PaymentsGrid.Cols(e.ColIndex).AutoWidth()
     End Sub
     ''' <summary>
     ''' In this grid the date column is index 8, not 7 as in the other grids.
     ''' </summary>
-    Private Sub IGridPVN1II_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN1II_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles PaymentsGrid.BeforeCommitEdit
 10:     On Error GoTo L0
 100:    If e.ColIndex = 3 Or e.ColIndex = 4 Then
 110:        If IsNumeric(e.NewText) = True Then
@@ -221,7 +221,7 @@ L0:
 9580:   Me.Cursor = Cursors.Default
 9590:   ErrorSystem.Kluda("frmpvn07", "IGridPVN1II_BeforeCommitEdit", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
-    Private Sub IGridPVN2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGridPVN2.AfterCommitEdit
 10:     On Error GoTo L0
 100:    IGridPVN2.Cols(e.ColIndex).AutoWidth()
 9560:   Exit Sub
@@ -232,7 +232,7 @@ L0:
     ''' <summary>
     ''' The signature takes plain EventArgs and refits every column, not only the edited one.
     ''' </summary>
-    Private Sub IGridPVN5_AfterCommitEdit(sender As Object, e As EventArgs)
+    Private Sub IGridPVN5_AfterCommitEdit(sender As Object, e As EventArgs) Handles IGridPVN5.AfterCommitEdit
         On Error GoTo L0
         ' These statements have no line labels, so Erl() logs 0 for any error raised here.
         IGridPVN5.Cols.AutoWidth()
@@ -241,7 +241,7 @@ L0:
 9580:   Me.Cursor = Cursors.Default
 9590:   ErrorSystem.Kluda("frmpvn07", "IGridPVN5_AfterCommitEdit", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
-    Private Sub IGridPVN5_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN5_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGridPVN5.BeforeCommitEdit
         On Error GoTo L0
         ' This grid matches the amount column by key "Summa" instead of by position, so column
         ' order does not matter here.
@@ -262,7 +262,7 @@ L0:
     ''' Only columns "4", "5", "6" and "9" get defaults. Every other cell of the new row starts
     ''' empty.
     ''' </summary>
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
 10:     On Error GoTo L0
 20:     PaymentsGrid.Rows.Add()
 30:     PaymentsGrid.Cells.Item(PaymentsGrid.Rows.Count - 1, "4").Value = 0D
@@ -280,7 +280,7 @@ L0:
     ''' Text that is not a date is silently replaced by the current date and time. The entry is not
     ''' rejected.
     ''' </summary>
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
 10:     On Error GoTo L0
 20:     If IsNothing(PaymentsGrid.CurRow) = True Then
 30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -294,7 +294,7 @@ L0:
     End Sub
 
     'PVN2 Darījumi ārvalstīs reģistrētām personām-saņēmējām
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 10:     On Error GoTo L0
 100:    PVN2_rindinas_pievienosana()
 9560:   Exit Sub
@@ -318,7 +318,7 @@ L0:
 9580:   Me.Cursor = Cursors.Default
 9590:   ErrorSystem.Kluda("frmpvn07", "PVN2_rindinas_pievienosana", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
 10:     On Error GoTo L0
 20:     If IsNothing(IGridPVN2.CurRow) = True Then
 30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)

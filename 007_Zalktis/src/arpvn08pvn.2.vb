@@ -44,7 +44,7 @@ Partial Public Class arpvn08pvn
     ''' cells are read by row key and column index: rows 40 to 51 from column 2, rows 52 to 56 from
     ''' column 6, rows 60 to 66 from column 4, and "67-57" and "P-S" from both columns 4 and 6.
     ''' </summary>
-    Private Sub arpvn08pvn_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpvn08pvn_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo vajag
 20:
 200:    Label122.Text = Mid(frmpvn08.ComboBox1.Text.Trim, 1, 1)

@@ -48,7 +48,7 @@ Partial Public Class arpvn09pvn
   ''' returns "" past the end of the text, so short input leaves its trailing boxes blank instead of
   ''' failing.
   ''' </summary>
-  Private Sub arpvn09pvn_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub arpvn09pvn_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:
     ' Each step sits under a numeric label, so Erl() in the handler reports the last label passed
     ' before a failure. A statement added without its own label is reported under the label before

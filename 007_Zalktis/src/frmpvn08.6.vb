@@ -7,7 +7,7 @@ Partial Friend Class frmpvn08
     ''' <summary>
     ''' Datņu eksportēšana valsts vien. administrācijai
     ''' </summary>
-    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
 
 10:     On Error GoTo ErrorHandler1
 

@@ -12,7 +12,7 @@ Partial Friend Class frmpvn09
     ''' Builds the return grid and the four appendix grids, then runs each appendix's button handler
     ''' once, after that grid's columns and lists are in place.
     ''' </summary>
-    Private Sub frmpvn09_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frmpvn09_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
 80:
 90:

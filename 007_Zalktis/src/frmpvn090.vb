@@ -8,7 +8,7 @@ Partial Friend Class frmpvn09
   ''' <summary>
   ''' Totals are recalculated after every committed cell edit.
   ''' </summary>
-  Private Sub IGridPVN_AfterCommitEdit(sender As Object, e As iGAfterCommitEditEventArgs)
+  Private Sub IGridPVN_AfterCommitEdit(sender As Object, e As iGAfterCommitEditEventArgs) Handles IGridPVN.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 20:     AprekinatPVNkopsummas()
 

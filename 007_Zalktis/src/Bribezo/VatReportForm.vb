@@ -1,12 +1,8 @@
 Imports Zalktis
 Imports System.Data.OleDb
-Namespace Global.Bribezo
 Partial Friend Class VatReportForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
-    Friend WithEvents PaymentsGrid As TenTec.Windows.iGridLib.iGrid
 
     'Pievienotas vērtības nodokļa 1.EI datu apkopojums - 1.kolonna
     Private Sub AprekinatPVN1II()
@@ -132,8 +128,7 @@ Partial Friend Class VatReportForm
 ' line numbers. Unnumbered lines report the number above them.
 Label0:
 9580:   Cursor = Cursors.Default
-9590:   Bribezo_Citi.ErrorSystem.Kluda("frmpvn07", "AprekinatPVN1II", Erl(), Err.Number, Err.Source, Err.Description)
+9590:   Zalktis_Citi.ErrorSystem.Kluda("frmpvn07", "AprekinatPVN1II", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
 
 End Class
-End Namespace

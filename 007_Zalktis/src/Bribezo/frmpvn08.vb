@@ -1,25 +1,20 @@
 Imports Zalktis
-Imports Bribezo.Bribezo_Citi
 
-Namespace Global.Bribezo
 Partial Friend Class frmpvn08
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
-    Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents IGridPVN1I As TenTec.Windows.iGridLib.iGrid
     Friend WithEvents IGridPVN1III As TenTec.Windows.iGridLib.iGrid
-    Friend WithEvents IGridPVN1II As TenTec.Windows.iGridLib.iGrid
-    Friend WithEvents IGridPVN2 As TenTec.Windows.iGridLib.iGrid
 
     ''' <summary>
     ''' The new row is addressed as Rows.Count - 1, which relies on Add appending at the end. Cells
     ''' are filled by key, so a missing key raises an error that the handler below reports.
     ''' </summary>
-    Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
 10:     On Error GoTo Kļūda
 20:     Call IGridPVN1I.Rows.Add()
 21:     IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "1").Value = ""
@@ -43,7 +38,7 @@ Kļūda:
     ''' Checking the box shows both extra labels and text boxes together, and unchecking hides all
     ''' four.
     ''' </summary>
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
 10:     On Error GoTo Kļūda
 
 100:      If CheckBox2.Checked = False Then
@@ -68,7 +63,7 @@ Kļūda:
     ''' When there is no current row, a message is shown and nothing is removed. Otherwise only the
     ''' current row is removed.
     ''' </summary>
-    Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
 10:     On Error GoTo Kļūda
 
 20:      If IsNothing(IGridPVN1I.CurRow) Then
@@ -87,7 +82,7 @@ Kļūda:
     ''' The column keyed "1" keeps its set width, and any other column is resized to its content
     ''' after each edit.
     ''' </summary>
-    Private Sub IGridPVN1I_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN1I_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGridPVN1I.AfterCommitEdit
 10:     On Error GoTo Kļūda
 100:      If IGridPVN1I.Cols(e.ColIndex).Key <> "1" Then IGridPVN1I.Cols(e.ColIndex).AutoWidth()
 9560:    Exit Sub
@@ -102,7 +97,7 @@ Kļūda:
     ''' goes through Val, which reads only a leading number with a period separator: "12.5abc" gives
     ''' 12.5 and "abc" gives 0.
     ''' </summary>
-    Private Sub IGridPVN1I_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN1I_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGridPVN1I.BeforeCommitEdit
 10:     On Error GoTo Kļūda
 100:     If e.ColIndex = 3 Or e.ColIndex = 4 Then
 110:       If IsNumeric(e.NewText) Then
@@ -129,7 +124,7 @@ Kļūda:
     ''' The note says all annexes are calculated at once, can then be checked and corrected, and
     ''' only after that printed or exported to one file.
     ''' </summary>
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 10:     On Error GoTo Kļūda
 
 100:      MessageBox.Show("Aprēķināt komanda aprēķina visu informāciju uzreiz visos pielikumos." & vbNewLine & "Tad varat pārbaudīt visus pielikumus un ja nepieciešams, pielabot." & vbNewLine & "Tikai tad var izdrukāt katru no pielikumiem vai sagatavot visu uzreiz uz 1 VID EDS failu.", "Īsā informācija", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -145,7 +140,7 @@ Kļūda:
     ''' Same pattern as Command2_Click, filled by key for the third grid, and row heights are
     ''' recalculated afterwards.
     ''' </summary>
-    Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
 10:     On Error GoTo Kļūda
 20:     Call IGridPVN1III.Rows.Add()
 21:     IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "1").Value = ""
@@ -168,7 +163,7 @@ Kļūda:
     ''' <summary>
     ''' Same delete rule as Command3_Click, applied to the third grid.
     ''' </summary>
-    Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
 10:     On Error GoTo Kļūda
 
 20:      If IsNothing(IGridPVN1III.CurRow) Then
@@ -186,7 +181,7 @@ Kļūda:
     ''' <summary>
     ''' Every edited column is resized here, with no exception by key.
     ''' </summary>
-    Private Sub IGridPVN1III_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN1III_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGridPVN1III.AfterCommitEdit
 10:     On Error GoTo Kļūda
 100:      IGridPVN1III.Cols(e.ColIndex).AutoWidth()
 9560:    Exit Sub
@@ -200,7 +195,7 @@ Kļūda:
     ''' reported through ErrorSystem. For example, "1E+30" passes IsNumeric but is beyond the
     ''' Decimal range, so CDec raises an overflow.
     ''' </summary>
-    Private Sub IGridPVN1III_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN1III_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGridPVN1III.BeforeCommitEdit
 
         ' Text that is not a date becomes the current date and time instead of being rejected, so
         ' the cell always ends up holding a date.
@@ -232,7 +227,7 @@ Kļūda:
     ''' Unlike the other AfterCommitEdit handlers, this one has no error handler. The column keyed
     ''' "3" keeps its set width, and every other edited column is resized to its content.
     ''' </summary>
-    Private Sub IGridPVN1II_AfterCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN1II_AfterCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGridPVN1II.AfterCommitEdit
         If IGridPVN1II.Cols(e.ColIndex).Key <> "3" Then
             IGridPVN1II.Cols(e.ColIndex).AutoWidth()
         End If
@@ -241,7 +236,7 @@ Kļūda:
     ''' <summary>
     ''' Same amount conversion as the first grid, but in this grid the date is at index 8.
     ''' </summary>
-    Private Sub IGridPVN1II_BeforeCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGridPVN1II_BeforeCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGridPVN1II.BeforeCommitEdit
 10:     On Error GoTo Kļūda
 100:     If e.ColIndex = 3 Or e.ColIndex = 4 Then
 110:       If IsNumeric(e.NewText) Then
@@ -263,7 +258,7 @@ Kļūda:
 9590:     ErrorSystem.Kluda("frmpvn08", "IGridPVN1II_BeforeCommitEdit", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
-    Private Sub IGridPVN2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGridPVN2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGridPVN2.AfterCommitEdit
 10:     On Error GoTo Kļūda
 100:      IGridPVN2.Cols(e.ColIndex).AutoWidth()
 9560:    Exit Sub
@@ -276,7 +271,7 @@ Kļūda:
     ''' Only the cells keyed 4, 5, 6 and 9 get initial values, and the other cells of the new row
     ''' start empty.
     ''' </summary>
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
 10:     On Error GoTo Kļūda
 20:     IGridPVN1II.Rows.Add()
 30:     IGridPVN1II.Cells(IGridPVN1II.Rows.Count - 1, "4").Value = 0D
@@ -295,7 +290,7 @@ Kļūda:
     ''' <summary>
     ''' Same delete rule, applied to IGridPVN1II.
     ''' </summary>
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
 10:     On Error GoTo Kļūda
 20:      If IsNothing(IGridPVN1II.CurRow) Then
 30:          MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -310,7 +305,7 @@ Kļūda:
     End Sub
 
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 10:     On Error GoTo Kļūda
 100:     Call PVN2_rindinas_pievienosana()
 9560:   Exit Sub
@@ -341,7 +336,7 @@ Kļūda:
     ''' <summary>
     ''' Same delete rule, applied to IGridPVN2.
     ''' </summary>
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 10:     On Error GoTo Kļūda
 
 20:      If IsNothing(IGridPVN2.CurRow) Then
@@ -357,4 +352,3 @@ Kļūda:
     End Sub
 
 End Class
-End Namespace
