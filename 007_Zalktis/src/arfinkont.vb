@@ -29,7 +29,7 @@ Public Class arfinkont
     ''' </summary>
     Private Sub arfinkont_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
 10:     On Error GoTo ErrorExit
-30:     Me.PageSettings.Orientation = Document.Section.PageOrientation.Landscape
+30:     Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Landscape
 60:     Label6.Text = "Firma, uzņēmums: " & Zalktis_DB.DatuIegūšana.GetAtslega("Company")
 70:     Label14.Text = "Reģistrācijas nr." & Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
 80:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
