@@ -50,67 +50,67 @@ Friend Class frmpar011
                 beigu = DateAdd("d", -1, beigu)
             End If
 460:        If Me.Check2.Checked = False Then
-500:            IGrid1.Cells("1", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 10, sakuma, beigu)
-510:            IGrid1.Cells("2", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 20, sakuma, beigu)
-520:            IGrid1.Cells("3", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 30, sakuma, beigu)
-530:            IGrid1.Cells("4", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 40, sakuma, beigu)
+500:            IGrid1.Cells("1", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 10, sakuma, beigu)
+510:            IGrid1.Cells("2", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 20, sakuma, beigu)
+520:            IGrid1.Cells("3", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 30, sakuma, beigu)
+530:            IGrid1.Cells("4", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 40, sakuma, beigu)
 
-550:            IGrid1.Cells("5a", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 51, sakuma, beigu)
-560:            IGrid1.Cells("5b", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 52, sakuma, beigu)
-570:            IGrid1.Cells("6a", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 61, sakuma, beigu)
-580:            IGrid1.Cells("6b", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 62, sakuma, beigu)
-590:            IGrid1.Cells("6c", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 63, sakuma, beigu)
-600:            IGrid1.Cells("6d", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 64, sakuma, beigu)
-610:            IGrid1.Cells("7a", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 71, sakuma, beigu)
-620:            IGrid1.Cells("7b", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 72, sakuma, beigu)
-630:            IGrid1.Cells("8", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 80, sakuma, beigu)
-640:            IGrid1.Cells("9", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 90, sakuma, beigu)
-641:            IGrid1.Cells("10", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 100, sakuma, beigu)
-642:            IGrid1.Cells("11", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 110, sakuma, beigu)
-643:            IGrid1.Cells("12", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 120, sakuma, beigu)
-644:            IGrid1.Cells("13", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 130, sakuma, beigu)
+550:            IGrid1.Cells("5a", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 51, sakuma, beigu)
+560:            IGrid1.Cells("5b", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 52, sakuma, beigu)
+570:            IGrid1.Cells("6a", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 61, sakuma, beigu)
+580:            IGrid1.Cells("6b", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 62, sakuma, beigu)
+590:            IGrid1.Cells("6c", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 63, sakuma, beigu)
+600:            IGrid1.Cells("6d", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 64, sakuma, beigu)
+610:            IGrid1.Cells("7a", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 71, sakuma, beigu)
+620:            IGrid1.Cells("7b", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 72, sakuma, beigu)
+630:            IGrid1.Cells("8", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 80, sakuma, beigu)
+640:            IGrid1.Cells("9", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 90, sakuma, beigu)
+641:            IGrid1.Cells("10", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 100, sakuma, beigu)
+642:            IGrid1.Cells("11", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 110, sakuma, beigu)
+643:            IGrid1.Cells("12", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 120, sakuma, beigu)
+644:            IGrid1.Cells("13", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 130, sakuma, beigu)
 
-645:            IGrid1.Cells("15", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 150, sakuma, beigu)
-646:            IGrid1.Cells("16", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 160, sakuma, beigu)
+645:            IGrid1.Cells("15", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 150, sakuma, beigu)
+646:            IGrid1.Cells("16", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 160, sakuma, beigu)
 
-647:            IGrid1.Cells("18", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 180, sakuma, beigu)
-648:            IGrid1.Cells("19", i).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 190, sakuma, beigu)
+647:            IGrid1.Cells("18", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 180, sakuma, beigu)
+648:            IGrid1.Cells("19", CStr(i)).Value = Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 190, sakuma, beigu)
 650:        Else
-700:            IGrid1.Cells("1", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 10, sakuma, beigu))
-710:            IGrid1.Cells("2", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 20, sakuma, beigu))
-720:            IGrid1.Cells("3", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 30, sakuma, beigu))
-730:            IGrid1.Cells("4", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 40, sakuma, beigu))
+700:            IGrid1.Cells("1", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 10, sakuma, beigu))
+710:            IGrid1.Cells("2", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 20, sakuma, beigu))
+720:            IGrid1.Cells("3", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 30, sakuma, beigu))
+730:            IGrid1.Cells("4", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 40, sakuma, beigu))
 
-740:            IGrid1.Cells("5a", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 51, sakuma, beigu))
-750:            IGrid1.Cells("5b", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 52, sakuma, beigu))
+740:            IGrid1.Cells("5a", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 51, sakuma, beigu))
+750:            IGrid1.Cells("5b", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 52, sakuma, beigu))
 
-751:            IGrid1.Cells("6a", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 61, sakuma, beigu))
-760:            IGrid1.Cells("6b", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 62, sakuma, beigu))
-770:            IGrid1.Cells("6c", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 63, sakuma, beigu))
-780:            IGrid1.Cells("6d", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 64, sakuma, beigu))
+751:            IGrid1.Cells("6a", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 61, sakuma, beigu))
+760:            IGrid1.Cells("6b", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 62, sakuma, beigu))
+770:            IGrid1.Cells("6c", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 63, sakuma, beigu))
+780:            IGrid1.Cells("6d", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 64, sakuma, beigu))
 
-790:            IGrid1.Cells("7a", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 71, sakuma, beigu))
-800:            IGrid1.Cells("7b", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 72, sakuma, beigu))
+790:            IGrid1.Cells("7a", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 71, sakuma, beigu))
+800:            IGrid1.Cells("7b", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 72, sakuma, beigu))
 
-810:            IGrid1.Cells("8", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 80, sakuma, beigu))
+810:            IGrid1.Cells("8", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 80, sakuma, beigu))
 
-820:            IGrid1.Cells("9", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 90, sakuma, beigu))
+820:            IGrid1.Cells("9", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 90, sakuma, beigu))
 
-830:            IGrid1.Cells("10", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 100, sakuma, beigu))
+830:            IGrid1.Cells("10", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 100, sakuma, beigu))
 
-840:            IGrid1.Cells("11", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 110, sakuma, beigu))
+840:            IGrid1.Cells("11", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 110, sakuma, beigu))
 
-841:            IGrid1.Cells("12", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 120, sakuma, beigu))
+841:            IGrid1.Cells("12", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 120, sakuma, beigu))
 
-842:            IGrid1.Cells("13", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 130, sakuma, beigu))
+842:            IGrid1.Cells("13", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 130, sakuma, beigu))
 
-843:            IGrid1.Cells("15", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 150, sakuma, beigu))
+843:            IGrid1.Cells("15", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 150, sakuma, beigu))
 
-844:            IGrid1.Cells("16", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 160, sakuma, beigu))
+844:            IGrid1.Cells("16", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 160, sakuma, beigu))
 
-845:            IGrid1.Cells("18", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 180, sakuma, beigu))
+845:            IGrid1.Cells("18", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 180, sakuma, beigu))
 
-846:            IGrid1.Cells("19", i).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 190, sakuma, beigu))
+846:            IGrid1.Cells("19", CStr(i)).Value = 100 * Zalktis_Citi.Dažādi.Apalot(0.01D * Zalktis_DB.DatuIegūšana.Atskrindsumma(210, 190, sakuma, beigu))
 850:        End If
 870:    Next i
 910:    Call Parekinat()
@@ -360,13 +360,13 @@ ErrHandler:
 
 20:     Dim i As Integer
 130:    For i = 5 To 6
-140:        IGrid1.Cells("5", i).Value = CDec(IGrid1.Cells("5a", i).Value) + CDec(IGrid1.Cells("5b", i).Value)
-150:        IGrid1.Cells("6", i).Value = CDec(IGrid1.Cells("6a", i).Value) + CDec(IGrid1.Cells("6b", i).Value) + CDec(IGrid1.Cells("6c", i).Value) + CDec(IGrid1.Cells("6d", i).Value)
-160:        IGrid1.Cells("7", i).Value = CDec(IGrid1.Cells("7a", i).Value) + CDec(IGrid1.Cells("7b", i).Value)
+140:        IGrid1.Cells("5", CStr(i)).Value = CDec(IGrid1.Cells("5a", CStr(i)).Value) + CDec(IGrid1.Cells("5b", CStr(i)).Value)
+150:        IGrid1.Cells("6", CStr(i)).Value = CDec(IGrid1.Cells("6a", CStr(i)).Value) + CDec(IGrid1.Cells("6b", CStr(i)).Value) + CDec(IGrid1.Cells("6c", CStr(i)).Value) + CDec(IGrid1.Cells("6d", CStr(i)).Value)
+160:        IGrid1.Cells("7", CStr(i)).Value = CDec(IGrid1.Cells("7a", CStr(i)).Value) + CDec(IGrid1.Cells("7b", CStr(i)).Value)
 
-170:        IGrid1.Cells("14", i).Value = CDec(IGrid1.Cells("1", i).Value) + CDec(IGrid1.Cells("2", i).Value) + CDec(IGrid1.Cells("3", i).Value) + CDec(IGrid1.Cells("4", i).Value) + CDec(IGrid1.Cells("5", i).Value) + CDec(IGrid1.Cells("6", i).Value) + CDec(IGrid1.Cells("7", i).Value) + CDec(IGrid1.Cells("8", i).Value) + CDec(IGrid1.Cells("9", i).Value) + CDec(IGrid1.Cells("10", i).Value) + CDec(IGrid1.Cells("11", i).Value) + CDec(IGrid1.Cells("12", i).Value) + CDec(IGrid1.Cells("13", i).Value)
-180:        IGrid1.Cells("17", i).Value = CDec(IGrid1.Cells("14", i).Value) + CDec(IGrid1.Cells("15", i).Value) + CDec(IGrid1.Cells("16", i).Value)
-190:        IGrid1.Cells("20", i).Value = CDec(IGrid1.Cells("17", i).Value) + CDec(IGrid1.Cells("18", i).Value) + CDec(IGrid1.Cells("19", i).Value)
+170:        IGrid1.Cells("14", CStr(i)).Value = CDec(IGrid1.Cells("1", CStr(i)).Value) + CDec(IGrid1.Cells("2", CStr(i)).Value) + CDec(IGrid1.Cells("3", CStr(i)).Value) + CDec(IGrid1.Cells("4", CStr(i)).Value) + CDec(IGrid1.Cells("5", CStr(i)).Value) + CDec(IGrid1.Cells("6", CStr(i)).Value) + CDec(IGrid1.Cells("7", CStr(i)).Value) + CDec(IGrid1.Cells("8", CStr(i)).Value) + CDec(IGrid1.Cells("9", CStr(i)).Value) + CDec(IGrid1.Cells("10", CStr(i)).Value) + CDec(IGrid1.Cells("11", CStr(i)).Value) + CDec(IGrid1.Cells("12", CStr(i)).Value) + CDec(IGrid1.Cells("13", CStr(i)).Value)
+180:        IGrid1.Cells("17", CStr(i)).Value = CDec(IGrid1.Cells("14", CStr(i)).Value) + CDec(IGrid1.Cells("15", CStr(i)).Value) + CDec(IGrid1.Cells("16", CStr(i)).Value)
+190:        IGrid1.Cells("20", CStr(i)).Value = CDec(IGrid1.Cells("17", CStr(i)).Value) + CDec(IGrid1.Cells("18", CStr(i)).Value) + CDec(IGrid1.Cells("19", CStr(i)).Value)
 580:    Next i
 
 9000:   Exit Sub

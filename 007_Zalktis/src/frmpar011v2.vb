@@ -61,87 +61,87 @@ Friend Class frmpar011v2
 450:        If Check1.CheckState = CheckState.Checked Then Līdzgāja = DateAdd(DateInterval.Day, -1, Līdzgāja)
 
 460:        If Check2.Checked = False Then
-500:            IGrid1.Cells("1a", viens).Value = Atskrindsumma(212, 20, Nogāja, Līdzgāja)
-501:            IGrid1.Cells("1b", viens).Value = Atskrindsumma(212, 30, Nogāja, Līdzgāja)
+500:            IGrid1.Cells("1a", CStr(viens)).Value = Atskrindsumma(212, 20, Nogāja, Līdzgāja)
+501:            IGrid1.Cells("1b", CStr(viens)).Value = Atskrindsumma(212, 30, Nogāja, Līdzgāja)
 
-510:            IGrid1.Cells("2", viens).Value = Atskrindsumma(212, 40, Nogāja, Līdzgāja)
-520:            IGrid1.Cells("3", viens).Value = Atskrindsumma(212, 50, Nogāja, Līdzgāja)
-530:            IGrid1.Cells("4", viens).Value = Atskrindsumma(212, 60, Nogāja, Līdzgāja)
+510:            IGrid1.Cells("2", CStr(viens)).Value = Atskrindsumma(212, 40, Nogāja, Līdzgāja)
+520:            IGrid1.Cells("3", CStr(viens)).Value = Atskrindsumma(212, 50, Nogāja, Līdzgāja)
+530:            IGrid1.Cells("4", CStr(viens)).Value = Atskrindsumma(212, 60, Nogāja, Līdzgāja)
 
-550:            IGrid1.Cells("5a", viens).Value = Atskrindsumma(212, 80, Nogāja, Līdzgāja)
-560:            IGrid1.Cells("5b", viens).Value = Atskrindsumma(212, 90, Nogāja, Līdzgāja)
+550:            IGrid1.Cells("5a", CStr(viens)).Value = Atskrindsumma(212, 80, Nogāja, Līdzgāja)
+560:            IGrid1.Cells("5b", CStr(viens)).Value = Atskrindsumma(212, 90, Nogāja, Līdzgāja)
 
-570:            IGrid1.Cells("6a", viens).Value = Atskrindsumma(212, 110, Nogāja, Līdzgāja)
-580:            IGrid1.Cells("6b", viens).Value = Atskrindsumma(212, 120, Nogāja, Līdzgāja)
-590:            IGrid1.Cells("6c", viens).Value = Atskrindsumma(212, 130, Nogāja, Līdzgāja)
-600:            IGrid1.Cells("6d", viens).Value = Atskrindsumma(212, 140, Nogāja, Līdzgāja)
+570:            IGrid1.Cells("6a", CStr(viens)).Value = Atskrindsumma(212, 110, Nogāja, Līdzgāja)
+580:            IGrid1.Cells("6b", CStr(viens)).Value = Atskrindsumma(212, 120, Nogāja, Līdzgāja)
+590:            IGrid1.Cells("6c", CStr(viens)).Value = Atskrindsumma(212, 130, Nogāja, Līdzgāja)
+600:            IGrid1.Cells("6d", CStr(viens)).Value = Atskrindsumma(212, 140, Nogāja, Līdzgāja)
 
-610:            IGrid1.Cells("7a", viens).Value = Atskrindsumma(212, 160, Nogāja, Līdzgāja)
-620:            IGrid1.Cells("7b", viens).Value = Atskrindsumma(212, 170, Nogāja, Līdzgāja)
+610:            IGrid1.Cells("7a", CStr(viens)).Value = Atskrindsumma(212, 160, Nogāja, Līdzgāja)
+620:            IGrid1.Cells("7b", CStr(viens)).Value = Atskrindsumma(212, 170, Nogāja, Līdzgāja)
 
-630:            IGrid1.Cells("8", viens).Value = Atskrindsumma(212, 180, Nogāja, Līdzgāja)
+630:            IGrid1.Cells("8", CStr(viens)).Value = Atskrindsumma(212, 180, Nogāja, Līdzgāja)
 
-640:            IGrid1.Cells("9a", viens).Value = Atskrindsumma(212, 200, Nogāja, Līdzgāja)
-641:            IGrid1.Cells("9b", viens).Value = Atskrindsumma(212, 210, Nogāja, Līdzgāja)
-642:            IGrid1.Cells("9c", viens).Value = Atskrindsumma(212, 220, Nogāja, Līdzgāja)
+640:            IGrid1.Cells("9a", CStr(viens)).Value = Atskrindsumma(212, 200, Nogāja, Līdzgāja)
+641:            IGrid1.Cells("9b", CStr(viens)).Value = Atskrindsumma(212, 210, Nogāja, Līdzgāja)
+642:            IGrid1.Cells("9c", CStr(viens)).Value = Atskrindsumma(212, 220, Nogāja, Līdzgāja)
 
-643:            IGrid1.Cells("10a", viens).Value = Atskrindsumma(212, 240, Nogāja, Līdzgāja)
-644:            IGrid1.Cells("10b", viens).Value = Atskrindsumma(212, 250, Nogāja, Līdzgāja)
+643:            IGrid1.Cells("10a", CStr(viens)).Value = Atskrindsumma(212, 240, Nogāja, Līdzgāja)
+644:            IGrid1.Cells("10b", CStr(viens)).Value = Atskrindsumma(212, 250, Nogāja, Līdzgāja)
 
-645:            IGrid1.Cells("11a", viens).Value = Atskrindsumma(212, 270, Nogāja, Līdzgāja)
-646:            IGrid1.Cells("11b", viens).Value = Atskrindsumma(212, 280, Nogāja, Līdzgāja)
+645:            IGrid1.Cells("11a", CStr(viens)).Value = Atskrindsumma(212, 270, Nogāja, Līdzgāja)
+646:            IGrid1.Cells("11b", CStr(viens)).Value = Atskrindsumma(212, 280, Nogāja, Līdzgāja)
 
-647:            IGrid1.Cells("12", viens).Value = Atskrindsumma(212, 290, Nogāja, Līdzgāja)
+647:            IGrid1.Cells("12", CStr(viens)).Value = Atskrindsumma(212, 290, Nogāja, Līdzgāja)
 
-648:            IGrid1.Cells("13a", viens).Value = Atskrindsumma(212, 310, Nogāja, Līdzgāja)
-649:            IGrid1.Cells("13b", viens).Value = Atskrindsumma(212, 320, Nogāja, Līdzgāja)
+648:            IGrid1.Cells("13a", CStr(viens)).Value = Atskrindsumma(212, 310, Nogāja, Līdzgāja)
+649:            IGrid1.Cells("13b", CStr(viens)).Value = Atskrindsumma(212, 320, Nogāja, Līdzgāja)
 
-650:            IGrid1.Cells("15", viens).Value = Atskrindsumma(212, 340, Nogāja, Līdzgāja)
-651:            IGrid1.Cells("17", viens).Value = Atskrindsumma(212, 360, Nogāja, Līdzgāja)
-652:            IGrid1.Cells("18", viens).Value = Atskrindsumma(212, 370, Nogāja, Līdzgāja)
+650:            IGrid1.Cells("15", CStr(viens)).Value = Atskrindsumma(212, 340, Nogāja, Līdzgāja)
+651:            IGrid1.Cells("17", CStr(viens)).Value = Atskrindsumma(212, 360, Nogāja, Līdzgāja)
+652:            IGrid1.Cells("18", CStr(viens)).Value = Atskrindsumma(212, 370, Nogāja, Līdzgāja)
 
             Else
 
-700:            IGrid1.Cells("1a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 20, Nogāja, Līdzgāja))
-701:            IGrid1.Cells("1b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 30, Nogāja, Līdzgāja))
+700:            IGrid1.Cells("1a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 20, Nogāja, Līdzgāja))
+701:            IGrid1.Cells("1b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 30, Nogāja, Līdzgāja))
 
-710:            IGrid1.Cells("2", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 40, Nogāja, Līdzgāja))
-720:            IGrid1.Cells("3", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 50, Nogāja, Līdzgāja))
-730:            IGrid1.Cells("4", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 60, Nogāja, Līdzgāja))
+710:            IGrid1.Cells("2", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 40, Nogāja, Līdzgāja))
+720:            IGrid1.Cells("3", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 50, Nogāja, Līdzgāja))
+730:            IGrid1.Cells("4", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 60, Nogāja, Līdzgāja))
 
-740:            IGrid1.Cells("5a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 80, Nogāja, Līdzgāja))
-750:            IGrid1.Cells("5b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 90, Nogāja, Līdzgāja))
+740:            IGrid1.Cells("5a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 80, Nogāja, Līdzgāja))
+750:            IGrid1.Cells("5b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 90, Nogāja, Līdzgāja))
 
-751:            IGrid1.Cells("6a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 110, Nogāja, Līdzgāja))
-760:            IGrid1.Cells("6b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 120, Nogāja, Līdzgāja))
-770:            IGrid1.Cells("6c", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 130, Nogāja, Līdzgāja))
-780:            IGrid1.Cells("6d", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 140, Nogāja, Līdzgāja))
+751:            IGrid1.Cells("6a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 110, Nogāja, Līdzgāja))
+760:            IGrid1.Cells("6b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 120, Nogāja, Līdzgāja))
+770:            IGrid1.Cells("6c", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 130, Nogāja, Līdzgāja))
+780:            IGrid1.Cells("6d", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 140, Nogāja, Līdzgāja))
 
-790:            IGrid1.Cells("7a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 160, Nogāja, Līdzgāja))
-800:            IGrid1.Cells("7b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 170, Nogāja, Līdzgāja))
+790:            IGrid1.Cells("7a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 160, Nogāja, Līdzgāja))
+800:            IGrid1.Cells("7b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 170, Nogāja, Līdzgāja))
 
-810:            IGrid1.Cells("8", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 180, Nogāja, Līdzgāja))
+810:            IGrid1.Cells("8", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 180, Nogāja, Līdzgāja))
 
-820:            IGrid1.Cells("9a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 200, Nogāja, Līdzgāja))
+820:            IGrid1.Cells("9a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 200, Nogāja, Līdzgāja))
                 ''pievienots tāpēc, ka netiek rādīti apvienoja rindiņu vērtības
-822:            IGrid1.Cells("9b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 210, Nogāja, Līdzgāja))
-823:            IGrid1.Cells("9c", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 220, Nogāja, Līdzgāja))
+822:            IGrid1.Cells("9b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 210, Nogāja, Līdzgāja))
+823:            IGrid1.Cells("9c", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 220, Nogāja, Līdzgāja))
 
 
-830:            IGrid1.Cells("10a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 240, Nogāja, Līdzgāja))
-831:            IGrid1.Cells("10b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 250, Nogāja, Līdzgāja))
+830:            IGrid1.Cells("10a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 240, Nogāja, Līdzgāja))
+831:            IGrid1.Cells("10b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 250, Nogāja, Līdzgāja))
 
-840:            IGrid1.Cells("11a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 270, Nogāja, Līdzgāja))
-841:            IGrid1.Cells("11b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 280, Nogāja, Līdzgāja))
+840:            IGrid1.Cells("11a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 270, Nogāja, Līdzgāja))
+841:            IGrid1.Cells("11b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 280, Nogāja, Līdzgāja))
 
-842:            IGrid1.Cells("12", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 290, Nogāja, Līdzgāja))
+842:            IGrid1.Cells("12", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 290, Nogāja, Līdzgāja))
 
-843:            IGrid1.Cells("13a", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 310, Nogāja, Līdzgāja))
-844:            IGrid1.Cells("13b", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 320, Nogāja, Līdzgāja))
+843:            IGrid1.Cells("13a", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 310, Nogāja, Līdzgāja))
+844:            IGrid1.Cells("13b", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 320, Nogāja, Līdzgāja))
 
-845:            IGrid1.Cells("15", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 340, Nogāja, Līdzgāja))
-846:            IGrid1.Cells("17", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 360, Nogāja, Līdzgāja))
-847:            IGrid1.Cells("18", viens).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 370, Nogāja, Līdzgāja))
+845:            IGrid1.Cells("15", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 340, Nogāja, Līdzgāja))
+846:            IGrid1.Cells("17", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 360, Nogāja, Līdzgāja))
+847:            IGrid1.Cells("18", CStr(viens)).Value = 100 * Apalot(0.01D * Atskrindsumma(212, 370, Nogāja, Līdzgāja))
 
             End If
 
@@ -478,32 +478,32 @@ Err_Renamed:
 130:    For viens = 5 To 6
 
             'Summa par gadu
-140:        IGrid1.Cells("1", viens).Value = CDec(IGrid1.Cells("1a", viens).Value) + CDec(IGrid1.Cells("1b", viens).Value)
-141:        IGrid1.Cells("5", viens).Value = CDec(IGrid1.Cells("5a", viens).Value) + CDec(IGrid1.Cells("5b", viens).Value)
-150:        IGrid1.Cells("6", viens).Value = CDec(IGrid1.Cells("6a", viens).Value) + CDec(IGrid1.Cells("6b", viens).Value) + CDec(IGrid1.Cells("6c", viens).Value) + CDec(IGrid1.Cells("6d", viens).Value)
-160:        IGrid1.Cells("7", viens).Value = CDec(IGrid1.Cells("7a", viens).Value) + CDec(IGrid1.Cells("7b", viens).Value)
-161:        IGrid1.Cells("9", viens).Value = CDec(IGrid1.Cells("9a", viens).Value) + CDec(IGrid1.Cells("9b", viens).Value) + CDec(IGrid1.Cells("9c", viens).Value)
-162:        IGrid1.Cells("10", viens).Value = CDec(IGrid1.Cells("10a", viens).Value) + CDec(IGrid1.Cells("10b", viens).Value)
-163:        IGrid1.Cells("11", viens).Value = CDec(IGrid1.Cells("11a", viens).Value) + CDec(IGrid1.Cells("11b", viens).Value)
-164:        IGrid1.Cells("13", viens).Value = CDec(IGrid1.Cells("13a", viens).Value) + CDec(IGrid1.Cells("13b", viens).Value)
+140:        IGrid1.Cells("1", CStr(viens)).Value = CDec(IGrid1.Cells("1a", CStr(viens)).Value) + CDec(IGrid1.Cells("1b", CStr(viens)).Value)
+141:        IGrid1.Cells("5", CStr(viens)).Value = CDec(IGrid1.Cells("5a", CStr(viens)).Value) + CDec(IGrid1.Cells("5b", CStr(viens)).Value)
+150:        IGrid1.Cells("6", CStr(viens)).Value = CDec(IGrid1.Cells("6a", CStr(viens)).Value) + CDec(IGrid1.Cells("6b", CStr(viens)).Value) + CDec(IGrid1.Cells("6c", CStr(viens)).Value) + CDec(IGrid1.Cells("6d", CStr(viens)).Value)
+160:        IGrid1.Cells("7", CStr(viens)).Value = CDec(IGrid1.Cells("7a", CStr(viens)).Value) + CDec(IGrid1.Cells("7b", CStr(viens)).Value)
+161:        IGrid1.Cells("9", CStr(viens)).Value = CDec(IGrid1.Cells("9a", CStr(viens)).Value) + CDec(IGrid1.Cells("9b", CStr(viens)).Value) + CDec(IGrid1.Cells("9c", CStr(viens)).Value)
+162:        IGrid1.Cells("10", CStr(viens)).Value = CDec(IGrid1.Cells("10a", CStr(viens)).Value) + CDec(IGrid1.Cells("10b", CStr(viens)).Value)
+163:        IGrid1.Cells("11", CStr(viens)).Value = CDec(IGrid1.Cells("11a", CStr(viens)).Value) + CDec(IGrid1.Cells("11b", CStr(viens)).Value)
+164:        IGrid1.Cells("13", CStr(viens)).Value = CDec(IGrid1.Cells("13a", CStr(viens)).Value) + CDec(IGrid1.Cells("13b", CStr(viens)).Value)
 
-170:        IGrid1.Cells("14", viens).Value = CDec(IGrid1.Cells("1", viens).Value) +
-                                              CDec(IGrid1.Cells("2", viens).Value) +
-                                              CDec(IGrid1.Cells("3", viens).Value) +
-                                              CDec(IGrid1.Cells("4", viens).Value) +
-                                              CDec(IGrid1.Cells("5", viens).Value) +
-                                              CDec(IGrid1.Cells("6", viens).Value) +
-                                              CDec(IGrid1.Cells("7", viens).Value) +
-                                              CDec(IGrid1.Cells("8", viens).Value) +
-                                              CDec(IGrid1.Cells("9", viens).Value) +
-                                              CDec(IGrid1.Cells("10", viens).Value) +
-                                              CDec(IGrid1.Cells("11", viens).Value) +
-                                              CDec(IGrid1.Cells("12", viens).Value) +
-                                              CDec(IGrid1.Cells("13", viens).Value)
+170:        IGrid1.Cells("14", CStr(viens)).Value = CDec(IGrid1.Cells("1", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("2", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("3", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("4", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("5", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("6", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("7", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("8", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("9", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("10", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("11", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("12", CStr(viens)).Value) +
+                                              CDec(IGrid1.Cells("13", CStr(viens)).Value)
 
-180:        IGrid1.Cells("16", viens).Value = CDec(IGrid1.Cells("14", viens).Value) + CDec(IGrid1.Cells("15", viens).Value)
+180:        IGrid1.Cells("16", CStr(viens)).Value = CDec(IGrid1.Cells("14", CStr(viens)).Value) + CDec(IGrid1.Cells("15", CStr(viens)).Value)
 
-190:        IGrid1.Cells("19", viens).Value = CDec(IGrid1.Cells("16", viens).Value) + CDec(IGrid1.Cells("17", viens).Value) + CDec(IGrid1.Cells("18", viens).Value)
+190:        IGrid1.Cells("19", CStr(viens)).Value = CDec(IGrid1.Cells("16", CStr(viens)).Value) + CDec(IGrid1.Cells("17", CStr(viens)).Value) + CDec(IGrid1.Cells("18", CStr(viens)).Value)
 580:
         Next viens
 
