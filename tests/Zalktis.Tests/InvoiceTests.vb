@@ -269,6 +269,20 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub SalesInvoiceTurnedIntoAUniversalInvoiceOpensInItsWindow()
+        Dim id = Rēķins("R-5", {1D, 80D})
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
+        Formas.Frmrekins.btn_riki.PerformClick()
+        Assert.Equal(17, Skaits("SELECT Tips FROM Hrono WHERE HronoID = " & id))
+
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
+        Dim u = Formas.frmunirekins
+        Assert.Equal("R-5", u.txtFields.Text)
+        Assert.Equal(21, CInt(u.IGrid1.Cells(0, "PVN%").Value))
+        Assert.Equal(96.8D, CDec(u.IGrid2.Cells(3, "SummaVAL").Value))
+    End Sub
+
+    <Fact>
     Public Sub EditingAnInvoiceReplacesItsLinesAndTheListCanDeleteIt()
         Dim id = Rēķins("R-7", {1D, 100D}, {1D, 20D})
         Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
