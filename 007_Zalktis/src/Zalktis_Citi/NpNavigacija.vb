@@ -103,7 +103,7 @@ Public Class ReportSystem
         Dim ff As New frmfr_pirmsdruka
         fr.Preview = ff.PreviewControl1
         fr.Show()
-        Zalktis.Dažādi.ParaditF(ff)
+        Zalktis_Citi.Dažādi.ParaditF(ff)
         Return False
     End Function
 
