@@ -17,6 +17,9 @@ Friend Class frmkontuplans
     ''' <summary>The picked account's row as loaded, so a save keeps the columns the window does not show.</summary>
     Private Konta As DataRow
 
+    ''' <summary>True while the list is read, when the grid's moving current row shows no account.</summary>
+    Private Lasa As Boolean
+
     Private Sub frmkontuplans_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             IGrid1.Cols.Add("1", "Konts", 80)
@@ -40,10 +43,14 @@ Friend Class frmkontuplans
         End Try
     End Sub
 
-    ''' <summary>Reads the accounts again (also when the window comes back after an account change).</summary>
+    ''' <summary>
+    ''' Reads the accounts again (also when the window comes back after an account change), the
+    ''' account shown staying picked.
+    ''' </summary>
     Friend Sub ParaditSarakstu() Handles MyBase.Activated
         Try
             If IGrid1.Cols.Count = 0 Then Exit Sub
+            Lasa = True
             IGrid1.BeginUpdate()
             IGrid1.Rows.Clear()
             For Each r As DataRow In DAL.GetDataTable(Name, "SELECT * FROM Account WHERE Konts <> '0' ORDER BY Konts").Rows
@@ -55,17 +62,20 @@ Friend Class frmkontuplans
                 IGrid1.Cells(i, "4").Value = CStr(r("Valuta"))
                 IGrid1.Cells(i, "5").Value = If(CInt(r("Sinan")) = 1, "jā", "nē")
                 IGrid1.Cells(i, "6").Value = If(CInt(r("Aktivs")) = 1, "jā", "nē")
+                If Konta IsNot Nothing AndAlso CStr(r("Konts")) = CStr(Konta("Konts")) Then IGrid1.CurRow = IGrid1.Rows(i)
             Next
             IGrid1.EndUpdate()
         Catch ex As Exception
             ErrorSystem.KludaEx("frmkontuplans.ParaditSarakstu", ex)
+        Finally
+            Lasa = False
         End Try
     End Sub
 
     ''' <summary>The account picked in the list is shown for change.</summary>
     Private Sub IGrid1_CurCellChanged(sender As Object, e As EventArgs) Handles IGrid1.CurCellChanged
         Try
-            If IGrid1.CurRow Is Nothing Then Exit Sub
+            If Lasa OrElse IGrid1.CurRow Is Nothing Then Exit Sub
             Dim dati As DataTable = DAL.GetDataTable(Name, "SELECT * FROM Account WHERE Konts = ?", {"@Konts"}, New Object() {CStr(IGrid1.Cells(IGrid1.CurRow.Index, "1").Value)})
             If dati Is Nothing OrElse dati.Rows.Count = 0 Then Exit Sub
             Konta = dati.Rows(0)
@@ -120,10 +130,9 @@ Friend Class frmkontuplans
                                                           If(Konta Is Nothing, "", Convert.ToString(Konta("Rezerve1"))), If(Konta Is Nothing, "", Convert.ToString(Konta("Rezerve2"))),
                                                           If(Konta Is Nothing, 0, CInt(Konta("KontsSlegums"))), If(Konta Is Nothing, 0, CInt(Konta("KontsTips"))), If(Check2.Checked, 1, 0))
             If Saglabats = "" Then Return ""
+            Konta = DAL.GetDataTable(Name, "SELECT * FROM Account WHERE Konts = ?", {"@Konts"}, New Object() {Saglabats}).Rows(0)
+            Text1.ReadOnly = True
             ParaditSarakstu()
-            For r As Integer = 0 To IGrid1.Rows.Count - 1
-                If CStr(IGrid1.Cells(r, "1").Value) = Saglabats Then IGrid1.CurRow = IGrid1.Rows(r)
-            Next
             Return Saglabats
         Catch ex As Exception
             ErrorSystem.KludaEx("frmkontuplans.Saglabat", ex)
