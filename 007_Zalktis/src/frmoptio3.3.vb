@@ -448,7 +448,7 @@ Partial Public Class frmoptio3
     ''' Adds a department: a grid row first, then a Personal record with Tips 10 under the
     ''' PasuPersonalID record.
     ''' </summary>
-    Private Sub Command1_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub Command1_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Command1.Click
         Try
 50:
 120:
@@ -472,7 +472,7 @@ Partial Public Class frmoptio3
     ''' Deletes the selected department, first from Personal by the row's ID and then from the grid.
     ''' If the DELETE throws, the grid row stays.
     ''' </summary>
-    Private Sub Command2_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub Command2_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Command2.Click
         Try
 20:
             ' No rows or no current row means there is nothing to delete.

@@ -17,7 +17,7 @@ Partial Public Class frmoptio3
     Public WithEvents Text10 As System.Windows.Forms.TextBox
     Public WithEvents Label24 As System.Windows.Forms.Label
 
-    Private Sub IGrid2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+    Private Sub IGrid2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid2.AfterCommitEdit
         Dim Pasākums As Integer
         Try
             ' Empty cells are sent as "?", so no personal field is saved as an empty string.
@@ -42,7 +42,7 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
         Dim Pasākums As Integer
         Try
 
@@ -114,7 +114,7 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
 
             ' The prompt warns that an added rate cannot be deleted later.
@@ -171,7 +171,7 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 		Dim PasākumaNr As Integer
 
         Try
@@ -290,7 +290,7 @@ Partial Public Class frmoptio3
             DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija(), "Kļūda, ievadot jaunu PVN likmi!", DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
         End Try
 	End Sub
-	Private Sub BTN_Mape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub BTN_Mape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Mape.Click
         Dim Pasākums As Integer
         Try
 
@@ -358,7 +358,7 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-    Private Sub BTN_Mapi_Dzēst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTN_Mapi_Dzēst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Mapi_Dzēst.Click
         Try
 
             TXTBFailaAdreseuzDBrezervesVietu.Text = ""
@@ -368,7 +368,7 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-    Private Sub Frmoptio3_FormClosed(eventSender As Object, eventArgs As FormClosedEventArgs)
+    Private Sub Frmoptio3_FormClosed(eventSender As Object, eventArgs As FormClosedEventArgs) Handles Me.FormClosed
         Try
 
             ' An empty name means nothing is saved on close. The bank-details error path relies on
@@ -385,13 +385,13 @@ Partial Public Class frmoptio3
     ''' <summary>
     ''' This clears the logo path in Label46 and its preview.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Label46.Text = ""
         PictureBox1.Image = Nothing
     End Sub
 
 
-    Private Sub Button3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Button3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button3.Click
         Try
 
             Using f As New OpenFileDialog()
@@ -426,13 +426,13 @@ Partial Public Class frmoptio3
     ''' <summary>
     ''' This clears the logo path in Label40 and its preview.
     ''' </summary>
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Label40.Text = ""
         PictureBoxPavadzimeV3.Image = Nothing
     End Sub
 
 
-    Private Sub Combo2_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Combo2_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.SelectedIndexChanged
         Dim Pasākums As Integer
         Try
 
@@ -446,7 +446,7 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim Pasākums As Integer = 10
         Try
             Pasākums = 100
@@ -496,11 +496,11 @@ Partial Public Class frmoptio3
         End Try
     End Sub
 
-    Private Sub DotNetBarTabcontrol1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DotNetBarTabcontrol1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DotNetBarTabcontrol1.SelectedIndexChanged
         Parādīt()
     End Sub
 
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles btn_LoadCertificate.Click
 
         ' Any answer other than Yes leaves without changes.
         If DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija(), "Vai vēlies ievadīt jauno VID EDS API sertifikāta failu?" & System.Environment.NewLine & "Konkrētam sertifikātam ir jāatbilst konkrētam uzņēmumam!", Msg.DMsg.MsgButtons.YesNo, DMsg.MsgIcons.Question, "") = DialogResult.Yes Then
@@ -550,7 +550,7 @@ Partial Public Class frmoptio3
 
     End Sub
 
-    Private Sub btn_ClearCertificate_Click(sender As Object, e As EventArgs)
+    Private Sub btn_ClearCertificate_Click(sender As Object, e As EventArgs) Handles btn_ClearCertificate.Click
         Try
 
             ' This clears the name, the date and the stored certificate text, then empties the Tag
