@@ -65,6 +65,37 @@ Partial Friend Class frmMain
 
 #End Region
 
+#Region "Administratora rīki"
+    ''' <summary>
+    ''' Kontu atlikumi: the list of opening balances (Hrono Tips 100), from which
+    ''' FrmSakumaatlikjauns enters and changes them.
+    ''' </summary>
+    Private Sub mnuatlik_Click(sender As Object, e As EventArgs) Handles mnuatlik.Click
+        Try
+            Call Zalktis_Citi.Dažādi.ParaditF(frmSakumaatlik)
+        Catch ex As Exception
+            Call Zalktis_Citi.ErrorSystem.KludaEx("mnuatlik_Click", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Datu ierakstīšana failos revīzijas (audita) veikšanai: the journal of every posted entry, a
+    ''' row a posting line with its document, partner, accounts and amounts, written to the Excel
+    ''' file the user names through Dažādi.EksportsuzxlsX.
+    ''' </summary>
+    Private Sub mnueksp_Click(sender As Object, e As EventArgs) Handles mnueksp.Click
+        Try
+            Call Zalktis_Citi.Dažādi.EksportsuzxlsX("SELECT Hrono.HronoID AS Nr, Hrono.Datums, Hrono.DocName AS Dokuments, Hrono.Docnr AS DokNr, Hrono.Pamatojums, " &
+                                                   "Personal.Name AS Partneris, Personal.Vards AS PartneraVards, Personal.NmrNr AS PartneraRegNr, " &
+                                                   "Hronokont.DKonts AS Debets, Hronokont.KKonts AS Kredits, Hrono.Valutaskods AS Valuta, Hronokont.Summa, Hronokont.SummaLVL AS SummaBilancesValuta " &
+                                                   "FROM (Hrono INNER JOIN Hronokont ON Hrono.HronoID = Hronokont.HronoID) LEFT JOIN Personal ON Hrono.PersonalID = Personal.PersonalID " &
+                                                   "WHERE Hrono.Kontets = 1 ORDER BY Hrono.Datums, Hrono.HronoID, Hronokont.HronokontID", "mnueksp_Click")
+        Catch ex As Exception
+            Call Zalktis_Citi.ErrorSystem.KludaEx("mnueksp_Click", ex)
+        End Try
+    End Sub
+#End Region
+
 #Region "Citas informācijas"
     Private Sub ReģistrsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReģistrsToolStripMenuItem.Click
         Call Zalktis_Citi.Dažādi.ParaditF(frmierlog)

@@ -8,11 +8,13 @@
 Friend Class frmkontuplans
 
     ''' <summary>
-    ''' Account.Tips as the program reads it: 0 kept per client (the invoices' and the payment
-    ''' control's accounts), 1 cash (the cash book), 2 bank (the bank documents), 4 warehouse (the
-    ''' warehouse documents), 3 any other.
+    ''' Account.Tips as the program reads it (FrmSakumaatlikjauns knows no other): 0 an account
+    ''' whose postings name a client (the own company where none other is meant), 1 cash (the cash
+    ''' book), 2 bank (the bank documents), 4 goods (the warehouse documents). Combo2's items follow
+    ''' KontaTipuKodi.
     ''' </summary>
-    Private ReadOnly KontaTipi As String() = {"Norēķini ar klientiem", "Kase", "Banka", "Cits", "Noliktava"}
+    Private ReadOnly KontaTipuKodi As Integer() = {0, 1, 2, 4}
+    Private ReadOnly KontaTipi As String() = {"Norēķini ar partneriem", "Kase", "Banka", "Preces"}
 
     ''' <summary>The picked account's row as loaded, so a save keeps the columns the window does not show.</summary>
     Private Konta As DataRow
@@ -58,7 +60,7 @@ Friend Class frmkontuplans
                 Dim i As Integer = IGrid1.Rows.Count - 1
                 IGrid1.Cells(i, "1").Value = CStr(r("Konts"))
                 IGrid1.Cells(i, "2").Value = CStr(r("Nosaukums"))
-                IGrid1.Cells(i, "3").Value = If(CInt(r("Tips")) >= 0 AndAlso CInt(r("Tips")) < KontaTipi.Length, KontaTipi(CInt(r("Tips"))), CStr(r("Tips")))
+                IGrid1.Cells(i, "3").Value = If(Array.IndexOf(KontaTipuKodi, CInt(r("Tips"))) = -1, CStr(r("Tips")), KontaTipi(Array.IndexOf(KontaTipuKodi, CInt(r("Tips")))))
                 IGrid1.Cells(i, "4").Value = CStr(r("Valuta"))
                 IGrid1.Cells(i, "5").Value = If(CInt(r("Sinan")) = 1, "jā", "nē")
                 IGrid1.Cells(i, "6").Value = If(CInt(r("Aktivs")) = 1, "jā", "nē")
@@ -84,7 +86,7 @@ Friend Class frmkontuplans
             Text2.Text = CStr(Konta("Nosaukums"))
             If Not Combo1.Items.Contains(CStr(Konta("Valuta"))) Then Combo1.Items.Add(CStr(Konta("Valuta")))
             Combo1.SelectedItem = CStr(Konta("Valuta"))
-            Combo2.SelectedIndex = If(CInt(Konta("Tips")) < KontaTipi.Length, CInt(Konta("Tips")), -1)
+            Combo2.SelectedIndex = Array.IndexOf(KontaTipuKodi, CInt(Konta("Tips")))
             Check1.Checked = CInt(Konta("Sinan")) = 1
             Check2.Checked = CInt(Konta("Aktivs")) = 1
         Catch ex As Exception
@@ -99,7 +101,7 @@ Friend Class frmkontuplans
         Text1.ReadOnly = False
         Text2.Text = ""
         Combo1.SelectedIndex = 0
-        Combo2.SelectedIndex = 3
+        Combo2.SelectedIndex = 0
         Check1.Checked = True
         Check2.Checked = True
     End Sub
@@ -126,7 +128,7 @@ Friend Class frmkontuplans
                 MessageBox.Show("Nav ievadīts konta nosaukums!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return ""
             End If
-            Dim Saglabats As String = DatuIevade.AddAccount(Konts, Trim(Text2.Text), Combo1.Text, If(Check1.Checked, 1, 0), Math.Max(Combo2.SelectedIndex, 0),
+            Dim Saglabats As String = DatuIevade.AddAccount(Konts, Trim(Text2.Text), Combo1.Text, If(Check1.Checked, 1, 0), KontaTipuKodi(Math.Max(Combo2.SelectedIndex, 0)),
                                                           If(Konta Is Nothing, "", Convert.ToString(Konta("Rezerve1"))), If(Konta Is Nothing, "", Convert.ToString(Konta("Rezerve2"))),
                                                           If(Konta Is Nothing, 0, CInt(Konta("KontsSlegums"))), If(Konta Is Nothing, 0, CInt(Konta("KontsTips"))), If(Check2.Checked, 1, 0))
             If Saglabats = "" Then Return ""

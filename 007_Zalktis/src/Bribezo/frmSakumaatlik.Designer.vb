@@ -1,5 +1,4 @@
 Imports Zalktis
-Namespace Global.Bribezo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmSakumaatlik
 #Region "Windows Form Designer generated code "
@@ -167,4 +166,3 @@ Partial Class frmSakumaatlik
 	Friend WithEvents IGrid2DefaultColHdrStyle As TenTec.Windows.iGridLib.iGColHdrStyle
 	Friend WithEvents IGrid2RowTextColCellStyle As TenTec.Windows.iGridLib.iGCellStyle
 End Class
-End Namespace

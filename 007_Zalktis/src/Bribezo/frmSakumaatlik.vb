@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Imports Zalktis
-Namespace Global.Bribezo
 Friend Class frmSakumaatlik
     Inherits System.Windows.Forms.Form
 
@@ -42,7 +41,7 @@ Friend Class frmSakumaatlik
 		' that handler rewrites Datums for every Tips = 100 posting. The last row read sets the
 		' shared date.
 		Dim tmpRaksti As DataTable
-340:	tmpRaksti = Bribezo_DAL.DAL.GetDataTable(Me.Name & " Atlikapr;340", tmp1)
+340:	tmpRaksti = Zalktis_DAL.DAL.GetDataTable(Me.Name & " Atlikapr;340", tmp1)
 
 360:	For Each row As DataRow In tmpRaksti.Rows
 370:		DateTimePicker1.Value = CDate(row("Datums"))
@@ -142,7 +141,7 @@ Friend Class frmSakumaatlik
 ' Erl() reports the numeric line label, so the labels also serve as error locations.
 ErrorHandler:
 9020:	Cursor.Current = System.Windows.Forms.Cursors.Default
-9030:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Sub Atlikapr", Erl(), Err.Number, Err.Source, Err.Description)
+9030:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Sub Atlikapr", Erl(), Err.Number, Err.Source, Err.Description)
 	End Sub
 
 	''' <summary>
@@ -164,7 +163,7 @@ ErrorHandler:
 
 50:		If satur = System.Windows.Forms.DialogResult.Yes Then
 
-60:			Call Bribezo.Bribezo_DB.DatuIevade.Storno(IGrid1.Cells(IGrid1.CurRow.Index, 0).Value)
+60:			Call Zalktis_DB.DatuIevade.Storno(IGrid1.Cells(IGrid1.CurRow.Index, 0).Value)
 
 70:
 		End If
@@ -174,7 +173,7 @@ ErrorHandler:
 9120:	Exit Sub
 ErrorHandler:
 9140:	Cursor.Current = System.Windows.Forms.Cursors.Default
-9150:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Command2_Click", Erl(), Err.Number, Err.Source, Err.Description)
+9150:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Command2_Click", Erl(), Err.Number, Err.Source, Err.Description)
 	End Sub
 
 	Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
@@ -184,7 +183,7 @@ ErrorHandler:
 			Exit Sub
 		End If
 
-30:		Call Bribezo_Citi.Dažādi.ParaditF(My.Forms.FrmSakumaatlikjauns)
+30:		Call Zalktis_Citi.Dažādi.ParaditF(My.Forms.FrmSakumaatlikjauns)
 
 50:		With My.Forms.FrmSakumaatlikjauns
 			' The edit form is shown first, then loaded with the selected posting's HronoID from
@@ -196,19 +195,19 @@ ErrorHandler:
 
 ErrorHandler:
 230:	Cursor.Current = System.Windows.Forms.Cursors.Default
-240:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Command3_Click", Erl(), Err.Number, Err.Source, Err.Description)
+240:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Command3_Click", Erl(), Err.Number, Err.Source, Err.Description)
 250:	Err.Clear()
 	End Sub
 
 	Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
 10:		On Error GoTo ErrorHandler
 
-20:		Call Bribezo_Citi.Dažādi.ParaditF(My.Forms.FrmSakumaatlikjauns)
+20:		Call Zalktis_Citi.Dažādi.ParaditF(My.Forms.FrmSakumaatlikjauns)
 
 100:	Exit Sub
 ErrorHandler:
 120:	Cursor.Current = System.Windows.Forms.Cursors.Default
-130:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Command5_Click", Erl(), Err.Number, Err.Source, Err.Description)
+130:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Command5_Click", Erl(), Err.Number, Err.Source, Err.Description)
 	End Sub
 
 	''' <summary>
@@ -223,7 +222,7 @@ ErrorHandler:
 220:	Exit Sub
 ErrorHandler:
 240:	Cursor.Current = System.Windows.Forms.Cursors.Default
-250:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Form_Activate", Erl(), Err.Number, Err.Source, Err.Description)
+250:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_Activate", Erl(), Err.Number, Err.Source, Err.Description)
 	End Sub
 
 	Private Sub frmAtlik_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -243,7 +242,7 @@ ErrorHandler:
 170:	IGrid1.Cols.Add("5", "Deb.summa")
 180:	IGrid1.Cols.Add("6", "Kred.summa")
 190:	IGrid1.Cols.Add("7", "Valūta")
-200:	IGrid1.Cols.Add("8", "Summa," & Bribezo_DB.DatuIegūšana.GetAtslega("Bilancesvaluta"))
+200:	IGrid1.Cols.Add("8", "Summa," & Zalktis_DB.DatuIegūšana.GetAtslega("Bilancesvaluta"))
 201:	IGrid1.Cols.Add("9", "Dok.nosaukums")
 202:	IGrid1.Cols.Add("10", "Dok.numurs")
 203:	IGrid1.Cols.Add("11", "Pamatojums")
@@ -275,7 +274,7 @@ ErrorHandler:
 9000:	Exit Sub
 ErrorHandler:
 9020:	Cursor.Current = System.Windows.Forms.Cursors.Default
-9030:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Form_Load", Erl(), Err.Number, Err.Source, Err.Description)
+9030:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_Load", Erl(), Err.Number, Err.Source, Err.Description)
 	End Sub
 
 	''' <summary>
@@ -286,15 +285,14 @@ ErrorHandler:
 	Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged
 10:		On Error GoTo ErrorHandler
 
-20:		Call Bribezo_DB.Apkope.SQLizpilde("UPDATE Hrono SET Datums = #" & DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 03:00:00 PM# WHERE Tips = 100", Me.Name)
+20:		Call Zalktis_DB.Apkope.SQLizpilde("UPDATE Hrono SET Datums = #" & DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 03:00:00 PM# WHERE Tips = 100", Me.Name)
 
 100:	Exit Sub
 
 ErrorHandler:
 120:	Cursor.Current = System.Windows.Forms.Cursors.Default
-130:	Call Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "DateTimePicker1_ValueChanged", Erl(), Err.Number, Err.Source, Err.Description)
+130:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "DateTimePicker1_ValueChanged", Erl(), Err.Number, Err.Source, Err.Description)
 140:	Err.Clear()
 	End Sub
 
 End Class
-End Namespace
