@@ -17,6 +17,33 @@ Partial Public Class frmoptio3
     Public WithEvents Text10 As System.Windows.Forms.TextBox
     Public WithEvents Label24 As System.Windows.Forms.Label
 
+    ''' <summary>
+    ''' Sets up what the tabs fill and save: the grid columns Parādīt and the grid handlers address
+    ''' (IGrid1 "PVN", the rates; IGrid2 "ID" and "2" to "5", a branch's name, street, city and
+    ''' postal code), the choices whose index Saglabāt keeps (Combo3 "atbildigapersona": 0 the
+    ''' director, other the accountant, as the VAT reports read it; CB_NolPav_Bridin_Par_Neg_Atlikumu
+    ''' "pz-bridinatparnegativuatlikumu": 0 no check, 1 a warning, 2 a refusal, as frmpz15 reads it;
+    ''' Combo4 "frmgrama-karta-univaigada": 0 the unique number, 1 the year's number, as the
+    ''' warehouse reports read it), then shows the first tab, which no tab change loads.
+    ''' </summary>
+    Private Sub frmoptio3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            IGrid1.Cols.Add("PVN", "PVN, %")
+            IGrid1.ReadOnly = True
+            IGrid2.Cols.Add("ID", "ID").Visible = False
+            IGrid2.Cols.Add("2", "Nosaukums")
+            IGrid2.Cols.Add("3", "Iela, māja")
+            IGrid2.Cols.Add("4", "Pilsēta")
+            IGrid2.Cols.Add("5", "Pasta indekss")
+            Combo3.Items.AddRange(New Object() {"direktoru", "grāmatvedi"})
+            CB_NolPav_Bridin_Par_Neg_Atlikumu.Items.AddRange(New Object() {"Nē", "Jā", "Jā, un neļaut saglabāt"})
+            Combo4.Items.AddRange(New Object() {"unikālo numuru", "gada kārtas numuru"})
+            Parādīt()
+        Catch ex As Exception
+            Logs.WriterExceptionLogRecord(ex, "frmoptio3_Load", Logs.Channels.FileDbPaz)
+        End Try
+    End Sub
+
     Private Sub IGrid2_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid2.AfterCommitEdit
         Dim Pasākums As Integer
         Try
