@@ -24,7 +24,9 @@ Partial Public Class frmoptio3
     ''' director, other the accountant, as the VAT reports read it; CB_NolPav_Bridin_Par_Neg_Atlikumu
     ''' "pz-bridinatparnegativuatlikumu": 0 no check, 1 a warning, 2 a refusal, as frmpz15 reads it;
     ''' Combo4 "frmgrama-karta-univaigada": 0 the unique number, 1 the year's number, as the
-    ''' warehouse reports read it), then shows the first tab, which no tab change loads.
+    ''' warehouse reports read it; ComboBox2 "Parskataperiods": the month the reporting year starts
+    ''' in, index + 1, as DatuIegūšana.GadaID reads it), then shows the first tab, which no tab
+    ''' change loads.
     ''' </summary>
     Private Sub frmoptio3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
@@ -38,6 +40,7 @@ Partial Public Class frmoptio3
             Combo3.Items.AddRange(New Object() {"direktoru", "grāmatvedi"})
             CB_NolPav_Bridin_Par_Neg_Atlikumu.Items.AddRange(New Object() {"Nē", "Jā", "Jā, un neļaut saglabāt"})
             Combo4.Items.AddRange(New Object() {"unikālo numuru", "gada kārtas numuru"})
+            ComboBox2.Items.AddRange(New Object() {"janvāris", "februāris", "marts", "aprīlis", "maijs", "jūnijs", "jūlijs", "augusts", "septembris", "oktobris", "novembris", "decembris"})
             Parādīt()
         Catch ex As Exception
             Logs.WriterExceptionLogRecord(ex, "frmoptio3_Load", Logs.Channels.FileDbPaz)
