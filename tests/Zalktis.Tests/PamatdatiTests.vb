@@ -35,7 +35,6 @@ Public Class PamatdatiTests
             IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PamatdatiTests).Assembly.Location), "kodi.vdb6")
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
-        Sistēmdati.LietID = 1
         Sistēmdati.LietName = "Grāmatvede"
         DatuIevade.AddPersonal(-1, "SIA Testa uzņēmums", "Rīga", "Brīvības 1", "", "", "", "", "", "40000000001", "", "", 2, 0, "", "", 0, "", "LV-1001", 0, "", "", 1, 0, 0)
         Klients = DatuIevade.AddPersonal(-1, "SIA Pircējs", "Rīga", "Iela 1", "", "", "", "", "", "40001234567", "", "", 0, 0, "gramatvediba@pircejs.lv", "", 0, "", "LV-1002", 0, "", "", 1, 0, 0)
