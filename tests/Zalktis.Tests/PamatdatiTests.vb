@@ -118,8 +118,14 @@ Public Class PamatdatiTests
         Assert.Equal("67000000", DAL.SelectScalar("tests", "SELECT Telefons FROM Personal WHERE PersonalID = " & id))
         Assert.Equal(1, Skaits("SELECT COUNT(*) FROM Personal WHERE NmrNr = '40003000001'"))
 
-        Assert.Contains(id, KlientuID(Atvērt(New Frmrekins()).cbx_Klients))
+        Dim r = Atvērt(New Frmrekins())
+        Assert.Contains(id, KlientuID(r.cbx_Klients))
         Assert.Contains(id, KlientuID(Atvērt(Formas.frmgrama).cbx_Klients))
+        ' The invoice's client card button opens the card of the client chosen there.
+        r.cbx_Klients.SelectedValue = id
+        r.Command4.PerformClick()
+        Assert.Equal("SIA Jauns klients", Formas.frmjklienti.Text1.Text)
+        Assert.Empty(Zinas.Teksti)
     End Sub
 
     <Fact>
