@@ -231,35 +231,36 @@ Public Class SistemaTests
         Assert.Equal({"Anna Bērziņa|1|1"}, Rindas.Select(Function(r) String.Join("|", r.Split("|"c).Take(3))))
     End Sub
 
-End Class
 
-''' <summary>
-''' Answers the dialogs the program shows while a test runs (its messages, the error window): each
-''' one is closed as it opens and its text kept.
-''' </summary>
-Friend Class Dialogi
-    Implements IDisposable
+    ''' <summary>
+    ''' Answers the dialogs the program shows while a test runs (its messages, the error window): each
+    ''' one is closed as it opens and its text kept.
+    ''' </summary>
+    Private Class Dialogi
+        Implements IDisposable
 
-    Friend ReadOnly Teksti As New List(Of String)
-    Private WithEvents Taimeris As New Windows.Forms.Timer With {.Interval = 100}
+        Friend ReadOnly Teksti As New List(Of String)
+        Private WithEvents Taimeris As New Windows.Forms.Timer With {.Interval = 100}
 
-    Friend Sub New()
-        Taimeris.Start()
-    End Sub
+        Friend Sub New()
+            Taimeris.Start()
+        End Sub
 
-    Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-        For Each Forma In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
-            Teksti.Add(Teksts(Forma))
-            Forma.Close()
-        Next
-    End Sub
+        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
+            For Each Forma In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
+                Teksti.Add(Teksts(Forma))
+                Forma.Close()
+            Next
+        End Sub
 
-    Private Shared Function Teksts(c As Windows.Forms.Control) As String
-        Return String.Join(" ", {c.Text}.Concat(c.Controls.Cast(Of Windows.Forms.Control)().Select(AddressOf Teksts))).Trim()
-    End Function
+        Private Shared Function Teksts(c As Windows.Forms.Control) As String
+            Return String.Join(" ", {c.Text}.Concat(c.Controls.Cast(Of Windows.Forms.Control)().Select(AddressOf Teksts))).Trim()
+        End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Taimeris.Dispose()
-    End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Taimeris.Dispose()
+        End Sub
+
+    End Class
 
 End Class
