@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports VB = Microsoft.VisualBasic
-
 ''' <summary>
 ''' Pieņemšanas akts (Hrono.Tips 13): goods taken into the warehouse of Combo3 without a supplier
 ''' (surplus found, own goods). Each line debits the warehouse and credits the income account of the
@@ -251,7 +248,7 @@ Friend Class Frmpz11
     ''' </summary>
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            Text2.Text = VB.Trim(Text2.Text)
+            Text2.Text = Trim(Text2.Text)
             If Text2.Text = "" Then
                 MessageBox.Show("Nav ievadīti dokumenta numurs", "Neiespējama saglabāšana datu bāzē", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -285,7 +282,7 @@ Friend Class Frmpz11
                     Exit Sub
                 End If
             Next
-            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 13, VB.Trim(Combo1.Text), Text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), VB.Trim(Text1.Text), VB.Trim(Combo10.Text), "", "", "", "", -1)
+            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 13, Trim(Combo1.Text), Text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), Trim(Text1.Text), Trim(Combo10.Text), "", "", "", "", -1)
             If hronoID = -1 Then Exit Sub
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             For i As Integer = 0 To IGrid1.Rows.Count - 1
@@ -302,7 +299,7 @@ Friend Class Frmpz11
 
     Private Sub btn_Print_Click(sender As Object, e As EventArgs) Handles btn_Print.Click
         Try
-            Dim Forma = New frmpirmsdruka With {.DokumentsVeids = VB.Trim(Combo1.Text)}
+            Dim Forma = New frmpirmsdruka With {.DokumentsVeids = Trim(Combo1.Text)}
             Dim Atskaite = New arpz11
             Atskaite.Run()
             Forma.Viewer1.Document = Atskaite.Document

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Preču un pakalpojumu saraksts: the goods and services (Prece.PakPreGru 2 and 3) of the goods
 ''' group chosen in IGrid3, with their prices in the currency of ComboBox1 (PreceCena). Lines are

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Preču apgrozījumu pārskats: for each goods item the balance at the start of the period, what
 ''' the warehouse received (debit) and issued (credit) in it, and the balance at its end, in

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Preču kustības pārskats: every goods line of the period received into (debit) or issued from
 ''' (credit) the warehouse accounts, with its document. The selection works as in frmpz01; the

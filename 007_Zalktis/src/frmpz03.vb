@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Realizācijas apgrozījumu pārskats: the goods sold on outgoing waybills (frmpz15, Hrono.Tips 10)
 ''' in the period, each line at the warehouse price it was written off at (its Hronokont.Tips 4

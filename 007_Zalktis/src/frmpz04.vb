@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Preču kustības pārskats pa kontiem: the goods lines of the period grouped by warehouse account
 ''' (column 2), each as received into (debit) or issued from (credit) that account; a move between

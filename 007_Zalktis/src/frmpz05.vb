@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Krājumu inventarizācijas akts: the goods in the warehouse (Combo1, or every warehouse account)
 ''' on the date in DateTimePicker1, quantity, average price and balance-currency value from the

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports VB = Microsoft.VisualBasic
-
 ''' <summary>
 ''' Norakstīšanas akts (Hrono.Tips 14): goods written off from the warehouse of Combo3 at its
 ''' average price. Each line debits the expense account of the account schemes
@@ -263,7 +260,7 @@ Friend Class frmpz12
     ''' </summary>
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            Text2.Text = VB.Trim(Text2.Text)
+            Text2.Text = Trim(Text2.Text)
             If Text2.Text = "" Then
                 MessageBox.Show("Nav ievadīti dokumenta numurs", "Neiespējama saglabāšana datu bāzē", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -336,7 +333,7 @@ Friend Class frmpz12
                     End If
                 Next
             End Using
-            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 14, VB.Trim(Combo1.Text), Text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), VB.Trim(Text1.Text), VB.Trim(Combo10.Text), "", "", "", "", -1)
+            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 14, Trim(Combo1.Text), Text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), Trim(Text1.Text), Trim(Combo10.Text), "", "", "", "", -1)
             If hronoID = -1 Then Exit Sub
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             For i As Integer = 0 To IGrid1.Rows.Count - 1
@@ -353,7 +350,7 @@ Friend Class frmpz12
 
     Private Sub btn_Print_Click(sender As Object, e As EventArgs) Handles btn_Print.Click
         Try
-            Dim Forma = New frmpirmsdruka With {.DokumentsVeids = VB.Trim(Combo1.Text)}
+            Dim Forma = New frmpirmsdruka With {.DokumentsVeids = Trim(Combo1.Text)}
             Dim Atskaite = New arpz12
             Atskaite.Run()
             Forma.Viewer1.Document = Atskaite.Document

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports VB = Microsoft.VisualBasic
-
 ''' <summary>
 ''' Pārvietošanas pavadzīme (Hrono.Tips 12): goods moved from the warehouse of Combo3 to the one of
 ''' Combo1 at their average price in the first. Each line debits the receiving warehouse and credits
@@ -273,7 +270,7 @@ Friend Class frmpz13
     ''' </summary>
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            Text2.Text = VB.Trim(Text2.Text)
+            Text2.Text = Trim(Text2.Text)
             If Text2.Text = "" Then
                 MessageBox.Show("Nav ievadīti dokumenta numurs", "Neiespējama saglabāšana datu bāzē", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -335,7 +332,7 @@ Friend Class frmpz13
                     End If
                 Next
             End If
-            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 12, "Pārvietošanas pavadzīme", Text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), VB.Trim(Text1.Text), VB.Trim(Combo10.Text), "", "", "", "", -1)
+            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 12, "Pārvietošanas pavadzīme", Text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), Trim(Text1.Text), Trim(Combo10.Text), "", "", "", "", -1)
             If hronoID = -1 Then Exit Sub
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             For i As Integer = 0 To IGrid1.Rows.Count - 1

@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports Microsoft.VisualBasic.Compatibility
-Imports VB = Microsoft.VisualBasic
-
 ''' <summary>
 ''' Ienākošā pavadzīme (Hrono.Tips 11): goods received from a supplier into the warehouse chosen in
 ''' Combo3. Each goods line debits that warehouse account and credits the supplier account
@@ -46,7 +42,7 @@ Friend Class frmpz14
                     Text1.Text = Convert.ToString(r("Pamatojums"))
                     If tips = 11 Then
                         For i As Integer = 0 To Combo4.Items.Count - 1
-                            If VB6.GetItemData(Combo4, i) = CInt(r("PersonalID")) Then Combo4.SelectedIndex = i
+                            If Microsoft.VisualBasic.Compatibility.VB6.GetItemData(Combo4, i) = CInt(r("PersonalID")) Then Combo4.SelectedIndex = i
                         Next
                     End If
                     Combo8.Text = Convert.ToString(r("Fadr"))
@@ -182,7 +178,7 @@ Friend Class frmpz14
                 Using r As OleDbDataReader = cmd.ExecuteReader
                     While r.Read
                         Combo4.Items.Add((Convert.ToString(r("Name")) & " " & Convert.ToString(r("Vards"))).Trim)
-                        VB6.SetItemData(Combo4, Combo4.Items.Count - 1, CInt(r("PersonalID")))
+                        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(Combo4, Combo4.Items.Count - 1, CInt(r("PersonalID")))
                     End While
                 End Using
 
@@ -388,8 +384,8 @@ Friend Class frmpz14
             Combo8.Items.Clear()
             Combo9.Items.Clear()
             Using cmd As New OleDbCommand("SELECT Adresscity, Adressstreet, Pastaindekss FROM Personal WHERE PersonalID = ? OR (Tips = 10 AND Tips1 = ?)", DBcnn)
-                cmd.Parameters.AddWithValue("@PersonalID", VB6.GetItemData(Combo4, Combo4.SelectedIndex))
-                cmd.Parameters.AddWithValue("@Tips1", VB6.GetItemData(Combo4, Combo4.SelectedIndex))
+                cmd.Parameters.AddWithValue("@PersonalID", Microsoft.VisualBasic.Compatibility.VB6.GetItemData(Combo4, Combo4.SelectedIndex))
+                cmd.Parameters.AddWithValue("@Tips1", Microsoft.VisualBasic.Compatibility.VB6.GetItemData(Combo4, Combo4.SelectedIndex))
                 Using r As OleDbDataReader = cmd.ExecuteReader
                     While r.Read
                         Combo8.Items.Add(Convert.ToString(r("Adressstreet")) & ", " & Convert.ToString(r("Adresscity")) & ", " & Convert.ToString(r("Pastaindekss")))
@@ -462,7 +458,7 @@ Friend Class frmpz14
 
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            Text2.Text = VB.Trim(Text2.Text)
+            Text2.Text = Trim(Text2.Text)
             If Text2.Text = "" Then
                 MessageBox.Show("Nav ievadīti dokumenta numurs", "Neiespējama saglabāšana datu bāzē", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -506,7 +502,7 @@ Friend Class frmpz14
             End If
 
             Using cmd As New OleDbCommand("SELECT Datums FROM Hrono WHERE Rezerve1 = ? AND Docnr = ? AND Kontets = 1 AND YEAR(Datums) = ? AND HronoID <> ?", DBcnn)
-                cmd.Parameters.AddWithValue("@Rezerve1", VB.Trim(Combo10.Text))
+                cmd.Parameters.AddWithValue("@Rezerve1", Trim(Combo10.Text))
                 cmd.Parameters.AddWithValue("@Docnr", Text2.Text)
                 cmd.Parameters.AddWithValue("@Gads", DateTimePicker1.Value.Year)
                 cmd.Parameters.AddWithValue("@HronoID", hronoidentifikacija)
@@ -519,7 +515,7 @@ Friend Class frmpz14
             End Using
 
             Parrekinat(-1, -1)
-            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 11, "Ienākošā pavadzīme", Text2.Text, ComboBox1.Text, VB6.GetItemData(Combo4, Combo4.SelectedIndex), VB.Trim(Text1.Text), VB.Trim(Combo10.Text), "", "", VB.Trim(Combo8.Text), VB.Trim(Combo9.Text), -1)
+            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 11, "Ienākošā pavadzīme", Text2.Text, ComboBox1.Text, Microsoft.VisualBasic.Compatibility.VB6.GetItemData(Combo4, Combo4.SelectedIndex), Trim(Text1.Text), Trim(Combo10.Text), "", "", Trim(Combo8.Text), Trim(Combo9.Text), -1)
             If hronoID = -1 Then Exit Sub
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             For i As Integer = 0 To IGrid1.Rows.Count - 1

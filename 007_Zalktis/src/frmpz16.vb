@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports VB = Microsoft.VisualBasic
-
 ''' <summary>
 ''' Ražošanas akts (Hrono.Tips 15): a finished product made from materials. IGrid1 row 1 holds the
 ''' product, rows 3 on the materials (rows 0 and 2 are headings), the way arpz16 prints them.
@@ -300,7 +297,7 @@ Friend Class frmpz16
 
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            text2.Text = VB.Trim(text2.Text)
+            text2.Text = Trim(text2.Text)
             If text2.Text = "" Then
                 MessageBox.Show("Nav ievadīti dokumenta numurs", "Neiespējama saglabāšana datu bāzē", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -331,7 +328,7 @@ Friend Class frmpz16
             End If
             Parrekinat()
             Dim starpkonts As String = CStr(Val(cbStarpkonts.Text)).Trim
-            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 15, VB.Trim(Combo2.Text), text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), VB.Trim(Text1.Text), "", "", "", "", "", -1)
+            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, IIf(Check1.Checked, 1, 0), DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 15, Trim(Combo2.Text), text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), Trim(Text1.Text), "", "", "", "", "", -1)
             If hronoID = -1 Then Exit Sub
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             DatuIevade.AddHronoKont(-1, hronoID, CStr(Val(Combo3.Text)).Trim, CDec(IGrid1.Cells(1, "3").Value), starpkonts, CStr(IGrid1.Cells(1, "1").Value), CDec(IGrid1.Cells(1, "5").Value), CDec(IGrid1.Cells(1, "5").Value), "", 1, "", "", "", CDbl(CDec(IGrid1.Cells(1, "4").Value)), "", "", "")

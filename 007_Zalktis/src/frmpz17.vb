@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports VB = Microsoft.VisualBasic
-
 ''' <summary>
 ''' Pārcenošanas akts (Hrono.Tips 16): goods moved from the warehouse of Combo1 to the one of Combo3
 ''' at a new price, their average price raised by a markup and VAT. The goods pass through the
@@ -264,8 +261,8 @@ Friend Class frmpz17
 
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            text2.Text = VB.Trim(text2.Text)
-            Text3.Text = VB.Trim(Text3.Text) : Text4.Text = VB.Trim(Text4.Text) : Text5.Text = VB.Trim(Text5.Text)
+            text2.Text = Trim(text2.Text)
+            Text3.Text = Trim(Text3.Text) : Text4.Text = Trim(Text4.Text) : Text5.Text = Trim(Text5.Text)
             If text2.Text = "" Then
                 MessageBox.Show("Nav ievadīti dokumenta numurs", "Neiespējama saglabāšana datu bāzē", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -292,7 +289,7 @@ Friend Class frmpz17
             Next
             Parrekinat(-1, -1)
             Dim no As String = CStr(Val(Combo1.Text)).Trim, uz As String = CStr(Val(Combo3.Text)).Trim
-            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, 1, DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 16, VB.Trim(Combo2.Text), text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), VB.Trim(Text1.Text), "", "", "", "", "", -1)
+            Dim hronoID As Integer = DatuIevade.AddHrono(Me.Name, hronoidentifikacija, 1, DateTimePicker1.Value, DateTimePicker1.Value, New Date(1900, 1, 1), 16, Trim(Combo2.Text), text2.Text, Sistēmdati.BilancesValuta, DatuIegūšana.PasuPersonalID(), Trim(Text1.Text), "", "", "", "", "", -1)
             If hronoID = -1 Then Exit Sub
             Apkope.SQLizpilde("DELETE FROM Hronokont WHERE HronoID = " & hronoID, Me.Name)
             For i As Integer = 0 To kopa - 1

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' Noliktavas dokumenti: the warehouse documents (Hrono.Tips 10 to 16) of a period with their net,
 ''' VAT and total amounts, chosen by type (Combo1), warehouse account (Combo3), client (Combo2),

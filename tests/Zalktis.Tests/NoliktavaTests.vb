@@ -1,8 +1,5 @@
-Imports System.Windows.Forms
-Imports Zalktis.My
-
 ''' <summary>
-''' Noliktava: goods and groups, recipes, the warehouse documents and the warehouse reports, each
+''' Noliktava: goods and groups, production from a recipe, the warehouse documents and reports, each
 ''' through its own screen on a company database made from the shipped script. The screens open as
 ''' their menu items open them (the default instance, or a new one where the menu makes one) and
 ''' are used through their controls; dialogs the program shows are answered by DialogaAtbilde.
@@ -98,7 +95,7 @@ Public Class NoliktavaTests
 
     ''' <summary>The texts of the preview the program opened last (frmpirmsdruka with the report's pages).</summary>
     Private Function Priekšskats() As List(Of String)
-        Dim forma = MyProject.Forms.frmMain.MdiChildren.OfType(Of frmpirmsdruka).Single(Function(f) Not Skatiti.Contains(f))
+        Dim forma = Global.Zalktis.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmpirmsdruka).Single(Function(f) Not Skatiti.Contains(f))
         Skatiti.Add(forma)
         Return forma.Viewer1.Document.Pages.Cast(Of GrapeCity.ActiveReports.Document.Section.Page).SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)).Select(Function(x) x.Text).ToList()
     End Function
@@ -109,7 +106,7 @@ Public Class NoliktavaTests
 
     ''' <summary>Receives 10 of P1 at 5.00 on an incoming waybill (frmpz14), 21 % VAT.</summary>
     Private Sub Sanemt(numurs As String, Optional drukat As Boolean = False)
-        Dim pz14 = Atvert(MyProject.Forms.frmpz14)
+        Dim pz14 = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz14)
         pz14.Text2.Text = numurs
         For i As Integer = 0 To pz14.Combo4.Items.Count - 1
             If Microsoft.VisualBasic.Compatibility.VB6.GetItemData(pz14.Combo4, i) = Piegadatajs Then pz14.Combo4.SelectedIndex = i
@@ -146,7 +143,7 @@ Public Class NoliktavaTests
         pz15.btn_Save.PerformClick()
         Assert.Equal("Jauns", pz15.Label5.Text)
 
-        Dim pz01 = Atvert(MyProject.Forms.frmpz01)
+        Dim pz01 = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz01)
         pz01.Command1.PerformClick()
         Assert.Equal(1, pz01.IGrid1.Rows.Count)
         Assert.Equal("P1", pz01.IGrid1.Cells(0, 0).Value)
@@ -169,7 +166,7 @@ Public Class NoliktavaTests
         Assert.Equal(1D, Skaitlis("SELECT GadaID FROM Hrono WHERE HronoID = ?", hronoID))
         Assert.Equal(2D, Skaitlis("SELECT COUNT(*) FROM Hronokont WHERE HronoID = ?", hronoID))
 
-        Dim saraksts = Atvert(MyProject.Forms.frmpzsaraksti)
+        Dim saraksts = Atvert(Global.Zalktis.My.MyProject.Forms.frmpzsaraksti)
         saraksts.Combo1.SelectedIndex = 1
         saraksts.Command1.PerformClick()
         Assert.Equal(1, saraksts.IGrid1.Rows.Count)
@@ -181,7 +178,7 @@ Public Class NoliktavaTests
         ' Opened again for editing, the receipt comes back into frmpz14 with its line.
         saraksts.IGrid1.SetCurCell(0, "1")
         saraksts.Command2.PerformClick()
-        Dim pz14 = MyProject.Forms.frmpz14
+        Dim pz14 = Global.Zalktis.My.MyProject.Forms.frmpz14
         Assert.Equal("IP-2", pz14.Text2.Text)
         Assert.Equal("P1", pz14.IGrid1.Cells(0, "2").Value)
         Assert.Equal(10D, CDec(pz14.IGrid1.Cells(0, "4").Value))
@@ -209,7 +206,7 @@ Public Class NoliktavaTests
 
     <Fact>
     Public Sub GroupAddedInTheGroupListGroupsTheGoods()
-        Dim grupas = Atvert(MyProject.Forms.frmprecugrupa)
+        Dim grupas = Atvert(Global.Zalktis.My.MyProject.Forms.frmprecugrupa)
         DialogaAtbilde(Sub() grupas.Command1.PerformClick(), ievade:="Mēbeles")
         Assert.Equal("Mēbeles", grupas.IGrid1.Cells(0, 1).Value)
 
@@ -230,14 +227,14 @@ Public Class NoliktavaTests
         DatuIevade.AddRcp(-1, recepte, "K1", 6D)
 
         ' 30 m of wood at 2.00 in the warehouse; the recipe makes 2 tables of 6 m with 10 % more costs.
-        Dim pienemsana = Atvert(MyProject.Forms.Frmpz11)
+        Dim pienemsana = Atvert(Global.Zalktis.My.MyProject.Forms.Frmpz11)
         pienemsana.Text2.Text = "PA-1"
         Ievadit(pienemsana.IGrid1, 0, "1", "Koks")
         Ievadit(pienemsana.IGrid1, 0, "3", "30")
         Ievadit(pienemsana.IGrid1, 0, "4", "2")
         pienemsana.btn_Save.PerformClick()
 
-        Dim razosana = Atvert(MyProject.Forms.frmpz16)
+        Dim razosana = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz16)
         razosana.text2.Text = "RA-1"
         razosana.cbStarpkonts.SelectedIndex = razosana.cbStarpkonts.FindString("7110")
         razosana.cbPapaildIzmaksuKonts.SelectedIndex = razosana.cbPapaildIzmaksuKonts.FindString("8110")
@@ -257,7 +254,7 @@ Public Class NoliktavaTests
     <Fact>
     Public Sub TransferMovesTheStockToTheOtherWarehouse()
         Sanemt("IP-3")
-        Dim parvietosana = Atvert(MyProject.Forms.frmpz13)
+        Dim parvietosana = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz13)
         parvietosana.Text2.Text = "PP-1"
         Assert.Equal("2110", CStr(Val(parvietosana.Combo3.Text)))
         Assert.Equal("2120", CStr(Val(parvietosana.Combo1.Text)))
@@ -266,7 +263,7 @@ Public Class NoliktavaTests
         Assert.Equal(15D, CDec(parvietosana.IGrid1.Cells(0, "5").Value))
         parvietosana.btn_Save.PerformClick()
 
-        Dim inventarizacija = Atvert(MyProject.Forms.frmpz05)
+        Dim inventarizacija = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz05)
         inventarizacija.Combo1.SelectedIndex = inventarizacija.Combo1.FindString("2120")
         inventarizacija.Command1.PerformClick()
         Assert.Equal(1, inventarizacija.IGrid1.Rows.Count)
@@ -276,7 +273,7 @@ Public Class NoliktavaTests
 
     <Fact>
     Public Sub DocumentWithoutNumberIsRefusedAndNothingSaved()
-        Dim pz14 = Atvert(MyProject.Forms.frmpz14)
+        Dim pz14 = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz14)
         Ievadit(pz14.IGrid1, 0, "2", "Galds")
         Dim zinojumi = DialogaAtbilde(Sub() pz14.btn_Save.PerformClick())
         Assert.Equal({"Nav ievadīti dokumenta numurs"}, zinojumi)
@@ -287,7 +284,7 @@ Public Class NoliktavaTests
     Public Sub WriteOffBeyondTheStockIsRefusedWhenTheSettingForbidsIt()
         Sanemt("IP-4")
         DatuIevade.SetAtslega("pz-bridinatparnegativuatlikumu", "2")
-        Dim norakstisana = Atvert(MyProject.Forms.frmpz12)
+        Dim norakstisana = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz12)
         norakstisana.Text2.Text = "NA-1"
         Ievadit(norakstisana.IGrid1, 0, "1", "Galds")
         Ievadit(norakstisana.IGrid1, 0, "3", "12")
@@ -317,7 +314,7 @@ Public Class NoliktavaTests
         For Each f In Formas
             f.Dispose()
         Next
-        For Each f In MyProject.Forms.frmMain.MdiChildren
+        For Each f In Global.Zalktis.My.MyProject.Forms.frmMain.MdiChildren
             f.Dispose()
         Next
         MyBase.Dispose()
