@@ -220,6 +220,38 @@ Public Class NoliktavaTests
         Assert.Equal("P1", saraksts.IGrid4.Cells(0, "2").Value)
     End Sub
 
+    ''' <summary>
+    ''' Frmreceptes opens as a child of frmMain and shows it, which only the program itself can do:
+    ''' this part runs in the program's own application domain, from its menu.
+    ''' </summary>
+    Private Shared Sub KopetRecepti()
+        DialogaAtbilde(Sub() Global.Zalktis.My.MyProject.Forms.frmMain.Show())
+        ' The database list frmMain opens on its start closes the connection; the user then opens
+        ' the company database again.
+        OpenProgramDatabase()
+        Sistēmdati.BilancesValuta = DatuIegūšana.GetAtslega("Bilancesvaluta")
+        Global.Zalktis.My.MyProject.Forms.frmMain.RecepšuSarakstsToolStripMenuItem.PerformClick()
+        Dim receptes = Global.Zalktis.My.MyProject.Forms.Frmreceptes
+        receptes.iGrid1.SetCurCell(0, "2")
+        Dim jautajumi = DialogaAtbilde(Sub() receptes.ToolStripButton4.PerformClick(), DialogResult.Yes)
+        AppDomain.CurrentDomain.SetData("Jautajumi", jautajumi.ToArray())
+        AppDomain.CurrentDomain.SetData("Receptes", Enumerable.Range(0, receptes.iGrid1.Rows.Count).Select(Function(i) CStr(receptes.iGrid1.Cells(i, "2").Value)).ToArray())
+        Global.Zalktis.My.MyProject.Forms.frmMain.Dispose()
+        DBcnn.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RecipeListCopiesARecipe()
+        DatuIevade.AddPrece("K1", "Koks", "0", 2, "m", "", "", Now, "", "", "", "", 0, 0D)
+        Dim recepte = DatuIevade.AddRcpSaraksts(-1, "R1", "Galds no koka", "", Now, "P1", 2D, 10D)
+        DatuIevade.AddRcp(-1, recepte, "K1", 6D)
+
+        Dim programma = RunAsProgram(AddressOf KopetRecepti)
+        Assert.Equal({"Vai kopēt recepti ar Nr. 'R1' ?"}, DirectCast(programma.GetData("Jautajumi"), String()))
+        Assert.Equal({"R1", "R1-Kopija"}, DirectCast(programma.GetData("Receptes"), String()))
+        Assert.Equal(6D, Skaitlis("SELECT Daudzums FROM Rcp, RcpSaraksts WHERE Rcp.RcpSarakstsID = RcpSaraksts.RcpSarakstsID AND RcpNr = 'R1-Kopija'"))
+    End Sub
+
     <Fact>
     Public Sub ProductionActTakesTheMaterialsOfTheRecipe()
         DatuIevade.AddPrece("K1", "Koks", "0", 2, "m", "", "", Now, "", "", "", "", 0, 0D)
