@@ -9,7 +9,7 @@ Partial Public Class aralguatskaitesVSAOI
     ''' unless the selected grid has run out. With 3 rows, calls at ao = 0, 1, 2 print rows numbered
     ''' 1, 2, 3, and the call at ao = 3 sets EOF. An empty grid ends the data on the first call.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub aralguatskaitesVSAOI_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo L0
 20:
 30:     eArgs.EOF = False
@@ -106,7 +106,7 @@ L0:
     ''' <summary>
     ''' Sets portrait layout before rendering. An error here is logged and the report still runs.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_ReportStart(sender As Object, e As EventArgs)
+    Private Sub aralguatskaitesVSAOI_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo L0
 
 100:    arDruka.arSetPortrets(Me)

@@ -11,7 +11,7 @@ Partial Public Class aralguatskaitesVSAOI
     ''' year, then ".gada ", then the month name that Dažādi.Menesis returns for the picker's month
     ''' number.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub aralguatskaitesVSAOI_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 40:     Label92.Text = Dažādi.ZalktisVersija()

@@ -16,7 +16,7 @@ Partial Public Class aralguatskaitesVSAOI1
     ''' the one cursor is shared by all of them. Each grid must have the columns PK, VU, "2" to "7",
     ''' OivDatums and Stundas. The numeric line labels are what Erl reports to the log.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs)
+    Private Sub aralguatskaitesVSAOI_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Error_
 20:
 30:     eArgs.EOF = False
@@ -150,7 +150,7 @@ Error_:
     ''' Runs before any row is fetched, so the page is already portrait when the first row is laid
     ''' out.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI1_ReportStart(sender As Object, e As EventArgs)
+    Private Sub aralguatskaitesVSAOI1_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Error_
 
 

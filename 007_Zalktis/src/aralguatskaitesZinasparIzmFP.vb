@@ -52,7 +52,7 @@ Partial Public Class aralguatskaitesZinasparIzmFP
     ''' Fills the header labels from the stored company settings and the form's two period boxes. It
     ''' then declares every field that FetchData writes, so a new field needs adding in both places.
     ''' </summary>
-    Private Sub aralguatskaitesZinasparIzmFP_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub aralguatskaitesZinasparIzmFP_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 110:    Label14.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Adressstreet") & ", " & Zalktis_DB.DatuIegūšana.GetAtslega("Adresscity") & ", " & Zalktis_DB.DatuIegūšana.GetAtslega("PostalID")
 
@@ -101,7 +101,7 @@ ErrorHandler:
     ''' the code in AuxValue. Nolidz joins the dates in columns 3 and 4, so 1 and 31 March 2024 give
     ''' "01.03.2024.-31.03.2024.". Column 5 is copied as the grid's displayed text, not its value.
     ''' </summary>
-    Private Sub aralguatskaitesZinasparIzmFP_FetchData(sender As Object, eArgs As FetchEventArgs)
+    Private Sub aralguatskaitesZinasparIzmFP_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 20:     Static ar As Integer = 0
 30:     eArgs.EOF = False
@@ -145,7 +145,7 @@ ErrorHandler:
     ''' <summary>
     ''' Runs before any row is fetched, so the landscape setup from arSetAinava covers every page.
     ''' </summary>
-    Private Sub araralguatskaitesZinasparIzmFP_ReportStart(sender As Object, e As EventArgs)
+    Private Sub araralguatskaitesZinasparIzmFP_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)
 9000:   Exit Sub

@@ -7,7 +7,7 @@ Partial Public Class aralgusaraksts21
     ''' the second picker's day. The escaped slashes keep the MM/dd/yyyy literal from taking the
     ''' culture's date separator.
     ''' </summary>
-    Private Sub aralgusaraksts21_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub aralgusaraksts21_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Error_
 
 31:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
@@ -40,7 +40,7 @@ Error_:
     ''' <summary>
     ''' Called once per report row. EOF is cleared first so that only a failed Read ends the report.
     ''' </summary>
-    Private Sub aralgusaraksts21_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub aralgusaraksts21_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Error_
 
 30:     eArgs.EOF = False
@@ -65,7 +65,7 @@ Error_:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub aralgusaraksts21_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub aralgusaraksts21_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Error_
 
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

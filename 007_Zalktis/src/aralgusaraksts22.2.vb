@@ -61,7 +61,7 @@ Partial Public Class aralgusaraksts22
     ''' 9999, and Val() of text with no leading digits gives 0, so such codes drop out. Rows come
     ''' out by date, then by code.
     ''' </summary>
-    Private Sub aralgusaraksts22_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub aralgusaraksts22_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kluda
 
 31:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
@@ -110,7 +110,7 @@ Kluda:
     ''' keeps asking for rows. It is set to True once Read returns False, and the reader and command
     ''' are released at that point.
     ''' </summary>
-    Private Sub aralgusaraksts22_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub aralgusaraksts22_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 
 20:     Static i As Integer = 1
@@ -141,7 +141,7 @@ Kluda:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub aralgusaraksts22_ReportStart(sender As Object, e As EventArgs)
+    Private Sub aralgusaraksts22_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kluda
 
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

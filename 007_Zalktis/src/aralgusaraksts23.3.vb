@@ -81,8 +81,7 @@ Partial Public Class aralgusaraksts23
     ''' day, so both chosen days are fully included. For example, picking the 1st to the 3rd of a
     ''' month covers three whole days.
     ''' </summary>
-    Private Sub aralgusaraksts23_DataInitialize(sender As Object, e As EventArgs)
-
+    Private Sub aralgusaraksts23_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kluda
 31:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
 

@@ -6,7 +6,7 @@ Partial Public Class aralgusaraksts23
     ''' <summary>
     ''' Runs once per row, and setting EOF to True ends the listing.
     ''' </summary>
-    Private Sub aralgusaraksts23_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub aralgusaraksts23_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo errh
 20:     Static i As Integer = 1
 
@@ -52,7 +52,7 @@ errh:
         eArgs.EOF = True
     End Sub
 
-    Private Sub aralgusaraksts23_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub aralgusaraksts23_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo errh
 
 100:    arDruka.arSetPortrets(Me)

@@ -37,7 +37,7 @@ Partial Public Class aralgusaraksts24
     ''' The escaped slashes keep the date format free of the culture's separator, so 5 March 2024
     ''' becomes #03/05/2024 00:00:00 AM#.
     ''' </summary>
-    Private Sub aralgusaraksts24_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub aralgusaraksts24_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorPoint
 31:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
 120:    Label20.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company")
@@ -74,7 +74,7 @@ ErrorPoint:
     ''' a DBNull value raises an error, which sends control to ErrorPoint and ends the report at
     ''' that row.
     ''' </summary>
-    Private Sub aralgusaraksts24_FetchData(sender As Object, eArgs As FetchEventArgs)
+    Private Sub aralgusaraksts24_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorPoint
 20:     Static ra As Integer = 1
 
@@ -108,7 +108,7 @@ ErrorPoint:
     ''' <summary>
     ''' Sets the page orientation before any section is laid out.
     ''' </summary>
-    Private Sub aralgusaraksts24_ReportStart(sender As Object, e As EventArgs)
+    Private Sub aralgusaraksts24_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorPoint
 
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

@@ -8,7 +8,7 @@ Partial Public Class aralgusaraksts5
     ''' frmalguatskaites, then leaves dread open on the monthly query for FetchData to read. The
     ''' numeric line labels are what Erl reports to the error log, so keep them when editing.
     ''' </summary>
-    Private Sub aralgasar1_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub aralgasar1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 50:     Dim rek As New TabulaKlientaNotikums
@@ -172,7 +172,7 @@ ErrorHandler:
     ''' closed and cmd disposed, so neither can be reused afterwards. CDec raises an error on a
     ''' DBNull column, and that error ends the report at that month.
     ''' </summary>
-    Private Sub aralgusaraksts5_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub aralgusaraksts5_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 
 30:     eArgs.EOF = False
@@ -225,7 +225,7 @@ ErrorHandler:
     ''' The margins are set after arSetAinava, so these values are the ones that stay. ActiveReports
     ''' margins are in inches.
     ''' </summary>
-    Private Sub aralgusaraksts5_ReportStart(sender As Object, e As EventArgs)
+    Private Sub aralgusaraksts5_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)

@@ -15,7 +15,7 @@ Partial Public Class ardarbatabele
     ''' the month's end, and registers the fields Darbinieks, D1 to D31, ST and DI. If the sheet has
     ''' no rows, reading the first row raises an error, and control jumps to ERR_.
     ''' </summary>
-    Private Sub ardarbatabele_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub ardarbatabele_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ERR_
 
 20:     Dim msql As String

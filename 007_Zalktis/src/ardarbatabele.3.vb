@@ -7,8 +7,7 @@ Partial Public Class ardarbatabele
     ''' exact text "0" turns into a blank cell, so a value such as "0.0" still prints. A DBNull day
     ''' makes CStr throw, which ends the report through the handler below.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs)
-
+    Private Sub aralgasar1_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 
 20:     Dim ST As Decimal
@@ -80,8 +79,7 @@ Kluda:
     ''' <summary>
     ''' Any error here is logged and cleared, and the report still goes on to fetch data.
     ''' </summary>
-    Private Sub ardarbatabele_ReportStart(sender As Object, e As EventArgs)
-
+    Private Sub ardarbatabele_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kluda
 
 100:    Call Zalktis_Citi.arDruka.arSetAinava(Me)

@@ -79,7 +79,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 ' Right keeps the last 11 characters, so a 13-character number with a two-letter
                 ' prefix is written without the prefix. A value of 11 characters or fewer is
                 ' written whole.
-                xmlFile.WriteElementString("NmrKods", Right(xmlTekstaParbaude(Zalktis_DB.DatuIegūšana.GetAtslega("NMR")), 11))
+                xmlFile.WriteElementString("NmrKods", Strings.Right(xmlTekstaParbaude(Zalktis_DB.DatuIegūšana.GetAtslega("NMR")), 11))
             Else
                 MessageBox.Show("Galvenajos parametros nav ievadīts uzņēmuma nodokļu maksātāja numurs!" + vbCrLf + "Eksporta fails var būt nederīgs ieimportēšanai VID EDS !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -87,7 +87,7 @@ Partial Friend Class frmalguatskaitesVSAOI
             ' The phone works the same way: a missing value only warns and the file has no
             ' Talrunis element. A present value is cut to its first 20 characters.
             If Zalktis_DB.DatuIegūšana.GetAtslega("Phone").Length > 0 Then
-                xmlFile.WriteElementString("Talrunis", Left(xmlTekstaParbaude(Zalktis_DB.DatuIegūšana.GetAtslega("Phone")), 20))
+                xmlFile.WriteElementString("Talrunis", Strings.Left(xmlTekstaParbaude(Zalktis_DB.DatuIegūšana.GetAtslega("Phone")), 20))
             Else
                 MessageBox.Show("Galvenajos parametros nav ievadīts tālruņa numurs!" + vbCrLf + "Eksporta fails var būt nederīgs ieimportēšanai VID EDS !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -104,7 +104,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid1.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 2360
                 ' The name is cut to 120 characters after xmlTekstaParbaude has processed it.
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid1.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid1.Cells(i, "VU").Value)), 120))
                 Line = 2370
                 ' Statuss is fixed for each table: DN here and in Tab4, then DI, DP, CN, CP, VL
                 ' and VLP for Tab2, 3, 5, 6, 7 and 8.
@@ -173,7 +173,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 2730
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid2.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 2740
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid2.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid2.Cells(i, "VU").Value)), 120))
                 Line = 2750
                 xmlFile.WriteElementString("Statuss", "DI")
                 Line = 2760
@@ -226,7 +226,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 3060
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid3.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 3070
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid3.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid3.Cells(i, "VU").Value)), 120))
                 Line = 3080
                 xmlFile.WriteElementString("Statuss", "DP")
                 Line = 3090
@@ -276,7 +276,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 3390
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid4.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 3400
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid4.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid4.Cells(i, "VU").Value)), 120))
                 Line = 3410
                 xmlFile.WriteElementString("Statuss", "DN")
                 Line = 3460
@@ -319,7 +319,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 3750
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid5.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 3760
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid5.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid5.Cells(i, "VU").Value)), 120))
                 Line = 3770
                 xmlFile.WriteElementString("Statuss", "CN")
                 Line = 3780
@@ -368,7 +368,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 4350
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid6.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 4360
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid6.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid6.Cells(i, "VU").Value)), 120))
                 Line = 4370
                 xmlFile.WriteElementString("Statuss", "CP")
                 Line = 4380
@@ -417,7 +417,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 5350
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid7.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 5360
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid7.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid7.Cells(i, "VU").Value)), 120))
                 Line = 5370
                 xmlFile.WriteElementString("Statuss", "VL")
                 Line = 5380
@@ -466,7 +466,7 @@ Partial Friend Class frmalguatskaitesVSAOI
                 Line = 6350
                 xmlFile.WriteElementString("PersonasKods", CStr(IGrid8.Cells(i, "PK").Value).Replace("-", "").Trim)
                 Line = 6360
-                xmlFile.WriteElementString("VardsUzvards", Left(xmlTekstaParbaude(CStr(IGrid8.Cells(i, "VU").Value)), 120))
+                xmlFile.WriteElementString("VardsUzvards", Strings.Left(xmlTekstaParbaude(CStr(IGrid8.Cells(i, "VU").Value)), 120))
                 Line = 6370
                 xmlFile.WriteElementString("Statuss", "VLP")
                 Line = 6380

@@ -6,7 +6,7 @@ Partial Friend Class frmalguatskaitesVSAOI
 	''' setup again does not add columns twice. The cells stay editable with single-cell selection,
 	''' which is what lets the AfterCommitEdit handlers fire.
 	''' </summary>
-	Private Sub frmalguatskaitesVSAOI_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub frmalguatskaitesVSAOI_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 ' Every statement below carries a numeric line label so that Erl in the error handler can report
 ' which step failed. Removing or renumbering the labels changes what gets logged, and a statement
 ' without a label is reported under the label before it.
@@ -345,35 +345,35 @@ ErrorHandler:
 	''' After an edit is committed, the edited column is resized to fit its content so the new value
 	''' is not clipped.
 	''' </summary>
-	Private Sub IGrid1_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid1_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid1.AfterCommitEdit
 		IGrid1.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid2_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid2_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid2.AfterCommitEdit
 		IGrid2.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid3_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid3_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid3.AfterCommitEdit
 		IGrid3.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid4_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid4_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid4.AfterCommitEdit
 		IGrid4.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid5_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid5_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid5.AfterCommitEdit
 		IGrid5.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid6_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid6_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid6.AfterCommitEdit
 		IGrid6.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid7_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid7_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid7.AfterCommitEdit
 		IGrid7.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
-	Private Sub IGrid8_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid8_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid8.AfterCommitEdit
 		IGrid8.Cols(e.ColIndex).AutoWidth()
 	End Sub
 
@@ -381,7 +381,7 @@ ErrorHandler:
 	''' Besides resizing the column, IGrid9 also recalculates row heights after an edit, which the
 	''' other grids do not do.
 	''' </summary>
-	Private Sub IGrid9_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs)
+	Private Sub IGrid9_AfterCommitEdit1(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid9.AfterCommitEdit
 		IGrid9.Cols(e.ColIndex).AutoWidth()
 		IGrid9.Rows.AutoHeight()
 	End Sub

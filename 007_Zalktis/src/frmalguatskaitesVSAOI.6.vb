@@ -17,7 +17,7 @@ Partial Class frmalguatskaitesVSAOI
     ''' date columns, any text IsDate rejects, including blank, takes DateTimePicker1's current
     ''' value.
     ''' </summary>
-    Private Sub IGrid1_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid1_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid1.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid1.Cols.Item(e.ColIndex).Key = "PK" Or IGrid1.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -60,7 +60,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid2.
     ''' </summary>
-    Private Sub IGrid2_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid2_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid2.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid2.Cols.Item(e.ColIndex).Key = "PK" Or IGrid2.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -100,7 +100,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid3.
     ''' </summary>
-    Private Sub IGrid3_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid3_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid3.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid3.Cols.Item(e.ColIndex).Key = "PK" Or IGrid3.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -140,7 +140,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid4.
     ''' </summary>
-    Private Sub IGrid4_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid4_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid4.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid4.Cols.Item(e.ColIndex).Key = "PK" Or IGrid4.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -180,7 +180,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid5.
     ''' </summary>
-    Private Sub IGrid5_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid5_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid5.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid5.Cols.Item(e.ColIndex).Key = "PK" Or IGrid5.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -220,7 +220,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid6.
     ''' </summary>
-    Private Sub IGrid6_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid6_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid6.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid6.Cols.Item(e.ColIndex).Key = "PK" Or IGrid6.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -260,7 +260,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid7.
     ''' </summary>
-    Private Sub IGrid7_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid7_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid7.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid7.Cols.Item(e.ColIndex).Key = "PK" Or IGrid7.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -300,7 +300,7 @@ Kluda:
     ''' <summary>
     ''' Same rules as the IGrid1 handler, applied to IGrid8.
     ''' </summary>
-    Private Sub IGrid8_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid8_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid8.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid8.Cols.Item(e.ColIndex).Key = "PK" Or IGrid8.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -341,7 +341,7 @@ Kluda:
     ''' Unlike grids 1 to 8, only columns "2" to "6" are rounded here. A "7" column and an
     ''' "OivDatums" column keep the typed value, and DateTimePicker1 is never read.
     ''' </summary>
-    Private Sub IGrid9_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs)
+    Private Sub IGrid9_BeforeCommitEdit1(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid9.BeforeCommitEdit
 10:     On Error GoTo Kluda
 100:    If IGrid9.Cols.Item(e.ColIndex).Key = "PK" Or IGrid9.Cols.Item(e.ColIndex).Key = "VU" Then
 110:        If e.NewText.Trim.Length = 0 Then
@@ -371,7 +371,7 @@ Kluda:
 9040:   Err.Clear()
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
         Me.Close()
 

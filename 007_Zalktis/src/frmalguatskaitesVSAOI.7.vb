@@ -21,7 +21,7 @@ Partial Friend Class frmalguatskaitesVSAOI
     ''' EDS and reports the returned status code. A failed check stops with a message before
     ''' posting; an exception is only logged.
     ''' </summary>
-    Private Async Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Async Sub Button4_Click(sender As Object, e As EventArgs) Handles btnOnline_vid_eds.Click
 
         'VID-eds_import_v4_online
         Try

@@ -3,17 +3,14 @@ Imports System.Data.SqlClient
 Imports System.ComponentModel
 
 
-Namespace Global.Bribezo
 Partial Friend Class frmalguatskaitesVSAOI
     Inherits System.Windows.Forms.Form
-
-    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
 
     ''' <summary>
     ''' The layout follows the year: before 2009, 2009 to 2010, or 2011 onward. Every year picks
     ''' exactly one.
     ''' </summary>
-    Private Sub btnDrukāt_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnDrukāt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDrukāt.Click
 10:     On Error GoTo ErrorHandler
 
 20:     Cursor.Current = Cursors.WaitCursor
@@ -37,21 +34,21 @@ Partial Friend Class frmalguatskaitesVSAOI
 
 150:    Cursor.Current = Cursors.Default
 
-170:    Bribezo_Citi.Dažādi.ParaditF(Rep)
+170:    Dažādi.ParaditF(Rep)
 
 9000:   Exit Sub
 ' Erl reports the last numbered label reached. The numeric labels in this method must stay for the
 ' error log to locate a failure.
 ErrorHandler:
 9020:   Cursor.Current = Cursors.Default
-9030:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "btnDrukāt_Click", Erl, Err.Number, Err.Source, Err.Description)
+9030:   ErrorSystem.Kluda(Me.Name, "btnDrukāt_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
     ''' <summary>
     ''' All three reports are created up front, so the disposal block below can release each one,
     ''' whichever ran.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 10:     On Error GoTo ErrorHandler
 
 110:    Dim rp As aralguatskaitesVSAOI = New aralguatskaitesVSAOI
@@ -78,12 +75,12 @@ ErrorHandler:
 9000:   Exit Sub
 ErrorHandler:
 9020:   Cursor.Current = Cursors.Default
-9030:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Button2_Click", Erl, Err.Number, Err.Source, Err.Description)
+9030:   ErrorSystem.Kluda(Me.Name, "Button2_Click", Erl, Err.Number, Err.Source, Err.Description)
 
     End Sub
 
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 10:     On Error GoTo ErrorHandler
 
         ' Years 2009 to 2016 exit without exporting or showing a message. Only years before 2009
@@ -99,7 +96,7 @@ ErrorHandler:
         ElseIf DateTimePicker1.Value.ToString("yyyyMM") >= "202507" Then
             Eksport_To_VIDEDS_2025()
         Else
-            MessageBox.Show("Šis eksporta variants par " & DateTimePicker1.Value.Year & ".gadu netiek veidots!", Bribezo_Citi.Dažādi.BribezoVersija(), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Šis eksporta variants par " & DateTimePicker1.Value.Year & ".gadu netiek veidots!", Dažādi.ZalktisVersija(), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
 9200:   Exit Sub
@@ -108,7 +105,7 @@ ErrorHandler:
 ErrorHandler:
 9201:   FileClose()
 9220:   Cursor.Current = Cursors.Default
-9230:   Bribezo_Citi.ErrorSystem.Kluda(Me.Name, "Button3_Click", Erl, Err.Number, Err.Source, Err.Description)
+9230:   ErrorSystem.Kluda(Me.Name, "Button3_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
 #Disable Warning BC42105 ' Funkcija ne visi ceļi atgriež vērtību
@@ -119,15 +116,15 @@ ErrorHandler:
     Private Function CalculateTalons() As String
 #Enable Warning BC42105 ' Funkcija ne visi ceļi atgriež vērtību
         Try
-            Dim apiUrl As String = "https://" & Bribezo_ZDB.GetValueAtAtslegaCode("urlskaitlislv") & "/api/v2/Bribezo/RequestVD"
+            Dim apiUrl As String = "https://" & Zalktis_ZDB.GetValueAtAtslegaCode("urlskaitlislv") & "/api/v2/Bribezo/RequestVD"
             Dim response As String
 
             Dim VIDEDSRequestModel = New VIDE_DataModel() With {
                                     .App = "1",
                                     .AppVersion = My.Application.Info.Version.ToString(),
-                                    .MachineID = Bribezo_Citi.FailuSistēma.GetMachineGuid(),
-                                    .URRN = Bribezo_DB.DatuIegūšana.GetAtslega("NMR"),
-                                    .VESE = Bribezo_DB.DatuIegūšana.GetKeyLongValues("vid-eds-api-sertifikats-" & Sistēmdati.LietID),
+                                    .MachineID = FailuSistēma.GetMachineGuid(),
+                                    .URRN = DatuIegūšana.GetAtslega("NMR"),
+                                    .VESE = DatuIegūšana.GetKeyLongValues("vid-eds-api-sertifikats-" & Sistēmdati.LietID),
                                     .Datums = Now}
 
             Dim json As String = Newtonsoft.Json.JsonConvert.SerializeObject(VIDEDSRequestModel)
@@ -146,7 +143,7 @@ ErrorHandler:
             End If
 
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
     End Function
 
@@ -173,10 +170,9 @@ ErrorHandler:
                 DateTimePicker1.Value = New DateTime(DateTimePicker1.Value.Year, DateTimePicker1.Value.Month, 28)
             End If
         Catch ex As Exception
-            Bribezo_Ex.Logs.WriterExceptionLogRecord(ex, "", Bribezo_Ex.Logs.Channels.FileDbPaz)
+            Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
 
     End Sub
 
 End Class
-End Namespace
