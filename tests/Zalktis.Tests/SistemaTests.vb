@@ -130,37 +130,37 @@ Public Class SistemaTests
                     If Galvenā Is Nothing OrElse Not Galvenā.Visible OrElse Galvenā.MdiChildren.Length = 0 Then Exit Sub
                     Solis.Stop()
                     Try
-                    Dim Fails = CStr(AppDomain.CurrentDomain.GetData("DataFile"))
-                    Dim Splash = Global.Zalktis.My.MyProject.Forms.frmSplash
-                    Splash.AtvērtDatubāzi(Fails, "anna@example.lv", "cita")
-                    Splash.AtvērtDatubāzi(Fails, "anna@example.lv", Parole)
-                    Splash.Close()
-                    LoginData.UpdatePSW(Sistēmdati.LietID, "Jauna123")
-                    For Each Konts In {"2310", "6110"}
-                        DAL.CRUD("tests", "INSERT INTO Account (Konts, Nosaukums, Valuta, Sinan, Tips, KontsSlegums, KontsTips, Aktivs) VALUES (?, ?, 'EUR', 1, 0, 0, 0, 1)", {"@Konts", "@Nosaukums"}, {Konts, Konts})
-                    Next
-                    Dim Klients = DatuIevade.AddPersonal(-1, "SIA Klients", "", "", "", "", "", "", "", "", "", "", 0, 0, "", "", 0, "", "", 1, "", "", 1, 0, 0)
-                    Dim Datums = Date.Today.AddHours(10)
-                    Dim HronoID = DatuIevade.AddHrono("tests", -1, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
-                    Dim KontID = DatuIevade.AddHronoKont(-1, HronoID, "2310", 0, "6110", "", 100D, 100D, "", 0, "", "", "", 0, "", "", "")
-                    DatuIevade.AddHrono("tests", HronoID, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
-                    DatuIevade.AddHronoKont(KontID, HronoID, "2310", 0, "6110", "", 120D, 120D, "", 0, "", "", "", 0, "", "", "")
-                    Izvēlne(Galvenā, "mnuFileOpen").PerformClick()
-                    Global.Zalktis.My.MyProject.Forms.frmSplash.AtvērtDatubāzi(Fails, "anna@example.lv", "Jauna123")
-                    Global.Zalktis.My.MyProject.Forms.frmSplash.Close()
-                    AppDomain.CurrentDomain.SetData("HronoID", HronoID)
+                        Dim Fails = CStr(AppDomain.CurrentDomain.GetData("DataFile"))
+                        Dim Splash = Global.Zalktis.My.MyProject.Forms.frmSplash
+                        Splash.AtvērtDatubāzi(Fails, "anna@example.lv", "cita")
+                        Splash.AtvērtDatubāzi(Fails, "anna@example.lv", Parole)
+                        Splash.Close()
+                        LoginData.UpdatePSW(Sistēmdati.LietID, "Jauna123")
+                        For Each Konts In {"2310", "6110"}
+                            DAL.CRUD("tests", "INSERT INTO Account (Konts, Nosaukums, Valuta, Sinan, Tips, KontsSlegums, KontsTips, Aktivs) VALUES (?, ?, 'EUR', 1, 0, 0, 0, 1)", {"@Konts", "@Nosaukums"}, {Konts, Konts})
+                        Next
+                        Dim Klients = DatuIevade.AddPersonal(-1, "SIA Klients", "", "", "", "", "", "", "", "", "", "", 0, 0, "", "", 0, "", "", 1, "", "", 1, 0, 0)
+                        Dim Datums = Date.Today.AddHours(10)
+                        Dim HronoID = DatuIevade.AddHrono("tests", -1, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
+                        Dim KontID = DatuIevade.AddHronoKont(-1, HronoID, "2310", 0, "6110", "", 100D, 100D, "", 0, "", "", "", 0, "", "", "")
+                        DatuIevade.AddHrono("tests", HronoID, 1, Datums, Datums, Datums, 0, "Rēķins", "R-1", "EUR", Klients, "", "", "", "", "", "", -1)
+                        DatuIevade.AddHronoKont(KontID, HronoID, "2310", 0, "6110", "", 120D, 120D, "", 0, "", "", "", 0, "", "", "")
+                        Izvēlne(Galvenā, "mnuFileOpen").PerformClick()
+                        Global.Zalktis.My.MyProject.Forms.frmSplash.AtvērtDatubāzi(Fails, "anna@example.lv", "Jauna123")
+                        Global.Zalktis.My.MyProject.Forms.frmSplash.Close()
+                        AppDomain.CurrentDomain.SetData("HronoID", HronoID)
 
-                    Izvēlne(Galvenā, Environment.GetEnvironmentVariable("ZALKTIS_LOGS")).PerformClick()
-                    Dim Logs = Galvenā.ActiveMdiChild
-                    Dim Režģis = CType(Logs.Controls.Find("IGrid1", True)(0), TenTec.Windows.iGridLib.iGrid)
-                    AppDomain.CurrentDomain.SetData("Rindas", Enumerable.Range(0, Režģis.Rows.Count).Select(Function(r) String.Join("|", Enumerable.Range(0, Režģis.Cols.Count).Select(Function(k) Convert.ToString(Režģis.Cells(r, k).Value)))).ToArray())
-                    If Environment.GetEnvironmentVariable("ZALKTIS_DRUKAT") = "1" Then
-                        CType(Logs.Controls.Find("Button2", True)(0), Windows.Forms.Button).PerformClick()
-                        Dim Skats = CType(Galvenā.ActiveMdiChild, frmpirmsdruka)
-                        AppDomain.CurrentDomain.SetData("Druka", Skats.Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToArray())
-                    End If
+                        Izvēlne(Galvenā, Environment.GetEnvironmentVariable("ZALKTIS_LOGS")).PerformClick()
+                        Dim Logs = Galvenā.ActiveMdiChild
+                        Dim Režģis = CType(Logs.Controls.Find("IGrid1", True)(0), TenTec.Windows.iGridLib.iGrid)
+                        AppDomain.CurrentDomain.SetData("Rindas", Enumerable.Range(0, Režģis.Rows.Count).Select(Function(r) String.Join("|", Enumerable.Range(0, Režģis.Cols.Count).Select(Function(k) Convert.ToString(Režģis.Cells(r, k).Value)))).ToArray())
+                        If Environment.GetEnvironmentVariable("ZALKTIS_DRUKAT") = "1" Then
+                            CType(Logs.Controls.Find("Button2", True)(0), Windows.Forms.Button).PerformClick()
+                            Dim Skats = CType(Galvenā.ActiveMdiChild, frmpirmsdruka)
+                            AppDomain.CurrentDomain.SetData("Druka", Skats.Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToArray())
+                        End If
                     Finally
-                    Galvenā.Close()
+                        Galvenā.Close()
                     End Try
                 End Sub
             Solis.Start()
@@ -231,35 +231,36 @@ Public Class SistemaTests
         Assert.Equal({"Anna Bērziņa|1|1"}, Rindas.Select(Function(r) String.Join("|", r.Split("|"c).Take(3))))
     End Sub
 
-End Class
 
-''' <summary>
-''' Answers the dialogs the program shows while a test runs (its messages, the error window): each
-''' one is closed as it opens and its text kept.
-''' </summary>
-Friend Class Dialogi
-    Implements IDisposable
+    ''' <summary>
+    ''' Answers the dialogs the program shows while a test runs (its messages, the error window): each
+    ''' one is closed as it opens and its text kept.
+    ''' </summary>
+    Private Class Dialogi
+        Implements IDisposable
 
-    Friend ReadOnly Teksti As New List(Of String)
-    Private WithEvents Taimeris As New Windows.Forms.Timer With {.Interval = 100}
+        Friend ReadOnly Teksti As New List(Of String)
+        Private WithEvents Taimeris As New Windows.Forms.Timer With {.Interval = 100}
 
-    Friend Sub New()
-        Taimeris.Start()
-    End Sub
+        Friend Sub New()
+            Taimeris.Start()
+        End Sub
 
-    Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-        For Each Forma In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
-            Teksti.Add(Teksts(Forma))
-            Forma.Close()
-        Next
-    End Sub
+        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
+            For Each Forma In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
+                Teksti.Add(Teksts(Forma))
+                Forma.Close()
+            Next
+        End Sub
 
-    Private Shared Function Teksts(c As Windows.Forms.Control) As String
-        Return String.Join(" ", {c.Text}.Concat(c.Controls.Cast(Of Windows.Forms.Control)().Select(AddressOf Teksts))).Trim()
-    End Function
+        Private Shared Function Teksts(c As Windows.Forms.Control) As String
+            Return String.Join(" ", {c.Text}.Concat(c.Controls.Cast(Of Windows.Forms.Control)().Select(AddressOf Teksts))).Trim()
+        End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Taimeris.Dispose()
-    End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Taimeris.Dispose()
+        End Sub
+
+    End Class
 
 End Class
