@@ -364,7 +364,7 @@ Friend Class Dialogi
             Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
             If teksts Is Nothing Then teksts = f.GetType().Name & ": " & String.Join(" ", f.Controls.OfType(Of System.Windows.Forms.TextBox).Select(Function(t) t.Text))
             Teksti.Add(teksts)
-            f.DialogResult = If(f.Controls.OfType(Of System.Windows.Forms.Button).Any(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes), System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.OK)
+            f.DialogResult = If(f.Controls.OfType(Of System.Windows.Forms.Button).Any(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.Text = "Yes"), System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.OK)
         Next
     End Sub
 
