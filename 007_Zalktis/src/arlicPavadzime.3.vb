@@ -22,7 +22,7 @@ Partial Public Class arlicPavadzime
     ''' Several readers run one after another on the shared cmd, and each is closed before the next
     ''' ExecuteReader. Any error jumps to ErrorExit with the report only partly filled.
     ''' </summary>
-    Private Sub arrekins_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arrekins_DataInitialize(sender As Object, e As EventArgs) Handles MyBase.DataInitialize
 10:     On Error GoTo ErrorExit
 
 31:     Dim Kopā As Decimal

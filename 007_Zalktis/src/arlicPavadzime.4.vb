@@ -7,7 +7,7 @@ Partial Public Class arlicPavadzime
     ''' totals and words and ends the report. For example, a total of -12.34 gives "Mīnus ", the
     ''' words for 12 and cents "34", because cents come from the absolute fractional part.
     ''' </summary>
-    Private Sub arrekins_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arrekins_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 
 10:   On Error GoTo Err_
 
@@ -82,7 +82,7 @@ Err_:
 
     End Sub
 
-    Private Sub arrekins_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub arrekins_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 10:   On Error GoTo Err_
 
 100:  Zalktis_Citi.arDruka.arSetPortrets(Me)

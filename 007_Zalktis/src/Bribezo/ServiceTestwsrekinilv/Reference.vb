@@ -1,5 +1,5 @@
 Imports Zalktis
-Namespace Global.Bribezo.ServiceTestwsrekinilv
+Namespace ServiceTestwsrekinilv
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _

@@ -3,7 +3,7 @@ Option Explicit On
 
 
 Imports Zalktis
-Namespace Global.Bribezo.Servicewsrekinilv
+Namespace Servicewsrekinilv
     
     ''' <summary>
     ''' With IsWrapped false, the body member is placed straight into the SOAP body, and this class
