@@ -98,6 +98,7 @@ Friend Class frmpl
             For Each d As DataRow In DAL.GetDataTable(Me.Name, "SELECT * FROM PLdati WHERE PLsarakstsID = ? ORDER BY PLdatidatums, PLdatiID", {"@PLsarakstsID"}, {ID}).Rows
                 Rinda(CInt(d("PLdatiID")), CDate(d("PLdatidatums")), CInt(d("PLdatikods")), CDec(d("PLsumplus")), CDec(d("PLsumminus")), CStr(d("PLpiezime")))
             Next
+            IGrid1.Cols.AutoWidth()
             Me.Text = "Pamatlīdzekļa kartīte: " & Text1.Text & " " & Text3.Text
         Catch ex As Exception
             ErrorSystem.KludaEx("frmpl Atvert; ID=" & ID, ex)
