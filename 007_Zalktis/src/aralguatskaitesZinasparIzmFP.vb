@@ -5,6 +5,11 @@ Imports GrapeCity.ActiveReports.Document.Section
 Partial Public Class aralguatskaitesZinasparIzmFP
     Inherits GrapeCity.ActiveReports.SectionReport
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     Private WithEvents TextBox9 As GrapeCity.ActiveReports.SectionReportModel.TextBox
     Private WithEvents TextBox10 As GrapeCity.ActiveReports.SectionReportModel.TextBox
     Private WithEvents TextBox11 As GrapeCity.ActiveReports.SectionReportModel.TextBox

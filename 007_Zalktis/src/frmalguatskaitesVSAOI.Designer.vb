@@ -168,7 +168,7 @@ Partial Class frmalguatskaitesVSAOI
         Me.TabPage2.Controls.Add(Me.IGrid2)
         Me.TabPage2.Location = New System.Drawing.Point(4, 24)
         Me.TabPage2.Size = New System.Drawing.Size(976, 442)
-        Me.TabPage2.Text = "Pensionāri"
+        Me.TabPage2.Text = "Izdienas pens., invalīdi"
         Me.TabPage2.UseVisualStyleBackColor = True
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.TabIndex = 9
@@ -178,7 +178,7 @@ Partial Class frmalguatskaitesVSAOI
         Me.TabPage3.Controls.Add(Me.IGrid3)
         Me.TabPage3.Location = New System.Drawing.Point(4, 24)
         Me.TabPage3.Size = New System.Drawing.Size(976, 442)
-        Me.TabPage3.Text = "Izdienas pens., invalīdi"
+        Me.TabPage3.Text = "Pensionāri"
         Me.TabPage3.UseVisualStyleBackColor = True
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.TabIndex = 10

@@ -1,0 +1,403 @@
+''' <summary>
+''' The Alga jobs on a company database made from the shipped schema script: employee cards and their
+''' period windows, the working time sheet, a month's payroll list worked out by the AlguLikmes
+''' rates and its reports, the social insurance report, royalty lists and other payments, each
+''' through the window its menu item opens (the default instance, which the reports read).
+''' </summary>
+Public Class AlgaTests
+    Inherits CompanyDatabase
+    Implements IDisposable
+
+    Private ReadOnly Zinas As New Ziņojumi()
+    Private Shared ReadOnly Marts As New Date(2025, 3, 1)
+
+    Private Shared ReadOnly Property Formas As Global.Zalktis.My.MyProject.MyForms
+        Get
+            Return Global.Zalktis.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub New()
+        Sistēmdati.BilancesValuta = "EUR"
+        Sistēmdati.BilancesValutaKods = "EUR"
+        Sistēmdati.LietID = 1
+        DatuIevade.SetAtslega("Company", "SIA Algu tests")
+        DatuIevade.SetAtslega("NMR", "40003000001")
+    End Sub
+
+    Private Sub AizvērtLogus() Implements IDisposable.Dispose
+        For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+            f.Dispose()
+        Next
+        Formas.frmMain = Nothing
+        Zinas.Dispose()
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function Atvērt(Of T As System.Windows.Forms.Form)(forma As T) As T
+        forma.Show()
+        System.Windows.Forms.Application.DoEvents()
+        Return forma
+    End Function
+
+    Private Shared Function Teksti(atskaite As GrapeCity.ActiveReports.SectionReport) As List(Of String)
+        Return atskaite.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+    End Function
+
+    Private Shared Function Skaits(sql As String) As Integer
+        Return CInt(DAL.SelectScalar("tests", sql))
+    End Function
+
+    ''' <summary>An employee saved through the card window; returns the PersonalID.</summary>
+    Private Shared Function Darbinieks(vards As String, uzvards As String, pk As String, alga As Decimal, Optional epasts As String = "") As Integer
+        Dim f = Atvērt(Formas.frmdarbinieks)
+        f.Jauns()
+        f.txtVards.Text = vards
+        f.txtUzvards.Text = uzvards
+        f.txtPK.Text = pk
+        f.txtEpasts.Text = epasts
+        f.numAlga.Value = alga
+        f.txtAmats.Text = "Grāmatvedis"
+        Return f.Saglabat()
+    End Function
+
+    ''' <summary>The salary tax book and a forecast non-taxable minimum for the year, as the card's windows save them.</summary>
+    Private Shared Sub Gramatina(ID As Integer, neapliekamais As Decimal)
+        DatuIevade.AddAlgaGramatina(-1, ID, New Date(2025, 1, 1), New Date(9999, 1, 1))
+        DatuIevade.AddAlgaNeapliekMin(-1, ID, New Date(2025, 1, 1), New Date(2025, 12, 31), neapliekamais)
+    End Sub
+
+    ''' <summary>A payroll list of March 2025 worked out and saved in frmalgusar_saraksti; returns its ID.</summary>
+    Private Shared Function AlguSaraksts(numurs As String, Optional apgadajamie As Integer = 0) As Integer
+        Dim f = Atvērt(Formas.frmalgusar_saraksti)
+        f.DateTimePicker1.Value = Marts
+        f.DateTimePicker2.Value = New Date(2025, 3, 28)
+        f.Jauns()
+        f.Text1.Text = numurs
+        If apgadajamie > 0 Then f.IGrid1.Cells(0, "ApgSk").Value = CDec(apgadajamie)
+        f.Aprekinat()
+        Return f.Saglabat()
+    End Function
+
+    Private Shared Function Alga(PersonalID As Integer, lauks As String) As Decimal
+        Return CDec(DAL.SelectScalar("tests", "SELECT " & lauks & " FROM Alga WHERE PersonalID = ?", {"@ID"}, New Object() {PersonalID}))
+    End Function
+
+    <Fact>
+    Public Sub EmployeeCardIsSavedWithItsSalaryData()
+        Dim ID = Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D, "janis@example.lv")
+        Assert.True(ID > 0)
+        Assert.Equal(4, Skaits("SELECT Tips FROM Personal WHERE PersonalID = " & ID))
+        Assert.Equal("janis@example.lv", DAL.SelectScalar("tests", "SELECT AccessID FROM Personal WHERE PersonalID = " & ID))
+        ' The monthly salary is kept in cents under event 10011, as the yearly card reads it.
+        Assert.Equal("150000", DatuIegūšana.GetTekstsnoTabulasKlientaNotikums(ID, "10011"))
+        Assert.Equal("Grāmatvedis", Zalktis_DAL.DB.GetDarbinieksAmatsProfesija(ID, Marts))
+
+        Dim f = Formas.frmdarbinieks
+        f.Jauns()
+        f.List1.SelectedIndex = 0
+        Assert.Equal(ID, f.KlientsID)
+        Assert.Equal("Jānis Bērziņš", f.List1.SelectedItem.ToString())
+        Assert.Equal(1500D, f.numAlga.Value)
+        Assert.Equal("32111111114", f.txtPK.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeCardRefusesAnEmptySurnameAndABadPersonalCode()
+        Dim f = Atvērt(Formas.frmdarbinieks)
+        f.txtVards.Text = "Anna"
+        Assert.Equal(-1, f.Saglabat())
+        Assert.Equal("KĻŪDA: Nav ievadīts nosaukums vai uzvārds!", Zinas.Teksti.Last())
+        f.txtUzvards.Text = "Liepa"
+        f.txtPK.Text = "32111111115"
+        Assert.Equal(-1, f.Saglabat())
+        Assert.Equal("Nederīgs personas kods!", Zinas.Teksti.Last())
+        Assert.Equal(0, Skaits("SELECT COUNT(*) FROM Personal"))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodWindowsSaveUnderTheEmployeeAndSetHisRates()
+        Dim ID = Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        Dim karte = Formas.frmdarbinieks
+        karte.IGridVSAOIStatuss.Tag = -1
+        Dim statuss = Atvērt(New frmAlgaVSAOIStatussJauns)
+        Assert.Equal("Jauna ziņa par VSAOI statusu darbiniekam:Pēteris Ozols", statuss.Text)
+        Zalktis_Citi.ComboIeraksts.SetComboIerakstsID(statuss.ComboBox3, 1)
+        statuss.DateTimePickerNo.Value = New Date(2025, 1, 1)
+        statuss.DateTimePickerLidz.Checked = False
+        statuss.ToolStripMenuItem1.PerformClick()
+        Assert.Equal(1, karte.IGridVSAOIStatuss.Rows.Count)
+        Assert.Equal(1, Skaits("SELECT StatussID FROM AlgaVSAOIStatuss WHERE PersonalID = " & ID))
+        ' A pensioner pays the pensioners' rates of the year.
+        Dim likmes = Zalktis_Citi.AlguLikmes.IegūtVSAOIlikmes(Marts, ID)
+        Assert.Equal(20.77D, likmes.VSAOIDarbaDevējaAktuālāLikme)
+        Assert.Equal(9.25D, likmes.VSAOIDarbaŅēmējaAktuālāLikme)
+
+        karte.IGridPrognNeapliekMinimums.Tag = -1
+        Dim minimums = Atvērt(New frmAlgaPrognNeaapliekMinJauns)
+        minimums.DateTimePickerNo.Value = New Date(2025, 1, 1)
+        minimums.DateTimePickerLidz.Value = New Date(2025, 12, 31)
+        minimums.numtxt_NeapliekMin.Value = 120
+        minimums.ToolStripMenuItem1.PerformClick()
+        Assert.Equal(120D, CDec(karte.IGridPrognNeapliekMinimums.Cells(0, "Summa").Value))
+        ' The forecast minimum counts only while the tax book is submitted.
+        Assert.False(Zalktis_Citi.AlguLikmes.IrIesniegtaAlgasNodGrāmatiņa(Marts, ID))
+        karte.IGridAlgaNodGramatina.Tag = -1
+        Dim gramatina = Atvērt(New frmAlgaNodGramatinaJauns)
+        gramatina.DateTimePickerNo.Value = New Date(2025, 2, 1)
+        gramatina.ToolStripMenuItem1.PerformClick()
+        Assert.True(Zalktis_Citi.AlguLikmes.IrIesniegtaAlgasNodGrāmatiņa(Marts, ID))
+        Assert.Equal(120D, Zalktis_Citi.AlguLikmes.IegūtNeapliekmin(Marts, ID))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodWindowRefusesAStartAfterTheEnd()
+        Dim ID = Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        Formas.frmdarbinieks.IGridVSAOIStatuss.Tag = -1
+        Dim statuss = Atvērt(New frmAlgaVSAOIStatussJauns)
+        statuss.DateTimePickerNo.Value = New Date(2025, 6, 1)
+        statuss.DateTimePickerLidz.Value = New Date(2025, 1, 1)
+        statuss.DateTimePickerLidz.Checked = True
+        statuss.ToolStripMenuItem1.PerformClick()
+        Assert.StartsWith("Datums 'No' nevar būt lielāks par datumu 'līdz'", Zinas.Teksti.Last())
+        Assert.Equal(0, Skaits("SELECT COUNT(*) FROM AlgaVSAOIStatuss"))
+    End Sub
+
+    <Fact>
+    Public Sub MonthsPayForTwoEmployeesInThePayrollListAndTheVsaoiReport()
+        Dim berzins = Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+        Dim ozols = Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        Gramatina(berzins, 100D)
+        Dim ID = AlguSaraksts("A-03", 1)
+        Assert.True(ID > 0)
+
+        ' March 2025 has 21 working days, worked in full: Bērziņš with the tax book, a minimum of
+        ' 100 and one dependant (250); Ozols without the tax book.
+        Assert.Equal(21D, Alga(berzins, "Plandiena"))
+        Assert.Equal(1500D, Alga(berzins, "Faktalgasdiena"))
+        Assert.Equal(157.5D, Alga(berzins, "Socnem"))
+        Assert.Equal(353.85D, Alga(berzins, "Socdev"))
+        Assert.Equal(250D, Alga(berzins, "Neapliekapg"))
+        Assert.Equal(253.09D, Alga(berzins, "IIN"))
+        Assert.Equal(105D, Alga(ozols, "Socnem"))
+        Assert.Equal(235.9D, Alga(ozols, "Socdev"))
+        Assert.Equal(0D, Alga(ozols, "Neapliekmin"))
+        Assert.Equal(228.23D, Alga(ozols, "IIN"))
+        Assert.Equal(2500D - 262.5D - 481.32D, CDec(Formas.frmalgusar_saraksti.IGrid1.Footer.Cells(0, "Izmaksa").Value))
+
+        Dim atskaites = Atvērt(Formas.frmalguatskaites)
+        atskaites.ParaditSarakstus()
+        Dim saraksts = atskaites.Izdruka("aralgusaraksts")
+        Dim sarakstaTeksti = Teksti(saraksts)
+        Assert.Contains("A-03", sarakstaTeksti)
+        Assert.Contains("Jānis Bērziņš", sarakstaTeksti)
+        Assert.Contains("253.09", sarakstaTeksti)
+        Assert.Contains("228.23", sarakstaTeksti)
+        Assert.StartsWith("Atļauju izmaksāt 1756.18", CType(saraksts, aralgusaraksts).Label27.Text)
+
+        Dim vsaoi = Atvērt(Formas.frmalguatskaitesVSAOI)
+        vsaoi.DateTimePicker1.Value = New Date(2025, 3, 15)
+        vsaoi.Command1.PerformClick()
+        Assert.Equal("28", vsaoi.Text1.Text)
+        Assert.Equal(2, vsaoi.IGrid1.Rows.Count)
+        Dim rinda = Enumerable.Range(0, 2).First(Function(r) CStr(vsaoi.IGrid1.Cells(r, "PK").Value) = "32111111114")
+        Assert.Equal(1500D, CDec(vsaoi.IGrid1.Cells(rinda, "2").Value))
+        Assert.Equal(511.35D, CDec(vsaoi.IGrid1.Cells(rinda, "3").Value))
+        Assert.Equal(253.09D, CDec(vsaoi.IGrid1.Cells(rinda, "6").Value))
+        Dim zinojums As New aralguatskaitesVSAOI2
+        zinojums.Run()
+        Dim zTeksti = Teksti(zinojums)
+        Assert.Contains("Pēteris Ozols", zTeksti)
+        Assert.Contains("340.9", zTeksti.Select(Function(t) t.TrimEnd("0"c)))
+    End Sub
+
+    <Fact>
+    Public Sub PensionerGoesToItsOwnTableAndAManualRowKeepsItsTaxes()
+        Dim ID = Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        DatuIevade.AddAlgaVSAOISTatuss(-1, ID, New Date(2025, 1, 1), New Date(9999, 1, 1), Zalktis_Citi.AlguLikmes.VSAOIpersona.Pensionārs)
+        Dim f = Atvērt(Formas.frmalgusar_saraksti)
+        f.DateTimePicker1.Value = Marts
+        f.Jauns()
+        f.Text1.Text = "A-04"
+        f.Aprekinat()
+        Assert.Equal(92.5D, CDec(f.IGrid1.Cells(0, "Socnem").Value))
+        f.IGrid1.Cells(0, "Automatisks").Value = False
+        f.IGrid1.Cells(0, "IIN").Value = 50D
+        f.Aprekinat()
+        Assert.Equal(50D, CDec(f.IGrid1.Cells(0, "IIN").Value))
+        Assert.True(f.Saglabat() > 0)
+        Assert.Equal(0, Skaits("SELECT AutomatisksAlguNodAprekins FROM Alga"))
+
+        Dim vsaoi = Atvērt(Formas.frmalguatskaitesVSAOI)
+        vsaoi.DateTimePicker1.Value = New Date(2025, 3, 10)
+        vsaoi.Command1.PerformClick()
+        Assert.Equal(0, vsaoi.IGrid1.Rows.Count)
+        Assert.Equal(1, vsaoi.IGrid3.Rows.Count)
+        Assert.Equal(50D, CDec(vsaoi.IGrid3.Cells(0, "6").Value))
+    End Sub
+
+    <Fact>
+    Public Sub PayrollListRefusesALockedMonthAndAMissingNumber()
+        Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+        Dim f = Atvērt(Formas.frmalgusar_saraksti)
+        f.DateTimePicker1.Value = Marts
+        f.Jauns()
+        f.Aprekinat()
+        Assert.Equal(-1, f.Saglabat())
+        Assert.Equal("Nav ievadīts algu saraksta numurs!", Zinas.Teksti.Last())
+        f.Text1.Text = "A-05"
+        DatuIevade.SetAtslega("Beigbilance", "2025/06/30")
+        Assert.Equal(-1, f.Saglabat())
+        Assert.StartsWith("Nav iespējams iegrāmatojums noblokētā laika periodā.", Zinas.Teksti.Last())
+        Assert.Equal(0, Skaits("SELECT COUNT(*) FROM Algassaraksts"))
+    End Sub
+
+    <Fact>
+    Public Sub TimesheetIsSavedPrintedAndGivesThePayrollItsDays()
+        Dim ID = Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+        Dim f = Atvērt(Formas.frmalgastabelej1)
+        f.DateTimePicker1.Value = Marts
+        f.Jauns()
+        Assert.Equal(5, f.IGrid1.Rows.Count)
+        Assert.Equal(168D, CDec(f.IGrid1.Cells(0, "32").Value))
+        ' A working day off: 3 March is a Monday.
+        f.IGrid1.Cells(0, "3").Value = "0"
+        f.Parrekinat()
+        Assert.Equal(20, CInt(f.IGrid1.Cells(0, "33").Value))
+        f.Text1.Text = "T-03"
+        Dim tabula = f.Saglabat()
+        Assert.True(tabula > 0)
+        Assert.Equal(5, Skaits("SELECT COUNT(*) FROM Darbatabele WHERE DarbatabelessarakstsID = " & tabula))
+
+        Dim izdruka = Teksti(f.Izdruka(False))
+        Assert.Contains("Jānis Bērziņš", izdruka)
+        Assert.Contains("160", izdruka)
+        Dim saglabata = Teksti(f.Izdruka(True))
+        Assert.Contains("T-03", saglabata)
+
+        ' The payroll list of the month takes its days from the sheet.
+        AlguSaraksts("A-03")
+        Assert.Equal(20D, Alga(ID, "Faktdiena"))
+        Assert.Equal(1428.57D, Alga(ID, "Faktalgasdiena"))
+    End Sub
+
+    <Fact>
+    Public Sub TimesheetRefusesALockedMonth()
+        Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+        DatuIevade.SetAtslega("Beigbilance", "2025/06/30")
+        Dim f = Atvērt(Formas.frmalgastabelej1)
+        f.DateTimePicker1.Value = Marts
+        f.Jauns()
+        f.Text1.Text = "T-03"
+        Assert.Equal(-1, f.Saglabat())
+        Assert.StartsWith("Nav iespējams iegrāmatojums noblokētā laika periodā.", Zinas.Teksti.Last())
+        Assert.Equal(0, Skaits("SELECT COUNT(*) FROM Darbatabele"))
+    End Sub
+
+    <Fact>
+    Public Sub PayslipsAreSentToTheEmployeesWithAnAddress()
+        Dim berzins = Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D, "janis@example.lv")
+        Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        AlguSaraksts("A-03")
+        DatuIevade.SetAtslega("automatizetais-epasta-sutisanas-veids", "2")
+        Dim f = Atvērt(Formas.frmalguatskaites)
+        f.ParaditSarakstus()
+        Assert.Equal(1, f.SutitLapinas())
+        Assert.Contains("Pēteris Ozols", Zinas.Teksti.Last())
+        Assert.Equal(1, Skaits("SELECT COUNT(*) FROM EPastsZurnals WHERE PersonalID = " & berzins))
+        Assert.Null(f.RadioButton1.Tag)
+    End Sub
+
+    <Fact>
+    Public Sub RoyaltyListIsWorkedOutSavedAndPrinted()
+        Dim autors = DatuIevade.AddPersonal(-1, "Kalniņa", "Rīga", "Iela 3", "", "", "", "", "", "32333333337", "", "", 1, 0, "", "", 0, "Ilze", "LV-1001", 0, "", "", 1, 1, 0)
+        Dim saraksti = Atvērt(New frmalgaAutorligumuIzmaksusar_saraksti)
+        Dim f = Atvērt(New frmalgaAutorligumuIzmaksuSaraksts)
+        f.DateTimePicker1.Value = Marts
+        f.Text2.Text = "AU-1"
+        Dim i = f.PievienotRindu()
+        f.IGrid1.Cells(i, "PersonalID").Value = autors
+        f.IGrid1.Cells(i, "Summa").Value = 1000D
+        f.IGrid1.Cells(i, "AttaisnotoIzdevumuLikme").Value = 25D
+        f.IGrid1.Cells(i, "IINLikme").Value = 25.5D
+        f.Aprekinat(i)
+        Assert.Equal(191.25D, CDec(f.IGrid1.Cells(i, "AprekIIN").Value))
+        Assert.True(f.Saglabat() > 0)
+        Assert.Equal(808.75D, CDec(DAL.SelectScalar("tests", "SELECT Izmaksa FROM AlgaAutorligumuIzmaksa")))
+        saraksti.ParaditSarakstu()
+        Assert.Equal(808.75D, CDec(saraksti.IGrid1.Cells(0, 4).Value))
+
+        Dim izdruka = f.Izdruka()
+        Assert.Contains("Ilze Kalniņa", Teksti(izdruka))
+        Assert.StartsWith("Atļauju izmaksāt 808.75", izdruka.Label27.Text)
+
+        ' A row without its recipient is refused.
+        f.PievienotRindu()
+        Assert.Equal(-1, f.Saglabat())
+        Assert.Equal("Nav norādīts autoratlīdzības saņēmējs rindā 2!", Zinas.Teksti.Last())
+    End Sub
+
+    <Fact>
+    Public Sub OtherPaymentsAreSavedPrintedAndSummedWithRoyalties()
+        Dim ID = DatuIevade.AddPersonal(-1, "Kalniņa", "Rīga", "Iela 3", "", "", "", "", "", "32333333337", "", "", 1, 0, "", "", 0, "Ilze", "LV-1001", 0, "", "", 1, 1, 0)
+        Dim f = Atvērt(Formas.frmCitasIzmaksas)
+        f.ComboBox1.Text = "2025"
+        f.ComboBox2.SelectedIndex = 2
+        f.Atlasit()
+        Dim i = f.Rinda(ID, "Ilze Kalniņa", "32333333337")
+        f.IGrid1.Cells(i, "KodsTeksts").Value = "Procentu ienākumi"
+        f.IGrid1.Cells(i, 6).Value = 200D
+        f.Aprekinat(i)
+        Assert.Equal(-1, f.Saglabat())
+        Assert.Equal("Nav norādīts ienākuma kods rindā 1!", Zinas.Teksti.Last())
+        f.IGrid1.Cells(i, 2).Value = 1009
+        Assert.Equal(1, f.Saglabat())
+        Assert.Equal(51D, CDec(DAL.SelectScalar("tests", "SELECT IIN FROM Nealga")))
+        f.Atlasit()
+        Dim izdruka = Teksti(f.Izdruka())
+        Assert.Contains("Ilze Kalniņa", izdruka)
+        Assert.Contains("Procentu ienākumi", izdruka)
+
+        Dim autor = DatuIevade.AddAlgaAutorligumuIzmaksuSaraksts(-1, "AU-1", Marts, New Date(2025, 3, 20), "")
+        DatuIevade.AddAlgaAutorligumuIzmaksa(-1, autor, ID, 1000D, 25D, 0D, 0D, 0D, 25.5D, 191.25D, 808.75D, 1003)
+        Dim kopsavilkums = Atvērt(Formas.frmalguatskaitesZinasParIzmFP)
+        kopsavilkums.ComboBox1.Text = "2025"
+        kopsavilkums.ComboBox2.SelectedIndex = 2
+        kopsavilkums.Atlasit()
+        Assert.Equal(2, kopsavilkums.IGrid1.Rows.Count)
+        Assert.Equal(1003, CInt(kopsavilkums.IGrid1.Cells(1, 2).Value))
+        Assert.Equal(750D, CDec(kopsavilkums.IGrid1.Cells(1, 16).Value))
+        Assert.Contains("Autoratlīdzība", Teksti(kopsavilkums.Izdruka()))
+    End Sub
+
+    ''' <summary>
+    ''' Answers the modal dialogs the code shows while a test runs, keeping their texts (a
+    ''' MessageBox's text, or the labels of the program's message window): a WinForms timer, which
+    ''' ticks inside the dialog's own message loop, closes each with Yes for a question, else OK.
+    ''' </summary>
+    Private Class Ziņojumi
+        Implements IDisposable
+
+        Public ReadOnly Teksti As New List(Of String)
+        Private WithEvents Taimeris As New Timer With {.Interval = 50, .Enabled = True}
+
+        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If Not f.Modal Then Continue For
+                Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
+                If teksts Is Nothing Then teksts = String.Join(Environment.NewLine, Vadīklas(f).Where(Function(v) TypeOf v Is Label OrElse TypeOf v Is TextBox).Select(Function(l) l.Text))
+                Teksti.Add(teksts)
+                f.DialogResult = If(Vadīklas(f).OfType(Of Button)().Any(Function(b) b.DialogResult = DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
+            Next
+        End Sub
+
+        Private Shared Function Vadīklas(c As Control) As IEnumerable(Of Control)
+            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vadīklas(x)))
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Taimeris.Dispose()
+        End Sub
+    End Class
+
+End Class
