@@ -367,8 +367,8 @@ namespace TenTec.Windows.iGridLib
             get { return fGrid.View.ColumnHeadersDefaultCellStyle.Font ?? fGrid.Font; }
             set { fGrid.View.ColumnHeadersDefaultCellStyle.Font = value; }
         }
-        /// <summary>Fits the header height to the header texts.</summary>
-        public void AutoHeight() { fGrid.View.AutoResizeColumnHeadersHeight(); }
+        /// <summary>Fits the header height to the header texts (a grid with no columns keeps its height).</summary>
+        public void AutoHeight() { if (fGrid.View.ColumnCount > 0) fGrid.View.AutoResizeColumnHeadersHeight(); }
     }
 
     /// <summary>A footer cell: a value of its own, or the sum of its column.</summary>
