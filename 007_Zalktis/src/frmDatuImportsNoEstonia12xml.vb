@@ -1,4 +1,4 @@
-Imports Zalktis.Zalktis_Ex.Logs.Channels
+Imports Zalktis.Zalktis_Exception_Extension.Logs.Channels
 Imports Zalktis.Zalktis_Citi.Dažādi
 Imports Zalktis.Zalktis_DB.DatuIevade
 Imports Zalktis.Zalktis_DB.DatuIegūšana

@@ -62,7 +62,7 @@ Public Class frmZalktis_Dokumentu_Imports
                 Pamats = ""
             End If
 2209:       If DS.Tables("FailaPase").Columns.Contains("Avots") Then
-2210:           Avots = DS.Tables("FailaPase").Rows(0).Item("DatuAvots").ToString
+2210:           Avots = DS.Tables("FailaPase").Rows(0).Item("Avots").ToString
 2211:       Else
 2212:           Avots = ""
 2213:       End If
