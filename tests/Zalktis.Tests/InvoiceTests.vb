@@ -28,8 +28,8 @@ Public Class InvoiceTests
         ' as a user opens one.
         Formas.frmMain.Show()
         Application.DoEvents()
-        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            s.Close()
+        For Each splash In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            splash.Close()
         Next
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
         ' The code database (units of measure) lies next to the program, here next to the tests.
