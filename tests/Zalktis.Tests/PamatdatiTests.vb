@@ -27,8 +27,8 @@ Public Class PamatdatiTests
         ' closes the connection: the company database is opened again after it.
         Formas.frmMain.Show()
         Application.DoEvents()
-        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            s.Close()
+        For Each splash In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            splash.Close()
         Next
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
         Module1.ConnectienStringForCode = Module1.ConnectienStringForCode.Substring(0, Module1.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
