@@ -350,23 +350,40 @@ End Class
 ''' <summary>
 ''' Answers the program's modal dialogs while a test runs (the message boxes and the error window
 ''' the code shows), keeping their texts: a WinForms timer, which ticks inside the dialog's own
-''' message loop, closes each with OK (Yes for a question).
+''' message loop, closes each with OK (Yes for a question); a file dialog gets the next path of Faili.
 ''' </summary>
 Friend Class Dialogi
     Implements IDisposable
 
     Public ReadOnly Teksti As New List(Of String)
+    ''' <summary>The paths the next file dialogs (Open, Save As) are answered with, in turn.</summary>
+    Public ReadOnly Faili As New Queue(Of String)
+    Private ReadOnly Redzēts As New Dictionary(Of System.Windows.Forms.Form, Date)
     Private WithEvents Taimeris As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
 
     Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
         For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
             If Not f.Modal Then Continue For
+            ' Mono's file dialog: the path goes into its file name box, then its Open/Save button.
+            If f.GetType().Name = "DialogForm" AndAlso Faili.Count > 0 Then
+                ' Answered once its folder has been listed: the listing thread fails if the dialog is gone.
+                If Not Redzēts.ContainsKey(f) Then Redzēts(f) = Date.Now
+                If Date.Now - Redzēts(f) < TimeSpan.FromMilliseconds(600) Then Continue For
+                Dim vadīklas = Visas(f).ToList()
+                vadīklas.OfType(Of System.Windows.Forms.ComboBox).First(Function(c) c.GetType() Is GetType(System.Windows.Forms.ComboBox) AndAlso c.DropDownStyle <> System.Windows.Forms.ComboBoxStyle.DropDownList).Text = Faili.Dequeue()
+                vadīklas.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                Continue For
+            End If
             Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
-            If teksts Is Nothing Then teksts = f.GetType().Name & ": " & String.Join(" ", f.Controls.OfType(Of System.Windows.Forms.TextBox).Select(Function(t) t.Text))
+            If teksts Is Nothing Then teksts = f.GetType().Name & ": " & String.Join(" ", Visas(f).Where(Function(t) TypeOf t Is System.Windows.Forms.TextBox OrElse TypeOf t Is System.Windows.Forms.Label).Select(Function(t) t.Text))
             Teksti.Add(teksts)
-            f.DialogResult = If(f.Controls.OfType(Of System.Windows.Forms.Button).Any(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes), System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.OK)
+            f.DialogResult = If(Visas(f).OfType(Of System.Windows.Forms.Button).Any(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.Text = "Yes"), System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.OK)
         Next
     End Sub
+
+    Private Shared Function Visas(c As System.Windows.Forms.Control) As IEnumerable(Of System.Windows.Forms.Control)
+        Return c.Controls.Cast(Of System.Windows.Forms.Control)().SelectMany(Function(x) {x}.Concat(Visas(x)))
+    End Function
 
     ''' <summary>Runs a form's handler as the control's event would (sender and arguments unused).</summary>
     Public Shared Sub Izsaukt(f As System.Windows.Forms.Form, handler As String)
