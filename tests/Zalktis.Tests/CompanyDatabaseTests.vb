@@ -109,12 +109,12 @@ Public Class CompanyDatabaseTests
     End Sub
 
     Private Shared Sub ReadCodeDatabase()
-        AppDomain.CurrentDomain.SetData("Units", DBVistaDB.GetDTFromDBCode("tests", "SELECT MervienibaLV FROM Units ORDER BY MervienibaLV").Rows.Count)
+        AppDomain.CurrentDomain.SetData("Units", DBVistaDB.GetDTFromDBCode("tests", "SELECT UneceCode FROM Units WHERE MervienibaLV = 'gab.'").Rows(0)(0))
     End Sub
 
     <Fact>
     Public Sub CodeDatabaseLiesNextToTheProgram()
-        Assert.Equal(0, RunAsProgram(AddressOf ReadCodeDatabase).GetData("Units"))
+        Assert.Equal("C62", RunAsProgram(AddressOf ReadCodeDatabase).GetData("Units"))
     End Sub
 
 End Class

@@ -1,11 +1,14 @@
 -- The code database kodi.vdb6 (read through the VistaDB stand-in in stubs/VistaDB, a SQLite
--- file): units of measure, key/value settings, report texts, stored files and banks. It ships
--- empty; the build makes it next to the program.
+-- file): units of measure, key/value settings, report texts, stored files and banks. The build
+-- makes it next to the program.
 CREATE TABLE Units (UnitsID INTEGER PRIMARY KEY AUTOINCREMENT, MervienibaLV NVARCHAR(50) COLLATE NOCASE NOT NULL, MervienibaEN NVARCHAR(50) COLLATE NOCASE NOT NULL, UneceCode NVARCHAR(10) COLLATE NOCASE NOT NULL);
 CREATE TABLE KeyPairs (KeyPairsID INTEGER PRIMARY KEY AUTOINCREMENT, Atslega NVARCHAR(255) COLLATE NOCASE NOT NULL, [Values] NTEXT COLLATE NOCASE, Notes NTEXT COLLATE NOCASE);
 CREATE TABLE Reports (ReportsID INTEGER PRIMARY KEY AUTOINCREMENT, Kods NVARCHAR(100) COLLATE NOCASE NOT NULL, Saturs NTEXT COLLATE NOCASE NOT NULL, LastChange DATETIME NOT NULL);
 CREATE TABLE Files (FilesID INTEGER PRIMARY KEY AUTOINCREMENT, FileName NVARCHAR(255) COLLATE NOCASE NOT NULL, FileContent VARBINARY NOT NULL);
 CREATE TABLE zBanka (zBankaID INTEGER PRIMARY KEY AUTOINCREMENT, Nosaukums NVARCHAR(255) COLLATE NOCASE NOT NULL, Kods NVARCHAR(20) COLLATE NOCASE NOT NULL);
+-- The units the invoice windows offer and the e-invoice codes them by (UN/ECE Recommendation 20);
+-- "gab." is the unit a new invoice line starts with.
+INSERT INTO Units (MervienibaLV, MervienibaEN, UneceCode) VALUES ('gab.', 'pcs', 'C62'), ('kg', 'kg', 'KGM'), ('t', 't', 'TNE'), ('l', 'l', 'LTR'), ('m', 'm', 'MTR'), ('m2', 'm2', 'MTK'), ('m3', 'm3', 'MTQ'), ('km', 'km', 'KMT'), ('st.', 'h', 'HUR'), ('kompl.', 'set', 'SET');
 -- The fixed-asset inventory act (frmplatskaites, Button4): a report text in the form the FastReport
 -- stand-in reads. Tabula01 holds the assets; Name, Regnr, Adrese, Atlase and InvKom1-3 are set by the window.
 INSERT INTO Reports (Kods, Saturs, LastChange) VALUES ('fr_pl01', '<?xml version="1.0" encoding="utf-8"?>
