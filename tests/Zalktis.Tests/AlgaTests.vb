@@ -20,7 +20,6 @@ Public Class AlgaTests
     Public Sub New()
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
-        Sistēmdati.LietID = 1
         DatuIevade.SetAtslega("Company", "SIA Algu tests")
         DatuIevade.SetAtslega("NMR", "40003000001")
     End Sub
@@ -82,6 +81,44 @@ Public Class AlgaTests
     Private Shared Function Alga(PersonalID As Integer, lauks As String) As Decimal
         Return CDec(DAL.SelectScalar("tests", "SELECT " & lauks & " FROM Alga WHERE PersonalID = ?", {"@ID"}, New Object() {PersonalID}))
     End Function
+
+    <Fact>
+    Public Sub AlgaMenuOpensItsWindowsAndTheVsaoiReportPrintsToThePreview()
+        ' The main window's start shows the database list (frmSplash), which closes the connection:
+        ' the company database is opened again after it, as a user opens one.
+        Dim galvenais = Formas.frmMain
+        galvenais.Show()
+        Application.DoEvents()
+        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            s.Close()
+        Next
+        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
+        For Each izvēle In {galvenais.mnudarbin, galvenais.mnudarbalaiks, galvenais.mnualgusar, galvenais.AutoratrlīdzībasIzmaksuSarakstiToolStripMenuItem,
+                            galvenais.mnunodatskalgam, galvenais.CitasIzmaksasToolStripMenuItem}
+            izvēle.PerformClick()
+            Application.DoEvents()
+        Next
+        Dim logi = galvenais.MdiChildren.Select(Function(f) f.GetType()).ToList()
+        For Each t In {GetType(frmdarbinieks), GetType(frmalgastabelej1), GetType(frmalgusar_saraksti), GetType(frmalgaAutorligumuIzmaksusar_saraksti), GetType(frmalguatskaites), GetType(frmCitasIzmaksas)}
+            Assert.Contains(t, logi)
+        Next
+        Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+        Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        AlguSaraksts("A-03")
+
+        Formas.frmalguatskaites.btnVSAOI.PerformClick()
+        Application.DoEvents()
+        Dim vsaoi = Formas.frmalguatskaitesVSAOI
+        Assert.Same(galvenais, vsaoi.MdiParent)
+        vsaoi.DateTimePicker1.Value = New Date(2025, 3, 15)
+        vsaoi.Command1.PerformClick()
+        vsaoi.btnDrukāt.PerformClick()
+        Application.DoEvents()
+        Dim priekšskats = galvenais.MdiChildren.OfType(Of frmpirmsdruka)().Last()
+        Dim lapas = priekšskats.Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Assert.Contains("Jānis Bērziņš", lapas)
+        Assert.Contains("32222222220", lapas)
+    End Sub
 
     <Fact>
     Public Sub EmployeeCardIsSavedWithItsSalaryData()
