@@ -248,6 +248,74 @@ Public Class AlgaTests
         Assert.Contains("340.9", zTeksti.Select(Function(t) t.TrimEnd("0"c)))
     End Sub
 
+    ''' <summary>
+    ''' The report goes to the tax office's EDS at the address the setting VidEdsUrl names: here the
+    ''' local replacement (stubs/LocalServices), in a domain whose configuration names it as a run's
+    ''' Zalktis.exe.config does (the test runner's own configuration cannot be changed).
+    ''' </summary>
+    <Fact>
+    Public Sub VsaoiReportIsUploadedToTheTaxOfficeService()
+        Dim mape = IO.Path.Combine(IO.Path.GetTempPath(), "zalktis-eds-" & Guid.NewGuid().ToString("N"))
+        Dim ports As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        ports.Start()
+        Dim port = CType(ports.LocalEndpoint, Net.IPEndPoint).Port
+        ports.Stop()
+        Dim bin = IO.Path.GetDirectoryName(GetType(AlgaTests).Assembly.Location)
+        Dim sava = GetType(AlgaTests).Assembly.Location & ".config"
+        Dim konfigurācija = If(IO.File.Exists(sava), System.Xml.Linq.XDocument.Load(sava), New System.Xml.Linq.XDocument(New System.Xml.Linq.XElement("configuration")))
+        konfigurācija.Root.AddFirst(New System.Xml.Linq.XElement("appSettings",
+            New System.Xml.Linq.XElement("add", New System.Xml.Linq.XAttribute("key", "VidEdsUrl"), New System.Xml.Linq.XAttribute("value", "http://127.0.0.1:" & port)),
+            New System.Xml.Linq.XElement("add", New System.Xml.Linq.XAttribute("key", "ErrorLogUrl"), New System.Xml.Linq.XAttribute("value", "http://127.0.0.1:" & port & "/api/v1/Zalktis/"))))
+        IO.Directory.CreateDirectory(mape)
+        konfigurācija.Save(IO.Path.Combine(mape, "Zalktis.config"))
+        Dim domēns = AppDomain.CreateDomain("Zalktis", Nothing, New AppDomainSetup With {.ApplicationBase = bin, .ConfigurationFile = IO.Path.Combine(mape, "Zalktis.config")})
+        Try
+            domēns.SetData("DataFile", DataFile)
+            domēns.SetData("Port", port)
+            domēns.SetData("Mape", IO.Path.Combine(mape, "Services"))
+            domēns.DoCallBack(AddressOf Augšupielāde)
+            Assert.Contains("Darba devēja ziņojuma nodošana VID EDS ir veiksmīga!", CStr(domēns.GetData("Ziņa")))
+            Dim ziņojums = Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(mape, "Services", "Eds")).Single()))
+            Assert.Equal("03", CStr(ziņojums("ParskMen")))
+            Dim rinda = ziņojums("Tabula1")(0)
+            Assert.Equal("32111111114", CStr(rinda("PersonasKods")))
+            Assert.Equal(1500D, CDec(rinda("Ienakumi")))
+            Assert.Equal(511.35D, CDec(rinda("Iemaksas")))
+            Assert.Equal(342.34D, CDec(rinda("IeturetaisNodoklis")))
+        Finally
+            AppDomain.Unload(domēns)
+            IO.Directory.Delete(mape, True)
+        End Try
+    End Sub
+
+    ''' <summary>Runs in the domain of VsaoiReportIsUploadedToTheTaxOfficeService: the March report of one employee, sent with btnOnline_vid_eds.</summary>
+    Private Shared Sub Augšupielāde()
+        Dim serveris As New LocalServices.LocalServer(CInt(AppDomain.CurrentDomain.GetData("Port")), CStr(AppDomain.CurrentDomain.GetData("Mape")))
+        serveris.Start()
+        Using dialogi As New Ziņojumi
+            OpenProgramDatabase()
+            Sistēmdati.BilancesValuta = "EUR"
+            DatuIevade.SetAtslega("NMR", "40003000001")
+            DatuIevade.SetAtslega("Phone", "67000000")
+            DAL.CRUD("tests", "INSERT INTO Lietotajs (Email, Vards, Uzvards, Hash, HashDate, LomaID, Laiks) VALUES ('anna@example.lv', 'Anna', 'Bērziņa', '', ?, 1, ?)", {"@HashDate", "@Laiks"}, New Object() {Date.Now, Date.Now})
+            Sistēmdati.LietID = CInt(DAL.SelectScalar("tests", "SELECT MAX(LietotajsID) FROM Lietotajs"))
+            DatuIevade.SetAtslegaByUserID("vid-eds-api-sertifikats", "sertifikats")
+            DatuIevade.SetAtslegaByUserID("vid-eds-api-datums", "2025-01-01")
+            Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+            AlguSaraksts("A-03")
+            Dim vsaoi = Atvērt(Formas.frmalguatskaitesVSAOI)
+            vsaoi.DateTimePicker1.Value = New Date(2025, 3, 15)
+            vsaoi.Command1.PerformClick()
+            vsaoi.btnOnline_vid_eds.PerformClick()
+            AppDomain.CurrentDomain.SetData("Ziņa", dialogi.Teksti.Last())
+        End Using
+        serveris.Stop()
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        DBcnn.Close()
+    End Sub
+
     <Fact>
     Public Sub PensionerGoesToItsOwnTableAndAManualRowKeepsItsTaxes()
         Dim ID = Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
