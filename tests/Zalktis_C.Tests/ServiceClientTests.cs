@@ -43,12 +43,14 @@ namespace Zalktis_C.Tests
         }
 
         /// <summary>Runs a job with the working folder in the test folder, where the clients'
-        /// own log files (relative "C:/Datubaze/Log/..." paths here) land.</summary>
+        /// own log files (relative "C:/Datubaze/Log/..." and Obratec's "C:/datubaze/log/..." paths
+        /// here, as the file system tells the cases apart) land.</summary>
         private static void InTestFolder(Action job)
         {
             string before = Environment.CurrentDirectory;
             Environment.CurrentDirectory = (string)AppDomain.CurrentDomain.GetData("Folder");
             Directory.CreateDirectory("C:/Datubaze/Log");
+            Directory.CreateDirectory("C:/datubaze/log");
             try { job(); }
             finally { Environment.CurrentDirectory = before; }
         }
