@@ -89,8 +89,8 @@ Public Class AlgaTests
         Dim galvenais = Formas.frmMain
         galvenais.Show()
         Application.DoEvents()
-        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            s.Close()
+        For Each ekrāns In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            ekrāns.Close()
         Next
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
         For Each izvēle In {galvenais.mnudarbin, galvenais.mnudarbalaiks, galvenais.mnualgusar, galvenais.AutoratrlīdzībasIzmaksuSarakstiToolStripMenuItem,
