@@ -28,8 +28,8 @@ Public Class InvoiceTests
         ' as a user opens one.
         Formas.frmMain.Show()
         Application.DoEvents()
-        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            s.Close()
+        For Each splash In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            splash.Close()
         Next
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
         ' The code database (units of measure) lies next to the program, here next to the tests.
@@ -148,6 +148,8 @@ Public Class InvoiceTests
         Assert.Equal(1, s.igr_InvoiceTable.Rows.Count)
         Assert.Equal(id, CInt(s.igr_InvoiceTable.Cells(0, "1").Value))
         Assert.Equal({130D, 27.3D, 157.3D}, {CDec(s.igr_InvoiceTable.Cells(0, "8").Value), CDec(s.igr_InvoiceTable.Cells(0, "9").Value), CDec(s.igr_InvoiceTable.Cells(0, "10").Value)})
+        s.Menu_RekinuSaraksts.PerformClick()
+        Assert.Contains((157.3D).ToString(), Izdruka(Priekšskatījums()))
 
         Zalktis_Citi.Dažādi.AtvertGramatojumu(id, False)
         Dim f = Formas.Frmrekins
@@ -264,6 +266,20 @@ Public Class InvoiceTests
         End Using
         Assert.Equal(1, Skaits("SELECT COUNT(*) FROM EPastsZurnals WHERE HronoID = " & id))
         Assert.Contains("Šī vēstule jau ir izsūtīta!", Ziņas.Teksti)
+    End Sub
+
+    <Fact>
+    Public Sub SalesInvoiceTurnedIntoAUniversalInvoiceOpensInItsWindow()
+        Dim id = Rēķins("R-5", {1D, 80D})
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
+        Formas.Frmrekins.btn_riki.PerformClick()
+        Assert.Equal(17, Skaits("SELECT Tips FROM Hrono WHERE HronoID = " & id))
+
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
+        Dim u = Formas.frmunirekins
+        Assert.Equal("R-5", u.txtFields.Text)
+        Assert.Equal(21, CInt(u.IGrid1.Cells(0, "PVN%").Value))
+        Assert.Equal(96.8D, CDec(u.IGrid2.Cells(3, "SummaVAL").Value))
     End Sub
 
     <Fact>
