@@ -341,7 +341,7 @@ Server_Err_Label:
                 SāktDir = DatuIegūšana.GetAtslega("DefaultNewSaveFilesPath")
                 If Dažādi.ExistDir(SāktDir) Then
                 Else
-                    SāktDir = Environ("windir").Substring(0, 1) & ":\Datubaze"
+                    SāktDir = DatubazeMape()
                 End If
             End If
             Using OpenF = New SaveFileDialog
@@ -404,7 +404,7 @@ Server_Err_Label:
 10:     On Error GoTo Server_Err_Label
 11:
         Dim Frm As String
-12:     Dim tDir As String = Environ("windir").Substring(0, 1) & ":\Datubaze"
+12:     Dim tDir As String = DatubazeMape()
 19:     Using OpenF = New OpenFileDialog
 120:        OpenF.Title = Title
 130:        OpenF.FileName = FileName
@@ -426,7 +426,7 @@ Server_Err_Label:
     Friend Shared Function GetExistfolder(ByVal Title As String) As String
         Try
 11:         Dim Frm As String
-12:         Dim tDir As String = Environ("windir").Substring(Environ("Windir").Length - 1) & ":\Datubaze"
+12:         Dim tDir As String = DatubazeMape()
 19:         Using OpenF = New FolderBrowserDialog()
 120:            OpenF.Description = Title
 160:            OpenF.ShowDialog()
