@@ -45,11 +45,11 @@ namespace Zalktis_C
                 {
                     if (false == Environment.Is64BitOperatingSystem)
                     {
-                        return Convert.ToString(Registry.LocalMachine.OpenSubKey(@"SOFTWARE\Microsoft\Cryptography").GetValue("MachineGuid"));
+                        return Convert.ToString(Registry.LocalMachine.OpenSubKey(@"SOFTWARE\Microsoft\Cryptography")?.GetValue("MachineGuid"));
                     }
                     else
                     {
-                        return Convert.ToString(RegistryKey.OpenBaseKey(RegistryHive.LocalMachine, RegistryView.Registry64).OpenSubKey(@"SOFTWARE\Microsoft\Cryptography").GetValue("MachineGuid"));
+                        return Convert.ToString(RegistryKey.OpenBaseKey(RegistryHive.LocalMachine, RegistryView.Registry64).OpenSubKey(@"SOFTWARE\Microsoft\Cryptography")?.GetValue("MachineGuid"));
                     }
                 }
                 catch (Exception objException)
