@@ -123,11 +123,9 @@ ErrorHandler:
 176:                If reader.Read Then KlientsNMREksiste = reader("PersonalID")
 177:            End If
 178:            reader.Close()
-179:            If KlientsNMREksiste = -1 Then
+179:            If KlientsNMREksiste = -1 And NMR.Length >= 6 Then
 180:                Komanda.CommandText = "SELECT PersonalID FROM Personal WHERE NMRNR = ?"
-                    ' Retries with a hyphen after the sixth character. A value shorter than six
-                    ' characters raises an error here, and the handler then returns the -1 still
-                    ' held.
+                    ' Retries with a hyphen after the sixth character.
                     Komanda.Parameters("@NMRNR").Value = NMR.Insert(6, "-")
 181:                reader = Komanda.ExecuteReader
 182:                If reader.Read Then KlientsNMREksiste = reader("PersonalID")
