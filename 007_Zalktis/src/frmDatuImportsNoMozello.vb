@@ -59,6 +59,8 @@ Button1.Click
                         pamLauks = Nothing
                     End While
                 End Using
+                ' The grid takes the new columns of dt only when it is bound again.
+                Dgv.DataSource = Nothing
                 Dgv.DataSource = dt
                 For i = 0 To Dgv.Columns.Count - 1
                     Dgv.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable

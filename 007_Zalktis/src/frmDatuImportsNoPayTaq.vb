@@ -66,6 +66,8 @@ Public Class frmDatuImportsNoPayTaq
                     Erase Lauki
                 End While
             End Using
+            ' The grid takes the new columns of dt only when it is bound again.
+            Dgv.DataSource = Nothing
             Dgv.DataSource = dt
             For i As Integer = 0 To Dgv.Columns.Count - 1
                 ' Sorting is turned off, so the grid keeps the order of the file and of dt.

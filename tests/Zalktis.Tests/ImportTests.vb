@@ -261,12 +261,15 @@ Public Class ImportTests
         Dim f = Atvērt(Formas.frmDatuImportsNoMozello)
         f.Button2.PerformClick()
         Assert.Equal("Form: Nav neviena ieimportēta ieraksta!", Zinas.Teksti.Last())
+        Fails("cits.csv", """Order ID"",""Total""" & vbLf & """M-0"",""1""" & vbLf)
+        f.Button1.PerformClick()
         Fails("mozello.csv", """Order ID"",""Created at"",""Currency"",""Name"",""Company ID"",""VAT ID"",""Payment method"",""Payment reference"",""Discount Code"",""Shipping address"",""Total"",""Product name"",""Product quantity"",""Product price"",""Product SKU""" & vbLf &
                              """M-1"",""2024-03-05"",""EUR"",""SIA Pircējs"",""40000000002"",""LV40000000002"",""Karte"",""123"","""",""Tirgus 5, Rīga"",""24.20"","""","""","""",""""" & vbLf &
                              """M-1"","""",""EUR"","""","""","""","""","""","""","""","""",""Galds"",""2"",""24.20"",""G1""" & vbLf &
                              """M-1"","""",""EUR"","""","""","""","""","""","""","""","""",""PVN 21%"",""1"",""4.20"",""""" & vbLf)
         f.Button1.PerformClick()
         Assert.Equal(3, f.dt.Rows.Count)
+        Assert.Equal(15, f.Dgv.Columns.Count)
         f.Button2.PerformClick()
         Assert.Equal("Iegrāmatošana ir pabeigta ar 1 grāmatojumiem!", Zinas.Teksti.Last())
         Assert.Equal({"M-1 2310-6110 20.00", "M-1 2310-5721 4.20"}, Žurnāls())
@@ -300,21 +303,21 @@ Public Class ImportTests
     <Fact>
     Public Sub PayTraqSalesInvoicesArePostedAndAListWithoutPartiesIsRefused()
         Iestatīt(Formas.frmDatuImportsNoPayTaqUzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "PayTraq rēķins", "", "", "", "", "", "", "")
-        Fails("paytraq.csv", """Datums"",""Veids"",""Dokumenta Nr."",""Klients"",""PVN reģistrācijas Nr."",""Kopā bez PVN"",""Nodoklis""" & vbLf &
-                             """2024-03-08"",""Rēķins"",""PT-1"",""SIA Pircējs"",""LV40000000002"",""100.00"",""21.00""" & vbLf &
-                             """2024-03-09"",""Rēķins"",""PT-2"",""SIA Pircējs"",""LV40000000002"",""15.00"",""0""" & vbLf)
         Dim f = Atvērt(Formas.frmDatuImportsNoPayTaq)
-        f.Button1.PerformClick()
-        f.Button2.PerformClick()
-        Assert.Equal("Iegrāmatošana ir pabeigta ar 2 grāmatojumiem!", Zinas.Teksti.Last())
-        Assert.Equal({"PT-1 2310-6110 100.00", "PT-1 2310-5721 21.00", "PT-2 2310-6120 15.00"}, Žurnāls())
-
-        ' A window of its own: the one above still shows the list it emptied after posting.
-        f = Atvērt(New frmDatuImportsNoPayTaq())
         Fails("cits.csv", """Datums"",""Summa""" & vbLf & """2024-03-08"",""1""" & vbLf)
         f.Button1.PerformClick()
         f.Button2.PerformClick()
         Assert.Equal("Form: Datos gan nav klientu, gan nav piegadātāju! Datu kļūda!", Zinas.Teksti.Last())
+
+        Fails("paytraq.csv", """Datums"",""Veids"",""Dokumenta Nr."",""Klients"",""PVN reģistrācijas Nr."",""Kopā bez PVN"",""Nodoklis""" & vbLf &
+                             """2024-03-08"",""Rēķins"",""PT-1"",""SIA Pircējs"",""LV40000000002"",""100.00"",""21.00""" & vbLf &
+                             """2024-03-09"",""Rēķins"",""PT-2"",""SIA Pircējs"",""LV40000000002"",""15.00"",""0""" & vbLf)
+        f.Button1.PerformClick()
+        ' The window shows the columns of the file read last, not those of the one before.
+        Assert.Equal({"Datums", "Veids", "Dokumenta Nr.", "Klients", "PVN reģistrācijas Nr.", "Kopā bez PVN", "Nodoklis"}, f.Dgv.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+        f.Button2.PerformClick()
+        Assert.Equal("Iegrāmatošana ir pabeigta ar 2 grāmatojumiem!", Zinas.Teksti.Last())
+        Assert.Equal({"PT-1 2310-6110 100.00", "PT-1 2310-5721 21.00", "PT-2 2310-6120 15.00"}, Žurnāls())
     End Sub
 
     <Fact>
@@ -364,6 +367,7 @@ Public Class ImportTests
         f.Button2.PerformClick()
         Assert.Equal("Form: Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
         Assert.Equal({"501 2310-6110 13.00", "501 2310-5721 2.73"}, Žurnāls())
+        Assert.DoesNotContain(Zinas.Teksti, Function(t) t.StartsWith("frmzinojums:"))
         Assert.Equal("Anna Kalniņa -", DAL.SelectScalar("tests", "SELECT p.Name FROM Hrono h INNER JOIN Personal p ON h.PersonalID = p.PersonalID WHERE h.Docnr = '501'"))
 
         Fails("cits.xml", "<Orders><Order><Order_Number>1</Order_Number></Order><Order><Order_Number>2</Order_Number></Order></Orders>")
@@ -484,11 +488,9 @@ Public Class ImportTests
         Dim serviss As New LocalServices.LocalServer(ports, dati)
         serviss.Start()
         Dim iepriekš = Environment.CurrentDirectory
-        ' The client keeps its last answer under "C:\datubaze\log" (checked as "c:\..."), here relative
-        ' to the test's folder.
+        ' The client keeps its last answer in the folder "c:/datubaze/log" it makes, here relative to
+        ' the test's folder.
         Environment.CurrentDirectory = Mape
-        IO.Directory.CreateDirectory("c:/datubaze/log")
-        IO.Directory.CreateDirectory("C:/datubaze/log")
         Try
             Dim f = Atvērt(Formas.frmDatuImportsNoObratec)
             f.txtAdrese.Text = "http://127.0.0.1:" & ports & "/api"
