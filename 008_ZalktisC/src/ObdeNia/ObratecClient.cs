@@ -73,13 +73,13 @@ namespace ObdeNia
                 // the reply becomes its own DataTable linked by generated relation columns.
                 ds.ReadXml(new XmlNodeReader(xmls));
 
-                if (!Directory.Exists(@"c:\datubaze\log"))
+                if (!Directory.Exists(@"c:/datubaze/log"))
                 {
-                    Directory.CreateDirectory(@"c:\datubaze\log");
+                    Directory.CreateDirectory(@"c:/datubaze/log");
                 }
                 // Saved only after parsing succeeds, so the file always holds the last reply that
                 // could be read, not one that failed.
-                xmls.Save(@"C:\datubaze\log\lastresico.xml");
+                xmls.Save(@"c:/datubaze/log/lastresico.xml");
 
                 return ds;
             }
