@@ -48,6 +48,7 @@ Namespace Global.System.Data.OleDb
                     If w.Count > 4 AndAlso Up(t(w(1))) = "INDEX" AndAlso Up(t(w(3))) = "ON" Then Return "DROP INDEX " & t(w(2)).Text
                     Return Join(t, 0, t.Count)
             End Select
+            RewriteSubqueryQualifiers(t)
             RewriteInsertSelect(t)
             RewriteTop(t)
             RewriteOperators(t)
@@ -227,6 +228,84 @@ Namespace Global.System.Data.OleDb
             Next
             Return count
         End Function
+
+        ''' <summary>Access lets a query name a column of a subquery in its FROM list by the table the
+        ''' subquery took it from ("SELECT Hrono.Rezerve1 FROM (SELECT Hrono.Rezerve1 FROM Hrono, ...) AS b",
+        ''' "SELECT * FROM (...) ORDER BY Hrono.HronoID"); SQLite knows that column by its own name, so
+        ''' the table name is dropped where no table or alias of that name is in the query's reach.</summary>
+        Private Shared Sub RewriteSubqueryQualifiers(t As List(Of Tok))
+            ' Each SELECT (a part of a UNION, a subquery) is a block: its depth, the block around it,
+            ' the names its FROM list brings in and whether that list holds a subquery.
+            Dim blockOf(t.Count - 1) As Integer
+            Dim onBlockLevel(t.Count - 1) As Boolean
+            Dim blockDepth As New List(Of Integer)
+            Dim outer As New List(Of Integer)
+            Dim names As New List(Of HashSet(Of String))
+            Dim subquery As New List(Of Boolean)
+            Dim open As New Stack(Of Integer)
+            Dim depth = 0
+            For i = 0 To t.Count - 1
+                If t(i).Kind = K.Sym AndAlso t(i).Text = ")" Then
+                    depth -= 1
+                    While open.Count > 0 AndAlso blockDepth(open.Peek()) > depth
+                        open.Pop()
+                    End While
+                End If
+                If Up(t(i)) = "SELECT" Then
+                    While open.Count > 0 AndAlso blockDepth(open.Peek()) >= depth
+                        open.Pop()
+                    End While
+                    blockDepth.Add(depth)
+                    outer.Add(If(open.Count > 0, open.Peek(), -1))
+                    names.Add(New HashSet(Of String)(StringComparer.OrdinalIgnoreCase))
+                    subquery.Add(False)
+                    open.Push(blockDepth.Count - 1)
+                End If
+                blockOf(i) = If(open.Count > 0, open.Peek(), -1)
+                onBlockLevel(i) = blockOf(i) >= 0 AndAlso blockDepth(blockOf(i)) = depth
+                If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then depth += 1
+            Next
+            If blockDepth.Count < 2 Then Exit Sub
+
+            Dim inFrom(blockDepth.Count - 1) As Boolean
+            For i = 0 To t.Count - 1
+                If Not onBlockLevel(i) Then Continue For
+                Dim b = blockOf(i)
+                Select Case Up(t(i))
+                    Case "FROM"
+                        inFrom(b) = True
+                        Continue For
+                    Case "WHERE", "GROUP", "ORDER", "HAVING", "UNION"
+                        inFrom(b) = False
+                End Select
+                If Not inFrom(b) Then Continue For
+                If t(i).Kind = K.Name OrElse t(i).Kind = K.Quoted Then names(b).Add(Unbracket(t(i).Text))
+                If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then
+                    Dim n = i + 1
+                    While n < t.Count AndAlso t(n).Kind = K.Space
+                        n += 1
+                    End While
+                    If n < t.Count AndAlso Up(t(n)) = "SELECT" Then subquery(b) = True
+                End If
+            Next
+
+            For i = 0 To t.Count - 3
+                If (t(i).Kind <> K.Name AndAlso t(i).Kind <> K.Quoted) OrElse t(i + 1).Text <> "." OrElse
+                   (t(i + 2).Kind <> K.Name AndAlso t(i + 2).Kind <> K.Quoted) OrElse (i > 0 AndAlso t(i - 1).Text = ".") Then Continue For
+                Dim b = blockOf(i)
+                If b < 0 OrElse Not subquery(b) Then Continue For
+                Dim known = False
+                Dim x = b
+                While x >= 0 AndAlso Not known
+                    known = names(x).Contains(Unbracket(t(i).Text))
+                    x = outer(x)
+                End While
+                If Not known Then
+                    t(i).Text = ""
+                    t(i + 1).Text = ""
+                End If
+            Next
+        End Sub
 
         ''' <summary>INSERT INTO t SELECT a, b ... without a column list: Access fills the columns of
         ''' the same names, SQLite the columns in order, so the names are listed for SQLite.</summary>
