@@ -4,6 +4,7 @@
 ''' rates and its reports, the social insurance report, royalty lists and other payments, each
 ''' through the window its menu item opens (the default instance, which the reports read).
 ''' </summary>
+<Collection("Database")>
 Public Class AlgaTests
     Inherits CompanyDatabase
     Implements IDisposable

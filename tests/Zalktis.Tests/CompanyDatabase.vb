@@ -10,8 +10,28 @@ Public MustInherit Class CompanyDatabase
 
     Protected Sub New()
         RunSqlite(DataFile, IO.File.ReadAllText(RepositoryFile("007_Zalktis/src/Data/Zalktis.sql")))
+        ' The program-wide state starts as the program's own does (no user, no currency), whatever
+        ' an earlier test set in it.
+        Sistēmdati = New Datins
         Sistēmdati.DBrežīms = ZalktisDBType.AccessDB
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
+    End Sub
+
+    ''' <summary>
+    ''' Shows the program's main window, in which the windows open as its menus open them. Its start
+    ''' shows the database list (frmSplash), which closes the connection: the list is closed and the
+    ''' company database opened again, as a user opens one. The code database (kodi.vdb6) that lies
+    ''' next to the program is here the one next to the tests.
+    ''' </summary>
+    Protected Sub OpenMainWindow()
+        Global.Zalktis.My.MyProject.Forms.frmMain.Show()
+        Application.DoEvents()
+        For Each splash In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            splash.Close()
+        Next
+        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
+        Module1.ConnectienStringForCode = Module1.ConnectienStringForCode.Substring(0, Module1.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
+            IO.Path.Combine(IO.Path.GetDirectoryName(GetType(CompanyDatabase).Assembly.Location), "kodi.vdb6")
     End Sub
 
     Friend Shared Function RepositoryFile(relativePath As String) As String

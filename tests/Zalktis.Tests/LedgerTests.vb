@@ -4,6 +4,7 @@
 ''' general ledger, client turnover and currency-difference screens and reports that read them.
 ''' Each window is the default instance its menu item opens.
 ''' </summary>
+<Collection("Database")>
 Public Class LedgerTests
     Inherits CompanyDatabase
     Implements IDisposable
@@ -19,6 +20,7 @@ Public Class LedgerTests
     End Property
 
     Public Sub New()
+        OpenMainWindow()
         Sistēmdati.BilancesValuta = DatuIegūšana.GetAtslega("Bilancesvaluta")
         Sistēmdati.LietID = 1
         Sistēmdati.LietName = "Grāmatvede"
@@ -27,12 +29,12 @@ Public Class LedgerTests
         DatuIevade.SetAtslega("Valzaudej", "8250")
         DatuIevade.AddAccount("2620", "Norēķinu konts", "EUR", 1, 2, "", "", 0, 0, 1)
         DatuIevade.AddAccount("2621", "Norēķinu konts USD", "USD", 1, 2, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("53", "Norēķini ar piegādātājiem", "EUR", 0, 3, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("53", "Norēķini ar piegādātājiem", "EUR", 0, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("5310", "Piegādātāji", "EUR", 1, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("5320", "Citi piegādātāji", "EUR", 1, 0, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("7550", "Pakalpojumu izdevumi", "EUR", 1, 3, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("8150", "Valūtas kursu peļņa", "EUR", 1, 3, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("8250", "Valūtas kursu zaudējumi", "EUR", 1, 3, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("7550", "Pakalpojumu izdevumi", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("8150", "Valūtas kursu peļņa", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("8250", "Valūtas kursu zaudējumi", "EUR", 1, 0, "", "", 0, 0, 1)
         ' The own company (Tips 2) is the client of postings on accounts not kept per client.
         DatuIevade.AddPersonal(-1, "SIA Testa uzņēmums", "Rīga", "Brīvības 1", "", "", "", "", "", "40000000001", "", "", 2, 0, "", "", 0, "", "LV-1001", 0, "", "", 1, 0, 0)
         Klients = DatuIevade.AddPersonal(-1, "SIA Piegādātājs", "Rīga", "Tirgus 5", "", "", "", "", "", "40000000002", "", "", 0, 0, "", "", 0, "", "LV-1002", 0, "", "", 1, 0, 0)
@@ -230,6 +232,35 @@ Public Class LedgerTests
         Assert.Equal(1, k.IGrid1.Rows.Count)
         Assert.Equal("SIA Piegādātājs", k.IGrid1.Cells(0, "1").Value)
         Assert.Equal({0D, 50D, 20.5D, 100D, 0D, 129.5D}, Enumerable.Range(2, 6).Select(Function(i) CDec(k.IGrid1.Cells(0, CStr(i)).Value)).ToArray())
+        Assert.Empty(Zinas.Teksti)
+    End Sub
+
+    <Fact>
+    Public Sub MatchingLinksAPaymentToAnInvoiceOfTheClient()
+        Dim rekins = Gramatot(New Date(2024, 3, 5), "R-7", {100D, "7550", "5310"})
+        Dim maksajums = Gramatot(New Date(2024, 3, 12), "MU-7", {60D, "5310", "2620"})
+
+        Dim f = Atvērt(Formas.frmsasaite)
+        f.DateTimePicker1.Value = New Date(2024, 3, 1)
+        f.IGrid3.Cells(0, 0).Value = "5310"
+        Dialogi.Izsaukt(f, "IGrid3_AfterCommitEdit")
+        f.IGrid4.Cells(0, 0).Value = Klients
+        Dialogi.Izsaukt(f, "IGrid4_AfterCommitEdit")
+        Assert.Equal({maksajums}, Enumerable.Range(0, f.IGrid1.Rows.Count).Select(Function(i) CInt(f.IGrid1.Cells(i, "1").Value)).ToArray())
+        Assert.Equal({rekins}, Enumerable.Range(0, f.IGrid2.Rows.Count).Select(Function(i) CInt(f.IGrid2.Cells(i, "1").Value)).ToArray())
+        f.IGrid1.CurRow = f.IGrid1.Rows(0)
+        f.IGrid2.CurRow = f.IGrid2.Rows(0)
+        f.Command1.PerformClick()
+        Assert.Empty(Zinas.Teksti)
+        Assert.Equal(60D, CDec(DAL.SelectScalar("tests", "SELECT SasummaLVL FROM Sasaite WHERE HronoIDD = " & maksajums & " AND HronoIDK = " & rekins)))
+        Assert.Equal({100D, 60D}, {CDec(f.IGrid2.Cells(0, "6").Value), CDec(f.IGrid2.Cells(0, "7").Value)})
+
+        ' The debit documents' print lists the payment with the invoice it is linked to.
+        f.ParādītVisusDebetaDokumentusPēcUzdotāKritērijaPiesaistotVisusKredītaDokumentusJaIrToolStripMenuItem.PerformClick()
+        Dim druka = System.Windows.Forms.Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
+            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Assert.Contains("MU-7", druka)
+        Assert.Contains("R-7", druka)
         Assert.Empty(Zinas.Teksti)
     End Sub
 

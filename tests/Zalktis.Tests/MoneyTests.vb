@@ -127,6 +127,14 @@ Public Class MoneyTests
         Assert.Equal("250.00", izraksts.Label22.Text)
         Assert.Equal("40.00", izraksts.Label25.Text)
         Assert.Equal("210.00", izraksts.Label24.Text)
+
+        ' The bank book lists the same documents, each with its counter-account.
+        Dim gramata As New arbanka1
+        gramata.Run()
+        teksti = DokumentaTeksti(gramata)
+        Assert.Contains("BANK-1", teksti)
+        Assert.Contains("K2310", teksti)
+        Assert.Contains("D5310", teksti)
     End Sub
 
     <Fact>
