@@ -9,7 +9,7 @@ Public Class AlgaTests
     Inherits CompanyDatabase
     Implements IDisposable
 
-    Private ReadOnly Zinas As New Ziņojumi()
+    Private ReadOnly Zinas As New Dialogi()
     Private Shared ReadOnly Marts As New Date(2025, 3, 1)
 
     Private Shared ReadOnly Property Formas As Global.Zalktis.My.MyProject.MyForms
@@ -370,35 +370,5 @@ Public Class AlgaTests
         Assert.Equal(750D, CDec(kopsavilkums.IGrid1.Cells(1, 16).Value))
         Assert.Contains("Autoratlīdzība", Teksti(kopsavilkums.Izdruka()))
     End Sub
-
-    ''' <summary>
-    ''' Answers the modal dialogs the code shows while a test runs, keeping their texts (a
-    ''' MessageBox's text, or the labels of the program's message window): a WinForms timer, which
-    ''' ticks inside the dialog's own message loop, closes each with Yes for a question, else OK.
-    ''' </summary>
-    Private Class Ziņojumi
-        Implements IDisposable
-
-        Public ReadOnly Teksti As New List(Of String)
-        Private WithEvents Taimeris As New Timer With {.Interval = 50, .Enabled = True}
-
-        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not f.Modal Then Continue For
-                Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
-                If teksts Is Nothing Then teksts = String.Join(Environment.NewLine, Vadīklas(f).Where(Function(v) TypeOf v Is Label OrElse TypeOf v Is TextBox).Select(Function(l) l.Text))
-                Teksti.Add(teksts)
-                f.DialogResult = If(Vadīklas(f).OfType(Of Button)().Any(Function(b) b.DialogResult = DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
-            Next
-        End Sub
-
-        Private Shared Function Vadīklas(c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vadīklas(x)))
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Taimeris.Dispose()
-        End Sub
-    End Class
 
 End Class

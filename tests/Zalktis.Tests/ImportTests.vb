@@ -260,7 +260,7 @@ Public Class ImportTests
         Iestatīt(Formas.frmDatuImportsNoMozelloUzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "Mozello pasūtījums")
         Dim f = Atvērt(Formas.frmDatuImportsNoMozello)
         f.Button2.PerformClick()
-        Assert.Equal("Form: Nav neviena ieimportēta ieraksta!", Zinas.Teksti.Last())
+        Assert.Equal("Nav neviena ieimportēta ieraksta!", Zinas.Teksti.Last())
         Fails("mozello.csv", """Order ID"",""Created at"",""Currency"",""Name"",""Company ID"",""VAT ID"",""Payment method"",""Payment reference"",""Discount Code"",""Shipping address"",""Total"",""Product name"",""Product quantity"",""Product price"",""Product SKU""" & vbLf &
                              """M-1"",""2024-03-05"",""EUR"",""SIA Pircējs"",""40000000002"",""LV40000000002"",""Karte"",""123"","""",""Tirgus 5, Rīga"",""24.20"","""","""","""",""""" & vbLf &
                              """M-1"","""",""EUR"","""","""","""","""","""","""","""","""",""Galds"",""2"",""24.20"",""G1""" & vbLf &
@@ -314,7 +314,7 @@ Public Class ImportTests
         Fails("cits.csv", """Datums"",""Summa""" & vbLf & """2024-03-08"",""1""" & vbLf)
         f.Button1.PerformClick()
         f.Button2.PerformClick()
-        Assert.Equal("Form: Datos gan nav klientu, gan nav piegadātāju! Datu kļūda!", Zinas.Teksti.Last())
+        Assert.Equal("Datos gan nav klientu, gan nav piegadātāju! Datu kļūda!", Zinas.Teksti.Last())
     End Sub
 
     <Fact>
@@ -336,7 +336,7 @@ Public Class ImportTests
         LasītEinvoice(f, fails)
         Assert.Equal(1, f.DataGridView1.Rows.Count)
         f.Button2.PerformClick()
-        Assert.Equal("Form: Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
+        Assert.Equal("Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
         Assert.Equal({"U-1 7550-5310 40.00", "U-1 5722-5310 8.40"}, Žurnāls())
         Assert.Equal(9, Skaits("SELECT Tips FROM Hrono WHERE Docnr = 'U-1'"))
         Assert.False(IO.File.Exists(fails))
@@ -362,7 +362,7 @@ Public Class ImportTests
         f.Button1.PerformClick()
         Assert.Equal(1, f.DataGridView1.Rows.Count)
         f.Button2.PerformClick()
-        Assert.Equal("Form: Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
+        Assert.Equal("Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
         Assert.Equal({"501 2310-6110 13.00", "501 2310-5721 2.73"}, Žurnāls())
         Assert.Equal("Anna Kalniņa -", DAL.SelectScalar("tests", "SELECT p.Name FROM Hrono h INNER JOIN Personal p ON h.PersonalID = p.PersonalID WHERE h.Docnr = '501'"))
 
@@ -395,7 +395,7 @@ Public Class ImportTests
         f.Button1.PerformClick()
         Assert.Equal("Pārdošana", f.DataGridView1.Rows(0).Cells("RekTips").Value)
         f.Button2.PerformClick()
-        Assert.Equal("Form: Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
+        Assert.Equal("Visi 1 rēķini saglabāti!", Zinas.Teksti.Last())
         Assert.Equal({"E-1 2310-6110 100.00", "E-1 5722-5721 21.00"}, Žurnāls())
         Assert.Equal(Klients, Skaits("SELECT PersonalID FROM Hrono WHERE Docnr = 'E-1' AND Tips = 8"))
 
@@ -430,7 +430,7 @@ Public Class ImportTests
         f.Button1.PerformClick()
         Assert.Equal(2, f.Dgv.Rows.Count)
         f.Button2.PerformClick()
-        Assert.Equal("Form: Visi 2 rēķini saglabāti!", Zinas.Teksti.Last())
+        Assert.Equal("Visi 2 rēķini saglabāti!", Zinas.Teksti.Last())
         Assert.Equal({"101 2310-6110 80.00", "101 2310-5721 16.80", "102 2310-6120 40.00", "102 2310-5721 0.00"}, Žurnāls())
 
         Fails("cits.xml", saturs("LV40000000009"))

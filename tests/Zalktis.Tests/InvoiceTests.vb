@@ -13,7 +13,7 @@ Public Class InvoiceTests
     Implements IDisposable
 
     Private ReadOnly Klients As Integer
-    Private ReadOnly Ziņas As New Ziņojumi()
+    Private ReadOnly Ziņas As New Dialogi()
     Private Shared ReadOnly Datums As New Date(2024, 5, 14)
 
     Private Shared ReadOnly Property Formas As Global.Zalktis.My.MyProject.MyForms
@@ -23,18 +23,7 @@ Public Class InvoiceTests
     End Property
 
     Public Sub New()
-        ' The invoice windows open inside the main window, whose start shows the database list
-        ' (frmSplash), which closes the connection: the company database is opened again after it,
-        ' as a user opens one.
-        Formas.frmMain.Show()
-        Application.DoEvents()
-        For Each splash In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            splash.Close()
-        Next
-        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
-        ' The code database (units of measure) lies next to the program, here next to the tests.
-        Module1.ConnectienStringForCode = Module1.ConnectienStringForCode.Substring(0, Module1.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
-            IO.Path.Combine(IO.Path.GetDirectoryName(GetType(InvoiceTests).Assembly.Location), "kodi.vdb6")
+        OpenMainWindow()
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
         Sistēmdati.LietID = 1
@@ -367,37 +356,5 @@ Public Class InvoiceTests
         Assert.False(d.btn_Piesaistit.Enabled)
         Assert.Equal("Rēķins nav iegrāmatots.", d.Label1.Text)
     End Sub
-
-    ''' <summary>
-    ''' Answers the modal dialogs the code shows while a test runs, keeping their texts: a WinForms
-    ''' timer, which ticks inside the dialog's own message loop, presses Yes when it asks a question
-    ''' and its first button otherwise.
-    ''' </summary>
-    Private Class Ziņojumi
-        Implements IDisposable
-
-        Public ReadOnly Teksti As New List(Of String)
-        Private WithEvents Taimeris As New Timer With {.Interval = 50, .Enabled = True}
-
-        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not f.Modal Then Continue For
-                Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
-                If teksts Is Nothing Then teksts = String.Join(Environment.NewLine, Vadīklas(f).OfType(Of Label)().Select(Function(l) l.Text))
-                Teksti.Add(teksts)
-                Dim pogas = Vadīklas(f).OfType(Of Button)().ToList()
-                Dim poga = If(pogas.FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text = "Yes"), pogas.FirstOrDefault())
-                If poga Is Nothing Then f.DialogResult = DialogResult.OK Else poga.PerformClick()
-            Next
-        End Sub
-
-        Private Shared Function Vadīklas(c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vadīklas(x)))
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Taimeris.Dispose()
-        End Sub
-    End Class
 
 End Class

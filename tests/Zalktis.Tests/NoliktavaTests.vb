@@ -55,40 +55,15 @@ Public Class NoliktavaTests
     End Sub
 
     ''' <summary>
-    ''' Runs darbiba and answers each dialog it opens: a message with atbilde, an input box by
+    ''' Runs darbiba and answers each dialog it opens: a question with atbilde, an input box by
     ''' typing ievade and pressing OK. Returns the texts of the dialogs in the order they came.
     ''' </summary>
     Private Shared Function DialogaAtbilde(darbiba As Action, Optional atbilde As DialogResult = DialogResult.OK, Optional ievade As String = Nothing) As List(Of String)
-        Dim teksti As New List(Of String)
-        Dim taimeris As New Timer With {.Interval = 100}
-        AddHandler taimeris.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms
-                    If Not f.Modal Then Continue For
-                    Dim lauks = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    Dim teksts As String = If(lauks IsNot Nothing, CStr(lauks.GetValue(f)), String.Join(" ", Kontroles(f).OfType(Of Label).Select(Function(l) l.Text)))
-                    teksti.Add(teksts)
-                    Dim lodzins = Kontroles(f).OfType(Of TextBox).FirstOrDefault()
-                    If ievade IsNot Nothing AndAlso lodzins IsNot Nothing Then
-                        lodzins.Text = ievade
-                        f.AcceptButton.PerformClick()
-                    Else
-                        f.DialogResult = atbilde
-                    End If
-                    Exit For
-                Next
-            End Sub
-        taimeris.Start()
-        Try
+        Using dialogi As New Dialogi With {.Atbilde = atbilde}
+            If ievade IsNot Nothing Then dialogi.Ievades.Enqueue(ievade)
             darbiba()
-        Finally
-            taimeris.Stop()
-        End Try
-        Return teksti
-    End Function
-
-    Private Shared Function Kontroles(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Kontroles(x)))
+            Return dialogi.Teksti
+        End Using
     End Function
 
     Private ReadOnly Skatiti As New HashSet(Of Form)

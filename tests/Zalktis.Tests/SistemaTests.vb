@@ -36,7 +36,7 @@ Public Class SistemaTests
         Assert.Equal("Sistēma|Žurnāls-virsgrāmata|Noliktava|Alga|Pamatlīdzekļi|Pamatdati|Logi", Programma.GetData("Izvēlnes"))
         Assert.Equal("frmSplash", Programma.GetData("Logi"))
         ' The odd build is the demo build: its notice (with the end date) is the one message at the start.
-        Assert.StartsWith("Izmēģinājuma(demo) versija: ", CType(Programma.GetData("Ziņas"), String()).Single())
+        Assert.StartsWith("Tā ir demonstrācijas versija!", CType(Programma.GetData("Ziņas"), String()).Single())
     End Sub
 
     ''' <summary>Each attempt "user|password" the test hands on frmSplash, as its button makes it.</summary>
@@ -230,37 +230,5 @@ Public Class SistemaTests
         Dim Rindas = CType(Ekrāns("PamataInformācijaToolStripMenuItem").GetData("Rindas"), String())
         Assert.Equal({"Anna Bērziņa|1|1"}, Rindas.Select(Function(r) String.Join("|", r.Split("|"c).Take(3))))
     End Sub
-
-
-    ''' <summary>
-    ''' Answers the dialogs the program shows while a test runs (its messages, the error window): each
-    ''' one is closed as it opens and its text kept.
-    ''' </summary>
-    Private Class Dialogi
-        Implements IDisposable
-
-        Friend ReadOnly Teksti As New List(Of String)
-        Private WithEvents Taimeris As New Windows.Forms.Timer With {.Interval = 100}
-
-        Friend Sub New()
-            Taimeris.Start()
-        End Sub
-
-        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-            For Each Forma In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
-                Teksti.Add(Teksts(Forma))
-                Forma.Close()
-            Next
-        End Sub
-
-        Private Shared Function Teksts(c As Windows.Forms.Control) As String
-            Return String.Join(" ", {c.Text}.Concat(c.Controls.Cast(Of Windows.Forms.Control)().Select(AddressOf Teksts))).Trim()
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Taimeris.Dispose()
-        End Sub
-
-    End Class
 
 End Class
