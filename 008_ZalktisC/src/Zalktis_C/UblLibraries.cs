@@ -246,6 +246,7 @@ namespace Zalktis_C
                     Item = new ItemType
                     {
                         Name = item.Name,
+                        SellersItemIdentification = new ItemIdentificationType { ID = item.SellersItemIdentification },
                         ClassifiedTaxCategory = new List<TaxCategoryType>
                         {
                             new TaxCategoryType
