@@ -26,8 +26,8 @@ Public Class FinTests
         ' (frmSplash), which closes the connection: the company database is opened again after it.
         Formas.frmMain.Show()
         Application.DoEvents()
-        For Each s In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            s.Close()
+        For Each ekrāns In Application.OpenForms.OfType(Of frmSplash)().ToList()
+            ekrāns.Close()
         Next
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
         Sistēmdati.BilancesValuta = "EUR"
