@@ -49,6 +49,7 @@ Namespace Global.System.Data.OleDb
                     Return Join(t, 0, t.Count)
             End Select
             RewriteInsertSelect(t)
+            RewriteDerivedTables(t)
             RewriteTop(t)
             RewriteOperators(t)
             RewriteFunctions(t)
@@ -254,6 +255,32 @@ Namespace Global.System.Data.OleDb
                 End If
             Next
             t.Insert(w(2) + 1, New Tok(K.Sym, " (" & String.Join(", ", names) & ")"))
+        End Sub
+
+        ''' <summary>A query in parentheses with no name of its own ("SELECT * FROM (SELECT
+        ''' Hrono.HronoID ... UNION ALL ...) ORDER BY Hrono.HronoID"): Access still knows its columns
+        ''' by the inner tables' names, SQLite only by the columns' own names, so the outer query
+        ''' drops the table names.</summary>
+        Private Shared Sub RewriteDerivedTables(t As List(Of Tok))
+            Dim w = Words(t)
+            For p = 0 To w.Count - 2
+                If Up(t(w(p))) <> "FROM" OrElse t(w(p + 1)).Kind <> K.Sym OrElse t(w(p + 1)).Text <> "(" Then Continue For
+                Dim c = Closing(t, w(p + 1))
+                Dim q = w.IndexOf(c)
+                If q + 1 < w.Count AndAlso (t(w(q + 1)).Kind = K.Quoted OrElse (t(w(q + 1)).Kind = K.Name AndAlso
+                    Not {"ORDER", "WHERE", "GROUP", "HAVING", "UNION"}.Contains(Up(t(w(q + 1)))))) Then Continue For
+                Dim depth = 0
+                For i = c + 1 To t.Count - 3
+                    If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then depth += 1
+                    If t(i).Kind = K.Sym AndAlso t(i).Text = ")" Then depth -= 1
+                    If depth < 0 Then Exit For
+                    If depth = 0 AndAlso t(i).Kind = K.Name AndAlso t(i + 1).Kind = K.Sym AndAlso t(i + 1).Text = "." AndAlso
+                       (t(i + 2).Kind = K.Name OrElse t(i + 2).Kind = K.Quoted) Then
+                        t(i).Text = ""
+                        t(i + 1).Text = ""
+                    End If
+                Next
+            Next
         End Sub
 
         ''' <summary>SELECT [DISTINCT] TOP n ... becomes SELECT [DISTINCT] ... LIMIT n.</summary>

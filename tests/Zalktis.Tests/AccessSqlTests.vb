@@ -109,6 +109,11 @@ Public Class AccessSqlTests
         Dim dt = Query("SELECT 0 AS Suma FROM Hrono WHERE HronoID = 1 UNION ALL SELECT SUM(SummaLVL) AS Suma FROM Hronokont")
         Assert.Equal(GetType(Decimal), dt.Columns("Suma").DataType)
         Assert.Equal(0.6D, dt.Rows(1)("Suma"))
+
+        ' The bank statement (arbanka1) orders its union, a query with no name, by Hrono.HronoID.
+        dt = Query("SELECT * FROM (SELECT Hrono.HronoID, Datums FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID < 3 " &
+                   "UNION ALL SELECT Hrono.HronoID, Datums FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID = 3) ORDER BY Hrono.HronoID DESC")
+        Assert.Equal({3, 2, 1}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("HronoID"))).ToArray())
     End Sub
 
     <Fact>
