@@ -35,7 +35,6 @@ Public Class GridTests
             IO.Path.Combine(IO.Path.GetDirectoryName(GetType(GridTests).Assembly.Location), "kodi.vdb6")
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
-        Sistēmdati.LietID = 1
         DatuIevade.SetAtslega("Company", "SIA Zalktis tests")
         DatuIevade.SetAtslega("PVNlikme", "21")
         DatuIevade.SetAtslega("PVNLikmjuSkaits", "1")
