@@ -253,6 +253,7 @@ Friend Class frmpz14
             IGrid1.Rows.Clear()
             Command2_Click(Command2, EventArgs.Empty)
             Uzstadīt_PVN_kontejumu()
+            Parrekinat(-1, -1)
         Catch ex As Exception
             Logs.WriterExceptionLogRecord(ex, "", Logs.Channels.FileDbPaz)
         End Try

@@ -162,6 +162,8 @@ Public Class NoliktavaTests
     <Fact>
     Public Sub SavedReceiptIsInTheJournalAndTheDocumentList()
         Sanemt("IP-2")
+        ' The saved receipt leaves an empty new one behind, its totals with it.
+        Assert.Equal(0D, CDec(Global.Zalktis.My.MyProject.Forms.frmpz14.IGrid2.Cells(2, "Summa").Value))
         Dim hronoID = CInt(Skaitlis("SELECT HronoID FROM Hrono WHERE Tips = 11 AND Docnr = ?", "IP-2"))
         Assert.Equal(1D, Skaitlis("SELECT GadaID FROM Hrono WHERE HronoID = ?", hronoID))
         Assert.Equal(2D, Skaitlis("SELECT COUNT(*) FROM Hronokont WHERE HronoID = ?", hronoID))
