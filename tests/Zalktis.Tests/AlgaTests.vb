@@ -293,7 +293,7 @@ Public Class AlgaTests
     Private Shared Sub Augšupielāde()
         Dim serveris As New LocalServices.LocalServer(CInt(AppDomain.CurrentDomain.GetData("Port")), CStr(AppDomain.CurrentDomain.GetData("Mape")))
         serveris.Start()
-        Using dialogi As New Ziņojumi
+        Using dialogi As New Dialogi
             OpenProgramDatabase()
             Sistēmdati.BilancesValuta = "EUR"
             DatuIevade.SetAtslega("NMR", "40003000001")

@@ -12,7 +12,7 @@ Public Class FinTests
     Inherits CompanyDatabase
     Implements IDisposable
 
-    Private ReadOnly Ziņas As New Ziņojumi()
+    Private ReadOnly Ziņas As New Dialogi()
     Private ReadOnly Klients As Integer
 
     Private Shared ReadOnly Property Formas As Global.Zalktis.My.MyProject.MyForms
@@ -22,14 +22,7 @@ Public Class FinTests
     End Property
 
     Public Sub New()
-        ' The statements open inside the main window, whose start shows the database list
-        ' (frmSplash), which closes the connection: the company database is opened again after it.
-        Formas.frmMain.Show()
-        Application.DoEvents()
-        For Each saraksts As frmSplash In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            saraksts.Close()
-        Next
-        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
+        OpenMainWindow()
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
         Sistēmdati.LietID = 1
@@ -476,31 +469,5 @@ Public Class FinTests
         Assert.Contains("Nav izvēlēta rinda nodzēšanai !", Ziņas.Teksti(2))
         Assert.Contains("neesat ievadījis pārskaitāmo summu", Ziņas.Teksti(3))
     End Sub
-
-    ''' <summary>Takes each modal message the program shows, keeps its text and closes it.</summary>
-    Private Class Ziņojumi
-        Implements IDisposable
-
-        Public ReadOnly Teksti As New List(Of String)
-        Private WithEvents Taimeris As New Timer With {.Interval = 50, .Enabled = True}
-
-        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not f.Modal Then Continue For
-                Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
-                If teksts Is Nothing Then teksts = String.Join(Environment.NewLine, Vadīklas(f).Select(Function(l) l.Text))
-                Teksti.Add(teksts)
-                f.DialogResult = DialogResult.Cancel
-            Next
-        End Sub
-
-        Private Shared Function Vadīklas(c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vadīklas(x)))
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Taimeris.Dispose()
-        End Sub
-    End Class
 
 End Class

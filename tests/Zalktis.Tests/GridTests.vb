@@ -23,16 +23,7 @@ Public Class GridTests
     End Property
 
     Public Sub New()
-        ' The windows open inside the main window, whose start shows the database list (frmSplash),
-        ' which closes the connection: the company database is opened again after it.
-        Formas.frmMain.Show()
-        Application.DoEvents()
-        For Each splash In Application.OpenForms.OfType(Of frmSplash)().ToList()
-            splash.Close()
-        Next
-        Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
-        Module1.ConnectienStringForCode = Module1.ConnectienStringForCode.Substring(0, Module1.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
-            IO.Path.Combine(IO.Path.GetDirectoryName(GetType(GridTests).Assembly.Location), "kodi.vdb6")
+        OpenMainWindow()
         Sistēmdati.BilancesValuta = "EUR"
         Sistēmdati.BilancesValutaKods = "EUR"
         DatuIevade.SetAtslega("Company", "SIA Zalktis tests")
