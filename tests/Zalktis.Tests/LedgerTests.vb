@@ -45,7 +45,7 @@ Public Class LedgerTests
         For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
             f.Dispose()
         Next
-        ' Dažādi.AtvertGramatojumu moves the window it fills into the main window, which was not shown.
+        ' The next test starts with a main window of its own.
         Formas.frmMain = Nothing
         Zinas.Dispose()
         MyBase.Dispose()
