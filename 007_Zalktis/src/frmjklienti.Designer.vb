@@ -50,6 +50,7 @@ Partial Class frmjklienti
         Me.Text13 = New System.Windows.Forms.TextBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.CheckBox2 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox()
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -302,11 +303,19 @@ Partial Class frmjklienti
         Me.CheckBox2.Text = "Rādīt personas kodu rēķinos"
         Me.CheckBox2.Name = "CheckBox2"
         '
+        'CheckBox3
+        '
+        Me.CheckBox3.Location = New System.Drawing.Point(215, 494)
+        Me.CheckBox3.Size = New System.Drawing.Size(390, 22)
+        Me.CheckBox3.TabIndex = 31
+        Me.CheckBox3.Text = "Autoratlīdzības saņēmējs"
+        Me.CheckBox3.Name = "CheckBox3"
+        '
         'frmjklienti
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(620, 520)
+        Me.ClientSize = New System.Drawing.Size(620, 546)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.ComboBox1)
@@ -338,6 +347,7 @@ Partial Class frmjklienti
         Me.Controls.Add(Me.Text13)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.CheckBox2)
+        Me.Controls.Add(Me.CheckBox3)
         Me.Name = "frmjklienti"
         Me.Text = "Klienta kartīte"
         Me.ToolStrip1.ResumeLayout(False)
@@ -379,4 +389,5 @@ Partial Class frmjklienti
     Friend WithEvents Text13 As System.Windows.Forms.TextBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
 End Class

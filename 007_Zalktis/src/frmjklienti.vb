@@ -3,7 +3,8 @@
 ''' whose PersonalID the opener leaves in ID_StarpFormu_Pārnese, -1 for a new one. The invoice,
 ''' receipt and posting windows open it beside their client list, and the client list (frmKlienti)
 ''' for the row picked there; their lists take the saved client on their next activation. The card
-''' shows the columns the documents print (name, numbers, address, bank, e-mail); a save through
+''' shows the columns the documents print (name, numbers, address, bank, e-mail) and whether the
+''' person receives royalties (the royalty payout lists offer only those); a save through
 ''' DatuIevade.AddPersonal keeps the columns it does not show as they were.
 ''' </summary>
 Friend Class frmjklienti
@@ -51,6 +52,7 @@ Friend Class frmjklienti
             Text13.Text = If(p Is Nothing, "", Convert.ToString(p("Piezimes")))
             CheckBox1.Checked = p Is Nothing OrElse CInt(p("Aktivs")) = 1
             CheckBox2.Checked = p IsNot Nothing AndAlso CInt(p("RaditPKrekinos")) = 1
+            CheckBox3.Checked = p IsNot Nothing AndAlso CInt(p("Autor_atl_sanemejs")) = 1
             Label2.Text = If(KlientsID = -1, "Nosaukums vai uzvārds:", "Nosaukums vai uzvārds (ID " & KlientsID & "):")
         Catch ex As Exception
             ErrorSystem.KludaEx("frmjklienti.paradit; ID=" & ID, ex)
@@ -76,7 +78,7 @@ Friend Class frmjklienti
                                                        If(p Is Nothing, 0, CInt(p("Tips1"))), Trim(Text11.Text), Trim(Text13.Text), If(p Is Nothing, 0, CInt(p("Numurators"))),
                                                        Trim(Text2.Text), Trim(Text7.Text), If(p Is Nothing, 428, CInt(p("ValstsID"))), Trim(Text12.Text),
                                                        If(p Is Nothing, "", Convert.ToString(p("Fakss"))), If(CheckBox1.Checked, 1, 0),
-                                                       If(p Is Nothing, 0, CInt(p("Autor_atl_sanemejs"))), If(CheckBox2.Checked, 1, 0))
+                                                       If(CheckBox3.Checked, 1, 0), If(CheckBox2.Checked, 1, 0))
             If ID < 1 Then Return -1
             KlientsID = ID
             Me.Close()

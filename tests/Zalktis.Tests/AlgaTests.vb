@@ -415,9 +415,18 @@ Public Class AlgaTests
 
     <Fact>
     Public Sub RoyaltyListIsWorkedOutSavedAndPrinted()
-        Dim autors = DatuIevade.AddPersonal(-1, "Kalniņa", "Rīga", "Iela 3", "", "", "", "", "", "32333333337", "", "", 1, 0, "", "", 0, "Ilze", "LV-1001", 0, "", "", 1, 1, 0)
+        ' The recipient is entered on the client card, a natural person who receives royalties.
+        ID_StarpFormu_Pārnese = -1
+        Dim karte = Atvērt(Formas.frmjklienti)
+        karte.ComboBox1.SelectedIndex = 1
+        karte.Text1.Text = "Kalniņa"
+        karte.Text2.Text = "Ilze"
+        karte.Text3.Text = "32333333337"
+        karte.CheckBox3.Checked = True
+        Dim autors = karte.Saglabat()
         Dim saraksti = Atvērt(New frmalgaAutorligumuIzmaksusar_saraksti)
         Dim f = Atvērt(New frmalgaAutorligumuIzmaksuSaraksts)
+        Assert.NotNull(CType(f.IGrid1.Cols("PersonalID").CellStyle.DropDownControl, TenTec.Windows.iGridLib.iGDropDownList).GetItemByValue(autors, True))
         f.DateTimePicker1.Value = Marts
         f.Text2.Text = "AU-1"
         Dim i = f.PievienotRindu()
