@@ -167,7 +167,9 @@ Namespace Global.System.Data.OleDb
         Public Shadows Function ExecuteReader(behavior As CommandBehavior) As OleDbDataReader
             Dim c = SqliteCommand()
             If c Is Nothing Then c = _connection.Sqlite.CreateCommand()
-            Return New OleDbDataReader(c, c.ExecuteReader(), If((behavior And CommandBehavior.CloseConnection) <> 0, _connection, Nothing))
+            Dim reader As New OleDbDataReader(c, c.ExecuteReader(), _connection, (behavior And CommandBehavior.CloseConnection) <> 0)
+            _connection.OpenReaders.Add(reader)
+            Return reader
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As Common.DbDataReader

@@ -11,6 +11,9 @@ Namespace Global.System.Data.OleDb
         Private _connectionString As String = ""
         Private _dataSource As String = ""
         Friend Sqlite As Global.Mono.Data.Sqlite.SqliteConnection
+        ' Readers not closed yet: closing the connection closes them first, as Jet does, so that no
+        ' SQLite statement is left for the finalizer thread to free beside a closing connection.
+        Friend ReadOnly OpenReaders As New HashSet(Of OleDbDataReader)
 
         Public Sub New()
         End Sub
@@ -77,6 +80,9 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Sub Close()
             If Sqlite Is Nothing Then Return
+            For Each reader In OpenReaders.ToArray()
+                reader.Close()
+            Next
             Sqlite.Dispose()
             Sqlite = Nothing
             OnStateChange(New StateChangeEventArgs(ConnectionState.Open, ConnectionState.Closed))

@@ -10,13 +10,15 @@ Namespace Global.System.Data.OleDb
 
         Private ReadOnly _command As Global.Mono.Data.Sqlite.SqliteCommand
         Private ReadOnly _inner As Global.Mono.Data.Sqlite.SqliteDataReader
-        Private ReadOnly _closeConnection As OleDbConnection
+        Private ReadOnly _connection As OleDbConnection
+        Private ReadOnly _closeConnection As Boolean
         Private ReadOnly _names As String()
         Private ReadOnly _types As Type()
 
-        Friend Sub New(command As Global.Mono.Data.Sqlite.SqliteCommand, inner As Global.Mono.Data.Sqlite.SqliteDataReader, closeConnection As OleDbConnection)
+        Friend Sub New(command As Global.Mono.Data.Sqlite.SqliteCommand, inner As Global.Mono.Data.Sqlite.SqliteDataReader, connection As OleDbConnection, closeConnection As Boolean)
             _command = command
             _inner = inner
+            _connection = connection
             _closeConnection = closeConnection
             Dim n = inner.FieldCount
             ReDim _names(n - 1)
@@ -160,7 +162,8 @@ Namespace Global.System.Data.OleDb
             If _inner.IsClosed Then Return
             _inner.Close()
             _command.Dispose()
-            If _closeConnection IsNot Nothing Then _closeConnection.Close()
+            _connection.OpenReaders.Remove(Me)
+            If _closeConnection Then _connection.Close()
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
