@@ -166,11 +166,14 @@ Server_Err_Label:
             ' These two lines carry no numeric labels, so an error in them is logged with the Erl
             ' of the last labelled line, 110.
             Dim DirInfo As New System.IO.DirectoryInfo(DatubazeMape)
-120:        Dim dirSec As System.Security.AccessControl.DirectorySecurity = DirInfo.GetAccessControl()
-130:        dirSec.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule( _
+            ' Windows access rules: where there is no system directory (Mono) there are none to set.
+            If Environment.SystemDirectory <> "" Then
+120:            Dim dirSec As System.Security.AccessControl.DirectorySecurity = DirInfo.GetAccessControl()
+130:            dirSec.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule( _
                               "BUILTIN\Users", System.Security.AccessControl.FileSystemRights.FullControl, _
                              System.Security.AccessControl.AccessControlType.Allow))
-140:        DirInfo.SetAccessControl(dirSec)
+140:            DirInfo.SetAccessControl(dirSec)
+            End If
         End If
         ' The Log subfolder is checked on every call, not only when Datubaze is new.
         If Not (System.IO.Directory.Exists(DatubazeMape + "\" + "Log")) Then
