@@ -391,4 +391,23 @@ Public Class PamatdatiTests
         Assert.Equal("Kontu plānā konts 2620 nomainīts uz kontu 2621", s.IGrid1.Cells(0, "4").Value)
     End Sub
 
+    <Fact>
+    Public Sub AuditExportWritesEachPostedLineToTheExcelFileChosen()
+        DatuIevade.AddAccount("2310", "Pircēju parādi", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("6110", "Ieņēmumi", "EUR", 1, 0, "", "", 0, 0, 1)
+        Dim id = DatuIevade.AddHrono("tests", -1, 1, Datums, Datums, Datums, 0, "Grāmatojums", "G-1", "EUR", Klients, "Pakalpojumi", "", "", "", "", "", -1)
+        DatuIevade.AddHronoKont(-1, id, "2310", 0, "6110", "0", 121D, 121D, "", 0, "", "", "", 0D, "", "", "")
+        Dim fails = IO.Path.Combine(IO.Path.GetTempPath(), "audits-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Zinas.Faili.Enqueue(fails)
+        Formas.frmMain.mnueksp.PerformClick()
+        Application.DoEvents()
+        Assert.Contains(Zinas.Teksti, Function(t) t.StartsWith("Pabeigta eksportēšana uz XLSX"))
+        Using excel As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(fails))
+            Dim lapa = excel.Workbook.Worksheets(1)
+            Assert.Equal({"DokNr", "Partneris", "Debets", "Kredits", "Summa"}, {lapa.Cells(1, 4).Text, lapa.Cells(1, 6).Text, lapa.Cells(1, 9).Text, lapa.Cells(1, 10).Text, lapa.Cells(1, 12).Text})
+            Assert.Equal({"G-1", "SIA Pircējs", "2310", "6110", "121"}, {lapa.Cells(2, 4).Text, lapa.Cells(2, 6).Text, lapa.Cells(2, 9).Text, lapa.Cells(2, 10).Text, lapa.Cells(2, 12).Text})
+        End Using
+        IO.File.Delete(fails)
+    End Sub
+
 End Class
