@@ -257,29 +257,67 @@ Namespace Global.System.Data.OleDb
             t.Insert(w(2) + 1, New Tok(K.Sym, " (" & String.Join(", ", names) & ")"))
         End Sub
 
-        ''' <summary>A query in parentheses with no name of its own ("SELECT * FROM (SELECT
-        ''' Hrono.HronoID ... UNION ALL ...) ORDER BY Hrono.HronoID"): Access still knows its columns
-        ''' by the inner tables' names, SQLite only by the columns' own names, so the outer query
-        ''' drops the table names.</summary>
-        Private Shared Sub RewriteDerivedTables(t As List(Of Tok))
-            Dim w = Words(t)
-            For p = 0 To w.Count - 2
-                If Up(t(w(p))) <> "FROM" OrElse t(w(p + 1)).Kind <> K.Sym OrElse t(w(p + 1)).Text <> "(" Then Continue For
-                Dim c = Closing(t, w(p + 1))
-                Dim q = w.IndexOf(c)
-                If q + 1 < w.Count AndAlso (t(w(q + 1)).Kind = K.Quoted OrElse (t(w(q + 1)).Kind = K.Name AndAlso
-                    Not {"ORDER", "WHERE", "GROUP", "HAVING", "UNION"}.Contains(Up(t(w(q + 1)))))) Then Continue For
-                Dim depth = 0
-                For i = c + 1 To t.Count - 3
-                    If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then depth += 1
-                    If t(i).Kind = K.Sym AndAlso t(i).Text = ")" Then depth -= 1
-                    If depth < 0 Then Exit For
-                    If depth = 0 AndAlso t(i).Kind = K.Name AndAlso t(i + 1).Kind = K.Sym AndAlso t(i + 1).Text = "." AndAlso
-                       (t(i + 2).Kind = K.Name OrElse t(i + 2).Kind = K.Quoted) Then
-                        t(i).Text = ""
-                        t(i + 1).Text = ""
-                    End If
-                Next
+        ''' <summary>A query that reads from queries in parentheses ("SELECT * FROM (SELECT Hrono.HronoID
+        ''' ... UNION ALL ...) ORDER BY Hrono.HronoID", "SELECT Hrono.Rezerve1 FROM (...) AS a, (...) AS b"):
+        ''' Access still takes the names of the tables inside before their columns, SQLite knows the
+        ''' columns only by their own names and the names the FROM list gives, so a table name that
+        ''' the FROM list does not give is dropped.</summary>
+        Private Shared Sub RewriteDerivedTables(t As List(Of Tok), Optional first As Integer = 0, Optional last As Integer = -1)
+            If last < 0 Then last = t.Count
+            Dim segment = first
+            Dim i = first
+            While i <= last
+                If i < last AndAlso t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then
+                    Dim c = Closing(t, i)
+                    RewriteDerivedTables(t, i + 1, c)
+                    i = c + 1
+                    Continue While
+                End If
+                If i = last OrElse Up(t(i)) = "UNION" Then
+                    RewriteSelectNames(t, segment, i)
+                    segment = i + 1
+                End If
+                i += 1
+            End While
+        End Sub
+
+        ''' <summary>One SELECT of a nesting level, the tokens first to last - 1.</summary>
+        Private Shared Sub RewriteSelectNames(t As List(Of Tok), first As Integer, last As Integer)
+            Dim clauses As String() = {"WHERE", "GROUP", "HAVING", "ORDER", "UNION"}
+            ' The words of this level, with the parenthesized parts left out.
+            Dim level As New List(Of Integer)
+            Dim i = first
+            While i < last
+                If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then
+                    level.Add(i)
+                    i = Closing(t, i) + 1
+                    Continue While
+                End If
+                If t(i).Kind <> K.Space Then level.Add(i)
+                i += 1
+            End While
+            Dim from = level.FindIndex(Function(x) Up(t(x)) = "FROM")
+            If from < 0 Then Exit Sub
+            Dim names As New HashSet(Of String)
+            Dim derived = False
+            Dim p = from + 1
+            While p < level.Count AndAlso Not clauses.Contains(Up(t(level(p))))
+                Dim x = t(level(p))
+                If x.Kind = K.Name AndAlso {"JOIN", "ON", "INNER", "LEFT", "RIGHT", "OUTER"}.Contains(Up(x)) Then Exit Sub
+                If x.Kind = K.Sym AndAlso x.Text = "(" Then
+                    derived = True
+                ElseIf x.Kind = K.Name OrElse x.Kind = K.Quoted Then
+                    If Up(x) <> "AS" Then names.Add(Unbracket(x.Text).ToUpperInvariant())
+                End If
+                p += 1
+            End While
+            If Not derived Then Exit Sub
+            For Each w In level
+                If w + 2 < last AndAlso t(w).Kind = K.Name AndAlso t(w + 1).Kind = K.Sym AndAlso t(w + 1).Text = "." AndAlso
+                   (t(w + 2).Kind = K.Name OrElse t(w + 2).Kind = K.Quoted) AndAlso Not names.Contains(Up(t(w))) Then
+                    t(w).Text = ""
+                    t(w + 1).Text = ""
+                End If
             Next
         End Sub
 

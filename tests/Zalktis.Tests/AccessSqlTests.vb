@@ -114,6 +114,14 @@ Public Class AccessSqlTests
         dt = Query("SELECT * FROM (SELECT Hrono.HronoID, Datums FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID < 3 " &
                    "UNION ALL SELECT Hrono.HronoID, Datums FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID = 3) ORDER BY Hrono.HronoID DESC")
         Assert.Equal({3, 2, 1}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("HronoID"))).ToArray())
+
+        ' The payment control list (frmsasaite) reads Hrono.Rezerve1 of named queries a and b, and
+        ' beside them, after UNION ALL, of the tables themselves.
+        Run("UPDATE Hrono SET Rezerve1 = 'S' & HronoID")
+        dt = Query("SELECT a.HronoID, Hrono.Rezerve1 FROM (SELECT HronoID FROM Hrono WHERE HronoID > 1) AS a, " &
+                   "(SELECT Hrono.HronoID, Hrono.Rezerve1 FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID) AS b WHERE a.HronoID = b.HronoID " &
+                   "UNION ALL SELECT Hrono.HronoID, Hrono.Rezerve1 FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID = 1 ORDER BY Rezerve1")
+        Assert.Equal({"S1", "S2", "S3"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Rezerve1"))).ToArray())
     End Sub
 
     <Fact>
