@@ -1,7 +1,7 @@
 ''' <summary>
 ''' List of the receipts entered in frmkvits (Hrono Tips 20) for a period, one client or all
 ''' (Combo2 item 0), posted (Check1) and/or not posted (Check2) ones. IGrid1 columns: 0 HronoID,
-''' 1 GadaID, 2 date, 3 document name, 4 series, 5 number, 6 client, 7 total, 8 VAT, 9 net, in the
+''' 1 GadaID, 2 date, 3 document name, 4 series, 5 number, 6 client, 7 net, 8 VAT, 9 total, in the
 ''' balance currency; arkvitssaraksti prints them. Hronokont lines of Tips 1 and 2 are the net
 ''' amount and Tips 3 the VAT, as frmkvits writes them.
 ''' </summary>
@@ -25,9 +25,9 @@ Friend Class frmkvitssaraksti
             IGrid1.Cols.Add("4", "Sērija", 60)
             IGrid1.Cols.Add("5", "Numurs", 80)
             IGrid1.Cols.Add("6", "Klients", 200)
-            IGrid1.Cols.Add("7", "Kopā", 80)
+            IGrid1.Cols.Add("7", "Neto", 80)
             IGrid1.Cols.Add("8", "PVN", 80)
-            IGrid1.Cols.Add("9", "Neto", 80)
+            IGrid1.Cols.Add("9", "Kopā", 80)
             IGrid1.Cols("2").CellStyle.FormatString = "{0:dd.MM.yyyy}"
             For Each kolonna As String In New String() {"7", "8", "9"}
                 IGrid1.Cols(kolonna).CellStyle.FormatString = "{0:0.00}"
@@ -82,9 +82,9 @@ Friend Class frmkvitssaraksti
             IGrid1.Cells(r, 4).Value = Convert.ToString(rinda("Serija"))
             IGrid1.Cells(r, 5).Value = CStr(rinda("DocNr"))
             IGrid1.Cells(r, 6).Value = CStr(rinda("Name")) & " " & CStr(rinda("Vards"))
-            IGrid1.Cells(r, 7).Value = CDec(rinda("Neto")) + CDec(rinda("PVN"))
+            IGrid1.Cells(r, 7).Value = CDec(rinda("Neto"))
             IGrid1.Cells(r, 8).Value = CDec(rinda("PVN"))
-            IGrid1.Cells(r, 9).Value = CDec(rinda("Neto"))
+            IGrid1.Cells(r, 9).Value = CDec(rinda("Neto")) + CDec(rinda("PVN"))
         Next
     End Sub
 

@@ -229,9 +229,10 @@ Public Class MoneyTests
         saraksti.ParaditSarakstu()
         Assert.Equal(1, saraksti.IGrid1.Rows.Count)
         Assert.Equal("KV-1", saraksti.IGrid1.Cells(0, 5).Value)
-        Assert.Equal(121D, CDec(saraksti.IGrid1.Cells(0, 7).Value))
+        ' arkvitssaraksti prints column 7 under "Neto" and 9 under "Kopā".
+        Assert.Equal(100D, CDec(saraksti.IGrid1.Cells(0, 7).Value))
         Assert.Equal(21D, CDec(saraksti.IGrid1.Cells(0, 8).Value))
-        Assert.Equal(100D, CDec(saraksti.IGrid1.Cells(0, 9).Value))
+        Assert.Equal(121D, CDec(saraksti.IGrid1.Cells(0, 9).Value))
 
         ' Not posted receipts only: this one is posted, so none.
         saraksti.Check1.Checked = False
