@@ -4,11 +4,12 @@
 ''' rates and its reports, the social insurance report, royalty lists and other payments, each
 ''' through the window its menu item opens (the default instance, which the reports read).
 ''' </summary>
+<Collection("Database")>
 Public Class AlgaTests
     Inherits CompanyDatabase
     Implements IDisposable
 
-    Private ReadOnly Zinas As New Ziņojumi()
+    Private ReadOnly Zinas As New Dialogi()
     Private Shared ReadOnly Marts As New Date(2025, 3, 1)
 
     Private Shared ReadOnly Property Formas As Global.Zalktis.My.MyProject.MyForms
@@ -292,7 +293,7 @@ Public Class AlgaTests
     Private Shared Sub Augšupielāde()
         Dim serveris As New LocalServices.LocalServer(CInt(AppDomain.CurrentDomain.GetData("Port")), CStr(AppDomain.CurrentDomain.GetData("Mape")))
         serveris.Start()
-        Using dialogi As New Ziņojumi
+        Using dialogi As New Dialogi
             OpenProgramDatabase()
             Sistēmdati.BilancesValuta = "EUR"
             DatuIevade.SetAtslega("NMR", "40003000001")
@@ -415,9 +416,18 @@ Public Class AlgaTests
 
     <Fact>
     Public Sub RoyaltyListIsWorkedOutSavedAndPrinted()
-        Dim autors = DatuIevade.AddPersonal(-1, "Kalniņa", "Rīga", "Iela 3", "", "", "", "", "", "32333333337", "", "", 1, 0, "", "", 0, "Ilze", "LV-1001", 0, "", "", 1, 1, 0)
+        ' The recipient is entered on the client card, a natural person who receives royalties.
+        ID_StarpFormu_Pārnese = -1
+        Dim karte = Atvērt(Formas.frmjklienti)
+        karte.ComboBox1.SelectedIndex = 1
+        karte.Text1.Text = "Kalniņa"
+        karte.Text2.Text = "Ilze"
+        karte.Text3.Text = "32333333337"
+        karte.CheckBox3.Checked = True
+        Dim autors = karte.Saglabat()
         Dim saraksti = Atvērt(New frmalgaAutorligumuIzmaksusar_saraksti)
         Dim f = Atvērt(New frmalgaAutorligumuIzmaksuSaraksts)
+        Assert.NotNull(CType(f.IGrid1.Cols("PersonalID").CellStyle.DropDownControl, TenTec.Windows.iGridLib.iGDropDownList).GetItemByValue(autors, True))
         f.DateTimePicker1.Value = Marts
         f.Text2.Text = "AU-1"
         Dim i = f.PievienotRindu()
@@ -474,35 +484,5 @@ Public Class AlgaTests
         Assert.Equal(750D, CDec(kopsavilkums.IGrid1.Cells(1, 16).Value))
         Assert.Contains("Autoratlīdzība", Teksti(kopsavilkums.Izdruka()))
     End Sub
-
-    ''' <summary>
-    ''' Answers the modal dialogs the code shows while a test runs, keeping their texts (a
-    ''' MessageBox's text, or the labels of the program's message window): a WinForms timer, which
-    ''' ticks inside the dialog's own message loop, closes each with Yes for a question, else OK.
-    ''' </summary>
-    Private Class Ziņojumi
-        Implements IDisposable
-
-        Public ReadOnly Teksti As New List(Of String)
-        Private WithEvents Taimeris As New Timer With {.Interval = 50, .Enabled = True}
-
-        Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not f.Modal Then Continue For
-                Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
-                If teksts Is Nothing Then teksts = String.Join(Environment.NewLine, Vadīklas(f).Where(Function(v) TypeOf v Is Label OrElse TypeOf v Is TextBox).Select(Function(l) l.Text))
-                Teksti.Add(teksts)
-                f.DialogResult = If(Vadīklas(f).OfType(Of Button)().Any(Function(b) b.DialogResult = DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
-            Next
-        End Sub
-
-        Private Shared Function Vadīklas(c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Vadīklas(x)))
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Taimeris.Dispose()
-        End Sub
-    End Class
 
 End Class

@@ -4,6 +4,7 @@
 ''' general ledger, client turnover and currency-difference screens and reports that read them.
 ''' Each window is the default instance its menu item opens.
 ''' </summary>
+<Collection("Database")>
 Public Class LedgerTests
     Inherits CompanyDatabase
     Implements IDisposable
@@ -19,6 +20,7 @@ Public Class LedgerTests
     End Property
 
     Public Sub New()
+        OpenMainWindow()
         Sistēmdati.BilancesValuta = DatuIegūšana.GetAtslega("Bilancesvaluta")
         Sistēmdati.LietID = 1
         Sistēmdati.LietName = "Grāmatvede"
@@ -27,12 +29,12 @@ Public Class LedgerTests
         DatuIevade.SetAtslega("Valzaudej", "8250")
         DatuIevade.AddAccount("2620", "Norēķinu konts", "EUR", 1, 2, "", "", 0, 0, 1)
         DatuIevade.AddAccount("2621", "Norēķinu konts USD", "USD", 1, 2, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("53", "Norēķini ar piegādātājiem", "EUR", 0, 3, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("53", "Norēķini ar piegādātājiem", "EUR", 0, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("5310", "Piegādātāji", "EUR", 1, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("5320", "Citi piegādātāji", "EUR", 1, 0, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("7550", "Pakalpojumu izdevumi", "EUR", 1, 3, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("8150", "Valūtas kursu peļņa", "EUR", 1, 3, "", "", 0, 0, 1)
-        DatuIevade.AddAccount("8250", "Valūtas kursu zaudējumi", "EUR", 1, 3, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("7550", "Pakalpojumu izdevumi", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("8150", "Valūtas kursu peļņa", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("8250", "Valūtas kursu zaudējumi", "EUR", 1, 0, "", "", 0, 0, 1)
         ' The own company (Tips 2) is the client of postings on accounts not kept per client.
         DatuIevade.AddPersonal(-1, "SIA Testa uzņēmums", "Rīga", "Brīvības 1", "", "", "", "", "", "40000000001", "", "", 2, 0, "", "", 0, "", "LV-1001", 0, "", "", 1, 0, 0)
         Klients = DatuIevade.AddPersonal(-1, "SIA Piegādātājs", "Rīga", "Tirgus 5", "", "", "", "", "", "40000000002", "", "", 0, 0, "", "", 0, "", "LV-1002", 0, "", "", 1, 0, 0)
@@ -43,7 +45,7 @@ Public Class LedgerTests
         For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
             f.Dispose()
         Next
-        ' Dažādi.AtvertGramatojumu moves the window it fills into the main window, which was not shown.
+        ' The next test starts with a main window of its own.
         Formas.frmMain = Nothing
         Zinas.Dispose()
         MyBase.Dispose()
@@ -234,6 +236,35 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub MatchingLinksAPaymentToAnInvoiceOfTheClient()
+        Dim rekins = Gramatot(New Date(2024, 3, 5), "R-7", {100D, "7550", "5310"})
+        Dim maksajums = Gramatot(New Date(2024, 3, 12), "MU-7", {60D, "5310", "2620"})
+
+        Dim f = Atvērt(Formas.frmsasaite)
+        f.DateTimePicker1.Value = New Date(2024, 3, 1)
+        f.IGrid3.Cells(0, 0).Value = "5310"
+        Dialogi.Izsaukt(f, "IGrid3_AfterCommitEdit")
+        f.IGrid4.Cells(0, 0).Value = Klients
+        Dialogi.Izsaukt(f, "IGrid4_AfterCommitEdit")
+        Assert.Equal({maksajums}, Enumerable.Range(0, f.IGrid1.Rows.Count).Select(Function(i) CInt(f.IGrid1.Cells(i, "1").Value)).ToArray())
+        Assert.Equal({rekins}, Enumerable.Range(0, f.IGrid2.Rows.Count).Select(Function(i) CInt(f.IGrid2.Cells(i, "1").Value)).ToArray())
+        f.IGrid1.CurRow = f.IGrid1.Rows(0)
+        f.IGrid2.CurRow = f.IGrid2.Rows(0)
+        f.Command1.PerformClick()
+        Assert.Empty(Zinas.Teksti)
+        Assert.Equal(60D, CDec(DAL.SelectScalar("tests", "SELECT SasummaLVL FROM Sasaite WHERE HronoIDD = " & maksajums & " AND HronoIDK = " & rekins)))
+        Assert.Equal({100D, 60D}, {CDec(f.IGrid2.Cells(0, "6").Value), CDec(f.IGrid2.Cells(0, "7").Value)})
+
+        ' The debit documents' print lists the payment with the invoice it is linked to.
+        f.ParādītVisusDebetaDokumentusPēcUzdotāKritērijaPiesaistotVisusKredītaDokumentusJaIrToolStripMenuItem.PerformClick()
+        Dim druka = System.Windows.Forms.Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
+            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Assert.Contains("MU-7", druka)
+        Assert.Contains("R-7", druka)
+        Assert.Empty(Zinas.Teksti)
+    End Sub
+
+    <Fact>
     Public Sub CurrencyDifferenceIsPostedOnTheCurrencyAccount()
         ' 100 USD bought at 1.25 USD per EUR are 80 EUR; at 1.00 on 31.03 they are worth 100 EUR.
         Kurss(New Date(2024, 3, 10), 1.25D)
@@ -343,55 +374,6 @@ Public Class LedgerTests
         f.ToolStripDropDownButton1.PerformClick()
         Assert.StartsWith("Valūtas kurss nav ievadīts!", Zinas.Teksti.Last())
         Assert.Equal(0, Skaits("SELECT COUNT(*) FROM Hrono"))
-    End Sub
-
-End Class
-
-''' <summary>
-''' Answers the program's modal dialogs while a test runs (the message boxes and the error window
-''' the code shows), keeping their texts: a WinForms timer, which ticks inside the dialog's own
-''' message loop, closes each with OK (Yes for a question); a file dialog gets the next path of Faili.
-''' </summary>
-Friend Class Dialogi
-    Implements IDisposable
-
-    Public ReadOnly Teksti As New List(Of String)
-    ''' <summary>The paths the next file dialogs (Open, Save As) are answered with, in turn.</summary>
-    Public ReadOnly Faili As New Queue(Of String)
-    Private ReadOnly Redzēts As New Dictionary(Of System.Windows.Forms.Form, Date)
-    Private WithEvents Taimeris As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
-
-    Private Sub Taimeris_Tick(sender As Object, e As EventArgs) Handles Taimeris.Tick
-        For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
-            If Not f.Modal Then Continue For
-            ' Mono's file dialog: the path goes into its file name box, then its Open/Save button.
-            If f.GetType().Name = "DialogForm" AndAlso Faili.Count > 0 Then
-                ' Answered once its folder has been listed: the listing thread fails if the dialog is gone.
-                If Not Redzēts.ContainsKey(f) Then Redzēts(f) = Date.Now
-                If Date.Now - Redzēts(f) < TimeSpan.FromMilliseconds(600) Then Continue For
-                Dim vadīklas = Visas(f).ToList()
-                vadīklas.OfType(Of System.Windows.Forms.ComboBox).First(Function(c) c.GetType() Is GetType(System.Windows.Forms.ComboBox) AndAlso c.DropDownStyle <> System.Windows.Forms.ComboBoxStyle.DropDownList).Text = Faili.Dequeue()
-                vadīklas.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-                Continue For
-            End If
-            Dim teksts = TryCast(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), String)
-            If teksts Is Nothing Then teksts = f.GetType().Name & ": " & String.Join(" ", Visas(f).Where(Function(t) TypeOf t Is System.Windows.Forms.TextBox OrElse TypeOf t Is System.Windows.Forms.Label).Select(Function(t) t.Text))
-            Teksti.Add(teksts)
-            f.DialogResult = If(Visas(f).OfType(Of System.Windows.Forms.Button).Any(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.Text = "Yes"), System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.OK)
-        Next
-    End Sub
-
-    Private Shared Function Visas(c As System.Windows.Forms.Control) As IEnumerable(Of System.Windows.Forms.Control)
-        Return c.Controls.Cast(Of System.Windows.Forms.Control)().SelectMany(Function(x) {x}.Concat(Visas(x)))
-    End Function
-
-    ''' <summary>Runs a form's handler as the control's event would (sender and arguments unused).</summary>
-    Public Shared Sub Izsaukt(f As System.Windows.Forms.Form, handler As String)
-        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Taimeris.Dispose()
     End Sub
 
 End Class
