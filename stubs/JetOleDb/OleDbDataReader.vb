@@ -13,6 +13,9 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly _closeConnection As OleDbConnection
         Private ReadOnly _names As String()
         Private ReadOnly _types As Type()
+        ' Columns with no declared type (constants, or a union's columns): their type is seen in
+        ' the first row, and other rows may hold text where that row held a number.
+        Private ReadOnly _untyped As Boolean()
 
         Friend Sub New(command As Global.Mono.Data.Sqlite.SqliteCommand, inner As Global.Mono.Data.Sqlite.SqliteDataReader, closeConnection As OleDbConnection)
             _command = command
@@ -21,8 +24,10 @@ Namespace Global.System.Data.OleDb
             Dim n = inner.FieldCount
             ReDim _names(n - 1)
             ReDim _types(n - 1)
+            ReDim _untyped(n - 1)
             For i = 0 To n - 1
                 _names(i) = inner.GetName(i)
+                _untyped(i) = inner.GetDataTypeName(i).Trim() = ""
                 _types(i) = FieldType(i)
             Next
             Dim schema As DataTable = Nothing
@@ -74,6 +79,9 @@ Namespace Global.System.Data.OleDb
             End If
             Dim v = _inner.GetValue(ordinal)
             If t Is GetType(Object) OrElse t Is v.GetType() Then Return v
+            ' Jet types a union column of text and numbers (frmsasaite's '' AS HronoID2 beside
+            ' document numbers) as text, so such text comes back as it is.
+            If _untyped(ordinal) AndAlso TypeOf v Is String Then Return v
             If t Is GetType(Boolean) Then Return Convert.ToInt64(v, Globalization.CultureInfo.InvariantCulture) <> 0
             If t Is GetType(Byte()) Then Return v
             Return Convert.ChangeType(v, t, Globalization.CultureInfo.InvariantCulture)
