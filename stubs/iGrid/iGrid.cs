@@ -385,9 +385,26 @@ namespace TenTec.Windows.iGridLib
             Color fore = Effective(item, col, s => s.ForeColor);
             if (!fore.IsEmpty) style.ForeColor = fore;
             Font font = Effective(item, col, s => s.Font);
-            if (font != null) style.Font = font;
+            if (font != null) style.Font = ViewFont(font);
             iGContentAlignment align = Effective(item, col, s => s.TextAlign);
             if (align != iGContentAlignment.NotSet) style.Alignment = ToAlignment(align);
+        }
+
+        private readonly Dictionary<FontStyle, Font> fViewFonts = new Dictionary<FontStyle, Font>();
+
+        /// <summary>
+        /// A cell font made from the grid's own font (New Font(IGrid1.Font, FontStyle.Bold)) is
+        /// shown as the view's font in that style, as the view shows the grid's font: Mono's view
+        /// keeps the font it was made with, while the grid takes the MDI window's larger one, and
+        /// text higher than its row is not drawn at all.
+        /// </summary>
+        private Font ViewFont(Font font)
+        {
+            Font view = View.DefaultCellStyle.Font ?? View.Font;
+            if (font.Size != Font.Size || font.FontFamily.Name != Font.FontFamily.Name || font.Size == view.Size) return font;
+            if (!fViewFonts.TryGetValue(font.Style, out Font shown) || shown.FontFamily.Name != view.FontFamily.Name || shown.Size != view.Size)
+                fViewFonts[font.Style] = shown = new Font(view, font.Style);
+            return shown;
         }
 
         internal bool IsCheckCell(int row, int col, out bool isChecked)

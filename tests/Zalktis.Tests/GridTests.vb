@@ -173,4 +173,25 @@ Public Class GridTests
         Assert.Empty(Ziņas.Teksti)
     End Sub
 
+    <Fact>
+    Public Sub VatReturnLinesInBoldAreDrawn()
+        ' The declaration window gives its total lines the grid's font in bold (New Font(IGridPVN.Font,
+        ' FontStyle.Bold)); the grid takes the main window's font. Line 40's amount must be drawn.
+        Dim f = Atvērt(Formas.VatReportForm)
+        Dim skats = f.IGridPVN.Controls.OfType(Of DataGridView)().Single()
+        Dim šūna = skats.GetCellDisplayRectangle(2, f.IGridPVN.Rows("40").Index, False)
+        Dim tumši = 0
+        Using attēls As New Drawing.Bitmap(skats.Width, skats.Height)
+            skats.DrawToBitmap(attēls, New Drawing.Rectangle(0, 0, skats.Width, skats.Height))
+            For x = šūna.Left + 2 To šūna.Right - 3
+                For y = šūna.Top + 2 To šūna.Bottom - 3
+                    Dim c = attēls.GetPixel(x, y)
+                    If CInt(c.R) + c.G + c.B < 300 Then tumši += 1
+                Next
+            Next
+        End Using
+        Assert.Equal("0.00", f.IGridPVN.Cells("40", 2).Text)
+        Assert.True(tumši > 0, "line 40's amount is not drawn")
+    End Sub
+
 End Class
