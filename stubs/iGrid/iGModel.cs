@@ -220,7 +220,7 @@ namespace TenTec.Windows.iGridLib
         {
             var row = new iGRow(fGrid) { fIndex = fList.Count };
             fList.Add(row);
-            if (fGrid.Cols.Count > 0) fGrid.View.Rows.Add();
+            if (fGrid.Cols.Count > 0) fGrid.AddViewRows(() => fGrid.View.Rows.Add());
             return row;
         }
 

@@ -346,7 +346,27 @@ namespace TenTec.Windows.iGridLib
             if (row >= 0 && col >= 0) CellMouseEnter?.Invoke(this, new iGCellMouseEnterLeaveEventArgs(row, col));
         }
 
-        internal void OnViewCurrentCellChanged() { CurCellChanged?.Invoke(this, EventArgs.Empty); }
+        internal void OnViewCurrentCellChanged() { if (!fAddingRows) CurCellChanged?.Invoke(this, EventArgs.Empty); }
+
+        private bool fAddingRows;
+
+        /// <summary>
+        /// Adds rows to the view as iGrid adds them, with no current cell made: the view makes its
+        /// first cell current when its first row comes, before the caller has filled the row, and
+        /// a later SetCurCell on that cell then raised no CurCellChanged (frmfinkont's accounts of
+        /// the first line stayed unlisted).
+        /// </summary>
+        internal void AddViewRows(Action add)
+        {
+            bool none = View.CurrentCell == null;
+            fAddingRows = true;
+            try
+            {
+                add();
+                if (none && View.CurrentCell != null) { View.CurrentCell = null; View.ClearSelection(); }
+            }
+            finally { fAddingRows = false; }
+        }
 
         internal void OnViewKeyDown(KeyEventArgs e) { OnKeyDown(e); }
 
@@ -560,7 +580,7 @@ namespace TenTec.Windows.iGridLib
         {
             int count = Cols.Count > 0 ? Rows.Count : 0;
             if (View.RowCount == count) return;
-            View.RowCount = count;
+            if (count > View.RowCount) AddViewRows(() => View.RowCount = count); else View.RowCount = count;
             foreach (iGRow row in Rows.fList) if (!row.fVisible || row.fHeight > 0) ApplyRow(row);
         }
 

@@ -414,6 +414,13 @@ Public Class FinTests
         f.Command3.PerformClick()
         Assert.Equal(1, f.IGrid2.Rows.Count)
         Assert.Equal("6110", f.IGrid2.Cells(0, "Parskkonts").Value)
+
+        ' Opened again, the window lists the accounts of the statement's first line.
+        f.Close()
+        f = Piesaiste()
+        f.ComboBox1.SelectedValue = 200
+        Assert.Equal(1, f.IGrid2.Rows.Count)
+        Assert.Equal("6110", f.IGrid2.Cells(0, "Parskkonts").Value)
         Assert.Empty(Ziņas.Teksti)
     End Sub
 
