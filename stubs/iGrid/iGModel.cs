@@ -59,6 +59,7 @@ namespace TenTec.Windows.iGridLib
         {
             fGrid.View.AutoResizeColumn(fIndex, fGrid.AutoWidthColMode == iGAutoWidthColMode.Header
                 ? DataGridViewAutoSizeColumnMode.ColumnHeader : DataGridViewAutoSizeColumnMode.AllCells);
+            if (fGrid.AutoWidthColMode != iGAutoWidthColMode.Header) fView.Width = Math.Max(fView.Width, fGrid.OwnFontCellsWidth(fIndex));
             fView.Width = ClampWidth(fView.Width);
         }
 

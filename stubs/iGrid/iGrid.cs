@@ -410,6 +410,21 @@ namespace TenTec.Windows.iGridLib
             if (align != iGContentAlignment.NotSet) style.Alignment = ToAlignment(align);
         }
 
+        /// <summary>
+        /// The width the cells of a column that have a font of their own need (a bold total): Mono's
+        /// view fits a column to its texts in the view's font, not in the font a cell is shown in.
+        /// </summary>
+        internal int OwnFontCellsWidth(int col)
+        {
+            int width = 0;
+            for (int row = 0; row < Rows.Count; row++)
+            {
+                Font font = Effective(Rows.fList[row], col, s => s.Font);
+                if (font != null) width = Math.Max(width, TextRenderer.MeasureText(ViewText(row, col), ViewFont(font)).Width + 6);
+            }
+            return width;
+        }
+
         private readonly Dictionary<FontStyle, Font> fViewFonts = new Dictionary<FontStyle, Font>();
 
         /// <summary>
