@@ -1266,6 +1266,7 @@ Partial Public Class ArPVNzurn_v2
         Me.TextBox171.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox171.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox171.DataField = "2"
+        Me.TextBox171.OutputFormat = "dd.MM.yyyy"
         Me.TextBox171.Height = 0.18!
         Me.TextBox171.Left = 0.245!
         Me.TextBox171.Name = "TextBox171"

@@ -518,6 +518,7 @@ Partial Public Class arSaimnZurnals1_2018
         Me.TextBox127.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox127.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox127.DataField = "2"
+        Me.TextBox127.OutputFormat = "dd.MM.yyyy"
         Me.TextBox127.Height = 0.18!
         Me.TextBox127.Left = 0.35!
         Me.TextBox127.Name = "TextBox127"

@@ -1060,6 +1060,7 @@ Partial Public Class arSaimnZurnals_2018
         Me.TextBox157.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox157.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox157.DataField = "2"
+        Me.TextBox157.OutputFormat = "dd.MM.yyyy"
         Me.TextBox157.Height = 0.18!
         Me.TextBox157.Left = 0.245!
         Me.TextBox157.Name = "TextBox157"

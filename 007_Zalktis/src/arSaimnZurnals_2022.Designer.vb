@@ -980,6 +980,7 @@ Partial Public Class arSaimnZurnals_2022
         Me.TextBox153.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox153.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox153.DataField = "2"
+        Me.TextBox153.OutputFormat = "dd.MM.yyyy"
         Me.TextBox153.Height = 0.18!
         Me.TextBox153.Left = 0.245!
         Me.TextBox153.Name = "TextBox153"

@@ -958,6 +958,7 @@ Partial Public Class arpar14
         Me.TextBox151.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox151.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox151.DataField = "2"
+        Me.TextBox151.OutputFormat = "dd.MM.yyyy"
         Me.TextBox151.Height = 0.18!
         Me.TextBox151.Left = 0.245!
         Me.TextBox151.Name = "TextBox151"

@@ -620,6 +620,7 @@ Partial Public Class arpvnzurn_v2_1
         Me.TextBox133.Border.RightStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox133.Border.TopStyle = GrapeCity.ActiveReports.BorderLineStyle.Solid
         Me.TextBox133.DataField = "2"
+        Me.TextBox133.OutputFormat = "dd.MM.yyyy"
         Me.TextBox133.Height = 0.18!
         Me.TextBox133.Left = 0.35!
         Me.TextBox133.Name = "TextBox133"
