@@ -320,6 +320,18 @@ Public Class FinTests
         Assert.Equal(1000D, CDec(b.IGrid1.Cells("1a", "Parskgbeigas").Value))
         b.Button3.PerformClick()
         Assert.Contains(1000D, Izdruka())
+        ' Drukāt prints the statement through its FastReport text in the code database.
+        b.Button1.PerformClick()
+        Dim fr = Application.OpenForms.OfType(Of frmfr_pirmsdruka)().Last().PreviewControl1
+        Dim lapas = fr.GetType().GetField("pages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fr)
+        Dim teksti As New List(Of String)
+        For Each lapa In CType(lapas, IEnumerable)
+            For Each t In CType(lapa.GetType().GetField("Items").GetValue(lapa), IEnumerable)
+                teksti.Add(CStr(t.GetType().GetField("Text").GetValue(t)))
+            Next
+        Next
+        Assert.Contains(b.IGrid1.Cells("1a", "Parskgbeigas").Text, teksti)
+        Assert.Contains("Neto apgrozījums", teksti)
 
         Atvērt("Command13")
         Dim c = Formas.frmpar011

@@ -50,3 +50,33 @@ INSERT INTO Reports (Kods, Saturs, LastChange) VALUES ('fr_pl01', '<?xml version
     </PageFooterBand>
   </ReportPage>
 </Report>', '2025-01-01 00:00:00');
+-- The profit-and-loss statement from 2022 (frmpar001v3, Drukāt): Tabula01 holds the statement's
+-- lines as the grid shows them; Name, Regnr, Adrese and Periods are set by the window.
+INSERT INTO Reports (Kods, Saturs, LastChange) VALUES ('fr_par001v3', '<?xml version="1.0" encoding="utf-8"?>
+<Report Name="fr_par001v3">
+  <ReportPage Name="Page1" PaperWidth="210" PaperHeight="297" LeftMargin="15" TopMargin="10" RightMargin="10" BottomMargin="10">
+    <ReportTitleBand Name="ReportTitle1" Height="150">
+      <TextObject Name="Text1" Left="0" Top="0" Width="700" Height="22" Text="[Name]" Font="Arial, 11pt, style=Bold"/>
+      <TextObject Name="Text2" Left="0" Top="24" Width="700" Height="18" Text="[Regnr]"/>
+      <TextObject Name="Text3" Left="0" Top="42" Width="700" Height="18" Text="[Adrese]"/>
+      <TextObject Name="Text4" Left="0" Top="70" Width="700" Height="26" Text="Peļņas vai zaudējumu aprēķins (pēc izdevumu funkcijām)" Font="Arial, 13pt, style=Bold" HorzAlign="Center"/>
+      <TextObject Name="Text5" Left="0" Top="98" Width="700" Height="18" Text="[Periods]" HorzAlign="Center"/>
+      <TextObject Name="Text6" Left="0" Top="128" Width="30" Height="20" Text="Nr." Font="Arial, 9pt, style=Bold"/>
+      <TextObject Name="Text7" Left="30" Top="128" Width="400" Height="20" Text="Posteņa nosaukums" Font="Arial, 9pt, style=Bold"/>
+      <TextObject Name="Text8" Left="430" Top="128" Width="50" Height="20" Text="Rindas" Font="Arial, 9pt, style=Bold" HorzAlign="Center"/>
+      <TextObject Name="Text9" Left="480" Top="128" Width="110" Height="20" Text="Pārskata gadā" Font="Arial, 9pt, style=Bold" HorzAlign="Right"/>
+      <TextObject Name="Text10" Left="590" Top="128" Width="110" Height="20" Text="Iepriekšējā gadā" Font="Arial, 9pt, style=Bold" HorzAlign="Right"/>
+      <LineObject Name="Line1" Left="0" Top="148" Width="700" Height="0"/>
+    </ReportTitleBand>
+    <DataBand Name="Data1" DataSource="Tabula01" Height="20" CanGrow="true">
+      <TextObject Name="Text11" Left="0" Top="2" Width="30" Height="18" Text="[Tabula01.Nr]" Font="Arial, 9pt"/>
+      <TextObject Name="Text12" Left="30" Top="2" Width="400" Height="18" Text="[Tabula01.Postenis]" Font="Arial, 9pt" CanGrow="true"/>
+      <TextObject Name="Text13" Left="430" Top="2" Width="50" Height="18" Text="[Tabula01.Kods]" Font="Arial, 9pt" HorzAlign="Center"/>
+      <TextObject Name="Text14" Left="480" Top="2" Width="110" Height="18" Text="[Tabula01.Parskgbeigas]" Font="Arial, 9pt" HorzAlign="Right"/>
+      <TextObject Name="Text15" Left="590" Top="2" Width="110" Height="18" Text="[Tabula01.Ieprgbeigas]" Font="Arial, 9pt" HorzAlign="Right"/>
+    </DataBand>
+    <PageFooterBand Name="PageFooter1" Height="20">
+      <TextObject Name="Text16" Left="0" Top="0" Width="700" Height="18" Text="[PageN]" Font="Arial, 8pt" HorzAlign="Right"/>
+    </PageFooterBand>
+  </ReportPage>
+</Report>', '2025-01-01 00:00:00');
