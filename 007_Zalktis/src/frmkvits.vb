@@ -734,9 +734,7 @@ ErrorHandler:
 1420:
         IGrid2.Cells(2, 3).Value = DatuIegūšana.GetAtslega("frmkvits-debkopej")
 1430:
-        ' Here the VAT credit account is the value of the frmkvits-kredpvn key with the rate
-        ' appended. IGrid2_AfterCommitEdit instead looks up a separate key per rate.
-        IGrid2.Cells(2, 4).Value = DatuIegūšana.GetAtslega("frmkvits-kredpvn") & CStr(IGrid2.Cells(2, 0).Value)
+        IGrid2.Cells(2, 4).Value = DatuIegūšana.GetAtslega("frmkvits-kredpvn" & CStr(IGrid2.Cells(2, 0).Value))
 2010:
         Cursor = Cursors.Default
 2300:

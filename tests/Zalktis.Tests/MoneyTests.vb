@@ -254,6 +254,43 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub ReceiptTakesItsVatAccountFromTheSchemeAndIsSavedAndPrinted()
+        ' The receipts' posting scheme (Rēķinu un noliktavas dok. kontējumu shēmas) and the usual VAT rate.
+        DatuIevade.SetAtslega("PVNlikme", "21")
+        DatuIevade.SetAtslega("PVNLikmjuSkaits", "1")
+        DatuIevade.SetAtslega("PVNLikmes1", "21")
+        DatuIevade.SetAtslega("frmkvits-debkopej", "2610")
+        DatuIevade.SetAtslega("frmkvits-kredienem", "6110")
+        DatuIevade.SetAtslega("frmkvits-kredpvn21", "5721")
+        OpenMainWindow()
+        Using ziņas As New Dialogi()
+            Dim kvits = Formas.frmkvits
+            Zalktis_Citi.Dažādi.ParaditF(kvits)
+            System.Windows.Forms.Application.DoEvents()
+            ' A new receipt's VAT line is credited to the scheme's account for its rate.
+            Assert.Equal("5721", kvits.IGrid2.Cells(2, 4).Value)
+            kvits.txtFields.Text = "KV-9"
+            kvits.Combo4.SelectedIndex = kvits.Combo4.FindString("SIA Pircējs")
+            kvits.Command2.PerformClick()
+            kvits.IGrid1.Cells(0, 1).Value = "Konsultācija"
+            kvits.IGrid1.Cells(0, 4).Value = 100D
+            kvits.GetType().GetMethod("IGrid1_AfterCommitEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Invoke(kvits, {kvits.IGrid1, New TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs(0, 4)})
+            kvits.ToolStripButton1.PerformClick()
+            Assert.Empty(ziņas.Teksti)
+            Dim ID = CInt(DAL.SelectScalar("tests", "SELECT HronoID FROM Hrono WHERE Tips = 20 AND Docnr = 'KV-9'"))
+            Assert.Equal(21D, CDec(DAL.SelectScalar("tests", "SELECT SummaLVL FROM Hronokont WHERE Tips = 3 AND DKonts = '2610' AND KKonts = '5721' AND HronoID = " & ID)))
+
+            Zalktis_Citi.Dažādi.AtvertGramatojumu(ID, True)
+            Formas.frmkvits.ToolStripButton2.PerformClick()
+            Dim teksti = Formas.frmMain.MdiChildren.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+            Assert.Contains("Konsultācija", teksti)
+            Assert.Contains("121.00", teksti)
+            Assert.Empty(ziņas.Teksti)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MedicalReceiptIsRegisteredAndListed()
         Dim med = Atvērt(Formas.frmkvitsmed)
         med.DateTimePicker3.Value = New Date(2025, 8, 4)
@@ -394,6 +431,13 @@ Public Class MoneyTests
     Private Sub AizvērtLogus() Implements IDisposable.Dispose
         For Each forma In Atvērtās
             If Not forma.IsDisposed Then forma.Dispose()
+        Next
+        ' The main window, where a test opened it, goes with the windows inside it.
+        For Each forma In System.Windows.Forms.Application.OpenForms.OfType(Of frmMain)().ToList()
+            For Each logs In forma.MdiChildren
+                logs.Dispose()
+            Next
+            Formas.frmMain = Nothing
         Next
         MyBase.Dispose()
     End Sub
