@@ -281,6 +281,13 @@ Public Class LedgerTests
         f.ToolStripDropDownButton1.PerformClick()
         Assert.Contains("Valūtu kursa starpības grāmatojums jau saglabāts !", Zinas.Teksti)
         Assert.Equal(1, Skaits("SELECT COUNT(*) FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.Tips = 99 AND DKonts = '2621' AND KKonts = '8150' AND SummaLVL = 20"))
+
+        ' Its statement (arvalkurss) in the preview: the difference and the posting it was booked as.
+        f.ToolStripDropDownButton2.PerformClick()
+        Dim izzina = System.Windows.Forms.Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
+            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Assert.Contains((-20D).ToString("0.00"), izzina)
+        Assert.Contains("D2621 K8150", izzina)
     End Sub
 
     <Fact>
