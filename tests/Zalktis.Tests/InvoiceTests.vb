@@ -258,6 +258,45 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub UniversalInvoiceSentByEmailCarriesItsHtmlAndPdf()
+        DatuIevade.SetAtslega("automatizetais-epasta-sutisanas-veids", "2")
+        Dim f = Atvērt(New frmunirekins())
+        f.DateTimePicker1.Value = Datums
+        f.txtFields.Text = "U-3"
+        Zalktis_Citi.ComboIeraksts.SetComboIerakstsID(f.ComboBox1, Klients)
+        If f.IGrid1.Rows.Count = 0 Then f.Command2.PerformClick()
+        f.IGrid1.Cells(0, "Nosaukums").Value = "Remonts"
+        Labot(f, f.IGrid1, 0, "Cena", 100D)
+        f.Button3.PerformClick()
+        Dim id = CInt(DAL.SelectScalar("tests", "SELECT HronoID FROM Hrono WHERE Tips = 17"))
+        Dim mape = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Zalktis", "Outlook")
+        IO.Directory.CreateDirectory(mape)
+        Dim pirms = IO.Directory.GetFiles(mape, "*.eml")
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
+        Formas.frmunirekins.Button6.PerformClick()
+
+        Dim jaunas = IO.Directory.GetFiles(mape, "*.eml").Except(pirms).ToList()
+        Assert.Single(jaunas)
+        Dim vēstule = MimeKit.MimeMessage.Load(jaunas(0))
+        IO.File.Delete(jaunas(0))
+        Assert.Equal("Dok.Nr.U-3", vēstule.Subject)
+        Dim pielikumi = vēstule.Attachments.OfType(Of MimeKit.MimePart)().ToList()
+        Assert.Equal({".htm", ".pdf"}, pielikumi.Select(Function(p) IO.Path.GetExtension(p.FileName)).ToArray())
+        Using saturs As New IO.MemoryStream()
+            pielikumi(0).Content.DecodeTo(saturs)
+            Dim html = Text.Encoding.UTF8.GetString(saturs.ToArray())
+            Assert.Contains("Remonts", html)
+            Assert.Contains(Summa(121D), html)
+        End Using
+        Using saturs As New IO.MemoryStream()
+            pielikumi(1).Content.DecodeTo(saturs)
+            Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(saturs.ToArray(), 0, 4))
+        End Using
+        Assert.Equal(1, Skaits("SELECT COUNT(*) FROM EPastsZurnals WHERE HronoID = " & id))
+        Assert.Equal({"Šī vēstule jau ir izsūtīta!"}, Ziņas.Teksti)
+    End Sub
+
+    <Fact>
     Public Sub SalesInvoiceTurnedIntoAUniversalInvoiceOpensInItsWindow()
         Dim id = Rēķins("R-5", {1D, 80D})
         Zalktis_Citi.Dažādi.AtvertGramatojumu(id, True)
