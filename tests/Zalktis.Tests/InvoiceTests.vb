@@ -154,6 +154,27 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseInvoicePostsTheCostAndItsVatAgainstTheCreditor()
+        DatuIevade.AddAccount("5310", "Parādi piegādātājiem", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.AddAccount("7550", "Pakalpojumu izdevumi", "EUR", 1, 0, "", "", 0, 0, 1)
+        DatuIevade.SetAtslega("frmpzpar-ienrek-debizdev", "7550")
+        DatuIevade.SetAtslega("frmpzpar-ienrek-debpvn21", "5721")
+        DatuIevade.SetAtslega("frmpzpar-ienrek-kredkopej", "5310")
+        Dim f = Atvērt(New Frmrekins())
+        f.cb_InvoiceTips.SelectedValue = 9
+        f.DateTimePicker1.Value = Datums
+        f.tb_DocNr.Text = "P-1"
+        f.cbx_Klients.SelectedValue = Klients
+        Aizpildīt(f, {New Decimal() {1D, 200D}})
+        f.btn_Save.PerformClick()
+        Assert.Empty(Ziņas.Teksti)
+
+        Dim id = CInt(DAL.SelectScalar("tests", "SELECT HronoID FROM Hrono WHERE Tips = 9 AND DocNr = 'P-1'"))
+        Assert.Equal(200D, CDec(DAL.SelectScalar("tests", "SELECT SummaLVL FROM Hronokont WHERE Tips = 1 AND DKonts = '7550' AND KKonts = '5310' AND HronoID = " & id)))
+        Assert.Equal(42D, CDec(DAL.SelectScalar("tests", "SELECT SummaLVL FROM Hronokont WHERE Tips = 3 AND DKonts = '5721' AND KKonts = '5310' AND HronoID = " & id)))
+    End Sub
+
+    <Fact>
     Public Sub UniversalInvoiceKeepsAVatLineForEachRateAndPrintsThem()
         Dim f = Atvērt(New frmunirekins())
         f.DateTimePicker1.Value = Datums
