@@ -101,7 +101,7 @@ Friend Class frmvirsg
 
                 If V.All(Function(x) x = 0D) Then Continue For
 
-                Dim ValD, ValK As Decimal
+                Dim ValD As Decimal = 0D, ValK As Decimal = 0D
                 If Valuta = Sistēmdati.BilancesValuta Then
                     ValD = V(4)
                     ValK = V(5)

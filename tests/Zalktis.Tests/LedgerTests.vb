@@ -178,6 +178,28 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub LedgerInACurrencyGivesTheClosingBalanceOnlyOfTheAccountsKeptInIt()
+        Kurss(New Date(2024, 3, 10), 1.25D)
+        Gramatot(New Date(2024, 3, 10), "G-1", {50D, "7550", "5310"})
+        Dim g = Atvērt(Formas.frmgrama)
+        g.DateTimePicker1.Value = New Date(2024, 3, 10)
+        g.Combo5.SelectedItem = "USD"
+        Gramatot(New Date(2024, 3, 10), "G-2", {100D, "2621", "2620"})
+
+        Dim f = Atvērt(Formas.frmvirsg)
+        f.DateTimePicker1.Value = New Date(2024, 3, 1)
+        f.DateTimePicker2.Value = New Date(2024, 3, 31)
+        f.ComboBox1.SelectedItem = "USD"
+        f.Command1.PerformClick()
+        ' 2621 closes at 100 USD; the euro accounts listed after it have no USD balance of their own.
+        Dim usd = Enumerable.Range(0, f.IGrid1.Rows.Count).ToDictionary(Function(i) CStr(f.IGrid1.Cells(i, "1").Value),
+            Function(i) {CDec(f.IGrid1.Cells(i, "ValutasAileD").Value), CDec(f.IGrid1.Cells(i, "ValutasAileK").Value)})
+        Assert.Equal({100D, 0D}, usd("2621"))
+        Assert.Equal({0D, 0D}, usd("5310"))
+        Assert.Equal({0D, 0D}, usd("7550"))
+    End Sub
+
+    <Fact>
     Public Sub PaymentOrderIsSavedAndOpensByItsType()
         Dim f = Atvērt(Formas.frmmu)
         f.DateTimePicker1.Value = New Date(2024, 3, 12)
