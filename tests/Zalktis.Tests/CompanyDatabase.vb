@@ -34,6 +34,25 @@ Public MustInherit Class CompanyDatabase
             IO.Path.Combine(IO.Path.GetDirectoryName(GetType(CompanyDatabase).Assembly.Location), "kodi.vdb6")
     End Sub
 
+    ''' <summary>The texts of the newest preview window's pages (frmpirmsdruka, the section reports' preview).</summary>
+    Protected Shared Function PreviewTexts() As List(Of String)
+        Return Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
+            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+    End Function
+
+    ''' <summary>The texts of the newest FastReport preview window's pages (frmfr_pirmsdruka).</summary>
+    Protected Shared Function FastReportPreviewTexts() As List(Of String)
+        Dim preview = Application.OpenForms.OfType(Of frmfr_pirmsdruka)().Last().PreviewControl1
+        Dim pages = preview.GetType().GetField("pages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(preview)
+        Dim texts As New List(Of String)
+        For Each page In CType(pages, IEnumerable)
+            For Each item In CType(page.GetType().GetField("Items").GetValue(page), IEnumerable)
+                texts.Add(CStr(item.GetType().GetField("Text").GetValue(item)))
+            Next
+        Next
+        Return texts
+    End Function
+
     Friend Shared Function RepositoryFile(relativePath As String) As String
         Dim folder = New IO.FileInfo(GetType(CompanyDatabase).Assembly.Location).Directory
         While Not IO.File.Exists(IO.Path.Combine(folder.FullName, relativePath))

@@ -322,14 +322,7 @@ Public Class FinTests
         Assert.Contains(1000D, Izdruka())
         ' Drukāt prints the statement through its FastReport text in the code database.
         b.Button1.PerformClick()
-        Dim fr = Application.OpenForms.OfType(Of frmfr_pirmsdruka)().Last().PreviewControl1
-        Dim lapas = fr.GetType().GetField("pages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fr)
-        Dim teksti As New List(Of String)
-        For Each lapa In CType(lapas, IEnumerable)
-            For Each t In CType(lapa.GetType().GetField("Items").GetValue(lapa), IEnumerable)
-                teksti.Add(CStr(t.GetType().GetField("Text").GetValue(t)))
-            Next
-        Next
+        Dim teksti = FastReportPreviewTexts()
         Assert.Contains(b.IGrid1.Cells("1a", "Parskgbeigas").Text, teksti)
         Assert.Contains("Neto apgrozījums", teksti)
 
@@ -417,8 +410,7 @@ Public Class FinTests
         Assert.Equal({"Debets", "-", "Saldo"}, {f.IGrid2.Cells(0, "Puse").Value, f.IGrid2.Cells(0, "Zime").Value, f.IGrid2.Cells(0, "Veids").Value})
 
         f.Command4.PerformClick()
-        Dim d = Formas.frmMain.MdiChildren.OfType(Of frmpirmsdruka)().Last().Viewer1.Document
-        Dim teksti = d.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Dim teksti = PreviewTexts()
         Assert.Contains("6110", teksti)
         Assert.Contains("Saldo", teksti)
 

@@ -279,8 +279,7 @@ Public Class LedgerTests
 
         ' The debit documents' print lists the payment with the invoice it is linked to.
         f.ParādītVisusDebetaDokumentusPēcUzdotāKritērijaPiesaistotVisusKredītaDokumentusJaIrToolStripMenuItem.PerformClick()
-        Dim druka = System.Windows.Forms.Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
-            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Dim druka = PreviewTexts()
         Assert.Contains("MU-7", druka)
         Assert.Contains("R-7", druka)
         Assert.Empty(Zinas.Teksti)
@@ -306,8 +305,7 @@ Public Class LedgerTests
 
         ' Its statement (arvalkurss) in the preview: the difference and the posting it was booked as.
         f.ToolStripDropDownButton2.PerformClick()
-        Dim izzina = System.Windows.Forms.Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
-            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+        Dim izzina = PreviewTexts()
         Assert.Contains((-20D).ToString("0.00"), izzina)
         Assert.Contains("D2621 K8150", izzina)
     End Sub

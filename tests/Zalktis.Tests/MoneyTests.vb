@@ -283,7 +283,7 @@ Public Class MoneyTests
 
             Zalktis_Citi.Dažādi.AtvertGramatojumu(ID, True)
             Formas.frmkvits.ToolStripButton2.PerformClick()
-            Dim teksti = Formas.frmMain.MdiChildren.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
+            Dim teksti = PreviewTexts()
             Assert.Contains("Konsultācija", teksti)
             Assert.Contains("121.00", teksti)
             Assert.Empty(ziņas.Teksti)

@@ -70,12 +70,6 @@ Public Class PamatdatiTests
         Return CType(saraksts.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PersonalID"))).ToList()
     End Function
 
-    ''' <summary>The texts of the newest preview window's pages.</summary>
-    Private Shared Function Izdruka() As List(Of String)
-        Return Formas.frmMain.MdiChildren.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
-            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
-    End Function
-
     <Fact>
     Public Sub ClientEnteredInTheCardIsListedAndOfferedByTheInvoiceAndPostingWindows()
         Dim saraksts = Izvēlne(Of frmKlienti)(Formas.frmMain.mnupartneri)
@@ -148,7 +142,7 @@ Public Class PamatdatiTests
         Assert.Equal({"2310", "6110"}, Enumerable.Range(0, f.IGrid1.Rows.Count).Select(Function(i) CStr(f.IGrid1.Cells(i, "1").Value)).ToArray())
 
         f.ToolStripButtonDrukat.PerformClick()
-        Dim teksti = Izdruka()
+        Dim teksti = PreviewTexts()
         Assert.Contains("2310", teksti)
         Assert.Contains("Ieņēmumi no pakalpojumiem", teksti)
 
@@ -258,7 +252,7 @@ Public Class PamatdatiTests
         Assert.Equal(2, Skaits("SELECT COUNT(*) FROM Projekts"))
         Assert.Equal({"P-01", "P-02"}, Enumerable.Range(0, f.IGrid1.Rows.Count).Select(Function(i) CStr(f.IGrid1.Cells(i, "Kods").Value)).ToArray())
         f.ToolStripButtonDrukat.PerformClick()
-        Assert.Contains("Jumta remonts", Izdruka())
+        Assert.Contains("Jumta remonts", PreviewTexts())
     End Sub
 
     <Fact>

@@ -44,12 +44,6 @@ Public Class PamatlidzekliTests
         Return forma
     End Function
 
-    ''' <summary>The texts of the newest preview window's pages.</summary>
-    Private Shared Function Izdruka() As List(Of String)
-        Return Application.OpenForms.OfType(Of frmpirmsdruka)().Last().Viewer1.Document.Pages.
-            SelectMany(Function(p) p.Items.OfType(Of GrapeCity.ActiveReports.Document.Section.TextItem)()).Select(Function(t) t.Text).ToList()
-    End Function
-
     ''' <summary>The numbers among a print's texts, in the order they were placed.</summary>
     Private Shared Function Skaitli(teksti As List(Of String)) As List(Of Decimal)
         Dim d As Decimal
@@ -128,13 +122,13 @@ Public Class PamatlidzekliTests
         ' From February to April: cost 1200 at the start, depreciation 0 then, book value 1200; 60 in
         ' the period; at the end cost 1200, depreciation 60, book value 1140.
         Atskaites(New Date(2024, 2, 1), New Date(2024, 4, 30)).Command4.PerformClick()
-        Dim n = Skaitli(Izdruka())
+        Dim n = Skaitli(PreviewTexts())
         Dim rinda As Decimal() = {1200D, 0D, 1200D, 0D, 60D, 0D, 0D, 1200D, 60D, 1140D}
         Assert.Contains(String.Join(" ", rinda.Select(Function(x) CDbl(x))), String.Join(" ", n.Select(Function(x) CDbl(x))))
 
         ' The card lists the purchase and each month's depreciation with the value left after it.
         k.Command2.PerformClick()
-        Dim kartite = Izdruka()
+        Dim kartite = PreviewTexts()
         Assert.Contains("Dators", kartite)
         Assert.Equal(3, kartite.LongCount(Function(t) t = "Aprēķins: (1200-likv.vērt.:0)x20:100:12x1"))
         n = Skaitli(kartite)
@@ -208,7 +202,7 @@ Public Class PamatlidzekliTests
         Dim a = Atskaites(New Date(2024, 1, 1), New Date(2024, 3, 31))
         a.Text1.Text = "Inventāra saraksts"
         a.Command1.PerformClick()
-        Dim t = Izdruka()
+        Dim t = PreviewTexts()
         Assert.Contains("Inventāra saraksts", t)
         Assert.Contains("Dators", t)
         Assert.DoesNotContain("Serveris", t)
@@ -228,14 +222,7 @@ Public Class PamatlidzekliTests
         Assert.Equal(CStr(Darbiniece), DatuIegūšana.GetAtslega("frmplatskaites-invkom-1"))
 
         a.Button4.PerformClick()
-        Dim prieksskatijums = Application.OpenForms.OfType(Of frmfr_pirmsdruka)().Last()
-        Dim teksti = prieksskatijums.PreviewControl1.GetType().GetField("pages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(prieksskatijums.PreviewControl1)
-        Dim visi As New List(Of String)
-        For Each lapa In CType(teksti, IEnumerable)
-            For Each elements In CType(lapa.GetType().GetField("Items").GetValue(lapa), IEnumerable)
-                visi.Add(CStr(elements.GetType().GetField("Text").GetValue(elements)))
-            Next
-        Next
+        Dim visi = FastReportPreviewTexts()
         Assert.Contains("Pamatlīdzekļu inventarizācijas akts", visi)
         Assert.Contains("Dators", visi)
         Assert.Contains(" Anna Bērziņa", visi)
@@ -254,7 +241,7 @@ Public Class PamatlidzekliTests
         s.TextBox1.Text = "S-1"
         s.ComboBox1.Text = "Anna Bērziņa"
         s.Command1.PerformClick()
-        Dim t = Izdruka()
+        Dim t = PreviewTexts()
         Assert.Contains("Pamatlīdzekļu saņemšanas akts - rīkojums", t)
         Assert.Contains("S-1", t)
         Assert.Contains("Anna Bērziņa", t)
@@ -266,7 +253,7 @@ Public Class PamatlidzekliTests
         n.TextBox3.Text = "Nav remontējams"
         n.ComboBox1.Text = "Anna Bērziņa"
         n.Command1.PerformClick()
-        t = Izdruka()
+        t = PreviewTexts()
         Assert.Contains("Komisijas slēdziens: Nav remontējams", t)
         Assert.Contains("N-1", t)
 
@@ -289,7 +276,7 @@ Public Class PamatlidzekliTests
         Assert.Equal("Pamatlīdzekļu nolietojuma aprēķins veiksmīgi pabeigts 0 pamatlīdzekļiem!", Zinas.Teksti(1))
 
         Atskaites(New Date(2025, 1, 1), New Date(2025, 12, 31)).Command5.PerformClick()
-        Assert.Contains(1200D - 420D - 273D, Skaitli(Izdruka()))
+        Assert.Contains(1200D - 420D - 273D, Skaitli(PreviewTexts()))
     End Sub
 
     <Fact>
