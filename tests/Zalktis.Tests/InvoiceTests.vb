@@ -138,7 +138,7 @@ Public Class InvoiceTests
         Assert.Equal(id, CInt(s.igr_InvoiceTable.Cells(0, "1").Value))
         Assert.Equal({130D, 27.3D, 157.3D}, {CDec(s.igr_InvoiceTable.Cells(0, "8").Value), CDec(s.igr_InvoiceTable.Cells(0, "9").Value), CDec(s.igr_InvoiceTable.Cells(0, "10").Value)})
         s.Menu_RekinuSaraksts.PerformClick()
-        Assert.Contains((157.3D).ToString(), Izdruka(Priekšskatījums()))
+        Assert.Contains(Summa(157.3D), Izdruka(Priekšskatījums()))
 
         Zalktis_Citi.Dažādi.AtvertGramatojumu(id, False)
         Dim f = Formas.Frmrekins
