@@ -127,7 +127,7 @@ Public Class NoliktavaTests
         pz01.Command2.PerformClick()
         Dim teksti = Priekšskats()
         Assert.Contains("Preču apgrozījumu pārskats", teksti)
-        Assert.Contains("30", teksti)
+        Assert.Contains((30D).ToString("0.00"), teksti)
         ' The write-off and the sale are posted: the warehouse keeps 6 at 30.00, the buyer owes 38.72.
         Assert.Equal(6D, DatuIegūšana.Precu_daudzuma_atlikums(Now, "2110", "P1"))
         Assert.Equal(30D, DatuIegūšana.Precu_vertibas_atlikums(Now, "2110", "P1"))
@@ -150,7 +150,7 @@ Public Class NoliktavaTests
         Assert.Equal("IP-2", saraksts.IGrid1.Cells(0, "6").Value)
         Assert.Equal({50D, 10.5D, 60.5D}, {"8", "9", "10"}.Select(Function(k) CDec(saraksts.IGrid1.Cells(0, k).Value)))
         saraksts.Command4.PerformClick()
-        Assert.Contains("60.5", Priekšskats().Select(Function(t) t.Replace(",", ".")))
+        Assert.Contains("60.50", Priekšskats().Select(Function(t) t.Replace(",", ".")))
 
         ' Opened again for editing, the receipt comes back into frmpz14 with its line.
         saraksts.IGrid1.SetCurCell(0, "1")
