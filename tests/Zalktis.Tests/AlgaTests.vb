@@ -246,7 +246,7 @@ Public Class AlgaTests
         zinojums.Run()
         Dim zTeksti = Teksti(zinojums)
         Assert.Contains("Pēteris Ozols", zTeksti)
-        Assert.Contains("340.9", zTeksti.Select(Function(t) t.TrimEnd("0"c)))
+        Assert.Contains("340.90", zTeksti)
     End Sub
 
     ''' <summary>
