@@ -30,47 +30,47 @@ Partial Public Class aralgusaraksts5
         ' KlientsID is set once here. The later lookups change only KlientaNotikumaKods on the
         ' same rek object.
         rek.KlientsID = frmalguatskaites.IGrid4.Cells(frmalguatskaites.IGrid4.CurRow.Index, 0).Value
-3010:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3010:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3020:   If rek.KlientaNotikumsID > -1 Then
             ' Val turns the stored text into a number and gives 0 for text that doesn't start with
             ' a digit. For example, "23" shows as 0.23.
             Label57.Text = Val(rek.KlientaNotikumaTeksts) * 0.01
         End If
 3030:   rek.KlientaNotikumaKods = "10012"
-3040:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3040:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3050:   If rek.KlientaNotikumsID > -1 Then
             ' Scaled by 0.0001, so a stored "2500" shows as 0.25.
             Label55.Text = Val(rek.KlientaNotikumaTeksts) * 0.0001
         End If
 3060:   rek.KlientaNotikumaKods = "10013"
-3070:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3070:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3080:   If rek.KlientaNotikumsID > -1 Then
             ' If no event with this code exists, the label keeps the text it already had.
             Label30.Text = rek.KlientaNotikumaTeksts
         End If
 3090:   rek.KlientaNotikumaKods = "10014"
-3100:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3100:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3110:   If rek.KlientaNotikumsID > -1 Then
             Label53.Text = rek.KlientaNotikumaTeksts
         End If
 3150:   rek.KlientaNotikumaKods = "10021"
-3160:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3160:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3170:   If rek.KlientaNotikumsID > -1 Then
             Label25.Text = rek.KlientaNotikumaTeksts
         End If
 3180:   rek.KlientaNotikumaKods = "10023"
-3190:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3190:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3200:   If rek.KlientaNotikumsID > -1 Then
             Label21.Text = rek.KlientaNotikumaTeksts
         End If
 3210:   rek.KlientaNotikumaKods = "10024"
-3220:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3220:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3230:   If rek.KlientaNotikumsID > -1 Then
             Label23.Text = rek.KlientaNotikumaTeksts
         End If
 3240:
 3250:   rek.KlientaNotikumaKods = "10001"
-3260:   Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
+3260:   rek.KlientaNotikumsID = Zalktis_DB.DatuIegūšana.GetKlientaNotikumsUniKlientsIDunTips(rek)
 3270:   If rek.KlientaNotikumsID > -1 Then
 3280:       Dim AKPersID As Integer
             ' Non-numeric text would fail the implicit conversion below and jump to ErrorHandler,

@@ -1328,7 +1328,7 @@ Partial Public Class aralgusaraksts5
         Me.Label21.Left = 0.0!
         Me.Label21.Name = "Label21"
         Me.Label21.Style = "font-size: 9pt; font-weight: bold; text-align: center; ddo-char-set: 186"
-        Me.Label21.Text = "Label21"
+        Me.Label21.Text = ""
         Me.Label21.Top = 0.5511811!
         Me.Label21.Width = 2.362205!
         '
@@ -1351,7 +1351,7 @@ Partial Public Class aralgusaraksts5
         Me.Label25.Left = 2.519685!
         Me.Label25.Name = "Label25"
         Me.Label25.Style = "font-size: 9pt; font-weight: bold; text-align: center; ddo-char-set: 186"
-        Me.Label25.Text = "Label25"
+        Me.Label25.Text = ""
         Me.Label25.Top = 0.5511811!
         Me.Label25.Width = 1.417323!
         '

@@ -38,7 +38,8 @@ Namespace Global.System.Data.OleDb
                 If Enumerable.Range(0, n).Count(Function(j) String.Equals(inner.GetName(j), name, StringComparison.OrdinalIgnoreCase)) < 2 Then Continue For
                 If schema Is Nothing Then schema = inner.GetSchemaTable()
                 Dim table = Convert.ToString(schema.Rows(i)("BaseTableName"))
-                If table <> "" Then _names(i) = table & "." & name
+                If table <> "" AndAlso Enumerable.Range(0, n).Any(Function(j) String.Equals(inner.GetName(j), name, StringComparison.OrdinalIgnoreCase) AndAlso
+                    Not String.Equals(Convert.ToString(schema.Rows(j)("BaseTableName")), table, StringComparison.OrdinalIgnoreCase)) Then _names(i) = table & "." & name
             Next
         End Sub
 

@@ -249,6 +249,23 @@ Public Class AlgaTests
         Assert.Contains("340.9", zTeksti.Select(Function(t) t.TrimEnd("0"c)))
     End Sub
 
+    <Fact>
+    Public Sub YearlyCardListsTheMonthsAndLeavesTheTaxBookEmptyWithoutOne()
+        Darbinieks("Pēteris", "Ozols", "32222222220", 1000D)
+        Formas.frmdarbinieks.txtProfKods.Text = "2411 01"
+        Formas.frmdarbinieks.Saglabat()
+        AlguSaraksts("A-03")
+        Dim atskaites = Atvērt(Formas.frmalguatskaites)
+        atskaites.ParaditSarakstus()
+        Dim karte = CType(atskaites.Izdruka("aralgusaraksts5"), aralgusaraksts5)
+        Dim lapas = Teksti(karte).Select(Function(t) t.Replace(","c, "."c)).ToList()
+        Assert.Contains("marts", lapas)
+        Assert.Contains("228.23", lapas)
+        Assert.Equal("2411 01", karte.Label53.Text)
+        Assert.Equal({"", ""}, {karte.Label25.Text, karte.Label21.Text})
+        Assert.Empty(Zinas.Teksti)
+    End Sub
+
     ''' <summary>
     ''' The report goes to the tax office's EDS at the address the setting VidEdsUrl names: here the
     ''' local replacement (stubs/LocalServices), in a domain whose configuration names it as a run's
