@@ -257,7 +257,7 @@ namespace GrapeCity.ActiveReports
             {
                 row.TryGetValue(s.Box.DataField ?? "", out var value);
                 decimal add;
-                if (s.Box.SummaryFunc == SummaryFunc.Count) add = value == null || value is DBNull ? 0 : 1;
+                if (s.Box.SummaryFunc == SummaryFunc.Count) add = string.IsNullOrEmpty(s.Box.DataField) || value != null && !(value is DBNull) ? 1 : 0;
                 else if (!TryNumber(value, out add)) continue;
                 s.Total += add; s.Group += add; s.Page += add;
             }

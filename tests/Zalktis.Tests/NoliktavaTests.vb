@@ -79,14 +79,14 @@ Public Class NoliktavaTests
         Return CDec(DAL.SelectScalar("tests", sql, vertibas.Select(Function(v, i) "@p" & i).ToArray(), vertibas))
     End Function
 
-    ''' <summary>Receives 10 of P1 at 5.00 on an incoming waybill (frmpz14), 21 % VAT.</summary>
-    Private Sub Sanemt(numurs As String, Optional drukat As Boolean = False)
+    ''' <summary>Receives 10 of P1 (or the goods named) at 5.00 on an incoming waybill (frmpz14), 21 % VAT.</summary>
+    Private Sub Sanemt(numurs As String, Optional drukat As Boolean = False, Optional prece As String = "Galds")
         Dim pz14 = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz14)
         pz14.Text2.Text = numurs
         For i As Integer = 0 To pz14.Combo4.Items.Count - 1
             If Microsoft.VisualBasic.Compatibility.VB6.GetItemData(pz14.Combo4, i) = Piegadatajs Then pz14.Combo4.SelectedIndex = i
         Next
-        Ievadit(pz14.IGrid1, 0, "2", "Galds")
+        Ievadit(pz14.IGrid1, 0, "2", prece)
         Ievadit(pz14.IGrid1, 0, "4", "10")
         Ievadit(pz14.IGrid1, 0, "Cena", "5")
         If drukat Then
@@ -278,6 +278,19 @@ Public Class NoliktavaTests
         Assert.Equal(1, inventarizacija.IGrid1.Rows.Count)
         Assert.Equal({3D, 5D, 15D}, {"4", "5", "6"}.Select(Function(k) CDec(inventarizacija.IGrid1.Cells(0, k).Value)))
         Assert.Equal(7D, DatuIegūšana.Precu_daudzuma_atlikums(Now, "2110", "P1"))
+    End Sub
+
+    <Fact>
+    Public Sub InventoryActNumbersItsRowsAndCountsThem()
+        DatuIevade.AddPrece("P2", "Krēsls", "0", 2, "gab", "", "", Now, "", "", "", "", 0, 0D)
+        Sanemt("IP-5")
+        Sanemt("IP-6", prece:="Krēsls")
+        Dim inventarizacija = Atvert(Global.Zalktis.My.MyProject.Forms.frmpz05)
+        inventarizacija.Command1.PerformClick()
+        inventarizacija.Command2.PerformClick()
+        Dim teksti = Priekšskats()
+        Assert.Equal({"1", "2"}, {"P1", "P2"}.Select(Function(kods) teksti(teksti.IndexOf(kods) + 1)))
+        Assert.Equal("2", teksti(teksti.IndexOf("Ierakstu daudzums:") + 1))
     End Sub
 
     <Fact>
