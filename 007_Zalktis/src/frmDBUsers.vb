@@ -85,6 +85,8 @@ Public Class frmDBUsers
         Try
 
             ParaditF(frmDBUserDetails)
+            ' Mono raises no Activated here when the details window closes, so the list is filled then.
+            AddHandler frmDBUserDetails.FormClosed, AddressOf frmDBLietotaji_Activated
 
         Catch ex As Exception
             ErrorSystem.KludaEx("Button1_Click", ex)
@@ -188,8 +190,8 @@ Public Class frmDBUsers
     End Sub
 
     ''' <summary>
-    ''' Refills on every activation, so changes made in other windows, such as frmDBUserDetails,
-    ''' show up when this form regains focus.
+    ''' Refills on every activation, so changes made in other windows show up when this form regains
+    ''' focus, and when frmDBUserDetails closes (Button1_Click).
     ''' </summary>
     Private Sub frmDBLietotaji_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try

@@ -115,6 +115,31 @@ Public Class SistemaTests
         Assert.Equal(ID, CInt(DAL.SelectScalar("tests", "SELECT ChangeByUserID FROM LietotajsHistory WHERE Hash = ?", {"@Hash"}, {Zalktis_Citi.SHA.GenerateSHA256String("Jauna123")})))
     End Sub
 
+    <Fact>
+    Public Sub UserAddedInItsWindowShowsInTheUserListAtOnce()
+        OpenMainWindow()
+        Sistēmdati.LietID = PirmaisAdministrators()
+        Dim Galvenā = Global.Zalktis.My.MyProject.Forms.frmMain
+        Try
+            Galvenā.LietotājiToolStripMenuItem.PerformClick()
+            Dim Saraksts = Global.Zalktis.My.MyProject.Forms.frmDBUsers
+            ' Maximized, as its buttons lie below the main window's area otherwise.
+            Saraksts.WindowState = Windows.Forms.FormWindowState.Maximized
+            Saraksts.Button1.PerformClick()
+            ' The window stores the user as its Saglabāt does (past the password check, which holds
+            ' only in the program itself) and closes.
+            LoginData.AddNewUser("juris@example.lv", "Juris", "Liepa", Zalktis_Citi.SHA.GenerateSHA256String(Parole), 2)
+            Global.Zalktis.My.MyProject.Forms.frmDBUserDetails.Close()
+            Windows.Forms.Application.DoEvents()
+            Assert.Equal({"Anna", "Juris"}, Enumerable.Range(0, Saraksts.IGrid1.Rows.Count).Select(Function(r) CStr(Saraksts.IGrid1.Cells(r, "Vards").Value)))
+        Finally
+            For Each f In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                f.Dispose()
+            Next
+            Global.Zalktis.My.MyProject.Forms.frmMain = Nothing
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A working session from the program's start: Anna logs in (once with a wrong password
     ''' first), changes her password, posts an entry and changes it, logs out through Datubāžu
