@@ -41,19 +41,23 @@ Partial Class frmpvn09
         Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Command2 = New System.Windows.Forms.Button()
+        Me.Command3 = New System.Windows.Forms.Button()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.Check1 = New System.Windows.Forms.CheckBox()
         Me.NumBoxPVN1I = New System.Windows.Forms.NumericUpDown()
         Me.IGridPVN1I = New TenTec.Windows.iGridLib.iGrid()
         Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
         Me.IGridPVN1II = New TenTec.Windows.iGridLib.iGrid()
         Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
         Me.CheckBox4 = New System.Windows.Forms.CheckBox()
         Me.CheckBox3 = New System.Windows.Forms.CheckBox()
         Me.NumBoxPVN1III = New System.Windows.Forms.NumericUpDown()
         Me.CheckBox5 = New System.Windows.Forms.CheckBox()
         Me.IGridPVN1III = New TenTec.Windows.iGridLib.iGrid()
         Me.Button6 = New System.Windows.Forms.Button()
+        Me.Button5 = New System.Windows.Forms.Button()
         Me.IGridPVN2 = New TenTec.Windows.iGridLib.iGrid()
         Me.FileSave = New System.Windows.Forms.SaveFileDialog()
         Me.ToolStrip1.SuspendLayout()
@@ -150,6 +154,7 @@ Partial Class frmpvn09
         'TabPage2
         '
         Me.TabPage2.Controls.Add(Me.Command2)
+        Me.TabPage2.Controls.Add(Me.Command3)
         Me.TabPage2.Controls.Add(Me.CheckBox1)
         Me.TabPage2.Controls.Add(Me.Check1)
         Me.TabPage2.Controls.Add(Me.NumBoxPVN1I)
@@ -163,6 +168,7 @@ Partial Class frmpvn09
         'TabPage3
         '
         Me.TabPage3.Controls.Add(Me.Button4)
+        Me.TabPage3.Controls.Add(Me.Button3)
         Me.TabPage3.Controls.Add(Me.IGridPVN1II)
         Me.TabPage3.UseVisualStyleBackColor = True
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
@@ -173,6 +179,7 @@ Partial Class frmpvn09
         'TabPage4
         '
         Me.TabPage4.Controls.Add(Me.Button2)
+        Me.TabPage4.Controls.Add(Me.Button1)
         Me.TabPage4.Controls.Add(Me.CheckBox4)
         Me.TabPage4.Controls.Add(Me.CheckBox3)
         Me.TabPage4.Controls.Add(Me.NumBoxPVN1III)
@@ -187,6 +194,7 @@ Partial Class frmpvn09
         'TabPage5
         '
         Me.TabPage5.Controls.Add(Me.Button6)
+        Me.TabPage5.Controls.Add(Me.Button5)
         Me.TabPage5.Controls.Add(Me.IGridPVN2)
         Me.TabPage5.UseVisualStyleBackColor = True
         Me.TabPage5.Location = New System.Drawing.Point(4, 22)
@@ -276,6 +284,13 @@ Partial Class frmpvn09
         Me.Command2.Size = New System.Drawing.Size(110, 24)
         Me.Command2.Text = "Pievienot rindu"
         '
+        'Command3
+        '
+        Me.Command3.Location = New System.Drawing.Point(122, 6)
+        Me.Command3.Name = "Command3"
+        Me.Command3.Size = New System.Drawing.Size(110, 24)
+        Me.Command3.Text = "Dzēst rindu"
+        '
         'CheckBox1
         '
         Me.CheckBox1.Location = New System.Drawing.Point(250, 9)
@@ -312,6 +327,13 @@ Partial Class frmpvn09
         Me.Button4.Size = New System.Drawing.Size(110, 24)
         Me.Button4.Text = "Pievienot rindu"
         '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(122, 6)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(110, 24)
+        Me.Button3.Text = "Dzēst rindu"
+        '
         'IGridPVN1II
         '
         Me.IGridPVN1II.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -325,6 +347,13 @@ Partial Class frmpvn09
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(110, 24)
         Me.Button2.Text = "Pievienot rindu"
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(122, 6)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(110, 24)
+        Me.Button1.Text = "Dzēst rindu"
         '
         'CheckBox4
         '
@@ -368,6 +397,13 @@ Partial Class frmpvn09
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(110, 24)
         Me.Button6.Text = "Pievienot rindu"
+        '
+        'Button5
+        '
+        Me.Button5.Location = New System.Drawing.Point(122, 6)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Size = New System.Drawing.Size(110, 24)
+        Me.Button5.Text = "Dzēst rindu"
         '
         'IGridPVN2
         '
@@ -437,18 +473,22 @@ Partial Class frmpvn09
     Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Command2 As System.Windows.Forms.Button
+    Friend WithEvents Command3 As System.Windows.Forms.Button
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents Check1 As System.Windows.Forms.CheckBox
     Friend WithEvents NumBoxPVN1I As System.Windows.Forms.NumericUpDown
     Friend WithEvents IGridPVN1I As TenTec.Windows.iGridLib.iGrid
     Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
     Friend WithEvents NumBoxPVN1III As System.Windows.Forms.NumericUpDown
     Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
     Friend WithEvents IGridPVN1III As TenTec.Windows.iGridLib.iGrid
     Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
     Friend WithEvents IGridPVN2 As TenTec.Windows.iGridLib.iGrid
     Friend WithEvents FileSave As System.Windows.Forms.SaveFileDialog
 End Class

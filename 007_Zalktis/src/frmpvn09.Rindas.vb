@@ -1,7 +1,8 @@
 ﻿Imports Zalktis.Zalktis_Citi
 
 ''' <summary>
-''' The empty annex rows frmpvn09_Load adds through the row buttons' handlers, and the form's commands:
+''' The empty annex rows frmpvn09_Load adds through the row buttons' handlers, the buttons that delete
+''' the row chosen (written after VatReportForm's), and the form's commands:
 ''' Aprēķināt, the print of the declaration (arpvn09pvn) and the export of the return to a VID EDS file.
 ''' The row handlers are written after frmpvn08's; this form's PVN 2 grid also has the column of the
 ''' replaced partner's VAT number.
@@ -33,6 +34,19 @@ Kļūda:
 9590:     ErrorSystem.Kluda("frmpvn09", "Command2_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
+    Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
+10:     On Error GoTo Kļūda
+20:     If IsNothing(IGridPVN1I.CurRow) = True Then
+30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+40:     Else
+50:         IGridPVN1I.Rows.RemoveAt(IGridPVN1I.CurRow.Index)
+60:     End If
+9560:   Exit Sub
+Kļūda:
+9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
+9590:     ErrorSystem.Kluda("frmpvn09", "Command3_Click", Erl, Err.Number, Err.Source, Err.Description)
+    End Sub
+
     ''' <summary>
     ''' Same pattern as Command2_Click, filled by key for the third grid, and row heights are
     ''' recalculated afterwards.
@@ -57,6 +71,19 @@ Kļūda:
 9590:     ErrorSystem.Kluda("frmpvn09", "Button2_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+10:     On Error GoTo Kļūda
+20:     If IsNothing(IGridPVN1III.CurRow) = True Then
+30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+40:     Else
+50:         IGridPVN1III.Rows.RemoveAt(IGridPVN1III.CurRow.Index)
+60:     End If
+9560:   Exit Sub
+Kļūda:
+9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
+9590:     ErrorSystem.Kluda("frmpvn09", "Button1_Click", Erl, Err.Number, Err.Source, Err.Description)
+    End Sub
+
     ''' <summary>
     ''' Only the cells keyed 4, 5, 6 and 9 get initial values, and the other cells of the new row
     ''' start empty.
@@ -74,6 +101,19 @@ Kļūda:
 Kļūda:
 9220:     Me.Cursor = System.Windows.Forms.Cursors.Default
 9230:     ErrorSystem.Kluda("frmpvn09", "Button4_Click", Erl, Err.Number, Err.Source, Err.Description)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+10:     On Error GoTo Kļūda
+20:     If IsNothing(IGridPVN1II.CurRow) = True Then
+30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+40:     Else
+50:         IGridPVN1II.Rows.RemoveAt(IGridPVN1II.CurRow.Index)
+60:     End If
+9560:   Exit Sub
+Kļūda:
+9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
+9590:     ErrorSystem.Kluda("frmpvn09", "Button3_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -102,6 +142,19 @@ Kļūda:
 Kļūda:
 9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
 9590:     ErrorSystem.Kluda("frmpvn09", "PVN2_rindinas_pievienosana", Erl, Err.Number, Err.Source, Err.Description)
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+10:     On Error GoTo Kļūda
+20:     If IsNothing(IGridPVN2.CurRow) = True Then
+30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+40:     Else
+50:         IGridPVN2.Rows.RemoveAt(IGridPVN2.CurRow.Index)
+60:     End If
+9560:   Exit Sub
+Kļūda:
+9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
+9590:     ErrorSystem.Kluda("frmpvn09", "Button5_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
     ''' <summary>

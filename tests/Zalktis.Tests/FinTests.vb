@@ -132,6 +132,25 @@ Public Class FinTests
     End Sub
 
     <Fact>
+    Public Sub VatReturnWithoutEuPartnersExportsOnceItsEmptyPvn2RowIsDeleted()
+        Dim fails = IO.Path.Combine(IO.Path.GetTempPath(), "zalktis-pvn-" & Guid.NewGuid().ToString("N") & ".xml")
+        Atvērt("Command3")
+        Dim f = Formas.frmpvn09
+        f.ComboBox1.Text = "2024"
+        f.ComboBox2.SelectedIndex = 2
+        f.ToolStripButton1.PerformClick()
+        f.TabControl1.SelectedIndex = 4
+        f.IGridPVN2.CurRow = f.IGridPVN2.Rows(0)
+        f.Button5.PerformClick()
+        f.Button5.PerformClick()
+        Ziņas.Faili.Enqueue(fails)
+        f.ToolStripButton3.PerformClick()
+        Assert.Equal("Nav izvēlēta rinda nodzēšanai !", Ziņas.Teksti(0))
+        Assert.Contains("<DokPVNv7", IO.File.ReadAllText(fails))
+        IO.File.Delete(fails)
+    End Sub
+
+    <Fact>
     Public Sub OtherVatReturnVersionsComputeAndPrintTheirDeclaration()
         Piesaistīt(103, 41, "6110", "AK+")
         Piesaistīt(103, 52, "5721", "AK+")
