@@ -6,7 +6,10 @@ cd "$(dirname "$0")"
 exe=007_Zalktis/src/bin/Debug/net48/Zalktis.exe
 services=stubs/LocalServices/bin/Debug/net48/LocalServices.exe
 [ -f "$exe" ] && [ -f "$services" ] || dotnet build Zalktis.sln -nologo -v q || exit 1
-mono "$services" --port 5799 --folder "${LOCALSERVICES_FOLDER:-$HOME/.local/share/Zalktis/LocalServices}" &
+# Once for the user running it: Mono trusts the certificate of the replacement's https port.
+crt=stubs/LocalServices/LocalServices.crt
+[ -f "$HOME/.config/.mono/new-certs/Trust/$(openssl x509 -noout -subject_hash -in $crt).0" ] || cert-sync --quiet --user $crt
+mono "$services" --port 5799 --https-port 5798 --folder "${LOCALSERVICES_FOLDER:-$HOME/.local/share/Zalktis/LocalServices}" &
 services_pid=$!
 trap 'kill $services_pid 2>/dev/null' EXIT
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x900x24" mono "$exe"

@@ -1,15 +1,20 @@
 // Stand-in for the outside services the code posts to (see Program.cs): the request handling.
 // Routes go by the last segment of the path, so any base address set in the program's settings
-// works: ErrMsg, StaticMsg, LicRegMsg (error-log collectors), ddzv4 (EDS), GetNameFromURN (company
-// register), auth (Telema) and salesinvoice (Obratec).
+// works: ErrMsg, StaticMsg, LicRegMsg (error-log collectors), ddzv4 (EDS), RequestVD (the EDS
+// security-token service), GetNameFromURN (company register), auth (Telema) and salesinvoice
+// (Obratec). Given an https port, it also answers there: TLS with LocalServices.pfx.
 using System;
 using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Net;
+using System.Net.Security;
+using System.Net.Sockets;
 using System.Security.Cryptography;
+using System.Security.Cryptography.X509Certificates;
 using System.Text;
 using System.Threading;
+using System.Threading.Tasks;
 using Newtonsoft.Json;
 using Newtonsoft.Json.Linq;
 
@@ -19,11 +24,15 @@ namespace LocalServices
     {
         private readonly HttpListener listener = new HttpListener();
         private readonly object fileLock = new object();
+        private readonly int port;
+        private readonly TcpListener tls;
 
-        public LocalServer(int port, string folder)
+        public LocalServer(int port, string folder, int httpsPort = 0)
         {
             Folder = Path.GetFullPath(folder);
             listener.Prefixes.Add("http://127.0.0.1:" + port + "/");
+            this.port = port;
+            if (httpsPort > 0) tls = new TcpListener(IPAddress.Loopback, httpsPort);
         }
 
         public string Folder { get; private set; }
@@ -33,11 +42,49 @@ namespace LocalServices
             Directory.CreateDirectory(Folder);
             listener.Start();
             new Thread(Listen) { IsBackground = true }.Start();
+            if (tls == null) return;
+            tls.Start();
+            new Thread(ListenTls) { IsBackground = true }.Start();
         }
 
         public void Stop()
         {
             listener.Close();
+            tls?.Stop();
+        }
+
+        /// <summary>The https port: each connection's TLS ends here, with the certificate of
+        /// LocalServices.pfx (LocalServices.crt, which start.sh makes Mono trust), and what it
+        /// carries goes on to the http port and back.</summary>
+        private void ListenTls()
+        {
+            string pfx = Path.Combine(Path.GetDirectoryName(typeof(LocalServer).Assembly.Location), "LocalServices.pfx");
+            var certificate = new X509Certificate2(pfx, "");
+            while (true)
+            {
+                TcpClient client;
+                try { client = tls.AcceptTcpClient(); }
+                catch (Exception) { return; }
+                ThreadPool.QueueUserWorkItem(_ => Relay(client, certificate));
+            }
+        }
+
+        private void Relay(TcpClient client, X509Certificate certificate)
+        {
+            try
+            {
+                using (client)
+                using (var ssl = new SslStream(client.GetStream()))
+                using (var http = new TcpClient("127.0.0.1", port))
+                {
+                    ssl.AuthenticateAsServer(certificate);
+                    Stream plain = http.GetStream();
+                    Task.WaitAny(ssl.CopyToAsync(plain), plain.CopyToAsync(ssl));
+                }
+            }
+            catch (Exception)
+            {
+            }
         }
 
         private void Listen()
@@ -73,7 +120,7 @@ namespace LocalServices
             {
                 byte[] bytes = Encoding.UTF8.GetBytes(reply.Text);
                 context.Response.StatusCode = reply.Status;
-                context.Response.ContentType = "application/json; charset=utf-8";
+                context.Response.ContentType = reply.Type;
                 context.Response.ContentLength64 = bytes.Length;
                 context.Response.OutputStream.Write(bytes, 0, bytes.Length);
                 context.Response.Close();
@@ -98,6 +145,8 @@ namespace LocalServices
                     return ErrorLog(last, json);
                 case "ddzv4":
                     return Eds(request.Headers["Authorization"], json);
+                case "requestvd":
+                    return Token(json);
                 case "getnamefromurn":
                     return Register(json);
                 case "auth":
@@ -117,12 +166,28 @@ namespace LocalServices
             return Json(201, new JObject { ["Id"] = name });
         }
 
-        /// <summary>A DDZ v4 report: refused without authorization (401), without the fields the
-        /// report must have (400) or when the same authorization already sent one for the period
-        /// (409); otherwise kept in Eds/ and given a document number (201).</summary>
+        /// <summary>A security token (talons) for EDS sends, made from the request (VESE, the
+        /// certificate's text; MachineID, URRN and the day of Datums, so one token a day) and kept
+        /// in Tokens/ with the request less its certificate. The reply is the token alone, which
+        /// the caller puts into its bearer.</summary>
+        private Reply Token(JObject request)
+        {
+            string day = ((DateTime?)request["Datums"])?.ToString("yyyy-MM-dd");
+            string token = Hash(string.Join("|", (string)request["VESE"], (string)request["MachineID"], (string)request["URRN"], day));
+            request.Remove("VESE");
+            Save(Path.Combine("Tokens", token + ".json"), request.ToString());
+            return new Reply { Status = 200, Text = token, Type = "text/plain; charset=utf-8" };
+        }
+
+        /// <summary>A DDZ v4 report: refused unless the bearer ends with a token this replacement
+        /// issued (RequestVD's after the certificate name and a colon, or Telema's alone) (401),
+        /// without the fields the report must have (400) or when the same token already sent one
+        /// for the period (409); otherwise kept in Eds/ under the token and the period and given
+        /// a document number (201).</summary>
         private Reply Eds(string authorization, JObject report)
         {
-            if (string.IsNullOrWhiteSpace(authorization))
+            string token = (authorization ?? "").Split(' ', ':').Last();
+            if (token == "" || !token.All(Uri.IsHexDigit) || !File.Exists(Path.Combine(Folder, "Tokens", token + ".json")))
                 return Json(401, new JObject { ["message"] = "Lietotājs nav autentificēts." });
             string[] missing = new[] { "ParskGads", "Epasts", "Talrunis" }
                 .Where(f => report[f] == null || report[f].Type == JTokenType.Null).ToArray();
@@ -131,8 +196,7 @@ namespace LocalServices
             if (report["ParskGads"].Type != JTokenType.Integer || ((string)report["Talrunis"]).Length > 20)
                 return Json(400, new JObject { ["message"] = "Nederīgs ParskGads vai Talrunis." });
 
-            string key = authorization + "|" + report["ParskGads"] + "|" + report["ParskMen"];
-            string file = Path.Combine("Eds", Hash(key) + ".json");
+            string file = Path.Combine("Eds", token + "-" + report["ParskGads"] + report["ParskMen"] + ".json");
             lock (fileLock)
             {
                 if (File.Exists(Path.Combine(Folder, file)))
@@ -156,16 +220,18 @@ namespace LocalServices
                 : Json(200, company);
         }
 
-        /// <summary>Gives a bearer token for a client id and secret.</summary>
+        /// <summary>Gives a bearer token for a client id and secret, kept in Tokens/ as RequestVD's are.</summary>
         private Reply Auth(JObject credentials)
         {
             if (string.IsNullOrWhiteSpace((string)credentials["clientId"]) || string.IsNullOrWhiteSpace((string)credentials["clientSecret"]))
                 return Json(401, new JObject { ["message"] = "Nederīgs klients vai parole.", ["session"] = null, ["statusCode"] = 401 });
+            string token = Guid.NewGuid().ToString("N");
+            Save(Path.Combine("Tokens", token + ".json"), new JObject { ["clientId"] = credentials["clientId"] }.ToString());
             return Json(200, new JObject
             {
                 ["data"] = new JObject
                 {
-                    ["accessToken"] = Guid.NewGuid().ToString("N"),
+                    ["accessToken"] = token,
                     ["expiresIn"] = 3600,
                     ["refreshToken"] = Guid.NewGuid().ToString("N"),
                     ["statusCode"] = 200,
@@ -235,6 +301,7 @@ namespace LocalServices
         {
             public int Status;
             public string Text;
+            public string Type = "application/json; charset=utf-8";
         }
     }
 }

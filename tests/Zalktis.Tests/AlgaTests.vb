@@ -252,15 +252,25 @@ Public Class AlgaTests
     ''' <summary>
     ''' The report goes to the tax office's EDS at the address the setting VidEdsUrl names: here the
     ''' local replacement (stubs/LocalServices), in a domain whose configuration names it as a run's
-    ''' Zalktis.exe.config does (the test runner's own configuration cannot be changed).
+    ''' Zalktis.exe.config does (the test runner's own configuration cannot be changed). Its bearer
+    ''' carries the token that the replacement's https port gave (the code database's urlskaitlislv
+    ''' names it; Mono trusts its certificate as start.sh makes it), and a bearer with an empty or
+    ''' unknown token is refused.
     ''' </summary>
     <Fact>
     Public Sub VsaoiReportIsUploadedToTheTaxOfficeService()
         Dim mape = IO.Path.Combine(IO.Path.GetTempPath(), "zalktis-eds-" & Guid.NewGuid().ToString("N"))
         Dim ports As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Dim tlsPorts As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         ports.Start()
+        tlsPorts.Start()
         Dim port = CType(ports.LocalEndpoint, Net.IPEndPoint).Port
+        Dim httpsPort = CType(tlsPorts.LocalEndpoint, Net.IPEndPoint).Port
         ports.Stop()
+        tlsPorts.Stop()
+        Using sync = Process.Start(New ProcessStartInfo("cert-sync", "--quiet --user """ & RepositoryFile("stubs/LocalServices/LocalServices.crt") & """") With {.UseShellExecute = False})
+            sync.WaitForExit()
+        End Using
         Dim bin = IO.Path.GetDirectoryName(GetType(AlgaTests).Assembly.Location)
         Dim sava = GetType(AlgaTests).Assembly.Location & ".config"
         Dim konfigurācija = If(IO.File.Exists(sava), System.Xml.Linq.XDocument.Load(sava), New System.Xml.Linq.XDocument(New System.Xml.Linq.XElement("configuration")))
@@ -273,10 +283,18 @@ Public Class AlgaTests
         Try
             domēns.SetData("DataFile", DataFile)
             domēns.SetData("Port", port)
+            domēns.SetData("HttpsPort", httpsPort)
             domēns.SetData("Mape", IO.Path.Combine(mape, "Services"))
             domēns.DoCallBack(AddressOf Augšupielāde)
-            Assert.Contains("Darba devēja ziņojuma nodošana VID EDS ir veiksmīga!", CStr(domēns.GetData("Ziņa")))
-            Dim ziņojums = Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(mape, "Services", "Eds")).Single()))
+            ' Only the token box (MessageBox.Show(CalculateTalons())) and the EDS reply.
+            Dim ziņas = CType(domēns.GetData("Ziņas"), String())
+            Assert.Equal(2, ziņas.Length)
+            Assert.True(IO.File.Exists(IO.Path.Combine(mape, "Services", "Tokens", ziņas(0) & ".json")))
+            Assert.Contains("Darba devēja ziņojuma nodošana VID EDS ir veiksmīga!", ziņas(1))
+            Assert.Equal("401;401", CStr(domēns.GetData("Atteikts")))
+            Dim fails = IO.Directory.GetFiles(IO.Path.Combine(mape, "Services", "Eds")).Single()
+            Assert.StartsWith(ziņas(0) & "-", IO.Path.GetFileName(fails))
+            Dim ziņojums = Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(fails))
             Assert.Equal("03", CStr(ziņojums("ParskMen")))
             Dim rinda = ziņojums("Tabula1")(0)
             Assert.Equal("32111111114", CStr(rinda("PersonasKods")))
@@ -289,12 +307,21 @@ Public Class AlgaTests
         End Try
     End Sub
 
-    ''' <summary>Runs in the domain of VsaoiReportIsUploadedToTheTaxOfficeService: the March report of one employee, sent with btnOnline_vid_eds.</summary>
+    ''' <summary>Runs in the domain of VsaoiReportIsUploadedToTheTaxOfficeService: the March report of
+    ''' one employee, sent with btnOnline_vid_eds; then the same report with an empty and an unknown token.</summary>
     Private Shared Sub Augšupielāde()
-        Dim serveris As New LocalServices.LocalServer(CInt(AppDomain.CurrentDomain.GetData("Port")), CStr(AppDomain.CurrentDomain.GetData("Mape")))
+        Dim mape = CStr(AppDomain.CurrentDomain.GetData("Mape"))
+        Dim httpsPort = CInt(AppDomain.CurrentDomain.GetData("HttpsPort"))
+        Dim serveris As New LocalServices.LocalServer(CInt(AppDomain.CurrentDomain.GetData("Port")), mape, httpsPort)
         serveris.Start()
         Using dialogi As New Dialogi
             OpenProgramDatabase()
+            ' A copy of the code database whose urlskaitlislv names this test's https port.
+            Dim kodi = mape & ".vdb6"
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "kodi.vdb6"), kodi)
+            RunSqlite(kodi, "DELETE FROM KeyPairs WHERE Atslega = 'urlskaitlislv';")
+            Module1.ConnectienStringForCode = "Data Source =" & kodi
+            Zalktis_ZDB.SetValueToAtslegaCode("urlskaitlislv", "127.0.0.1:" & httpsPort)
             Sistēmdati.BilancesValuta = "EUR"
             DatuIevade.SetAtslega("NMR", "40003000001")
             DatuIevade.SetAtslega("Phone", "67000000")
@@ -308,8 +335,11 @@ Public Class AlgaTests
             vsaoi.DateTimePicker1.Value = New Date(2025, 3, 15)
             vsaoi.Command1.PerformClick()
             vsaoi.btnOnline_vid_eds.PerformClick()
-            AppDomain.CurrentDomain.SetData("Ziņa", dialogi.Teksti.Last())
+            AppDomain.CurrentDomain.SetData("Ziņas", dialogi.Teksti.ToArray())
         End Using
+        Dim ziņojums = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(mape, "Eds")).Single())
+        AppDomain.CurrentDomain.SetData("Atteikts", Zalktis_C.Class_VID_EDS.PostDDZv4version1(ziņojums, "sertifikats:").StatusaKods & ";" &
+                                                    Zalktis_C.Class_VID_EDS.PostDDZv4version1(ziņojums, "sertifikats:" & New String("0"c, 64)).StatusaKods)
         serveris.Stop()
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()

@@ -60,8 +60,9 @@ namespace Zalktis_C.Tests
         {
             services.Run(() =>
             {
-                var first = Class_VID_EDS.PostDDZv4version1(DdzJson("03"), "sertifikats:talons");
-                var again = Class_VID_EDS.PostDDZv4version1(DdzJson("03"), "sertifikats:talons");
+                string talons = new System.Net.WebClient().UploadString(Url + "/api/v2/Bribezo/RequestVD", "{\"VESE\":\"sertifikats\",\"URRN\":\"40003000001\",\"Datums\":\"2025-03-31T10:00:00\"}");
+                var first = Class_VID_EDS.PostDDZv4version1(DdzJson("03"), "sertifikats:" + talons);
+                var again = Class_VID_EDS.PostDDZv4version1(DdzJson("03"), "sertifikats:" + talons);
                 JObject answer = JObject.Parse(first.Talons);
                 Put("first", first.StatusaKods + ";" + answer["ParskGads"] + "/" + answer["ParskMen"] + ";" + ((int)answer["DokumentaId"] > 0));
                 Put("again", again.StatusaKods);

@@ -9,6 +9,9 @@ CREATE TABLE zBanka (zBankaID INTEGER PRIMARY KEY AUTOINCREMENT, Nosaukums NVARC
 -- The units the invoice windows offer and the e-invoice codes them by (UN/ECE Recommendation 20);
 -- "gab." is the unit a new invoice line starts with.
 INSERT INTO Units (MervienibaLV, MervienibaEN, UneceCode) VALUES ('gab.', 'pcs', 'C62'), ('kg', 'kg', 'KGM'), ('t', 't', 'TNE'), ('l', 'l', 'LTR'), ('m', 'm', 'MTR'), ('m2', 'm2', 'MTK'), ('m3', 'm3', 'MTQ'), ('km', 'km', 'KMT'), ('st.', 'h', 'HUR'), ('kompl.', 'set', 'SET');
+-- The address (host:port) of the EDS security-token service that CalculateTalons asks over https
+-- (frmalguatskaitesVSAOI): here the local replacement's https port (stubs/LocalServices, start.sh).
+INSERT INTO KeyPairs (Atslega, [Values]) VALUES ('urlskaitlislv', '127.0.0.1:5798');
 -- The fixed-asset inventory act (frmplatskaites, Button4): a report text in the form the FastReport
 -- stand-in reads. Tabula01 holds the assets; Name, Regnr, Adrese, Atlase and InvKom1-3 are set by the window.
 INSERT INTO Reports (Kods, Saturs, LastChange) VALUES ('fr_pl01', '<?xml version="1.0" encoding="utf-8"?>
