@@ -9,4 +9,4 @@ services=stubs/LocalServices/bin/Debug/net48/LocalServices.exe
 mono "$services" --port 5799 --folder "${LOCALSERVICES_FOLDER:-$HOME/.local/share/Zalktis/LocalServices}" &
 services_pid=$!
 trap 'kill $services_pid 2>/dev/null' EXIT
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x900x24" mono "$exe"
+MONO_IOMAP=all LANG=lv_LV.UTF-8 xvfb-run -a -s "-screen 0 1280x900x24" mono "$exe"
