@@ -128,6 +128,28 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub JournalPrintedFromItsWindowShowsDatesAndAmountsInTheUsersFormat()
+        ' The users' culture, which start.sh gives the program (LANG=lv_LV.UTF-8).
+        Dim kultūra = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("lv-LV")
+        Try
+            Gramatot(New Date(2024, 3, 10), "G-1", {100D, "7550", "5310"}, {20.5D, "5310", "2620"})
+            Dim h = Atvērt(Formas.frmhrono)
+            h.DateTimePicker1.Value = New Date(2024, 3, 1)
+            h.DateTimePicker2.Value = New Date(2024, 3, 31)
+            h.Command1.PerformClick()
+            h.btnDrukat.PerformClick()
+            Dim druka = PreviewTexts()
+            Assert.Contains("10.03.2024", druka)
+            Assert.Contains("20,50", druka)
+            Assert.Contains("120,50", druka)
+            Assert.Empty(Zinas.Teksti)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultūra
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AccountTurnoverShowsBalancesAndLinesOfThePeriod()
         Gramatot(New Date(2024, 2, 20), "G-1", {50D, "7550", "5310"})
         Gramatot(New Date(2024, 3, 10), "G-2", {100D, "7550", "5310"}, {20.5D, "5310", "2620"})
