@@ -123,19 +123,20 @@ Public Class AccessSqlTests
                    "UNION ALL SELECT Hrono.HronoID, Hrono.Rezerve1 FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID = 1 ORDER BY Rezerve1")
         Assert.Equal({"S1", "S2", "S3"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Rezerve1"))).ToArray())
 
-        ' Its print (arsasaite) reads CStr(dread("HronoID2")) of a union whose first SELECT gives
-        ' '' AS HronoID2 and whose second gives numbers: Jet makes such a column text.
+        ' Its print (arsasaite) reads CStr(dread("HronoID2")) and CStr(dread("Datums2")) of a union
+        ' whose first SELECT gives '' AS HronoID2, '' AS Datums2 and whose second gives numbers and
+        ' dates: Jet makes the first column text and gives the dates as dates.
         Dim values As New List(Of String)
         Using cmd = DBcnn.CreateCommand()
-            cmd.CommandText = "SELECT * FROM (SELECT HronoID, Datums, '' AS HronoID2 FROM Hrono WHERE HronoID = 2) " &
-                              "UNION ALL SELECT * FROM (SELECT HronoID, Datums, HronoID AS HronoID2 FROM Hrono WHERE HronoID <> 2) ORDER BY Datums, HronoID"
+            cmd.CommandText = "SELECT * FROM (SELECT HronoID, Datums, '' AS HronoID2, '' AS Datums2 FROM Hrono WHERE HronoID = 2) " &
+                              "UNION ALL SELECT * FROM (SELECT HronoID, Datums, HronoID AS HronoID2, Datums AS Datums2 FROM Hrono WHERE HronoID <> 2) ORDER BY Datums, HronoID"
             Using dread = cmd.ExecuteReader()
                 While dread.Read()
-                    values.Add(CStr(dread("HronoID2")))
+                    values.Add(CStr(dread("HronoID2")) & " " & CStr(dread("Datums2")))
                 End While
             End Using
         End Using
-        Assert.Equal({"1", "", "3"}, values.ToArray())
+        Assert.Equal({"1 " & CStr(CDate(Scalar("SELECT Datums FROM Hrono WHERE HronoID = 1"))), " ", "3 " & CStr(CDate(Scalar("SELECT Datums FROM Hrono WHERE HronoID = 3")))}, values.ToArray())
     End Sub
 
     <Fact>
