@@ -34,17 +34,25 @@ Kļūda:
 9590:     ErrorSystem.Kluda("frmpvn09", "Command2_Click", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
-    Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
+    ''' <summary>
+    ''' The Dzēst rindu buttons beside each grid's Pievienot rindu: the row chosen goes, as in
+    ''' VatReportForm; an error is reported under the name of the button's handler.
+    ''' </summary>
+    Private Sub DzēstRindu(ByVal grid As iGrid, ByVal handler As String)
 10:     On Error GoTo Kļūda
-20:     If IsNothing(IGridPVN1I.CurRow) = True Then
+20:     If IsNothing(grid.CurRow) = True Then
 30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 40:     Else
-50:         IGridPVN1I.Rows.RemoveAt(IGridPVN1I.CurRow.Index)
+50:         grid.Rows.RemoveAt(grid.CurRow.Index)
 60:     End If
 9560:   Exit Sub
 Kļūda:
 9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
-9590:     ErrorSystem.Kluda("frmpvn09", "Command3_Click", Erl, Err.Number, Err.Source, Err.Description)
+9590:     ErrorSystem.Kluda("frmpvn09", handler, Erl, Err.Number, Err.Source, Err.Description)
+    End Sub
+
+    Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
+        DzēstRindu(IGridPVN1I, "Command3_Click")
     End Sub
 
     ''' <summary>
@@ -72,16 +80,7 @@ Kļūda:
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-10:     On Error GoTo Kļūda
-20:     If IsNothing(IGridPVN1III.CurRow) = True Then
-30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-40:     Else
-50:         IGridPVN1III.Rows.RemoveAt(IGridPVN1III.CurRow.Index)
-60:     End If
-9560:   Exit Sub
-Kļūda:
-9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
-9590:     ErrorSystem.Kluda("frmpvn09", "Button1_Click", Erl, Err.Number, Err.Source, Err.Description)
+        DzēstRindu(IGridPVN1III, "Button1_Click")
     End Sub
 
     ''' <summary>
@@ -104,16 +103,7 @@ Kļūda:
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-10:     On Error GoTo Kļūda
-20:     If IsNothing(IGridPVN1II.CurRow) = True Then
-30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-40:     Else
-50:         IGridPVN1II.Rows.RemoveAt(IGridPVN1II.CurRow.Index)
-60:     End If
-9560:   Exit Sub
-Kļūda:
-9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
-9590:     ErrorSystem.Kluda("frmpvn09", "Button3_Click", Erl, Err.Number, Err.Source, Err.Description)
+        DzēstRindu(IGridPVN1II, "Button3_Click")
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -145,16 +135,7 @@ Kļūda:
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-10:     On Error GoTo Kļūda
-20:     If IsNothing(IGridPVN2.CurRow) = True Then
-30:         MessageBox.Show("Nav izvēlēta rinda nodzēšanai !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-40:     Else
-50:         IGridPVN2.Rows.RemoveAt(IGridPVN2.CurRow.Index)
-60:     End If
-9560:   Exit Sub
-Kļūda:
-9580:     Me.Cursor = System.Windows.Forms.Cursors.Default
-9590:     ErrorSystem.Kluda("frmpvn09", "Button5_Click", Erl, Err.Number, Err.Source, Err.Description)
+        DzēstRindu(IGridPVN2, "Button5_Click")
     End Sub
 
     ''' <summary>

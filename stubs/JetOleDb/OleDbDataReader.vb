@@ -83,7 +83,8 @@ Namespace Global.System.Data.OleDb
             Dim v = _inner.GetValue(ordinal)
             ' A date in a column with no declared type (arsasaite's union of '' AS Datums2 and
             ' dates) comes back as a date, as Jet gives it, not as the text SQLite keeps it in.
-            If _untyped(ordinal) AndAlso JetSql.StoredDate(v) IsNot Nothing Then Return JetSql.StoredDate(v).Value
+            Dim stored = If(_untyped(ordinal), JetSql.StoredDate(v), Nothing)
+            If stored IsNot Nothing Then Return stored.Value
             If t Is GetType(Object) OrElse t Is v.GetType() Then Return v
             ' Jet types a union column of text and numbers (frmsasaite's '' AS HronoID2 beside
             ' document numbers) as text, so such text comes back as it is.
