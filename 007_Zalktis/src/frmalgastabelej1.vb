@@ -124,8 +124,9 @@ Friend Class frmalgastabelej1
     End Sub
 
     Private Sub IGrid1_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGrid1.BeforeCommitEdit
-        ' A day cell holds at most four characters (Darbatabele.D1 to D31); empty means "0".
-        e.NewValue = If(Trim(e.NewText) = "", "0", Strings.Left(Trim(e.NewText).ToUpper(), 4))
+        ' A day cell holds at most four characters (Darbatabele.D1 to D31); empty means "0". The
+        ' culture's decimal comma is kept as the dot that the sheet's readers (Val) take.
+        e.NewValue = If(Trim(e.NewText) = "", "0", Strings.Left(Trim(e.NewText).ToUpper().Replace(System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, "."), 4))
     End Sub
 
     Private Sub IGrid1_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid1.AfterCommitEdit
