@@ -57,8 +57,8 @@ Public Class frmDatuImportsNoDAIS
 282:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "Datums").Value = New Date(Val(ss(2)), Val(ss(1)), Val(ss(0)))
 283:                End If
 290:                If j = 3 Then
-                        ' Numbers and account codes are stored as text here and converted only
-                        ' when saving.
+                        ' The document number and the account codes are kept as text; the amounts
+                        ' (fields 7 and 8) are read as numbers, with a dot or a comma.
                         IGrid1.Cells(IGrid1.Rows.Count - 1, "Numurs").Value = s
                     End If
 
@@ -67,10 +67,10 @@ Public Class frmDatuImportsNoDAIS
                     End If
 
 320:                If j = 7 Then
-                        IGrid1.Cells(IGrid1.Rows.Count - 1, "PVNsumma").Value = s
+                        IGrid1.Cells(IGrid1.Rows.Count - 1, "PVNsumma").Value = Zalktis_Citi.Dažādi.CipTxtToDec(s)
                     End If
 330:                If j = 8 Then
-                        IGrid1.Cells(IGrid1.Rows.Count - 1, "Netosumma").Value = s
+                        IGrid1.Cells(IGrid1.Rows.Count - 1, "Netosumma").Value = Zalktis_Citi.Dažādi.CipTxtToDec(s)
                     End If
 350:                If j = 11 Then
                         IGrid1.Cells(IGrid1.Rows.Count - 1, "PrDebets").Value = s

@@ -217,7 +217,7 @@ Button1.Click
                     Rekins = dt.Rows(i).Item("Order ID")
                     ' The order's gross Total is kept for the rounding correction when the
                     ' document is saved.
-                    Total = Convert.ToDecimal(dt.Rows(i).Item("Total"))
+                    Total = Dažādi.CipObjToDec(dt.Rows(i).Item("Total"))
                     ' The count includes orders whose save failed and was only logged.
                     gr = gr + 1
                     ' The VAT rate is reset per order and set only by that order's VAT line.
@@ -233,14 +233,14 @@ Button1.Click
                             .KKonts = Rekini(1),
                             .Ddaudzums = Val(dt.Rows(i).Item("Product quantity")),
                             .PreceID = "0",
-                            .SummaLVL = Convert.ToDecimal(dt.Rows(i).Item("Product price")),
-                            .Summa = Convert.ToDecimal(dt.Rows(i).Item("Product price")),
+                            .SummaLVL = Dažādi.CipObjToDec(dt.Rows(i).Item("Product price")),
+                            .Summa = Dažādi.CipObjToDec(dt.Rows(i).Item("Product price")),
                             .Texts = Convert.ToString(dt.Rows(i).Item("Product name")),
                             .Tips = 1,
                             .Rezerve1 = "",
                             .Rezerve2 = "",
                             .Rezerve3 = Convert.ToString(dt.Rows(i).Item("Product SKU")),
-                            .Cena = Dažādi.Apalot(Convert.ToDecimal(dt.Rows(i).Item("Product price")) / CDec(Val(dt.Rows(i).Item("Product quantity"))), 4),
+                            .Cena = Dažādi.Apalot(Dažādi.CipObjToDec(dt.Rows(i).Item("Product price")) / CDec(Val(dt.Rows(i).Item("Product quantity"))), 4),
                             .PVN = "",
                             .Partija = "",
                             .AkcizeMarka = ""
@@ -252,14 +252,14 @@ Button1.Click
                             .KKonts = Rekini(3),
                             .Ddaudzums = Convert.ToDecimal(Val(dt.Rows(i).Item("Product quantity"))),
                             .PreceID = "0",
-                            .SummaLVL = Convert.ToDecimal(dt.Rows(i).Item("Product price")),
-                            .Summa = Convert.ToDecimal(dt.Rows(i).Item("Product price")),
+                            .SummaLVL = Dažādi.CipObjToDec(dt.Rows(i).Item("Product price")),
+                            .Summa = Dažādi.CipObjToDec(dt.Rows(i).Item("Product price")),
                             .Texts = PVNLikmeR.ToString(),
                             .Tips = 3,
                             .Rezerve1 = "",
                             .Rezerve2 = "",
                             .Rezerve3 = Convert.ToString(dt.Rows(i).Item("Product SKU")),
-                            .Cena = Convert.ToDecimal(dt.Rows(i).Item("Product price")),
+                            .Cena = Dažādi.CipObjToDec(dt.Rows(i).Item("Product price")),
                             .PVN = PVNLikmeR.ToString(),
                             .Partija = "",
                             .AkcizeMarka = ""

@@ -234,17 +234,17 @@ Public Class frmDatuImportsNoPayTaq
                 ' 9 and the row Veids. Datums is passed as both dates.
                 ID = Zalktis_DB.DatuIevade.AddHrono(Me.Name, -1, 1, dt.Rows(i).Item("Datums"), dt.Rows(i).Item("Datums"), #1/1/1900#, IIf(klients, 8, 9), IIf(klients, "Rēķins", CStr(dt.Rows(i).Item("Veids"))), dt.Rows(i).Item("Dokumenta Nr."), "EUR", dt.Rows(i).Item("KlientsID"), atrib, "", "", "", "", "", -1)
                 Skaits = Skaits + 1
-                ' Nodoklis and Kopā bez PVN are CSV strings, so CDec parses them with the current
-                ' culture. An empty or non-numeric value throws and stops the loop at that row.
-                If CDec(dt.Rows(i).Item("Nodoklis")) = 0 Then
+                ' Nodoklis and Kopā bez PVN are CSV strings, read with a dot or a comma as the decimal
+                ' separator, whatever the culture. An empty value gives 0.
+                If Dažādi.CipObjToDec(dt.Rows(i).Item("Nodoklis")) = 0 Then
                     ' Zero VAT gives a single net entry on accounts 4/5. Example: Kopā bez PVN
                     ' 100.00 and Nodoklis 0 give one 100.00 entry.
-                    Zalktis_DB.DatuIevade.AddHronoKont(-1, ID, konti(4), 1, konti(5), "0", dt.Rows(i).Item("Kopā bez PVN"), dt.Rows(i).Item("Kopā bez PVN"), "Rēķins", 1, "", "", "", CDec(dt.Rows(i).Item("Kopā bez PVN")), "", "", "")
+                    Zalktis_DB.DatuIevade.AddHronoKont(-1, ID, konti(4), 1, konti(5), "0", Dažādi.CipObjToDec(dt.Rows(i).Item("Kopā bez PVN")), Dažādi.CipObjToDec(dt.Rows(i).Item("Kopā bez PVN")), "Rēķins", 1, "", "", "", Dažādi.CipObjToDec(dt.Rows(i).Item("Kopā bez PVN")), "", "", "")
                 Else
                     ' With VAT there are two entries. Example: Kopā bez PVN 100.00 and Nodoklis
                     ' 21.00 give 100.00 on accounts 0/1 and 21.00 on accounts 2/3.
-                    Zalktis_DB.DatuIevade.AddHronoKont(-1, ID, konti(0), 1, konti(1), "0", dt.Rows(i).Item("Kopā bez PVN"), dt.Rows(i).Item("Kopā bez PVN"), "Rēķins", 1, "", "", "", CDec(dt.Rows(i).Item("Kopā bez PVN")), "", "", "")
-                    Zalktis_DB.DatuIevade.AddHronoKont(-1, ID, konti(2), 0, konti(3), "0", dt.Rows(i).Item("Nodoklis"), dt.Rows(i).Item("Nodoklis"), "PVN", 3, "", "", "", 0, "21", "", "")
+                    Zalktis_DB.DatuIevade.AddHronoKont(-1, ID, konti(0), 1, konti(1), "0", Dažādi.CipObjToDec(dt.Rows(i).Item("Kopā bez PVN")), Dažādi.CipObjToDec(dt.Rows(i).Item("Kopā bez PVN")), "Rēķins", 1, "", "", "", Dažādi.CipObjToDec(dt.Rows(i).Item("Kopā bez PVN")), "", "", "")
+                    Zalktis_DB.DatuIevade.AddHronoKont(-1, ID, konti(2), 0, konti(3), "0", Dažādi.CipObjToDec(dt.Rows(i).Item("Nodoklis")), Dažādi.CipObjToDec(dt.Rows(i).Item("Nodoklis")), "PVN", 3, "", "", "", 0, "21", "", "")
                 End If
                 Kursors = 1020
             Next
