@@ -41,6 +41,8 @@ Friend Class frmalgaAutorligumuIzmaksusar_saraksti
     Friend Function Atvert(ID As Integer) As frmalgaAutorligumuIzmaksuSaraksts
         Dim f As New frmalgaAutorligumuIzmaksuSaraksts
         Dažādi.ParaditF(f)
+        ' Mono raises no Activated here when the list's window saves or closes: this list is filled when it saves, if still open.
+        AddHandler f.ToolStripButton4.Click, Sub() If Not IsDisposed Then frmalgaAutorligumuIzmaksusar_saraksti_Activated(Me, EventArgs.Empty)
         If ID > 0 Then f.uzstadijumi(ID)
         Return f
     End Function
