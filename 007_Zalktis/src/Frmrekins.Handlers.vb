@@ -54,12 +54,14 @@ kluda:
 
     ''' <summary>
     ''' Opens the client card of the chosen client (a new one when none is chosen); the client list
-    ''' reloads on the next activation.
+    ''' reloads when the card closes, and on the next activation.
     ''' </summary>
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         Try
             ID_StarpFormu_Pārnese = If(cbx_Klients.SelectedValue Is Nothing, -1, CInt(cbx_Klients.SelectedValue))
             Dažādi.ParaditF(frmjklienti)
+            ' Mono raises no Activated here when the card closes on saving: the lists are filled then, if this window is open.
+            AddHandler frmjklienti.FormClosed, Sub() If Not IsDisposed Then Frmrekins_Activated(Me, EventArgs.Empty)
             JauninatKlientuSarakstu = True
         Catch ex As Exception
             ErrorSystem.KludaEx("Rēķina ievades klienta kartīte", ex)
@@ -73,6 +75,8 @@ kluda:
     Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click, Command7.Click, Command8.Click
         Try
             Dažādi.ParaditF(frmtekstusagatves)
+            ' Mono raises no Activated here when the templates window saves an edit or closes: the lists are filled when it saves, if this window is open.
+            AddHandler frmtekstusagatves.IGrid1.AfterCommitEdit, Sub() If Not IsDisposed Then Frmrekins_Activated(Me, EventArgs.Empty)
             frmtekstusagatves.Combo1.SelectedIndex = If(eventSender Is Command5, 8, If(eventSender Is Command7, 9, 10))
         Catch ex As Exception
             ErrorSystem.KludaEx("Rēķina ievades teksta sagataves", ex)

@@ -186,6 +186,8 @@ Friend Class frmgrama
             If DatuIegūšana.Valkurss(Combo5.Text, DateTimePicker1.Value) = 0 Then
                 MessageBox.Show("Nav noteikts valūtas kurss uz " & DateTimePicker1.Value.ToString("dd.MM.yyyy") & vbCrLf & "Lūdzu ievadiet !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Dažādi.ParaditF(frmValuta)
+                ' Mono raises no Activated here when frmValuta saves or closes: the amounts are worked out when it saves, if this window is open.
+                AddHandler frmValuta.Command1.Click, Sub() If Not IsDisposed Then frmgrama_Activated(Me, EventArgs.Empty)
                 Application.DoEvents()
                 frmValuta.Option2.Checked = True
                 frmValuta.uzstadijumi(Combo5.Text)
@@ -200,7 +202,8 @@ Friend Class frmgrama
     End Sub
 
     ''' <summary>
-    ''' A rate entered in frmValuta is picked up when the user comes back.
+    ''' A rate entered in frmValuta is picked up when the user comes back, and when frmValuta saves
+    ''' it (Combo5_SelectedIndexChanged).
     ''' </summary>
     Private Sub frmgrama_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated, DateTimePicker1.ValueChanged
         Try

@@ -46,8 +46,8 @@ Friend Class frmkontuplans
     End Sub
 
     ''' <summary>
-    ''' Reads the accounts again (also when the window comes back after an account change), the
-    ''' account shown staying picked.
+    ''' Reads the accounts again (also when the window comes back after an account change, and when
+    ''' frmkontamaina or frmkontamaina2 closes), the account shown staying picked.
     ''' </summary>
     Friend Sub ParaditSarakstu() Handles MyBase.Activated
         Try
@@ -185,10 +185,13 @@ Friend Class frmkontuplans
 
     Private Sub ToolStripButtonMaina_Click(sender As Object, e As EventArgs) Handles ToolStripButtonMaina.Click
         Dažādi.ParaditF(frmkontamaina)
+        ' Mono raises no Activated here when frmkontamaina (or frmkontamaina2) closes after the change: the list is read then, if still open.
+        AddHandler frmkontamaina.FormClosed, Sub() If Not IsDisposed Then ParaditSarakstu()
     End Sub
 
     Private Sub ToolStripButtonApvienot_Click(sender As Object, e As EventArgs) Handles ToolStripButtonApvienot.Click
         Dažādi.ParaditF(frmkontamaina2)
+        AddHandler frmkontamaina2.FormClosed, Sub() If Not IsDisposed Then ParaditSarakstu()
     End Sub
 
 End Class

@@ -390,6 +390,22 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub ClientSavedInTheCardTheInvoiceOpensIsOfferedByItAtOnce()
+        Formas.frmMain.mnurekins.PerformClick()
+        Dim f = Formas.frmMain.MdiChildren.OfType(Of Frmrekins)().Single()
+        ' Maximized, so the card covers it: closing the card raises no Activated here.
+        f.WindowState = FormWindowState.Maximized
+        f.Command4.PerformClick()
+        Dim k = Formas.frmjklienti
+        k.Text1.Text = "SIA Jauns klients"
+        k.Text3.Text = "40003000001"
+        k.ToolStripButtonSaglabat.PerformClick()
+        Application.DoEvents()
+        Dim id = Skaits("SELECT PersonalID FROM Personal WHERE NmrNr = '40003000001'")
+        Assert.Contains(id, CType(f.cbx_Klients.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PersonalID"))))
+    End Sub
+
+    <Fact>
     Public Sub EInvoiceEmailAndPaymentLinkMistakesAreRefusedWithTheirMessages()
         Dim f = Atvērt(New Frmrekins())
         f.cb_InvoiceTips.SelectedValue = 9

@@ -333,6 +333,22 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub RateSavedInTheWindowThePostingOpensIsUsedAtOnce()
+        Formas.frmMain.mnugrâmatojumi.PerformClick()
+        Dim g = Formas.frmgrama
+        g.DateTimePicker1.Value = New Date(2024, 3, 10)
+        g.Command2.PerformClick()
+        g.IGrid1.Cells(0, "1").Value = 100D
+        ' No USD rate on the date: the window opens frmValuta on it.
+        g.Combo5.SelectedItem = "USD"
+        Dim v = Formas.frmValuta
+        v.txtkurss.Text = "1.25"
+        v.Command1.PerformClick()
+        System.Windows.Forms.Application.DoEvents()
+        Assert.Equal(80D, CDec(g.IGrid1.Cells(0, "2").Value))
+    End Sub
+
+    <Fact>
     Public Sub PostingIsRefusedWithoutClientOrWithAnAccountOutsideTheChart()
         Dim f = Atvērt(Formas.frmgrama)
         f.Text1.Text = "G-9"

@@ -224,6 +224,24 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub AdvanceReportSavedFromItsListShowsInTheListAtOnce()
+        OpenMainWindow()
+        Formas.frmMain.mnuavanss.PerformClick()
+        Dim avanss = Formas.Frmavans
+        avanss.Text1.Text = "AV-1"
+        avanss.cbxAvNorKonts.SelectedValue = "2380"
+        avanss.ToolStripButton1.PerformClick()
+        avanss.ToolStripButton4.PerformClick()
+        Dim saraksts = Formas.frmavansusaraksti
+        saraksts.IGrid1.SetCurCell(0, 1)
+        saraksts.ToolStripButton1.PerformClick()
+        avanss.Text1.Text = "AV-2"
+        avanss.ToolStripButton1.PerformClick()
+        System.Windows.Forms.Application.DoEvents()
+        Assert.Equal("AV-2", saraksts.IGrid1.Cells(0, 1).Value)
+    End Sub
+
+    <Fact>
     Public Sub ReceiptsAreListedWithTheirTotals()
         ' A receipt as frmkvits writes it (whose window opens only inside the main window): Tips 20,
         ' a goods line of Tips 1 and a VAT line of Tips 3.

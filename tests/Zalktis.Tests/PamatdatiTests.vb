@@ -174,6 +174,21 @@ Public Class PamatdatiTests
     End Sub
 
     <Fact>
+    Public Sub AccountChangedInKontaMainaShowsInTheChartAtOnce()
+        DatuIevade.AddAccount("2310", "Pircēju parādi", "EUR", 1, 0, "", "", 0, 0, 1)
+        Dim f = Izvēlne(Of frmkontuplans)(Formas.frmMain.mnukontuplans)
+        ' Maximized, so the window Konta maiņa opens covers it: closing that one raises no Activated here.
+        f.WindowState = FormWindowState.Maximized
+        f.ToolStripButtonMaina.PerformClick()
+        Dim m = Formas.frmkontamaina
+        m.Combo1.SelectedIndex = m.Combo1.FindString("2310")
+        m.Text1.Text = "2311"
+        m.Command1.PerformClick()
+        Application.DoEvents()
+        Assert.Equal({"2311"}, Enumerable.Range(0, f.IGrid1.Rows.Count).Select(Function(i) CStr(f.IGrid1.Cells(i, "1").Value)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub CurrencyAndRateEnteredInFrmValutaAreUsedByThePostingAndInvoiceWindows()
         Dim v = Izvēlne(Of frmValuta)(Formas.frmMain.mnuValûta)
         v.Option1.Checked = True
