@@ -257,7 +257,7 @@ Kluda:
 371:        ElseIf x.Name = "OrderedQuantity" Then
 372:            x.Read()
 373:            If Not x.NodeType = XmlNodeType.EndElement Then
-380:                IGrid1.Cells(IGrid1.Rows.Count - 1, "Daudzums").Value = x.Value
+380:                IGrid1.Cells(IGrid1.Rows.Count - 1, "Daudzums").Value = Zalktis_Citi.Dažādi.CipTxtToDec(x.Value)
 390:                x.Read()
 400:            End If
 580:        ElseIf x.Name = "Line" Then
@@ -318,8 +318,7 @@ Kluda:
     ''' per document. Datums = 1 dates the document with the import date, any other value uses the
     ''' order date. Cena selects the price: 0 gives zero, 1 gives Cena_pard, 2 to 4 give Cena_1 to
     ''' Cena_3. The revenue amount is Apalot(Cena × Daudzums), for example 2.50 × 4 = 10.00.
-    ''' Daudzums is stored as XML text, so CDec parses it with the current culture's decimal
-    ''' separator.
+    ''' Daudzums is read from the XML through CipTxtToDec, so "2.5" and "2,5" both give 2.5.
     ''' </summary>
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
         ' Document ID of the order currently being posted. Later rows with the same PNR reuse it.

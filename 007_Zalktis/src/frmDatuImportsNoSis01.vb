@@ -145,15 +145,15 @@ Public Class frmDatuImportsNoSis01
                     Dgv.Rows(Dgv.Rows.Count - 1).Cells("KlientsNr").Value = Convert.ToString(Row("CustomerRegNr"))
                     Dgv.Rows(Dgv.Rows.Count - 1).Cells("Darijums").Value = Convert.ToString(Row("TransactionType"))
                     Dgv.Rows(Dgv.Rows.Count - 1).Cells("PiegAdrese").Value = Convert.ToString(Row("ArrivalPlace"))
-                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("Neto").Value = Convert.ToDecimal(Row("Amount"))
-                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("Summa").Value = Convert.ToDecimal(Row("TotalAmount"))
+                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("Neto").Value = Dažādi.CipObjToDec(Row("Amount"))
+                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("Summa").Value = Dažādi.CipObjToDec(Row("TotalAmount"))
                     Dgv.Rows(Dgv.Rows.Count - 1).Cells("DTermins").Value = Convert.ToDateTime(Row("DueDate"))
                     PPRId = Convert.ToInt32(Row("PPR_Id"))
                     ' The VAT table is matched to its invoice through the PPR_Id column that
                     ' ReadXml adds for nested elements. Only the first VAT row per invoice is
                     ' read, and an invoice with no VAT row throws and ends the loop.
-                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("PVN%").Value = CDec(DS.Tables("VAT").Select("PPR_Id = " & PPRId)(0)("Rate"))
-                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("PVN").Value = CDec(DS.Tables("VAT").Select("PPR_Id = " & PPRId)(0)("VAT_Text"))
+                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("PVN%").Value = Dažādi.CipObjToDec(DS.Tables("VAT").Select("PPR_Id = " & PPRId)(0)("Rate"))
+                    Dgv.Rows(Dgv.Rows.Count - 1).Cells("PVN").Value = Dažādi.CipObjToDec(DS.Tables("VAT").Select("PPR_Id = " & PPRId)(0)("VAT_Text"))
 
                 Next
                 ' Resolves each customer and stores its id in the KlientsNr cell's Tag, which

@@ -195,32 +195,32 @@ Public Class frmDatuImportsNoSis02
             '''''''''''''''''''''''''''''''''''''''''
             ' Grāmatošanas ieraksts par preci
             '''''''''''''''''''''''''''''''''''''''''
-            If Convert.ToDecimal(Dgv.Rows(i).Cells("net_t1ex1").Value) <> 0 Or Convert.ToDecimal(Dgv.Rows(i).Cells("net_penalt").Value) <> 0 Then
+            If Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_t1ex1").Value) <> 0 Or Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_penalt").Value) <> 0 Then
                 ' The branches are tried in order and only the first non-zero one posts. Example:
                 ' net_t1ex1 100.00 and net_penalt 5.00 post 105.00 to accounts 8/9, and any EU or
                 ' 21% amounts on that row are then ignored.
-                summaBezNodoklim = Apalot(Convert.ToDecimal(Dgv.Rows(i).Cells("net_t1ex1").Value) + Convert.ToDecimal(Dgv.Rows(i).Cells("net_penalt").Value))
+                summaBezNodoklim = Apalot(Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_t1ex1").Value) + Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_penalt").Value))
                 DatuIevade.AddHronoKont(-1, hronoID, KontuIestatījumi(8), 1, KontuIestatījumi(9), "0", summaBezNodoklim, summaBezNodoklim, "", 1, "0", "rēķins", "", summaBezNodoklim, "", "", "")
 
-            ElseIf Convert.ToDecimal(Dgv.Rows(i).Cells("net_eu").Value) <> 0 Then
-                summaBezNodoklim = Apalot(Convert.ToDecimal(Dgv.Rows(i).Cells("net_eu").Value))
+            ElseIf Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_eu").Value) <> 0 Then
+                summaBezNodoklim = Apalot(Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_eu").Value))
                 DatuIevade.AddHronoKont(-1, hronoID, KontuIestatījumi(4), 1, KontuIestatījumi(5), "0", summaBezNodoklim, summaBezNodoklim, "", 1, "0", "rēķins", "", summaBezNodoklim, "", "", "")
 
 
                 ' The EU branch also writes a zero-amount VAT line on accounts 6/7.
                 DatuIevade.AddHronoKont(-1, hronoID, KontuIestatījumi(6), 0, KontuIestatījumi(7), "0", 0, 0, "0", 3, "0", "", "", 0, "0", "", "")
 
-            ElseIf Convert.ToDecimal(Dgv.Rows(i).Cells("net_21").Value) <> 0 And Convert.ToDecimal(Dgv.Rows(i).Cells("vat_21").Value) <> 0 Then
+            ElseIf Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_21").Value) <> 0 And Dažādi.CipObjToDec(Dgv.Rows(i).Cells("vat_21").Value) <> 0 Then
                 ' Unlike the branches above, the 21% amounts and sum_bc are posted as read,
                 ' without Apalot.
-                summaBezNodoklim = Convert.ToDecimal(Dgv.Rows(i).Cells("net_21").Value)
-                summaArNodokli = Convert.ToDecimal(Dgv.Rows(i).Cells("vat_21").Value)
+                summaBezNodoklim = Dažādi.CipObjToDec(Dgv.Rows(i).Cells("net_21").Value)
+                summaArNodokli = Dažādi.CipObjToDec(Dgv.Rows(i).Cells("vat_21").Value)
                 DatuIevade.AddHronoKont(-1, hronoID, KontuIestatījumi(0), 1, KontuIestatījumi(1), "0", summaBezNodoklim, summaBezNodoklim, "", 1, "0", "rēķins", "", summaBezNodoklim, "21", "", "")
 
                 DatuIevade.AddHronoKont(-1, hronoID, KontuIestatījumi(2), 0, KontuIestatījumi(3), "0", summaArNodokli, summaArNodokli, "21", 3, "0", "", "", 0, "21", "", "")
 
             Else
-                summaBezNodoklim = Convert.ToDecimal(Dgv.Rows(i).Cells("sum_bc").Value)
+                summaBezNodoklim = Dažādi.CipObjToDec(Dgv.Rows(i).Cells("sum_bc").Value)
                 DatuIevade.AddHronoKont(-1, hronoID, KontuIestatījumi(0), 1, KontuIestatījumi(1), "0", summaBezNodoklim, summaBezNodoklim, "", 1, "0", "rēķins", "", summaBezNodoklim, "-", "", "")
 
             End If

@@ -500,8 +500,8 @@ Public Class frmDatuImportsNoUniFiedPost
                         ' XML. Tables.Add throws if the XML already produced a table with either
                         ' name.
                         GDDS.Tables.Add("Kontejumi")
-                        ' Columns added without a type hold strings, so amounts are converted back
-                        ' with Convert.ToDecimal wherever they are read.
+                        ' Columns added without a type hold strings: the file's amounts go in through
+                        ' CipObjToDec and are read back with Convert.ToDecimal in the same culture.
                         GDDS.Tables("Kontejumi").Columns.Add("ItemEntry_ID")
                         GDDS.Tables("Kontejumi").Columns.Add("Description")
                         GDDS.Tables("Kontejumi").Columns.Add("ItemSum")
@@ -566,18 +566,18 @@ Public Class frmDatuImportsNoUniFiedPost
                             Dim ItemEntry_ID As Integer = Convert.ToInt32(dr.Item("ItemEntry_ID"))
                             GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemEntry_ID") = ItemEntry_ID
                             GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("Description") = Convert.ToString(dr.Item("Description"))
-                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemSum") = Convert.ToDecimal(dr.Item("ItemSum"))
-                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemTotal") = Convert.ToDecimal(dr.Item("ItemTotal"))
+                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemSum") = Zalktis_Citi.Dažādi.CipObjToDec(dr.Item("ItemSum"))
+                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemTotal") = Zalktis_Citi.Dažādi.CipObjToDec(dr.Item("ItemTotal"))
 
                             ' Each ItemEntry must have a matching VAT row, an ItemDetailInfo row
                             ' and an ItemReserve row named 'TaxCode', found through the
                             ' ItemEntry_Id column that ReadXml adds. If one is missing, the (0)
                             ' index throws and saving stops at this invoice.
-                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("VAT_VATRate") = Convert.ToDecimal(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATRate"))
+                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("VAT_VATRate") = Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATRate"))
 
                             GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemDetailsInfo_ItemUnit") = Convert.ToString(GDDS.Tables("ItemDetailInfo").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("ItemUnit"))
-                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemDetailsInfo_ItemAmount") = Convert.ToDecimal(GDDS.Tables("ItemDetailInfo").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("ItemAmount"))
-                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemDetailsInfo_ItemPrice") = Convert.ToDecimal(GDDS.Tables("ItemDetailInfo").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("ItemPrice"))
+                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemDetailsInfo_ItemAmount") = Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("ItemDetailInfo").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("ItemAmount"))
+                            GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("ItemDetailsInfo_ItemPrice") = Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("ItemDetailInfo").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("ItemPrice"))
                             GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("TaxCode") = Convert.ToString(GDDS.Tables("ItemReserve").Select("InformationName= 'TaxCode' AND ItemEntry_ID = " & ItemEntry_ID)(0).Item("InformationContent"))
 
                             ' Items with TaxCode e or o get rate -1, so their line carries -1 as
@@ -587,7 +587,7 @@ Public Class frmDatuImportsNoUniFiedPost
                                 GDDS.Tables("Kontejumi").Rows(GDDS.Tables("Kontejumi").Rows.Count - 1).Item("VAT_VATRate") = -1D
                             End If
 
-                            PVN_likme = Convert.ToDecimal(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATRate"))
+                            PVN_likme = Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATRate"))
                             TaxCodeV = Convert.ToString(GDDS.Tables("ItemReserve").Select("InformationName= 'TaxCode' AND ItemEntry_ID = " & ItemEntry_ID)(0).Item("InformationContent"))
                             ' Item VAT is summed per pair of rate and TaxCode. For example, two
                             ' items at rate 21 with code S and VAT 10.50 and 4.20 give one Tax row
@@ -595,11 +595,11 @@ Public Class frmDatuImportsNoUniFiedPost
                             ' follows the current culture, while Select expects a dot.
                             Dim drs() As DataRow = GDDS.Tables("Tax").Select("VatRate = " & PVN_likme.ToString.Replace(",", ".") & "AND TaxCode = '" & TaxCodeV & "'")
                             If drs.Length > 0 Then
-                                drs(0).Item("VatSum") = Convert.ToDecimal(drs(0).Item("VatSum")) + Convert.ToDecimal(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATSum"))
+                                drs(0).Item("VatSum") = Convert.ToDecimal(drs(0).Item("VatSum")) + Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATSum"))
                             Else
                                 GDDS.Tables("Tax").Rows.Add()
-                                GDDS.Tables("Tax").Rows(GDDS.Tables("Tax").Rows.Count - 1).Item("VATRate") = Convert.ToDecimal(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATRate"))
-                                GDDS.Tables("Tax").Rows(GDDS.Tables("Tax").Rows.Count - 1).Item("VATSum") = Convert.ToDecimal(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATSum"))
+                                GDDS.Tables("Tax").Rows(GDDS.Tables("Tax").Rows.Count - 1).Item("VATRate") = Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATRate"))
+                                GDDS.Tables("Tax").Rows(GDDS.Tables("Tax").Rows.Count - 1).Item("VATSum") = Zalktis_Citi.Dažādi.CipObjToDec(GDDS.Tables("VAT").Select("ItemEntry_Id = " & ItemEntry_ID)(0).Item("VATSum"))
                                 GDDS.Tables("Tax").Rows(GDDS.Tables("Tax").Rows.Count - 1).Item("TaxCode") = Convert.ToString(GDDS.Tables("ItemReserve").Select("InformationName= 'TaxCode' AND ItemEntry_ID = " & ItemEntry_ID)(0).Item("InformationContent"))
                             End If
                         Next

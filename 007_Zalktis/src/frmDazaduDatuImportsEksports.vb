@@ -167,7 +167,7 @@ ErrorHandler:
 440:            x.Read()
 441:            If x.NodeType <> XmlNodeType.EndElement Then
 
-460:                If IsNumeric(x.Value) Then
+460:                If IsNumeric(x.Value.Replace(".", Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)) Then
 470:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "9").Value = CipTxtToDec(x.Value)
 471:                Else
 472:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "9").Value = 0D

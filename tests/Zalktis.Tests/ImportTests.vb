@@ -462,6 +462,23 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub Sistema2FileWithDecimalDotsIsPostedInTheUsersCulture()
+        ' The users' culture, which start.sh gives the program (LANG=lv_LV.UTF-8); XML writes a dot.
+        Dim kultūra = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("lv-LV")
+        Try
+            Iestatīt(Formas.frmDatuImportsNoSistema02Uzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "2310", "5721", "2310", "6120")
+            Fails("sis2.xml", Saraksts("S2-1", "0", "80.50", "16.91"))
+            Dim f = Atvērt(Formas.frmDatuImportsNoSis02)
+            f.Button1.PerformClick()
+            f.Button2.PerformClick()
+            Assert.Equal({"S2-1 2310-6110 80.50", "S2-1 2310-5721 16.91"}, Žurnāls())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultūra
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HorizonInvoiceListPostsAnEuSupplyWithItsZeroVatLine()
         Iestatīt(Formas.frmDatuImportsNoSistema02Uzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "2310", "5721", "2310", "6120")
         Fails("horizon.xml", Saraksts("H-1", "75.00", "0", "0"))
