@@ -526,6 +526,21 @@ Public Class AlgaTests
     End Sub
 
     <Fact>
+    Public Sub RoyaltyListSavedInItsWindowShowsInTheListAtOnce()
+        OpenMainWindow()
+        Dim autors = DatuIevade.AddPersonal(-1, "Kalniņa", "Rīga", "Iela 3", "", "", "", "", "", "32333333337", "", "", 1, 0, "", "", 0, "Ilze", "LV-1001", 0, "", "", 1, 1, 0)
+        Formas.frmMain.AutoratrlīdzībasIzmaksuSarakstiToolStripMenuItem.PerformClick()
+        Dim saraksti = Formas.frmMain.MdiChildren.OfType(Of frmalgaAutorligumuIzmaksusar_saraksti)().Single()
+        saraksti.ToolStripButton1.PerformClick()
+        Dim f = Formas.frmMain.MdiChildren.OfType(Of frmalgaAutorligumuIzmaksuSaraksts)().Single()
+        f.Text2.Text = "AU-1"
+        f.IGrid1.Cells(f.PievienotRindu(), "PersonalID").Value = autors
+        f.ToolStripButton4.PerformClick()
+        Application.DoEvents()
+        Assert.Equal({"AU-1"}, Enumerable.Range(0, saraksti.IGrid1.Rows.Count).Select(Function(r) CStr(saraksti.IGrid1.Cells(r, 1).Value)))
+    End Sub
+
+    <Fact>
     Public Sub OtherPaymentsAreSavedPrintedAndSummedWithRoyalties()
         Dim ID = DatuIevade.AddPersonal(-1, "Kalniņa", "Rīga", "Iela 3", "", "", "", "", "", "32333333337", "", "", 1, 0, "", "", 0, "Ilze", "LV-1001", 0, "", "", 1, 1, 0)
         Dim f = Atvērt(Formas.frmCitasIzmaksas)
