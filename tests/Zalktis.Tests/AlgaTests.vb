@@ -436,28 +436,24 @@ Public Class AlgaTests
 
     <Fact>
     Public Sub TimesheetDayTypedWithADecimalCommaGivesThePayrollItsHalfHour()
-        ' The users' culture, which start.sh gives the program (LANG=lv_LV.UTF-8).
-        Dim kultūra = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("lv-LV")
-        Try
-            Dim ID = Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
-            Formas.frmdarbinieks.numStundasLikme.Value = 10D
-            Formas.frmdarbinieks.Saglabat()
-            Dim f = Atvērt(Formas.frmalgastabelej1)
-            f.DateTimePicker1.Value = Marts
-            f.Jauns()
-            ' 7,5 hours on 3 March, typed into the cell and committed as the user's edit is.
-            f.IGrid1.SetCurCell(0, "3")
-            GetType(TenTec.Windows.iGridLib.iGrid).GetMethod("StartEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.IGrid1, {"7,5"})
-            f.IGrid1.CommitEditCurCell()
-            f.Text1.Text = "T-03"
-            f.Saglabat()
-            AlguSaraksts("A-03")
-            Assert.Equal(167.5D, Alga(ID, "Faktstunda"))
-            Assert.Equal(1675D, Alga(ID, "Faktalgasstunda"))
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = kultūra
-        End Try
+        InTheUsersCulture(
+            Sub()
+                Dim ID = Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+                Formas.frmdarbinieks.numStundasLikme.Value = 10D
+                Formas.frmdarbinieks.Saglabat()
+                Dim f = Atvērt(Formas.frmalgastabelej1)
+                f.DateTimePicker1.Value = Marts
+                f.Jauns()
+                ' 7,5 hours on 3 March, typed into the cell and committed as the user's edit is.
+                f.IGrid1.SetCurCell(0, "3")
+                GetType(TenTec.Windows.iGridLib.iGrid).GetMethod("StartEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.IGrid1, {"7,5"})
+                f.IGrid1.CommitEditCurCell()
+                f.Text1.Text = "T-03"
+                f.Saglabat()
+                AlguSaraksts("A-03")
+                Assert.Equal(167.5D, Alga(ID, "Faktstunda"))
+                Assert.Equal(1675D, Alga(ID, "Faktalgasstunda"))
+            End Sub)
     End Sub
 
     <Fact>

@@ -53,6 +53,17 @@ Public MustInherit Class CompanyDatabase
         Return texts
     End Function
 
+    ''' <summary>Runs work in the users' culture, which start.sh gives the program (LANG=lv_LV.UTF-8).</summary>
+    Protected Shared Sub InTheUsersCulture(work As Action)
+        Dim kultūra = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("lv-LV")
+        Try
+            work()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultūra
+        End Try
+    End Sub
+
     Friend Shared Function RepositoryFile(relativePath As String) As String
         Dim folder = New IO.FileInfo(GetType(CompanyDatabase).Assembly.Location).Directory
         While Not IO.File.Exists(IO.Path.Combine(folder.FullName, relativePath))

@@ -451,31 +451,18 @@ Public Class ImportTests
     End Function
 
     <Fact>
-    Public Sub Sistema2InvoiceIsPostedOnTheAccountsOfItsVatRate()
-        Iestatīt(Formas.frmDatuImportsNoSistema02Uzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "2310", "5721", "2310", "6120")
-        Fails("sis2.xml", Saraksts("S2-1", "0", "60.00", "12.60"))
-        Dim f = Atvērt(Formas.frmDatuImportsNoSis02)
-        f.Button1.PerformClick()
-        f.Button2.PerformClick()
-        Assert.Equal({"S2-1 2310-6110 60.00", "S2-1 2310-5721 12.60"}, Žurnāls())
-        Assert.Equal(Klients, Skaits("SELECT PersonalID FROM Hrono WHERE Docnr = 'S2-1'"))
-    End Sub
-
-    <Fact>
-    Public Sub Sistema2FileWithDecimalDotsIsPostedInTheUsersCulture()
-        ' The users' culture, which start.sh gives the program (LANG=lv_LV.UTF-8); XML writes a dot.
-        Dim kultūra = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("lv-LV")
-        Try
-            Iestatīt(Formas.frmDatuImportsNoSistema02Uzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "2310", "5721", "2310", "6120")
-            Fails("sis2.xml", Saraksts("S2-1", "0", "80.50", "16.91"))
-            Dim f = Atvērt(Formas.frmDatuImportsNoSis02)
-            f.Button1.PerformClick()
-            f.Button2.PerformClick()
-            Assert.Equal({"S2-1 2310-6110 80.50", "S2-1 2310-5721 16.91"}, Žurnāls())
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = kultūra
-        End Try
+    Public Sub Sistema2InvoiceIsPostedOnTheAccountsOfItsVatRateFromDecimalDotsInTheUsersCulture()
+        ' XML writes a dot, whatever the culture of the program that reads it.
+        InTheUsersCulture(
+            Sub()
+                Iestatīt(Formas.frmDatuImportsNoSistema02Uzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "2310", "5721", "2310", "6120")
+                Fails("sis2.xml", Saraksts("S2-1", "0", "80.50", "16.91"))
+                Dim f = Atvērt(Formas.frmDatuImportsNoSis02)
+                f.Button1.PerformClick()
+                f.Button2.PerformClick()
+                Assert.Equal({"S2-1 2310-6110 80.50", "S2-1 2310-5721 16.91"}, Žurnāls())
+                Assert.Equal(Klients, Skaits("SELECT PersonalID FROM Hrono WHERE Docnr = 'S2-1'"))
+            End Sub)
     End Sub
 
     <Fact>

@@ -129,24 +129,20 @@ Public Class LedgerTests
 
     <Fact>
     Public Sub JournalPrintedFromItsWindowShowsDatesAndAmountsInTheUsersFormat()
-        ' The users' culture, which start.sh gives the program (LANG=lv_LV.UTF-8).
-        Dim kultūra = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("lv-LV")
-        Try
-            Gramatot(New Date(2024, 3, 10), "G-1", {100D, "7550", "5310"}, {20.5D, "5310", "2620"})
-            Dim h = Atvērt(Formas.frmhrono)
-            h.DateTimePicker1.Value = New Date(2024, 3, 1)
-            h.DateTimePicker2.Value = New Date(2024, 3, 31)
-            h.Command1.PerformClick()
-            h.btnDrukat.PerformClick()
-            Dim druka = PreviewTexts()
-            Assert.Contains("10.03.2024", druka)
-            Assert.Contains("20,50", druka)
-            Assert.Contains("120,50", druka)
-            Assert.Empty(Zinas.Teksti)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = kultūra
-        End Try
+        InTheUsersCulture(
+            Sub()
+                Gramatot(New Date(2024, 3, 10), "G-1", {100D, "7550", "5310"}, {20.5D, "5310", "2620"})
+                Dim h = Atvērt(Formas.frmhrono)
+                h.DateTimePicker1.Value = New Date(2024, 3, 1)
+                h.DateTimePicker2.Value = New Date(2024, 3, 31)
+                h.Command1.PerformClick()
+                h.btnDrukat.PerformClick()
+                Dim druka = PreviewTexts()
+                Assert.Contains("10.03.2024", druka)
+                Assert.Contains("20,50", druka)
+                Assert.Contains("120,50", druka)
+                Assert.Empty(Zinas.Teksti)
+            End Sub)
     End Sub
 
     <Fact>
