@@ -97,6 +97,10 @@ Friend Class Frmavans
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Saglabat()
+        ' Mono raises no Activated for an open list when this window saves or closes: it is filled now.
+        For Each saraksts As frmavansusaraksti In Application.OpenForms.OfType(Of frmavansusaraksti)().ToList()
+            saraksts.ParaditSarakstu()
+        Next
     End Sub
 
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click

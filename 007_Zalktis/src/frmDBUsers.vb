@@ -85,8 +85,8 @@ Public Class frmDBUsers
         Try
 
             ParaditF(frmDBUserDetails)
-            ' Mono raises no Activated here when the details window closes, so the list is filled then.
-            AddHandler frmDBUserDetails.FormClosed, AddressOf frmDBLietotaji_Activated
+            ' Mono raises no Activated here when the details window closes, so the list is filled then, if still open.
+            AddHandler frmDBUserDetails.FormClosed, Sub() If Not IsDisposed Then frmDBLietotaji_Activated(Me, EventArgs.Empty)
 
         Catch ex As Exception
             ErrorSystem.KludaEx("Button1_Click", ex)

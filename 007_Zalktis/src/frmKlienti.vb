@@ -2,7 +2,8 @@
 ''' Klientu saraksts (Pamatdati → Klientu saraksts): the clients of the kind chosen in ComboBox1
 ''' (the KlientsTipi groups of DB.GetFullKlientsList), the active ones or, with CheckBox1 cleared,
 ''' the inactive ones. "Jauns" and "Labot" open the client card (frmjklienti) for a new client or
-''' the row picked; the list is read again when the window comes back to the front.
+''' the row picked; the list is read again when the window comes back to the front and when the
+''' card opened from it closes.
 ''' </summary>
 Friend Class frmKlienti
 
@@ -61,12 +62,15 @@ Friend Class frmKlienti
     Private Sub ToolStripButtonJauns_Click(sender As Object, e As EventArgs) Handles ToolStripButtonJauns.Click
         ID_StarpFormu_Pārnese = -1
         Dažādi.ParaditF(frmjklienti)
+        ' Mono raises no Activated here when the card closes on saving: the list is read then, if still open.
+        AddHandler frmjklienti.FormClosed, Sub() If Not IsDisposed Then ParaditSarakstu()
     End Sub
 
     Private Sub ToolStripButtonLabot_Click(sender As Object, e As EventArgs) Handles ToolStripButtonLabot.Click
         If IzveletaisID() = -1 Then Exit Sub
         ID_StarpFormu_Pārnese = IzveletaisID()
         Dažādi.ParaditF(frmjklienti)
+        AddHandler frmjklienti.FormClosed, Sub() If Not IsDisposed Then ParaditSarakstu()
     End Sub
 
 End Class

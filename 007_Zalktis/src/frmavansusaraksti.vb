@@ -43,8 +43,6 @@ Friend Class frmavansusaraksti
         If IsNothing(IGrid1.CurRow) Then Exit Sub
         Dim ID As Integer = CInt(IGrid1.Cells(IGrid1.CurRow.Index, 0).Value)
         Dažādi.ParaditF(My.Forms.Frmavans)
-        ' Mono raises no Activated here when Frmavans saves or closes: the list is filled when it saves, if still open.
-        AddHandler My.Forms.Frmavans.ToolStripButton1.Click, Sub() If Not IsDisposed Then frmavansusaraksti_Activated(Me, EventArgs.Empty)
         Application.DoEvents()
         My.Forms.Frmavans.uzstadijumi(ID)
     End Sub

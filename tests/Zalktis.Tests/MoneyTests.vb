@@ -242,6 +242,23 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub AdvanceReportSavedAfterItsListIsOpenedShowsInTheMaximizedList()
+        OpenMainWindow()
+        Formas.frmMain.mnuavanss.PerformClick()
+        Dim avanss = Formas.Frmavans
+        avanss.ToolStripButton4.PerformClick()
+        Dim saraksts = Formas.frmavansusaraksti
+        ' Maximized behind Frmavans: no Activated reaches it when Frmavans saves or closes.
+        saraksts.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        avanss.Text1.Text = "AV-1"
+        avanss.cbxAvNorKonts.SelectedValue = "2380"
+        avanss.ToolStripButton1.PerformClick()
+        avanss.Close()
+        System.Windows.Forms.Application.DoEvents()
+        Assert.Equal("AV-1", saraksts.IGrid1.Cells(0, 1).Value)
+    End Sub
+
+    <Fact>
     Public Sub ReceiptsAreListedWithTheirTotals()
         ' A receipt as frmkvits writes it (whose window opens only inside the main window): Tips 20,
         ' a goods line of Tips 1 and a VAT line of Tips 3.

@@ -73,6 +73,8 @@ Public Class PamatdatiTests
     <Fact>
     Public Sub ClientEnteredInTheCardIsListedAndOfferedByTheInvoiceAndPostingWindows()
         Dim saraksts = Izvēlne(Of frmKlienti)(Formas.frmMain.mnupartneri)
+        ' Maximized, so the card covers it: its closing raises no Activated for the list here.
+        saraksts.WindowState = FormWindowState.Maximized
         saraksts.ToolStripButtonJauns.PerformClick()
         Dim k = Formas.frmjklienti
         k.ComboBox1.SelectedIndex = 0
@@ -88,7 +90,6 @@ Public Class PamatdatiTests
         Assert.Equal(0, Skaits("SELECT Tips FROM Personal WHERE PersonalID = " & id))
         Assert.Equal("info@klients.lv", DatuIegūšana.DabutPersonalInfo(id).AccessID)
 
-        saraksts.ParaditSarakstu()
         Dim rinda = Enumerable.Range(0, saraksts.IGrid1.Rows.Count).Single(Function(i) CInt(saraksts.IGrid1.Cells(i, "ID").Value) = id)
         Assert.Equal("SIA Jauns klients", saraksts.IGrid1.Cells(rinda, "Nosaukums").Value)
         Assert.Equal("Brīvības 10, Rīga", saraksts.IGrid1.Cells(rinda, "Adrese").Value)
@@ -101,6 +102,7 @@ Public Class PamatdatiTests
         k.Text12.Text = "67000000"
         k.ToolStripButtonSaglabat.PerformClick()
         Assert.Equal("67000000", DAL.SelectScalar("tests", "SELECT Telefons FROM Personal WHERE PersonalID = " & id))
+        Assert.Equal("67000000", saraksts.IGrid1.Cells(saraksts.IGrid1.CurRow.Index, "Telefons").Value)
         Assert.Equal(1, Skaits("SELECT COUNT(*) FROM Personal WHERE NmrNr = '40003000001'"))
 
         Dim r = Atvērt(New Frmrekins())
