@@ -5,6 +5,8 @@ Public Class frmDatuImportsNoMozello
     Public dt As New DataTable
     Private Sub Buttons_Click(sender As Object, e As EventArgs) Handles _
 Button1.Click
+        ' Mono's grid scrolled sideways fails to paint fewer columns, unless brought back to its first column first.
+        If Dgv.RowCount > 0 Then Dgv.CurrentCell = Dgv.Rows(0).Cells(0)
         Dgv.Columns.Clear()
         Dgv.ReadOnly = True
         dt.Clear()

@@ -30,6 +30,8 @@ Public Class frmDatuImportsNoSis02
         Dim i, a1 As Integer
         Try
             ' A data-bound grid throws on Rows.Clear, so the binding is dropped first.
+            ' Mono's grid scrolled sideways fails to paint after it, unless brought back to its first column.
+            If Dgv.RowCount > 0 Then Dgv.CurrentCell = Dgv.Rows(0).Cells(0)
             Dgv.DataSource = Nothing
             Dgv.Rows.Clear()
             Button2.Enabled = False
@@ -229,6 +231,7 @@ Public Class frmDatuImportsNoSis02
 
         ' Unbinding empties the grid, so the row check above stops the same invoices being posted
         ' twice.
+        If Dgv.RowCount > 0 Then Dgv.CurrentCell = Dgv.Rows(0).Cells(0)
         Dgv.DataSource = Nothing
     End Sub
 End Class
