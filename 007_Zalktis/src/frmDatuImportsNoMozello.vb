@@ -6,7 +6,9 @@ Public Class frmDatuImportsNoMozello
     Private Sub Buttons_Click(sender As Object, e As EventArgs) Handles _
 Button1.Click
         ' Mono's grid scrolled sideways fails to paint fewer columns, unless brought back to its first column first.
-        If Dgv.RowCount > 0 Then Dgv.CurrentCell = Dgv.Rows(0).Cells(0)
+        ' The new-row line (all the grid holds after Saglabāt) is left alone: made current, it starts a row through the binding,
+        ' and the grid then takes the next file's last line for its new row and hides it.
+        If Dgv.RowCount > 0 AndAlso Not Dgv.Rows(0).IsNewRow Then Dgv.CurrentCell = Dgv.Rows(0).Cells(0)
         Dgv.Columns.Clear()
         Dgv.ReadOnly = True
         dt.Clear()

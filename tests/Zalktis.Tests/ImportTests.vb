@@ -263,7 +263,7 @@ Public Class ImportTests
         Assert.Equal("Nav neviena ieimportēta ieraksta!", Zinas.Teksti.Last())
         Fails("cits.csv", """Order ID"",""Total""" & vbLf & """M-0"",""1""" & vbLf)
         f.Button1.PerformClick()
-        Fails("mozello.csv", """Order ID"",""Created at"",""Currency"",""Name"",""Company ID"",""VAT ID"",""Payment method"",""Payment reference"",""Discount Code"",""Shipping address"",""Total"",""Product name"",""Product quantity"",""Product price"",""Product SKU""" & vbLf &
+        Dim mozello = Fails("mozello.csv", """Order ID"",""Created at"",""Currency"",""Name"",""Company ID"",""VAT ID"",""Payment method"",""Payment reference"",""Discount Code"",""Shipping address"",""Total"",""Product name"",""Product quantity"",""Product price"",""Product SKU""" & vbLf &
                              """M-1"",""2024-03-05"",""EUR"",""SIA Pircējs"",""40000000002"",""LV40000000002"",""Karte"",""123"","""",""Tirgus 5, Rīga"",""24.20"","""","""","""",""""" & vbLf &
                              """M-1"","""",""EUR"","""","""","""","""","""","""","""","""",""Galds"",""2"",""24.20"",""G1""" & vbLf &
                              """M-1"","""",""EUR"","""","""","""","""","""","""","""","""",""PVN 21%"",""1"",""4.20"",""""" & vbLf)
@@ -274,6 +274,10 @@ Public Class ImportTests
         Assert.Equal("Iegrāmatošana ir pabeigta ar 1 grāmatojumiem!", Zinas.Teksti.Last())
         Assert.Equal({"M-1 2310-6110 20.00", "M-1 2310-5721 4.20"}, Žurnāls())
         Assert.Equal("Mozello pasūtījums", DAL.SelectScalar("tests", "SELECT Pamatojums FROM Hrono WHERE Docnr = 'M-1'"))
+        ' Loaded again after the save, the grid shows each of the file's lines above its new-row line.
+        Zinas.Faili.Enqueue(mozello)
+        f.Button1.PerformClick()
+        Assert.Equal({"", "Galds", "PVN 21%"}, f.Dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Product name").Value)))
     End Sub
 
     Private Const CostPocketFails As String = "<E_Invoice><Header><Date>2024-03-07</Date><Version>1.2</Version></Header>" &
