@@ -6,7 +6,7 @@ Public Class frmDatuImportsNoMozello
     Private Sub Buttons_Click(sender As Object, e As EventArgs) Handles _
 Button1.Click
         ' Mono's grid scrolled sideways fails to paint fewer columns, unless brought back to its first column first.
-        ' The new-row line (all the grid holds after Saglabāt) is left alone: made current, it starts a row through the binding,
+        ' The new-row line (all the grid holds for a file of just its header line) is left alone: made current, it starts a row through the binding,
         ' and the grid then takes the next file's last line for its new row and hides it.
         If Dgv.RowCount > 0 AndAlso Not Dgv.Rows(0).IsNewRow Then Dgv.CurrentCell = Dgv.Rows(0).Cells(0)
         Dgv.Columns.Clear()
@@ -284,6 +284,8 @@ Button1.Click
             ' check instead of booking again or adding KlientsID a second time.
             dt.Rows.Clear()
             dt.Columns.Clear()
+            ' Mono's grid keeps its columns when dt's are cleared: with none left, the emptied grid has nothing to scroll sideways.
+            Dgv.Columns.Clear()
         End Try
 
     End Sub

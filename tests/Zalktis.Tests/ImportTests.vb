@@ -274,7 +274,9 @@ Public Class ImportTests
         Assert.Equal("Iegrāmatošana ir pabeigta ar 1 grāmatojumiem!", Zinas.Teksti.Last())
         Assert.Equal({"M-1 2310-6110 20.00", "M-1 2310-5721 4.20"}, Žurnāls())
         Assert.Equal("Mozello pasūtījums", DAL.SelectScalar("tests", "SELECT Pamatojums FROM Hrono WHERE Docnr = 'M-1'"))
-        ' Loaded again after the save, the grid shows each of the file's lines above its new-row line.
+        ' Loaded again after the save, with the emptied grid dragged sideways first, the grid shows each of the file's lines above its new-row line.
+        Dim ritjosla = CType(GetType(DataGridView).GetProperty("HorizontalScrollBar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.Dgv), ScrollBar)
+        GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ritjosla, {New ScrollEventArgs(ScrollEventType.EndScroll, ritjosla.Maximum)})
         Zinas.Faili.Enqueue(mozello)
         f.Button1.PerformClick()
         Assert.Equal({"", "Galds", "PVN 21%"}, f.Dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Product name").Value)))
