@@ -125,9 +125,12 @@ namespace GrapeCity.ActiveReports.Core.Data.ExpressionInfo.Characters {
                 var str = value as string;
                 if (str != null) return str.ToCharArray();
             }
-            // Nullable targets skip this switch and fall through to TypeDescriptor, which handles
+            // Non-string values for nullable targets are converted to the underlying type. Nullable
+            // targets given strings skip this switch and fall through to TypeDescriptor, which handles
             // Nullable<T> via its nullable converter. TypeCode.Object returns the value unchanged
             // even though it is not an instance of the type.
+            if (value is IConvertible && !(value is string) && IsNullable(type))
+                return ToType(value, Nullable.GetUnderlyingType(type));
             if (value is IConvertible && !IsNullable(type)) {
                 switch (Type.GetTypeCode(type)) {
                     case TypeCode.Object:
@@ -181,8 +184,8 @@ namespace GrapeCity.ActiveReports.Core.Data.ExpressionInfo.Characters {
                         throw new InvalidCastException();
                 }
             }
-            // Reached for non-IConvertible values and nullable targets. The converter throws
-            // NotSupportedException when it cannot convert from the value's type.
+            // Reached for non-IConvertible values and for strings given to nullable targets. The
+            // converter throws NotSupportedException when it cannot convert from the value's type.
             return TypeDescriptor.GetConverter(type).ConvertFrom(value);
         }
 
