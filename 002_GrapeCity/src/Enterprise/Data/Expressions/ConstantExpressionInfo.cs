@@ -578,9 +578,10 @@ namespace GrapeCity.Enterprise.Data.Expressions
 					//Is the hour valid?
 					if (hour > 12) return DateTimeResult.Fail;
 
-					// 12AM stays 12 and 12PM stays 12; 1PM becomes 13. Hours above 12 with AM or
+					// 12AM becomes 0 and 12PM stays 12; 1PM becomes 13. Hours above 12 with AM or
 					// PM are rejected.
 					if (hasPM && hour < 12) hour = hour + 12;
+					if (!hasPM && hour == 12) hour = 0;
 					index++;
 
 					if (index >= s.Length) return DateTimeResult.Fail;
@@ -667,6 +668,7 @@ namespace GrapeCity.Enterprise.Data.Expressions
 				if (hour > 12) return DateTimeResult.Fail;
 
 				if (hasPM && hour < 12) hour = hour + 12;
+				if (!hasPM && hour == 12) hour = 0;
 				index++;
 
 				//We're done..
