@@ -89,7 +89,7 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
         {
             // Calls on a Type object are refused and give null, so reflection members cannot be
             // reached through expressions.
-            if (type == typeof(Type))
+            if (typeof(Type).GetTypeInfo().IsAssignableFrom(type))
                 return null;
 			
             var typeDef   = GetTypeDef(type);
@@ -397,7 +397,7 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
                 {
                     if (to == typeof(Char[]))
                         return ConvertibleMatch;
-                    if (IsPrimitive(from))
+                    if (IsPrimitive(to))
                         return ConvertibleMatch;
                     if (HasCastOp(from, to))
                         return ConvertibleMatch;
