@@ -156,10 +156,10 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
 
 		public static IDynamicObject LoadModule(IEnumerable<Assembly> assemblies)
 		{
-			// ToDictionary throws if two top-level names coincide, e.g. a global type and a root
-			// namespace with the same name.
+			// ToDictionary throws if two top-level names coincide ignoring case, e.g. a global type
+			// and a root namespace with the same name.
 			return new Module(LoadDynamicObjects(assemblies ?? Enumerable.Empty<Assembly>())
-				.ToDictionary(t => t.Name, t => (IDynamicObject) t));
+				.ToDictionary(t => t.Name, t => (IDynamicObject) t, StringComparer.OrdinalIgnoreCase));
 		}
 
 		private static IEnumerable<INamedDynamicObject> LoadDynamicObjects(IEnumerable<Assembly> assemblies)
