@@ -2693,8 +2693,8 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
     public static Variant operator /(Variant a, Variant b)
     {
       // Division. Integer operands are always divided as doubles, so 7/2 gives 3.5 and x/0 gives
-      // Infinity or NaN, not an error. Decimal dividends instead return an error on a zero
-      // divisor.
+      // Infinity or NaN, not an error. Decimal dividends, and integer dividends over a Decimal
+      // divisor, instead return an error on a zero divisor.
       switch (a.Type)
       {
         case VariantType.Error:
@@ -2754,7 +2754,8 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
             case VariantType.Float:
               return new Variant(a.Int64 / b.Float);
             case VariantType.Decimal:
-              return new Variant((decimal)(a.Int64) / b.Decimal);
+              return ((b.Decimal != decimal.Zero) ? new Variant((decimal)(a.Int64) / b.Decimal)
+                : Variant.InvalidOperationArgumentError_Divide);
             case VariantType.String:
             {
               double bResult;
@@ -2788,7 +2789,8 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
             case VariantType.Float:
               return new Variant(a.EnumValue / Variant.ToDouble(b.Float));
             case VariantType.Decimal:
-              return new Variant((decimal)(a.EnumValue) / b.Decimal);
+              return ((b.Decimal != decimal.Zero) ? new Variant((decimal)(a.EnumValue) / b.Decimal)
+                : Variant.InvalidOperationArgumentError_Divide);
             case VariantType.String:
             {
               double bResult;
@@ -2822,7 +2824,8 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
             case VariantType.Float:
               return new Variant(a.UInt64 / Variant.ToDouble(b.Float));
             case VariantType.Decimal:
-              return new Variant((decimal)(a.UInt64) / b.Decimal);
+              return ((b.Decimal != decimal.Zero) ? new Variant((decimal)(a.UInt64) / b.Decimal)
+                : Variant.InvalidOperationArgumentError_Divide);
             case VariantType.String:
             {
               double bResult;
@@ -4728,9 +4731,9 @@ namespace GrapeCity.Enterprise.Data.Expressions.Evaluation
             case VariantType.Bool:
             case VariantType.Int32:
             case VariantType.Int64:
-              // Int64 here reinterprets the float's raw bits rather than its numeric value,
-              // because the fields overlap. For example, 1.0f does not become 1.
-              return new Variant(Int64, newType);
+              // Convert.ToInt64 rounds half to even and throws OverflowException when the value is
+              // out of range.
+              return new Variant(Convert.ToInt64(Float), newType);
             case VariantType.UInt64:
               return new Variant(Convert.ToUInt64(Float));
             case VariantType.Double:
