@@ -98,7 +98,7 @@ namespace GrapeCity.Enterprise.Data.Expressions {
 		/// f(); this only raises collisions and stays consistent with Equals.
 		/// </summary>
 		public override int GetHashCode() {
-			return (MethodName != null ? MethodName.GetHashCode() : 0) ^
+			return (MethodName != null ? StringComparer.OrdinalIgnoreCase.GetHashCode(MethodName) : 0) ^
 				(Qualifier != null ? Qualifier.GetHashCode() : 0) ^
 				Arguments!.Aggregate(0, (a, b) => a ^ (b != null ? b.GetHashCode() : 0));
 		}
