@@ -72,8 +72,10 @@ namespace GrapeCity.Enterprise.Data.Expressions {
 			// compared ignoring case.
 			if(!Equals(this._qualifierName, identifier._qualifierName))
 				return false;
-			// The ZipEx extension is used here instead of Zip, and there is no explicit
+			// The ZipEx extension is used here instead of Zip, after an explicit
 			// argument-count check.
+			if(Arguments!.Length != identifier.Arguments!.Length)
+				return false;
 			return Arguments!.ZipEx(identifier.Arguments, Equals).All(t => t);
 		}
 
