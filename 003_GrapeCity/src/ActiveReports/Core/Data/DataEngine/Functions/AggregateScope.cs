@@ -11,7 +11,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 
     /// <summary>
     /// One node in the scope chain; it holds the aggregates this scope needs and finds the data
-    /// source for them through its parents.
+    /// source for them in its own provider or, failing that, through its parents.
     /// </summary>
     internal sealed class AggregateScope : IAggregateDataProvider
     {
@@ -106,20 +106,13 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 
         public AggregateFunction GetAggregateFunction(string fieldName)
         {
-            // A root scope asks its own provider; other scopes start with nothing and walk up.
-            IAggregateDataProvider dp = Parent == null ? aggregateDataProvider?.Invoke() : null;
-            for (var scope = Parent; scope != null; scope = scope.Parent)
+            // A scope asks its own provider first and walks up only when that gives nothing.
+            IAggregateDataProvider dp = aggregateDataProvider?.Invoke();
+            for (var scope = Parent; dp == null && scope != null; scope = scope.Parent)
             {
                 if (scope.aggregateDataProvider != null)
                 {
                     dp = scope.aggregateDataProvider();
-                }
-
-                // When an ancestor has no provider, this scope's own delegate is the fallback,
-                // tried at that step of the walk.
-                if (dp == null && aggregateDataProvider != null)
-                {
-                    dp = aggregateDataProvider();
                 }
 
                 if (dp != null)
