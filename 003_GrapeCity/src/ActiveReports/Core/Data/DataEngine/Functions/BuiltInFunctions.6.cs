@@ -234,10 +234,9 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 				    {
 					    case VariantType.eDouble:
 						    {
-							    // The type is already known to be a double, so the unchecked
-							    // getter skips conversion. With a single choice, only index 1
-							    // selects it.
-							    x = Variant.FromObject(VisualBasicReplacement.Interaction.Choose(v0.GetDoubleUnchecked(), new object[] { v1.ToObject() }));
+							    // The index is converted to a double whatever its type. With a
+							    // single choice, only index 1 selects it.
+							    x = Variant.FromObject(VisualBasicReplacement.Interaction.Choose((double)v0, new object[] { v1.ToObject() }));
 							    break;
 						    }
 
@@ -410,7 +409,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 
 				    case VariantType.eSingle:
 					    {
-						    return v0;
+						    return Variant.FromObject(Math.Abs(Convert.ToSingle(v0.ToObject())));
 					    }
 
 				    case VariantType.eFloat:
@@ -472,9 +471,13 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 				    // Integer types are already whole, so they are returned as they are.
 				    case VariantType.eInt32:
 				    case VariantType.eInt64:
-				    case VariantType.eSingle:
 					    {
 						    return v;
+					    }
+
+				    case VariantType.eSingle:
+					    {
+						    return Variant.FromObject((float)Math.Floor(Convert.ToSingle(v.ToObject())));
 					    }
 
 				    case VariantType.eDouble:
