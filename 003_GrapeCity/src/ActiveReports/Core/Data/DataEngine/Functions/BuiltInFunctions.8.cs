@@ -61,9 +61,9 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                                 res = new Variant(Math.Max(v0.GetInt32Unchecked(), v1.GetInt64Unchecked()));
                                 break;
                             case VariantType.UInt64:
-                                // Both operands are cast to long so the long overload is chosen,
-                                // because int and ulong have no common implicit type.
-                                res = new Variant(Math.Max((long)v0.GetInt32Unchecked(), (long)v1.GetUInt64Unchecked()));
+                                // int and ulong have no common implicit type, so the long overload
+                                // is used unless the ulong is above long.MaxValue.
+                                res = MaxSignedUnsigned(v0.GetInt32Unchecked(), v1.GetUInt64Unchecked());
                                 break;
                             case VariantType.Single:
                                 // An int and a float resolve to the float overload. Ints above
@@ -93,7 +93,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                                 res = new Variant(Math.Max(v0.GetInt64Unchecked(), v1.GetInt64Unchecked()));
                                 break;
                             case VariantType.UInt64:
-                                res = new Variant(Math.Max(v0.GetInt64Unchecked(), (long)v1.GetUInt64Unchecked()));
+                                res = MaxSignedUnsigned(v0.GetInt64Unchecked(), v1.GetUInt64Unchecked());
                                 break;
                             case VariantType.Single:
                                 // A long and a float also resolve to the float overload, so large
@@ -115,10 +115,10 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                         switch (v1.Type)
                         {
                             case VariantType.Int32:
-                                res = new Variant(Math.Max((long)v0.GetUInt64Unchecked(), (long)v1.GetInt32Unchecked()));
+                                res = MaxSignedUnsigned(v1.GetInt32Unchecked(), v0.GetUInt64Unchecked());
                                 break;
                             case VariantType.Int64:
-                                res = new Variant(Math.Max((long)v0.GetUInt64Unchecked(), v1.GetInt64Unchecked()));
+                                res = MaxSignedUnsigned(v1.GetInt64Unchecked(), v0.GetUInt64Unchecked());
                                 break;
                             case VariantType.UInt64:
                                 // Two ulongs use the ulong overload, so values above long.MaxValue
@@ -210,6 +210,11 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                         break;
                 }
                 return res;
+            }
+
+            private static Variant MaxSignedUnsigned(long a, ulong b)
+            {
+                return b > (ulong)long.MaxValue ? new Variant(b) : new Variant(Math.Max(a, (long)b));
             }
         }
     }
