@@ -183,10 +183,9 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 				{
 					return (v0.Type == VariantType.Error) ? v0 : v1;
 				}
-				// The Int32 overload is used if either the value or the base is Int32, so an Int64
-				// value paired with an Int32 base is narrowed by the (int) cast before formatting;
-				// the long overload is only reached when neither operand is Int32.
-				if (v0.Type == VariantType.Int32 || v1.Type == VariantType.Int32)
+				// The Int32 overload is used if either the value or the base is Int32, except that
+				// an Int64 value always goes through the long overload so it is not narrowed.
+				if (v0.Type == VariantType.Int32 || (v1.Type == VariantType.Int32 && v0.Type != VariantType.Int64))
 				{
 					return new Variant(Convert.ToString((int)v0, (int)v1));
 				}
