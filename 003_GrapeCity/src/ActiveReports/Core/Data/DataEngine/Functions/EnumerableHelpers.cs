@@ -32,8 +32,8 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions {
 					throw;
 				}
 
-				// Each retry calls GetEnumerator again; a failure rejected by the predicate
-				// propagates as is, otherwise the newest outer error replaces e.
+				// GetEnumerator is retried once; a failure rejected by the predicate propagates
+				// as is, otherwise the newest outer error that has an inner one replaces e.
 				while(true) {
 					try {
 						enumerator = source.GetEnumerator();
@@ -42,8 +42,9 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions {
 						if(predicate != null && !predicate(toe))
 							throw;
 
-						e = toe;
-						continue;
+						if(toe.InnerException != null)
+							e = toe;
+						throw e.InnerException;
 					}
 
 					// we failed to get enumerator an inner exception - throw the inner.
@@ -71,13 +72,12 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions {
 							// unchanged.
 							while(true) {
 								try {
-									if(!enumerator.MoveNext())
-										break;
+									enumerator.MoveNext();
 								}
 								catch(Exception toe) {
-									// When MoveNext succeeds after an earlier failure, the last
-									// matching error's inner exception is thrown rather than an
-									// item being yielded.
+									// When MoveNext succeeds or ends after an earlier failure, the
+									// last matching error's inner exception is thrown rather than an
+									// item being yielded or the sequence ending.
 									e = toe as TOuterException;
 									if(e == null || (predicate != null && !predicate(e)))
 										throw;
