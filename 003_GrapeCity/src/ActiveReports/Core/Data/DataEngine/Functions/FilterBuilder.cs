@@ -456,8 +456,8 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 				var ctx = source.First().ParentQueryContext;
 				var scope = valueFn(ctx);
 				var t = keyType[0];
-				// The parent value is converted to the field's type from the first row, so that
-				// dictionary equality matches.
+				// The parent value is converted to the field's type from the first row whose type
+				// is not the default type, so that dictionary equality matches.
 				if (scope.Type != t)
 					scope = scope.ConvertTo(t);
 				if (map.TryGetValue(scope, out List<T> members))
@@ -475,17 +475,16 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 		{
 			var map = new Dictionary<EFE.Variant, List<T>>();
 			var flag = false;
-			// keyType is shared with the caller's closure and is reset before it is filled. Only
-			// the first member's type is recorded, and only when it is not the default type.
+			// keyType is shared with the caller's closure and is reset before it is filled. The
+			// type of the first member whose type is not the default type is recorded.
 			keyType[0] = default;
 			foreach (var member in source)
 			{
 				var val = field(member);
-				if (!flag)
+				if (!flag && val.Type != default)
 				{
 					flag = true;
-					if (val.Type != default)
-						keyType[0] = val.Type;
+					keyType[0] = val.Type;
 				}
 				if (map.TryGetValue(val, out var list))
 					list.Add(member);
@@ -560,8 +559,8 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 						// the slot is still unset, so later members are checked again to fill it.
 						if (t != default)
 							keyTypes[i] = t;
-						else
-							flag = keyTypes[i] != default;
+						else if (keyTypes[i] == default)
+							flag = false;
 					}
 				}
 				if (map.TryGetValue(vals, out var list))
