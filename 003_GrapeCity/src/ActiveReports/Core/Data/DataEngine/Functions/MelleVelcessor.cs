@@ -135,7 +135,7 @@ using Parameter = GrapeCity.Enterprise.Data.DataEngine.Definitions.Parameter;
 
 		private static Func<Pair<Region>> ProcessDataSet(Region region, DataSet ds, AggregateScope scope, Func<Pair<Content>> contentFn, Filter[] filters)
 		{
-			var parameterRes = ds.Parameters.Select(p => new Parameter(p.Name, scope.RequestExpression(p.Value)));
+			var parameterRes = ds.Parameters.Select(p => new Parameter(p.Name, scope.RequestExpression(p.Value))).ToArray();
 
 			return () =>
 			{
