@@ -170,11 +170,11 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
             public Record Record => _record;
 
             /// <summary>
-            /// The requested scopeId is ignored; the copy keeps this context's own ScopeId and the
+            /// The copy takes the requested scopeId and keeps the
             /// record's own index.
             /// </summary>
             public override QueryContext MakeContext(int? scopeId = null)
-                => new ForkableContext(Context, ParentQueryContext, Record, ScopeId);
+                => new ForkableContext(Context, ParentQueryContext, Record, scopeId);
 
             public ForkableContext Fork() => this;
 
