@@ -81,10 +81,11 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
             return items;
         }
         /// <summary>
-        /// Flags the key of an item whose upward walk returns to a key it already visited. Keys
-        /// reached by earlier walks go into fullSet and end later walks, so usually one key per
-        /// cycle is flagged. For 1→2 and 2→1, the walk from 1 visits 2 and then meets 1 again, so 1
-        /// is flagged. The walk from 2 stops at 1, which is already in fullSet.
+        /// Flags the already visited key that an item's upward walk returns to, so a cycle member
+        /// is flagged even when the walk starts outside the cycle. Keys reached by earlier walks go
+        /// into fullSet and end later walks, so usually one key per cycle is flagged. For 1→2 and
+        /// 2→1, the walk from 1 visits 2 and then meets 1 again, so 1 is flagged. The walk from 2
+        /// stops at 1, which is already in fullSet.
         /// </summary>
         private static HashSet<TKey> FindCircularKeys<TKey, T>(IEnumerable<Entry<TKey, T>> src)
             where TKey : struct
@@ -105,7 +106,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                 {
                     if (set.Contains(parent.ParentKey))
                     {
-                        badKeys.Add(i.Key);
+                        badKeys.Add(parent.ParentKey.Value);
                         break;
                     }
                     parent = lookup[parent.ParentKey.Value];
