@@ -884,7 +884,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                 }
 
                 return current == null || current.Scope.IsEmpty
-                    ? (((TablixContext)this).Column == null ? Variant.Zero : new Variant(GetClosestNonZeroLevel()))
+                    ? ((this as TablixContext)?.Column == null ? Variant.Zero : new Variant(GetClosestNonZeroLevel()))
                     : new Variant(current.Level);
             }
 
