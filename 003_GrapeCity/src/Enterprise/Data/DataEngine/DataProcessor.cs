@@ -102,9 +102,9 @@ namespace GrapeCity.Enterprise.Data.DataEngine
             var evalContext = new QueryContext.EmptyScopeNode(provider, QueryContext.CreateLookup(report, provider, ctx), ctx, null);
             var regionMakerFn = RegionFactory.MakeSimpleRegionFn(null, queryResult.Aggregate);
             var aggregateTree = regionMakerFn(QueryContext.ChildContext.FromRecordSet(evalContext, null));
-            // The report itself is passed in place of the aggregate definition, and there is no
+            // The processed aggregate query is passed as the aggregate definition, and there is no
             // interactive state or context factory.
-            var result = RegionBuilder2.Generate(queryResult.Result, report, aggregateTree, null, null, null);
+            var result = RegionBuilder2.Generate(queryResult.Result, queryResult.Aggregate, aggregateTree, null, null, null);
             return result;
         }
 
