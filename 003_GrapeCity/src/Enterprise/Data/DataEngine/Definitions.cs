@@ -742,8 +742,8 @@ namespace GrapeCity.Enterprise.Data.DataEngine
 				IEnumerable<Sort> sort, Content groupContent, bool handleEmptyGroups = false)
 				: base(name, filters, content)
 			{
-				// Group is stored as given and may be null, but PropertiesEquals calls
-				// Group.Equals without a null check.
+				// Group is stored as given and may be null; PropertiesEquals compares it with
+				// the static Equals.
 				Group = group;
 				Sort = (sort ?? new Sort[0]).ToArray();
 				GroupContent = groupContent ?? Content.Empty;
@@ -759,6 +759,8 @@ namespace GrapeCity.Enterprise.Data.DataEngine
 			public List(string name, Content content, IEnumerable<Filter> filters)
 				: base(name, filters, content)
 			{
+				Sort = new Sort[0];
+				GroupContent = Content.Empty;
 			}
 
 			/// <summary>
@@ -800,7 +802,7 @@ namespace GrapeCity.Enterprise.Data.DataEngine
 				var o = (List)other;
 				// Sort is compared in order, so the same keys in another order make a different
 				// list.
-				return Group.Equals(o.Group)
+				return Equals(Group, o.Group)
 				       && ArrayHelpers.SequenceEquals(Sort, o.Sort)
 				       && GroupContent.Equals(o.GroupContent);
 			}
@@ -808,8 +810,8 @@ namespace GrapeCity.Enterprise.Data.DataEngine
 			/// <inheritdoc />
 			public override int GetHashCode()
 			{
-				// Each part may be null when the short constructor was used, so each one falls
-				// back to 0.
+				// Group may be null, so it falls back to 0; the other parts fall back to 0 too
+				// if null.
 				return base.GetHashCode()
 				       ^ (Group?.GetHashCode() ?? 0)
 				       ^ (Sort != null ? EvalHashCode(Sort) : 0)
@@ -823,8 +825,7 @@ namespace GrapeCity.Enterprise.Data.DataEngine
 			[EditorBrowsable(EditorBrowsableState.Never)]
 			public bool ShouldSerializeSort()
 			{
-				// Sort is null on lists from the short constructor, so this reads Length on a null
-				// array for them.
+				// The short constructor sets Sort to an empty array, so Length is always readable.
 				return Sort.Length > 0;
 			}
 
