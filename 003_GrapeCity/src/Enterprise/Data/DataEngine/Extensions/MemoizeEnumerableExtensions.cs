@@ -115,9 +115,14 @@ namespace GrapeCity.Enterprise.Data.DataEngine.Extensions
 					if (_exception != null)
 						throw _exception;
 
-					// A null enumerator means the source was finished or disposed, so there is
-					// nothing more to read.
-					if (_enumerator == null) return;
+					// A null enumerator means the source was finished or disposed; a finished
+					// source has nothing more to read, a disposed buffer cannot be read.
+					if (_enumerator == null)
+					{
+						if (!_cached)
+							throw new ObjectDisposedException(string.Empty);
+						return;
+					}
 
 					try
 					{
