@@ -141,7 +141,7 @@ namespace Lorlarex.EInvoicing.Tests
             Assert.Equal("Pirmā; otrā", ubl.Note.Single().Value);
             PartyType seller = ubl.AccountingSupplierParty.Party;
             Assert.Equal("9939:LV40003000000", seller.EndpointID.schemeID + ":" + seller.EndpointID.Value);
-            Assert.Equal("Brīvības iela 1, , 2. stāvs, , ", seller.PostalAddress.AddressLine.Single().Line.Value);
+            Assert.Equal("Brīvības iela 1, 2. stāvs", seller.PostalAddress.AddressLine.Single().Line.Value);
             Assert.Equal("LV40003000000", seller.PartyTaxScheme.Single().CompanyID.Value);
             Assert.Equal("40003000000", seller.PartyLegalEntity.Single().CompanyID.Value);
             Assert.Empty(ubl.AccountingCustomerParty.Party.PartyTaxScheme);

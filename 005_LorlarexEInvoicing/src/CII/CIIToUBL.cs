@@ -73,15 +73,15 @@ namespace Lorlarex.EInvoicing.CII
                         {
                             new CommonAggregateComponents.AddressLineType
                             {
-                                // Blank address lines come back as null, and string.Join writes
-                                // null as an empty string, so a blank LineTwo between two filled
-                                // lines still leaves a doubled ", , " separator.
-                                Line = string.Join(", ", 
+                                // Blank address lines come back as null and are dropped before
+                                // joining, so a blank LineTwo between two filled lines leaves no
+                                // doubled ", , " separator.
+                                Line = string.Join(", ", new[] {
                                 NoWhitespace(party?.PostalTradeAddress?.LineOne?.Value),
                                 NoWhitespace(party?.PostalTradeAddress?.LineTwo?.Value),
                                 NoWhitespace(party?.PostalTradeAddress?.LineThree?.Value),
                                 NoWhitespace(party?.PostalTradeAddress?.LineFour?.Value), 
-                                NoWhitespace(party?.PostalTradeAddress?.LineFive?.Value))
+                                NoWhitespace(party?.PostalTradeAddress?.LineFive?.Value) }.Where(s => s != null))
                             }
                         }
                         : null
