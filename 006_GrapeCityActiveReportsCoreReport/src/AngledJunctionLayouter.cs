@@ -74,9 +74,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     }
                     else
                     {
-                        // Non-rtl swapped diagonals move only x, with left and right reversed
+                        // Non-rtl swapped diagonals move x and y, with left/right and top/bottom reversed
                         // relative to the rtl branch.
                         transformedArrowCenter.x = yPosition > 0 ? box.left : box.right;
+                        transformedArrowCenter.y = xPosition > 0 ? box.top : box.bottom;
                     }
                 }
                 else
