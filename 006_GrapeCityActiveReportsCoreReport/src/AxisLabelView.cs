@@ -95,9 +95,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
 			internal void CollectMatchingItem(IAxisView axisView, IHitItem hitItem)
 			{
-				// This tests the owning view, not the visited axis, so each visited axis is
-				// appended, as null when it is not a ChartSeries4.
-				if (this.View is ChartSeries4)
+				// This tests the visited axis, so only visited axes that are ChartSeries4 are
+				// appended.
+				if (axisView is ChartSeries4)
 				{
 					ChartSeries4[] added = new ChartSeries4[EmbeddedArrays.GetInt(1)];
 					added[EmbeddedArrays.GetInt(0)] = axisView as ChartSeries4;
