@@ -87,7 +87,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			{
 				// All() is true for an empty plot array, so an axis without plots counts as
 				// swapped.
-				var swapAxes = plots.All(p => p.Config.SwapAxes);
+				var swapAxes = plots?.All(p => p.Config.SwapAxes) ?? true;
 				// The category axis is X normally and Y when every plot swaps axes; multi-row
 				// labels apply only there.
 				if (axis.Type == Definition.AxisType.X && !swapAxes || axis.Type == Definition.AxisType.Y && swapAxes)
