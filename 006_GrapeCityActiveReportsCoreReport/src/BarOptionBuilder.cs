@@ -9,11 +9,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 		{
 			return new FunnelOptions
 			{
-				bottomWidth = double.IsNaN(config?.BottomWidth ?? 0) ? (double?)null : config.BottomWidth,
-				neckHeight = double.IsNaN(config?.NeckHeight ?? 0) ? (double?)null : config.NeckHeight,
-				topWidth = double.IsNaN(config?.TopWidth ?? 0) ? (double?)null : config.TopWidth,
-				width = double.IsNaN(config?.Width ?? 0) ? (double?)null : config.Width,
-				overlap = double.IsNaN(config?.Overlap ?? 0) ? (double?)null : config.Overlap
+				bottomWidth = double.IsNaN(config?.BottomWidth ?? double.NaN) ? (double?)null : config.BottomWidth,
+				neckHeight = double.IsNaN(config?.NeckHeight ?? double.NaN) ? (double?)null : config.NeckHeight,
+				topWidth = double.IsNaN(config?.TopWidth ?? double.NaN) ? (double?)null : config.TopWidth,
+				width = double.IsNaN(config?.Width ?? double.NaN) ? (double?)null : config.Width,
+				overlap = double.IsNaN(config?.Overlap ?? double.NaN) ? (double?)null : config.Overlap
 			};
 		}
 		public static PlotBarOptions GetPlotBarOption(RenderComponent.IPlot plot)
@@ -31,11 +31,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			{
 				return new PlotBarOptions
 				{
-					bottomWidth = double.IsNaN(item?.BottomWidth ?? 0) ? (double?)null : item.BottomWidth,
-					neckHeight = double.IsNaN(item?.NeckHeight ?? 0) ? (double?)null : item.NeckHeight,
-					topWidth = double.IsNaN(item?.TopWidth ?? 0) ? (double?)null : item.TopWidth,
-					width = double.IsNaN(item?.Width ?? 0) ? (double?)null : item.Width,
-					overlap = double.IsNaN(item?.Overlap ?? 0) ? (double?)null : item.Overlap
+					bottomWidth = double.IsNaN(item?.BottomWidth ?? double.NaN) ? (double?)null : item.BottomWidth,
+					neckHeight = double.IsNaN(item?.NeckHeight ?? double.NaN) ? (double?)null : item.NeckHeight,
+					topWidth = double.IsNaN(item?.TopWidth ?? double.NaN) ? (double?)null : item.TopWidth,
+					width = double.IsNaN(item?.Width ?? double.NaN) ? (double?)null : item.Width,
+					overlap = double.IsNaN(item?.Overlap ?? double.NaN) ? (double?)null : item.Overlap
 				};
 			}
 		}
