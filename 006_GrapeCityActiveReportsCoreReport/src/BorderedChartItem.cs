@@ -80,9 +80,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 }
             }
 
-            // This is reached with an opaque fill and possibly no stroke width. Value then throws
-            // if strokeWidth is null.
-            double width = style.strokeWidth.Value;
+            // This is reached with an opaque fill and possibly no stroke width. A missing
+            // strokeWidth is then taken as zero.
+            double width = style.strokeWidth.GetValueOrDefault();
             // The shape is inset by part of the stroke on each side, and its size shrinks by the
             // full stroke width, so the line stays inside the rectangle.
             ShapeElement = new RectangleShape(rectangle.left + width / EmbeddedArrays.GetDouble(24), rectangle.top + width / EmbeddedArrays.GetDouble(24), rectangle.width - width, rectangle.height - width, style, null, null);
