@@ -42,7 +42,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if (string.IsNullOrEmpty(substr))
                 return -1;
 
-            int i = expression.IndexOf(substr);
+            int i = expression.IndexOf(substr, (int) Math.Min(Math.Max(index, 0), expression.Length));
             return i >= 0 && i >= index ? i : -1;
         }
 
@@ -56,8 +56,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if (substr == null)
                 return -1;
 
-            int idx = expression.LastIndexOf(substr);
             maxlastIndex = maxlastIndex < 0 ? 0 : maxlastIndex;
+            int idx = expression.Substring(0, (int) Math.Min(expression.Length, maxlastIndex + substr.Length)).LastIndexOf(substr);
             return idx >= 0 && maxlastIndex >= idx ? idx : -1;
         }
 
@@ -382,10 +382,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             int len = expression.Length;
             int s = (int) start, e = (int) end;
             
-            // Only the upper side is clamped here. Swapping the bounds makes substring(4, 1) equal
+            // Both bounds are clamped to the string. Swapping the bounds makes substring(4, 1) equal
             // substring(1, 4).
-            s = Math.Min(s, len);
-            e = Math.Min(e, len);
+            s = Math.Max(0, Math.Min(s, len));
+            e = Math.Max(0, Math.Min(e, len));
             
             if (s > e)
             {
