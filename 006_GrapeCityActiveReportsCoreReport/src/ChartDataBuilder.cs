@@ -121,10 +121,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                             var colorSeriesValue = ChartDataBuilder.AddLegendData(temp, plot.Definition.ColorSeries, plot.ColorLegend.PointCollection?[series, category], fieldvalue);
 							if (colorSeriesValue != null && !(colorlist.Contains(colorSeriesValue.ToString())))
 							{
-								// temp.Last() is assumed to be the colour field just added. If
-								// that key already existed, TryAdd does not append, and a
-								// different field is recorded.
-								colorlist.Add(temp.Last().Value.ToString());
+								// The colour legend value returned above is recorded, whether
+								// or not TryAdd appended a new key to the row.
+								colorlist.Add(colorSeriesValue.ToString());
 							}
 						}
 
