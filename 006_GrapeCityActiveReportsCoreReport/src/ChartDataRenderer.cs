@@ -82,12 +82,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     jsonData.Append("}");
                 }
                 //Append options for convert date/time data of local language
-                if (!string.IsNullOrEmpty(optionsData))
+                // A language that is not a known culture name leaves the DateTimeFormat block out.
+                var ci = TryGetCulture(optionsData); //Get culture info for date-time format
+                if (ci != null)
                 {
                     jsonData.Append(",\"DateTimeFormat\":{");
-                    // Throws CultureNotFoundException when the language is not a known culture
-                    // name.
-                    var ci = CultureInfo.GetCultureInfo(optionsData); //Get culture info for date-time format
                     var dtfi = ci.DateTimeFormat;
                     jsonData.Append(string.Format("\"Locale\":\"{0}\",", ci));
                     jsonData.Append("\"AMDesignator\":\"" + dtfi.AMDesignator + "\",");
@@ -129,6 +128,20 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 data.Name = "DvOptions";                
             }
             return data;
+        }
+
+        private static CultureInfo TryGetCulture(string name)
+        {
+            if (string.IsNullOrEmpty(name))
+                return null;
+            try
+            {
+                return CultureInfo.GetCultureInfo(name);
+            }
+            catch (CultureNotFoundException)
+            {
+                return null;
+            }
         }
 
         /// <summary>
