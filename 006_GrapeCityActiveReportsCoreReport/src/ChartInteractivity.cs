@@ -322,7 +322,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       // the legend is tested against it.
       foreach (IPlotModel plotModel in queryInterface.items.Select<ILegendItemModel, IPlotModel>((Func<ILegendItemModel, IPlotModel>) ChartInteractivity.GetRelatedPlotModel).Where<IPlotModel>((Func<IPlotModel, bool>) (a => a != null)).Distinct<IPlotModel>())
       {
-        if (plotModel != null)
+        if (plotModel != null && dic.ContainsKey(plotModel))
         {
           int num2 = 0;
           foreach (ILegendItemModel legend in queryInterface.items)
@@ -651,11 +651,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       // Wick rectangles are 45 twips (3 px) wide, and their left edge sits 1 px left of the body's
       // centre line, so the wick is centred on the body.
       float left = (float) (shape.leftTop.x + (shape.rightTop.x - shape.leftTop.x) / 2.0) - 1f;
-      if (high.HasValue && open < high.Value)
+      if (high.HasValue && open < high.Value && open != close)
       {
         double height = Math.Abs(shape.leftTop.y - shape.rightBottom.y);
-        // When open equals close the body range is 0, so the division yields an infinite or NaN
-        // top.
+        // When open equals close the body range is 0, so no wick rectangle is added.
         double bodyRange = Math.Abs(open - close);
         // The wick height is scaled by the body's pixel height divided by its value range. For
         // example, a body 20 px tall covering open 10 to close 20, with high 25, puts the top 20 *
@@ -663,7 +662,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         float top = (float) (shape.leftTop.y - height * (high.Value - open) / bodyRange);
         pathEx.AddRectangle(new RectangleF(left * 15f + layout.Left, top * 15f + layout.Top, 45f, ((float) shape.leftTop.y - top) * 15f));
       }
-      if (low.HasValue && close > low.Value)
+      if (low.HasValue && close > low.Value && open != close)
       {
         double height = Math.Abs(shape.leftTop.y - shape.rightBottom.y);
         double bodyRange = Math.Abs(open - close);
