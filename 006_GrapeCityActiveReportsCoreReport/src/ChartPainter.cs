@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Drawing;
+using System.Globalization;
 using System.Linq;
 using System.Numerics;
 
@@ -441,7 +442,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if (strokeDasharray?.ToString().Length > 1)
             {
                 pen.DashStyle = PenStyleEx.Custom;
-                pen.DashPattern = strokeDasharray.Split(',').Select(part => float.Parse(part)).ToArray();
+                pen.DashPattern = strokeDasharray.Split(',').Select(part => float.Parse(part, CultureInfo.InvariantCulture)).ToArray();
             }
 
             return pen;
@@ -473,9 +474,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     var parts = chartColor.color.ToString().Replace("(", "").Replace(")", "").Replace("rgba", "").Split(',');
                     // An rgba alpha of 1 or less is taken as a 0–1 fraction, for example 0.5 gives
                     // 127. A larger alpha is taken as 0–255 and multiplied by the opacity.
-                    if (double.Parse(parts[3]) <= 1d)
+                    if (double.Parse(parts[3], CultureInfo.InvariantCulture) <= 1d)
                     {
-                        color = Color.FromArgb((int)(255 * (double.Parse(parts[3]))), int.Parse(parts[0]), int.Parse(parts[1]), int.Parse(parts[2]));
+                        color = Color.FromArgb((int)(255 * (double.Parse(parts[3], CultureInfo.InvariantCulture))), int.Parse(parts[0]), int.Parse(parts[1]), int.Parse(parts[2]));
                     }
                     else
                     {
