@@ -38,9 +38,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 				do
 				{
 					// A self-closing element such as <Parameter Name="x"/> has no children and no
-					// end tag, so the loop stops here. Its Name attribute is not read, and the
-					// returned parameter has neither name nor value.
-					if (rdr.IsEmptyElement && rdr.LocalName == elementName) break;
+					// end tag, so the loop stops here. Its Name attribute is read first, and the
+					// returned parameter has a name but no value.
+					if (rdr.IsEmptyElement && rdr.LocalName == elementName)
+					{
+						if (rdr.HasAttributes) parameter.Name = rdr.GetAttribute("Name");
+						break;
+					}
 					// The name may come as an attribute on the opening element. A child Name
 					// element met later in the loop replaces it.
 					if (rdr.NodeType == XmlNodeType.Element && rdr.LocalName == elementName && rdr.HasAttributes)
