@@ -41,12 +41,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     if (encodingElement.IndexOf('}') > 0)
                     {
                         var parts = encodingElement.Split('}').Where(v => !string.IsNullOrEmpty(v)).ToArray();
-                        // Only the first ':' separates the key from the format. A format that
-                        // itself contains ':' is cut at that point, and a key followed by a bare
-                        // ':' with nothing after it leaves no format entry.
+                        // Only the first ':' separates the key from the format, so a format may
+                        // itself contain ':'. A key followed by a bare ':' gets an empty format.
                         if (parts[0].IndexOf(':') > 0)
                         {
-                            var formatInteger = parts[0].Split(':').Where(i => !string.IsNullOrEmpty(i)).Select(i => i.Trim()).ToArray();
+                            var formatInteger = parts[0].Split(new[] { ':' }, 2).Select(i => i.Trim()).ToArray();
                             elements.Add(ConvertEncodingtElements(formatInteger[0], encoding, plot, formatInteger[1]));
                         }
                         else
@@ -119,12 +118,15 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             switch (key)
             {
                 case "xField.name":
-                    // Line-like plots with no category grouping have no x category, so the value
-                    // placeholder stands in for x. ConvertFieldValueTemplates resolves it later.
+                    // Line-like plots with no category grouping have no x category. XY plots keep
+                    // the x placeholder, others let the value placeholder stand in for x;
+                    // ConvertFieldValueTemplates resolves either later.
                     if (plot.Type == PlotType.Line || plot.Type == PlotType.Scatter || plot.Type == PlotType.Bubble || plot.Type == PlotType.RadarBubble || plot.Type == PlotType.RadarScatter || plot.Type == PlotType.RadarLine)
                     {
                         if (plot.CategoryGroupings.Count == 0)
                         {
+                            if (plot.IsXYType())
+                                return new Tuple<string, string>("xField.name", string.Empty);
                             return new Tuple<string, string>("valueField.name", string.Empty);
                         }
                     }
