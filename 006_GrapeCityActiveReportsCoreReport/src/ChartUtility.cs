@@ -112,12 +112,12 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         public static IColorOption CreateColorOption(string a)
         {
-            // The colour is written as rgba with alpha as the raw 0-255 byte, for example
-            // "rgba(255,0,0,255)" for opaque red.
+            // The colour is written as rgba with alpha as a 0-1 fraction, for example
+            // "rgba(255,0,0,1)" for opaque red.
             var color = a.ToColor();
             return new ColorValue2(null, null, null)
             {
-                color = $"rgba({color.R},{color.G},{color.B},{color.A})"
+                color = $"rgba({color.R},{color.G},{color.B},{(color.A / 255.0).ToString(System.Globalization.CultureInfo.InvariantCulture)})"
             };
         }
 
