@@ -126,11 +126,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 context.Cancel.ThrowIfCancellationRequested();
 
                 PlotMember item = chartItems[index];
-                // Returns instead of skipping, so the first NoOutput member also suppresses every
-                // later member and the closing of an opened wrapper.
+                // NoOutput members are skipped; later members are still written.
                 if (item.DataElementOutput == Extensibility.Rendering.Components.DataElementOutput.NoOutput)
                 {
-                    return;
+                    continue;
                 }
 
                 // Static members have no group instances, so they are written without a collection
