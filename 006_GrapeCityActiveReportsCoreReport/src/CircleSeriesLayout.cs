@@ -36,9 +36,14 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             IAxisView horizontalAxisView = oIGroupView._horizontalAxisView();
             IAxisView verticalAxisView = oIGroupView._verticalAxisView();
             System.Nullable<double> value = this._value();
-            // Casting to double throws if the value can't be mapped, unlike the other layouts,
+            // A value that can't be mapped leaves the line out, as in the other layouts,
             // which check HasValue first.
-            radius = (double)horizontalAxisView._scaleModel._value(value);
+            System.Nullable<double> mapped = horizontalAxisView._scaleModel._value(value);
+            if (!mapped.HasValue)
+            {
+                return;
+            }
+            radius = mapped.Value;
 
             // Compute the math function.
             IPointData basePoints = ComputePoints(verticalAxisView as IRadialAxisView, radius);
@@ -80,6 +85,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
                 ArrayExtensions.Append<double>(xcoords, new[] { MathHelper.cos(theta) * value + polarAreaView.CenterX });
                 ArrayExtensions.Append<double>(ycoords, new[] { MathHelper.sin(theta) * value + polarAreaView.CenterY });
+            }
+            if (xcoords.Count > 1)
+            {
+                ArrayExtensions.Append<double>(xcoords, new[] { xcoords[0] });
+                ArrayExtensions.Append<double>(ycoords, new[] { ycoords[0] });
             }
 
             return new PathData(xcoords, ycoords);
