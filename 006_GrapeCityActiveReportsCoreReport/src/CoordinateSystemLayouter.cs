@@ -218,10 +218,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend {
 			var value = (double) origin;
 			var min = (double) minimum;
 			var max = (double) maximum;
-			// An axis whose origin sits at the minimum of the cross axis while placed at the top,
+			// An axis whose origin sits at the minimum of the cross axis while placed at the bottom,
 			// or at the maximum while placed at the right, lies on the plot edge. It is treated as
 			// not crossing, so the measuring code reserves its outside space.
-			if (value == min && axis._position() == Position.Top) {
+			if (value == min && axis._position() == Position.Bottom) {
 				return false;
 			}
 			if (value == max && axis._position() == Position.Right) {
