@@ -155,10 +155,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 				}
 				return null;
 			}
-			var result = (ChartValue)a;
+			ChartValue result = null;
 			foreach (var dimension in GetOrderedDimensions())
 			{
-				if (dimension._getDefinition()._getDefaultScaleType() == ValueScaleType.Ordinal)
+				if (dimension._getDefinition()?._getDefaultScaleType() == ValueScaleType.Ordinal)
 				{
 					continue;
 				}
@@ -197,7 +197,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 					return result;
 				}
 			}
-			return result;
+			return result ?? (ChartValue)a;
 		}
 
 		/// <summary>
