@@ -277,9 +277,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             {
                 //create unpivot transform
                 var values = plot.encodings.values?.Select(x => ((DataFieldOption2)x).field).ToList();
+                if (values == null || values.Count == 0)
+                {
+                    return;
+                }
                 // The value field names are joined with no separator to form the output value
-                // field. For example, "A" and "B" give "AB". Aggregate throws when the list is
-                // empty.
+                // field. For example, "A" and "B" give "AB". A plot without value fields was
+                // skipped above, so Aggregate never sees an empty list.
                 var unpivotFields = values.Aggregate((a, b) => a + b);
                 var outputAs = "unpivotData" + plot.name;
                 var category = ChartUtility.GetUnpivotName(plot.name);
