@@ -34,12 +34,12 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         private static string GetFontWeight(GrapeCity.ActiveReports.PageReportModel.FontWeight fontWeight)
         {
-            // Normal is mapped to W100 and Bolder to W900; other weights keep their own numeric
+            // Normal is mapped to W400 and Bolder to W900; other weights keep their own numeric
             // value, for example W700 gives "700".
             switch (fontWeight)
             {
                 case GrapeCity.ActiveReports.PageReportModel.FontWeight.Normal:
-                    fontWeight = GrapeCity.ActiveReports.PageReportModel.FontWeight.W100;
+                    fontWeight = GrapeCity.ActiveReports.PageReportModel.FontWeight.W400;
                     break;
                 case GrapeCity.ActiveReports.PageReportModel.FontWeight.Bolder:
                     fontWeight = GrapeCity.ActiveReports.PageReportModel.FontWeight.W900;
