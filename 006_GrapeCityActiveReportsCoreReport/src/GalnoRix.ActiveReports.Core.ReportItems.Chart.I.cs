@@ -114,10 +114,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         {
             get
             {
-                var report = GrapeCity.ActiveReports.PageReportModel.RomUtils.GetReportFromComponent(reportItem);
+                var report = reportItem == null ? null : GrapeCity.ActiveReports.PageReportModel.RomUtils.GetReportFromComponent(reportItem);
                 // The axis position within the plot area's axes builds the localisation key, for
                 // example "Chart1.Axis0.Title" for the first axis.
-                int index = ((Definition.Chart)reportItem).PlotArea.Axes.IndexOf(axis);
+                int index = reportItem == null ? -1 : ((Definition.Chart)reportItem).PlotArea.Axes.IndexOf(axis);
                 // Resources can override the title by that key; otherwise the definition's own
                 // title expression is used.
                 var titleExpr = reportItem == null ? axis.Title : GrapeCity.ActiveReports.PageReportModel.RomUtils.GetLocalizedValue(report, reportItem.Name + ".Axis" + index + ".Title", axis.Title, ExpressionInfo.FromString);
