@@ -135,8 +135,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
         }
 
         /// <summary>
-        /// Each channel, including alpha, is written as a 0–255 integer, so opaque red becomes
-        /// "rgba(255,0,0,255)".
+        /// Red, green and blue are written as 0–255 integers and alpha as a 0–1 fraction, so opaque
+        /// red becomes "rgba(255,0,0,1)".
         /// </summary>
         public static ChartOption CreateColorOption(this string value)
         {
@@ -144,7 +144,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
 
             return new ColorOption(default(JsonElement?), default(bool?), null)
             {
-                color = $"rgba({color.R},{color.G},{color.B},{color.A})"
+                color = $"rgba({color.R},{color.G},{color.B},{(color.A / 255d).ToString(CultureInfo.InvariantCulture)})"
             };
         }
 
