@@ -47,13 +47,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
             switch (borderStyle)
             {
                 case BorderDrawingStyle.dotted:
-                    return $"{strokeWidth}, {strokeWidth}";
+                    return System.FormattableString.Invariant($"{strokeWidth}, {strokeWidth}");
                 case BorderDrawingStyle.dashed:
-                    return $"{dashLength}, {strokeWidth}";
+                    return System.FormattableString.Invariant($"{dashLength}, {strokeWidth}");
                 case BorderDrawingStyle.dotdash:
-                    return $"{dashLength}, {strokeWidth}, {strokeWidth}, {strokeWidth}";
+                    return System.FormattableString.Invariant($"{dashLength}, {strokeWidth}, {strokeWidth}, {strokeWidth}");
                 case BorderDrawingStyle.dotdotdash:
-                    return $"{dashLength}, {strokeWidth}, {strokeWidth}, {strokeWidth}, {strokeWidth}, {strokeWidth}";
+                    return System.FormattableString.Invariant($"{dashLength}, {strokeWidth}, {strokeWidth}, {strokeWidth}, {strokeWidth}, {strokeWidth}");
                 default:
                     return "0";
             }
