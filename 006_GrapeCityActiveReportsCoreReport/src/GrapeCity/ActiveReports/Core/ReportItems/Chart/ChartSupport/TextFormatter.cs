@@ -22,7 +22,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
 
             if (string.IsNullOrEmpty(format))
             {
-                return value.ToString();
+                return value?.ToString() ?? string.Empty;
             }
       
             try
