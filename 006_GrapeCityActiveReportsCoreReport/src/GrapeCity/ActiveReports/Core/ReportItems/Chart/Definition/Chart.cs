@@ -114,8 +114,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Definition
                     expressions.Add(ds.Label.ConnectingLineStyle.Width);
                     expressions.Add(ds.Label.ConnectingLineStyle.Style);
                 }
-                expressions.Add(p.Config.BarLineStyle.Style);
-                expressions.Add(p.Config.BarLineStyle.Style);
+                expressions.Add(p.Config.BarLineStyle.Color);
+                expressions.Add(p.Config.BarLineStyle.Width);
                 expressions.Add(p.Config.BarLineStyle.Style);
 
                 // Group and sort expressions of both category and series groupings are collected,
