@@ -199,9 +199,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Rendering
             if (!string.IsNullOrWhiteSpace(itemFrame.tooltip.template))
             {
                 // If the first item is missing or is not a Dictionary<string, object>, tempItem is
-                // null and the next line throws.
+                // null and no lookup is made.
                 var tempItem = ((IEnumerable<object>)itemFrame.items).FirstOrDefault() as Dictionary<string, object>;
-                tempItem.TryGetValue(ToolTipTemplate.Trim('}', '{'), out var value);
+                object value = null;
+                tempItem?.TryGetValue(ToolTipTemplate.Trim('}', '{'), out value);
                 // ToolTip stays null when the key is absent or its value is null.
                 ToolTip = value?.ToString();
             }
