@@ -355,7 +355,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			double h = d + (MathHelper.PI / 2);
 			// The text angle is flipped by π until it lies within d ± π/2. This keeps the
 			// rectangle on the far side of the elbow, pointing away from the pie.
-			if (d < 0)
+			while (b > h)
 			{
 				b = b - MathHelper.PI;
 			}
