@@ -20,9 +20,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             }
             var c1 = (a == null ? null : a.quadrangleStyle);
             var c2 = (b == null ? null : b.quadrangleStyle);
-            // The same quadrangle style, including both absent, counts as equal without comparing
-            // the base markers, so markers that differ elsewhere still match here.
-            if (c1 == c2)
+            // The same quadrangle style, including both absent, counts as equal at once only when
+            // the base markers are equal as well; otherwise the full comparison below decides.
+            if ((c1 == c2) && StyleOptionUtils._isStyleOptionEquals( a, b))
             {
                 return true;
             }
