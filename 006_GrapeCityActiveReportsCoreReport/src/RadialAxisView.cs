@@ -395,13 +395,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 previous -= EmbeddedArrays.GetInt(1);
               }
 
-              while (next < minorTicks.Count && ArrayExtensions.indexOf<A>(majorTicks, ArrayExtensions.Get<A>(minorTicks, next)) < EmbeddedArrays.GetInt(0))
+              while (next < minorTicks.Count - EmbeddedArrays.GetInt(1) && ArrayExtensions.indexOf<A>(majorTicks, ArrayExtensions.Get<A>(minorTicks, next)) < EmbeddedArrays.GetInt(0))
               {
                 next += EmbeddedArrays.GetInt(1);
               }
 
-              // Unlike the tick builder, these reads assume both neighbor indexes are in range and
-              // that both map to a value.
+              // The loops above keep both neighbor indexes in range; unlike the tick builder,
+              // these reads assume that both map to a value.
               A previousTick = ArrayExtensions.Get<A>(minorTicks, previous);
               A nextTick = ArrayExtensions.Get<A>(minorTicks, next);
               angleValue = _scaleModel._value(previousTick);
@@ -465,8 +465,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       else
       {
         renderer.beginTransform();
-        ApplyAxisStyle(renderer);
         StyleBuilder._clearStyle(renderer);
+        StyleBuilder._applyStyle(renderer, CreateBaseLineStyle());
+        ApplyAxisStyle(renderer);
+        ChartStyleConverter._applyLineStyleFromStyleOption(renderer, GetLineStyle());
         A radius;
         if ((int) _position() == EmbeddedArrays.GetInt(2))
         {
@@ -476,8 +478,6 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         }
         else
         {
-          ChartStyleConverter._applyLineStyleFromStyleOption(renderer, GetLineStyle());
-          StyleBuilder._applyStyle(renderer, CreateBaseLineStyle());
           radius = _radius + lineWidth / EmbeddedArrays.GetDouble(24);
         }
 
