@@ -230,7 +230,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     // The inner arc runs from the end side back toward the start side; its
                     // direction flag follows the sign of the angular difference so a negative
                     // sweep still draws the right way round.
-                    var diffOfCornerRadians = topRightRadians - bottomRightRadians;
+                    var diffOfCornerRadians = bottomRightRadians - topRightRadians;
                     var innerCounterClockwise = diffOfCornerRadians < 0 ? 1 : 0;
                     pathCommands.Add(pathCommandBuilder._buildCanvasArcToPathCommand(cornerRadiusInner, cornerRadiusInner, 0, x, y, topRightRadians, diffOfCornerRadians, innerCounterClockwise));
                 }
@@ -259,7 +259,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     // The outer arc runs from the start side toward the end side, the opposite way
                     // to the inner arc, so the outline stays one closed loop without crossing
                     // itself.
-                    var diffOfCornerRadians = bottomLeftRadians - topLeftRadians;
+                    var diffOfCornerRadians = topLeftRadians - bottomLeftRadians;
                     var outerCounterClockwise = diffOfCornerRadians < 0 ? 1 : 0;
                     pathCommands.Add(pathCommandBuilder._buildCanvasArcToPathCommand(cornerRadiusOuter, cornerRadiusOuter, 0, x, y, bottomLeftRadians, diffOfCornerRadians, outerCounterClockwise));
                 }
