@@ -202,8 +202,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     if (this.preserveNull == false)
                     {
                         // This reads the config's own flag, not IsStrictMode, so the constructor
-                        // default never triggers this report, and a null config here would throw.
-                        if (converter._strictMode.HasValue && converter._strictMode.Value)
+                        // default never triggers this report, and a null config skips it.
+                        if (converter != null && converter._strictMode.HasValue && converter._strictMode.Value)
                         {
                             this.ReportConversionError(item, converter, (GrapeCity.DataVisualization.Chart.ErrorCode)EmbeddedArrays.GetInt(21));
                         }
@@ -374,9 +374,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 // null.
                 if (this.defaultValue != null)
                 {
-                    // This reads the config flag directly, so a null config throws, and the
+                    // This reads the config flag directly, so a null config accepts null, and the
                     // constructor default does not apply.
-                    if (converter._strictMode == true)
+                    if (converter != null && converter._strictMode == true)
                     {
                         this.ReportConversionError(json, converter, (GrapeCity.DataVisualization.Chart.ErrorCode)EmbeddedArrays.GetInt(16));
                         return false;
