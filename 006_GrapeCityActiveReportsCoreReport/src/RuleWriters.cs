@@ -57,16 +57,16 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 }
                 else
                 {
-                    // With no connector border, the connector width is zeroed under the style
-                    // path, not under text.
-                    str.Append(rule.AddRuleProperty("style.connectingLine.strokeWidth", 0));
+                    // With no connector border, the connector width is zeroed under the
+                    // connecting line style path used by text.
+                    str.Append(rule.AddRuleProperty("text.connectingLineStyle.strokeWidth", 0));
                 }
             }
             else if (plot.Definition.DataSeries.Count > 1)
             {
-                // An empty template clears the label for points that have no label value in
+                // A blank template clears the label for points that have no label value in
                 // multi-series plots.
-                str.Append(rule.AddRuleProperty("text.template", string.Empty));
+                str.Append(rule.AddRuleProperty("text.template", " "));
             }
         }
 
