@@ -104,7 +104,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             double deltaAngle = nextValue - previousValue;
             // Scales the spoke so its ends follow the straight chord between the bracketing ticks
             // instead of the circle; ratio is 1 when the two cosines match and grows as they part.
-            double ratio = MathHelper.cos(deltaAngle / 24) / MathHelper.cos(MathHelper.abs(nextValue - value - deltaAngle / 24));
+            double ratio = MathHelper.cos(deltaAngle / 2) / MathHelper.cos(MathHelper.abs(nextValue - value - deltaAngle / 2));
 
             // The outer end comes first, then the inner end.
             ArrayExtensions.Append<double>(xCoords, new[] { MathHelper.cos(value) * ratio * outerRadius + polarAreaView.CenterX });
