@@ -140,7 +140,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if (a == null)
                 return false;
             var a1 = a;
-            var a0 = a1 != null ? a1 == false : (bool?)null;
+            var a0 = a1 != null ? a1 == true : (bool?)null;
             return a0!.Value;
         }
 
