@@ -23,7 +23,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             // check whether the user has specified the Format
             else if (String.IsNullOrEmpty(formatMask))
             {
-                return value.ToString();
+                return value?.ToString() ?? String.Empty;
             }
             try
             {
