@@ -468,15 +468,17 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         listView._layout(painter, result, context);
 
         // The list height is taken off the top only when it is a small enough fraction of the
-        // layer height; its width is always taken off.
+        // layer height; otherwise its width is taken off.
         if (listView._getRectangle().height / aRect.height < EmbeddedArrays.GetDouble(129))
         {
           result.top += listView._getRectangle().height;
 
           result.height -= listView._getRectangle().height;
         }
-
-        result.width -= listView._getRectangle().width;
+        else
+        {
+          result.width -= listView._getRectangle().width;
+        }
       } 
 
       // Only a legend set not to overlap the chart hands back the reduced rectangle; otherwise the
