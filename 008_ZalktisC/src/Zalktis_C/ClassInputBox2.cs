@@ -37,6 +37,7 @@ namespace Zalktis_C
                 // Closing the drop-down on each key press keeps the list from hiding the
                 // autocomplete suggestions while the user types.
                 comboBox.KeyDown += Cbox_KeyDown;
+                comboBox.BindingContext = new BindingContext();
                 comboBox.DataSource = dtdati;
                 // The table must have at least two columns: column 0 gives the value written back
                 // to cbindex, column 1 the shown text; fewer columns throw and the dialog returns
