@@ -163,7 +163,7 @@ namespace Zalktis_C
 
         /// <summary>
         /// Writes the invoice fields to the console. UBLVersionID, ID, IssueDate, InvoiceTypeCode,
-        /// DocumentCurrencyCode and AccountingCost are read without null checks, so any of them
+        /// and DocumentCurrencyCode are read without null checks, so any of them
         /// being absent throws.
         /// </summary>
         public static void ReadInvoiceData0(InvoiceType invoice)
@@ -174,7 +174,7 @@ namespace Zalktis_C
             Console.WriteLine($"IssueDate: {invoice.IssueDate.Value}");
             Console.WriteLine($"InvoiceTypeCode: {invoice.InvoiceTypeCode.Value}");
             Console.WriteLine($"DocumentCurrencyCode: {invoice.DocumentCurrencyCode.Value}");
-            Console.WriteLine($"AccountingCost: {invoice.AccountingCost.Value}");
+            Console.WriteLine($"AccountingCost: {invoice.AccountingCost?.Value}");
 
             if (invoice.Note != null)
             {
@@ -360,9 +360,9 @@ namespace Zalktis_C
                     UBLMsgData.Supplier_CompanyName = invoice.AccountingSupplierParty.Party.PartyName?[0].Name;
                     UBLMsgData.Supplier_EndpointID = invoice.AccountingSupplierParty.Party.EndpointID?.Value;
                     UBLMsgData.Supplier_EndpointID_schemeID = invoice.AccountingSupplierParty.Party.EndpointID?.schemeID;
-                    // The ?. only guards a missing PostalAddress. A missing or empty AddressLine
-                    // list, or a missing Country, still throws and ends the whole read.
-                    UBLMsgData.Supplier_AddressLine = invoice.AccountingSupplierParty.Party.PostalAddress?.AddressLine[0].Line;
+                    // The ?. only guards a missing PostalAddress. A missing Country still throws
+                    // and ends the whole read.
+                    UBLMsgData.Supplier_AddressLine = (invoice.AccountingSupplierParty.Party.PostalAddress?.AddressLine?.Count > 0) ? invoice.AccountingSupplierParty.Party.PostalAddress.AddressLine[0].Line : null;
                     UBLMsgData.Supplier_CountyCode = invoice.AccountingSupplierParty.Party.PostalAddress?.Country.IdentificationCode.Value;
                 }
 
@@ -377,9 +377,9 @@ namespace Zalktis_C
                     UBLMsgData.Customer_AddressLine = invoice.AccountingCustomerParty.Party.PostalAddress?.StreetName;
                     UBLMsgData.Customer_CountyCode = invoice.AccountingCustomerParty.Party.PostalAddress?.Country.IdentificationCode.Value;
                     // The ?. guards only a null list. An empty PartyLegalEntity or PartyTaxScheme
-                    // list, or a null CompanyID, throws and ends the whole read.
-                    UBLMsgData.Customer_CompanyID = invoice.AccountingCustomerParty.Party.PartyLegalEntity?[0].CompanyID.Value;
-                    UBLMsgData.Customer_CompanyVATID = invoice.AccountingCustomerParty.Party.PartyTaxScheme?[0].CompanyID.Value;
+                    // list throws and ends the whole read.
+                    UBLMsgData.Customer_CompanyID = invoice.AccountingCustomerParty.Party.PartyLegalEntity?[0].CompanyID?.Value;
+                    UBLMsgData.Customer_CompanyVATID = invoice.AccountingCustomerParty.Party.PartyTaxScheme?[0].CompanyID?.Value;
                 }
 
                 if (invoice.PaymentMeans != null)
@@ -392,9 +392,8 @@ namespace Zalktis_C
                         // The PaymentID list may be null, which gives a null result here. An empty
                         // list throws instead, and the whole record is lost to the catch.
                         UBLMsgData.Payment_PaymentID = pm.PaymentID?[0].Value;
-                        // PayeeFinancialAccount is dereferenced without a null check, so a payment
-                        // means with no account throws and the whole method returns null.
-                        UBLMsgData.PaymentMeans_Account = pm.PayeeFinancialAccount.ID;
+                        // A payment means with no PayeeFinancialAccount gives a null account.
+                        UBLMsgData.PaymentMeans_Account = pm.PayeeFinancialAccount?.ID;
                     }
                 }
 
@@ -409,10 +408,9 @@ namespace Zalktis_C
 
                 if (invoice.LegalMonetaryTotal != null)
                 {
-                    // PrepaidAmount is read without a null check, so an invoice that has totals
-                    // but no prepaid amount throws. Compare the ?? 0 fallback in
+                    // A missing PrepaidAmount gives 0, matching the ?? 0 fallback in
                     // DeserializeInvoiceTypeToMsgData.
-                    UBLMsgData.LegalMonetaryTotal_PrepaidAmount = invoice.LegalMonetaryTotal.PrepaidAmount.Value;
+                    UBLMsgData.LegalMonetaryTotal_PrepaidAmount = invoice.LegalMonetaryTotal.PrepaidAmount?.Value ?? 0;
                 }
 
                 return UBLMsgData;
