@@ -70,7 +70,7 @@ namespace Zalktis_C
             {
                 // Lines are grouped by category and rate for the VAT breakdown; two lines S/21 at
                 // 100 and 50 give one row S/21 with 150, while S/12 starts its own row.
-                DataRow[] rows = dtLines.Select("TaxCategoryID = '" + line.TaxCategoryID + "' AND TaxPercent = " + line.TaxPercent);
+                DataRow[] rows = dtLines.Select("TaxCategoryID = '" + line.TaxCategoryID + "' AND TaxPercent = " + line.TaxPercent.ToString(System.Globalization.CultureInfo.InvariantCulture));
                 if(rows.Length != 0)
                 {
                     rows[0]["LineExtensionAmount"] = Convert.ToDecimal(rows[0]["LineExtensionAmount"]) + line.LineExtensionAmount;
@@ -181,7 +181,7 @@ namespace Zalktis_C
                     TaxExclusiveAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = TotalLineExtensionAmount },
                     TaxInclusiveAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = TotalPayableAmount },
                     PrepaidAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = MsgData.LegalMonetaryTotal_PrepaidAmount },
-                    PayableAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = TotalPayableAmount },
+                    PayableAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = TotalPayableAmount - MsgData.LegalMonetaryTotal_PrepaidAmount },
                 },
                 PaymentMeans = new List<PaymentMeansType>
                 {
@@ -275,7 +275,7 @@ namespace Zalktis_C
                             // allowance.
                             ChargeIndicator = item.CargeIndicator == 1,                            
                             AllowanceChargeReasonCode = new CodeType() {Value = "95" },
-                            BaseAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = item.LineExtensionAmount + item.Charge_Amount},
+                            BaseAmount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = item.CargeIndicator == 1 ? item.LineExtensionAmount - item.Charge_Amount : item.LineExtensionAmount + item.Charge_Amount},
                             MultiplierFactorNumeric = item.MultiplierFactorNumeric,
                             Amount = new AmountType { currencyID = MsgData.DocumentCurrencyCode, Value = item.Charge_Amount }
                         }
