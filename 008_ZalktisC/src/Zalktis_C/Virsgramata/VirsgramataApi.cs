@@ -19,13 +19,13 @@ namespace Zalktis_C.Virsgramata
             try
             {
                 string apiUrl = System.Configuration.ConfigurationManager.AppSettings["RegistryLookupUrl"] ?? "https://registry-lookup.example/api/v1/GetNameFromURN/";
-                var client = new System.Net.Http.HttpClient();
-                var httpContent = new
+                using var client = new System.Net.Http.HttpClient();
+                using var httpContent = new
              System.Net.Http.StringContent(System.Text.Json.JsonSerializer
                 .Serialize(URrequest), Encoding.UTF8, "application/json");
                 // Blocks on the async call through Result; exceptions arrive here wrapped in an
                 // AggregateException and are caught below.
-                var response = client.PostAsync(apiUrl, httpContent).Result;
+                using var response = client.PostAsync(apiUrl, httpContent).Result;
 
                 if (response.IsSuccessStatusCode)
                 {
