@@ -353,6 +353,40 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseEInvoiceWithoutPrepaidAmountOrBankAccountIsImportedFromTheList()
+        DatuIevade.SetAtslega("NMR", "40001234567")
+        DatuIevade.SetAtslega("frmpzpar-ienrek-debizdev", "7550")
+        DatuIevade.SetAtslega("frmpzpar-ienrek-kredkopej", "5310")
+        DatuIevade.SetAtslega("frmpzpar-ienrek-debpvn18", "5722")
+        For Each k In {({"7550", "Izdevumi"}), ({"5310", "Piegādātāji"}), ({"5722", "Priekšnodoklis"})}
+            DatuIevade.AddAccount(k(0), k(1), "EUR", 1, 0, "", "", 0, 0, 1)
+        Next
+        Dim puse = Function(tips As String, nr As String) "<cac:" & tips & "><cac:Party><cbc:EndpointID schemeID=""9939"">LV" & nr & "</cbc:EndpointID>" &
+            "<cac:PartyName><cbc:Name>SIA " & nr & "</cbc:Name></cac:PartyName><cac:PostalAddress><cac:Country><cbc:IdentificationCode>LV</cbc:IdentificationCode></cac:Country></cac:PostalAddress>" &
+            "<cac:PartyLegalEntity><cbc:CompanyID>" & nr & "</cbc:CompanyID></cac:PartyLegalEntity></cac:Party></cac:" & tips & ">"
+        Dim fails = IO.Path.Combine(IO.Path.GetTempPath(), "e-rekins-" & Guid.NewGuid().ToString("N") & ".xml")
+        IO.File.WriteAllText(fails, "<Invoice xmlns=""urn:oasis:names:specification:ubl:schema:xsd:Invoice-2"" xmlns:cac=""urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2""" &
+            " xmlns:cbc=""urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2""><cbc:ID>E-5</cbc:ID><cbc:IssueDate>2024-05-14</cbc:IssueDate><cbc:DueDate>2024-05-28</cbc:DueDate>" &
+            "<cbc:InvoiceTypeCode>380</cbc:InvoiceTypeCode><cbc:DocumentCurrencyCode>EUR</cbc:DocumentCurrencyCode><cbc:BuyerReference>-</cbc:BuyerReference>" &
+            puse("AccountingSupplierParty", "40003000000") & puse("AccountingCustomerParty", "40001234567") &
+            "<cac:PaymentMeans><cbc:PaymentMeansCode>30</cbc:PaymentMeansCode></cac:PaymentMeans><cac:TaxTotal><cbc:TaxAmount currencyID=""EUR"">21.00</cbc:TaxAmount></cac:TaxTotal>" &
+            "<cac:LegalMonetaryTotal><cbc:LineExtensionAmount currencyID=""EUR"">100.00</cbc:LineExtensionAmount><cbc:TaxExclusiveAmount currencyID=""EUR"">100.00</cbc:TaxExclusiveAmount>" &
+            "<cbc:TaxInclusiveAmount currencyID=""EUR"">121.00</cbc:TaxInclusiveAmount><cbc:PayableAmount currencyID=""EUR"">121.00</cbc:PayableAmount></cac:LegalMonetaryTotal>" &
+            "<cac:InvoiceLine><cbc:ID>1</cbc:ID><cbc:InvoicedQuantity unitCode=""H87"">2</cbc:InvoicedQuantity><cbc:LineExtensionAmount currencyID=""EUR"">100.00</cbc:LineExtensionAmount>" &
+            "<cac:Item><cbc:Name>Galds</cbc:Name><cac:SellersItemIdentification><cbc:ID>G-1</cbc:ID></cac:SellersItemIdentification><cac:ClassifiedTaxCategory><cbc:ID>S</cbc:ID>" &
+            "<cbc:Percent>21</cbc:Percent></cac:ClassifiedTaxCategory></cac:Item><cac:Price><cbc:PriceAmount currencyID=""EUR"">50.00</cbc:PriceAmount></cac:Price></cac:InvoiceLine></Invoice>")
+        Try
+            Ziņas.Faili.Enqueue(fails)
+            Atvērt(New frmreksaraksti()).cms_EInvoice_ImportFile.PerformClick()
+        Finally
+            IO.File.Delete(fails)
+        End Try
+
+        Assert.Contains(Ziņas.Teksti, Function(t) t.Contains("E-rēķins importēts veiksmīgi!"))
+        Assert.Equal(121D, CDec(DAL.SelectScalar("tests", "SELECT SUM(k.SummaLVL) FROM Hrono h INNER JOIN Hronokont k ON h.HronoID = k.HronoID WHERE h.Docnr = 'E-5'")))
+    End Sub
+
+    <Fact>
     Public Sub DiscountComesOffTheLineBeforeVatAndNoVatRateLeavesNone()
         Dim f = Atvērt(New Frmrekins())
         Aizpildīt(f, {New Decimal() {2D, 100D}})

@@ -1432,7 +1432,7 @@ L0:
                 Else
                     res.Payment_PaymentID = ""
                 End If
-                res.PaymentMeans_Account = Invoice.PaymentMeans(0).PayeeFinancialAccount.ID.Value
+                res.PaymentMeans_Account = Invoice.PaymentMeans(0).PayeeFinancialAccount?.ID.Value
             End If
 
             If Invoice.PaymentTerms.Count > 0 Then
@@ -1440,7 +1440,7 @@ L0:
             End If
 
             res.LegalMonetaryTotal_TaxInclusiveAmount = Invoice.LegalMonetaryTotal.TaxInclusiveAmount.Value
-            res.LegalMonetaryTotal_PrepaidAmount = Invoice.LegalMonetaryTotal.PrepaidAmount.Value
+            res.LegalMonetaryTotal_PrepaidAmount = If(Invoice.LegalMonetaryTotal.PrepaidAmount?.Value, Decimal.Zero)
             res.LegalMonetaryTotal_LineExtensionAmount = Invoice.LegalMonetaryTotal.LineExtensionAmount.Value
             res.LegalMonetaryTotal_TaxExclusiveAmount = Invoice.LegalMonetaryTotal.TaxExclusiveAmount.Value
 
