@@ -32,7 +32,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
               case VariantType.Long:
                 return new Variant(Math.Min(v0.GetInt32Unchecked(), v1.GetInt64Unchecked()));
               case VariantType.ULong:
-                return new Variant(Math.Min(v0.GetInt32Unchecked(), (long)v1.GetUInt64Unchecked()));
+                return MinSignedUnsigned(v0.GetInt32Unchecked(), v1.GetUInt64Unchecked());
               case VariantType.Single:
                 // The int is implicitly widened to float, so the result is a Single. For example,
                 // Min(3, 2.5f) gives 2.5f.
@@ -54,7 +54,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
               case VariantType.Long:
                 return new Variant(Math.Min(v0.GetInt64Unchecked(), v1.GetInt64Unchecked()));
               case VariantType.ULong:
-                return new Variant(Math.Min(v0.GetInt64Unchecked(), (long)v1.GetUInt64Unchecked()));
+                return MinSignedUnsigned(v0.GetInt64Unchecked(), v1.GetUInt64Unchecked());
               case VariantType.Single:
                 return new Variant(Math.Min(v0.GetInt64Unchecked(), v1.GetFloatUnchecked()));
               case VariantType.Double:
@@ -68,9 +68,9 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
             switch (v1.Type)
             {
               case VariantType.Integer:
-                return new Variant(Math.Min((long)v0.GetUInt64Unchecked(), v1.GetInt32Unchecked()));
+                return MinSignedUnsigned(v1.GetInt32Unchecked(), v0.GetUInt64Unchecked());
               case VariantType.Long:
-                return new Variant(Math.Min((long)v0.GetUInt64Unchecked(), v1.GetInt64Unchecked()));
+                return MinSignedUnsigned(v1.GetInt64Unchecked(), v0.GetUInt64Unchecked());
               case VariantType.ULong:
                 // Only two ULong operands keep an unsigned result, through the ulong overload.
                 return new Variant(Math.Min(v0.GetUInt64Unchecked(), v1.GetUInt64Unchecked()));
@@ -151,6 +151,11 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
           default:
             return CreateConversionError("Math.Min");
         }
+      }
+
+      private static Variant MinSignedUnsigned(long a, ulong b)
+      {
+        return b > (ulong)long.MaxValue ? new Variant(a) : new Variant(Math.Min(a, (long)b));
       }
 
       public static Variant Acos(Variant v0)
