@@ -116,13 +116,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             switch (style)
             {
                 case BorderDrawingStyle.Dot:
-                    return string.Format("{0}, {1}", bw, bw);
+                    return string.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}, {1}", bw, bw);
                 case BorderDrawingStyle.Dash:
-                    return string.Format("{0}, {1}", dw, bw);
+                    return string.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}, {1}", dw, bw);
                 case BorderDrawingStyle.DotDash:
-                    return string.Format("{0}, {1}, {2}, {3}", dw, bw, bw, bw);
+                    return string.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}, {1}, {2}, {3}", dw, bw, bw, bw);
                 case BorderDrawingStyle.DotDotDash:
-                    return string.Format("{0}, {1}, {2}, {3}, {4}, {5}", dw, bw, bw, bw, bw, bw);
+                    return string.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}, {1}, {2}, {3}, {4}, {5}", dw, bw, bw, bw, bw, bw);
                 default:
                     return "0";
             }
