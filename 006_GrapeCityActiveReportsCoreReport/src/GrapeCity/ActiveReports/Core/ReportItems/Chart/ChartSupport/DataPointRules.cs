@@ -71,15 +71,15 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
                 else
                 {
                     // With no border on the connecting line, only a zero stroke width is written,
-                    // under the "style." key rather than the "text." keys.
-                    stringBuilder.Append(RuleStyles.AddRuleProperty(builder, "style.connectingLine.strokeWidth", 0));
+                    // under the same "text.connectingLineStyle." path as the styled line.
+                    stringBuilder.Append(RuleStyles.AddRuleProperty(builder, "text.connectingLineStyle.strokeWidth", 0));
                 }
             }
             else if (plot.Definition.DataSeries.Count > 1)
             {
-                // On a multi-series plot, a point without a label value still gets an explicit
-                // empty template.
-                stringBuilder.Append(RuleStyles.AddRuleProperty(builder, "text.template", string.Empty));
+                // On a multi-series plot, a point without a label value gets a blank template,
+                // since AddRuleProperty drops empty strings.
+                stringBuilder.Append(RuleStyles.AddRuleProperty(builder, "text.template", " "));
             }
         }
 
