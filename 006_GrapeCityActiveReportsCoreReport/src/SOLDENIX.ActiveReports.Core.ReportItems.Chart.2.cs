@@ -255,7 +255,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             {
                 ((IAxisViewTraverser)(view as CoordinateSystemView2))._traverseAxisView<IHitItem>((IAxisView axisView, IHitItem item) =>
                 {
-                    if (owner is ChartSeries4)
+                    if (axisView is ChartSeries4)
                     {
                         ArrayExtensions.Append(axes, new ChartSeries4[] { axisView as ChartSeries4 });
                     }
