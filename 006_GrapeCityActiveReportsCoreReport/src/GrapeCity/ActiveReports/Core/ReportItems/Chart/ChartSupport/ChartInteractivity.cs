@@ -451,7 +451,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
             var distinct = itemizedLegend.items.Select(FindPlotModel).Where(model => model != null).Distinct();
             foreach (var item in distinct)
             {
-                if (item == null)
+                if (item == null || !plots.ContainsKey(item))
                 {
                     continue;
                 }
@@ -460,8 +460,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
                 {
                     var id2 = string.Empty;
                     // Each legend item is tried against each distinct plot the legend refers to.
-                    // The plot model must have been matched by name in Fill, or the dictionary
-                    // lookup throws.
+                    // Plots not matched by name in Fill were skipped above.
                     var IAction = GetLegendAction(plots[item], legendItem, num, itemizedLegend.items.Count, type, textLayoutService);
                     // Size legend ids use the item position, while color and shape ids use the
                     // running counter, which is not reset per plot.
@@ -999,7 +998,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
 
             // A null high makes this lifted comparison false, so no upper wick is added. A null
             // low does the same for the lower wick.
-            if (open < high)
+            if (open < high && open != closed)
             {
                 var y1 = point.leftTop.y;
                 var v1 = Math.Abs(point.leftTop.y - point.rightBottom.y);
@@ -1016,7 +1015,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
                         45, ((float)point.leftTop.y - y2) * TwipsPerPx));
             }
 
-            if (closed > low)
+            if (closed > low && open != closed)
             {
                 var y1 = point.rightBottom.y;
                 var v1 = Math.Abs(point.leftTop.y - point.rightBottom.y);
