@@ -31,8 +31,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             IAxisView verticalAxisView = oIGroupView._verticalAxisView();
             System.Nullable<double> value = _value();
 
-            // Throws if the value can't be mapped to a radius.
-            radius = horizontalAxisView._scaleModel._value(value).Value;
+            // A value that can't be mapped to a radius leaves the line out.
+            System.Nullable<double> mapped = horizontalAxisView._scaleModel._value(value);
+            if (!mapped.HasValue)
+            {
+                return;
+            }
+            radius = mapped.Value;
             startAngle = verticalAxisView._scaleModel._value(verticalAxisView._scaleModel._minimum).Value;
             sweep = verticalAxisView._scaleModel._value(verticalAxisView._scaleModel._maximum).Value - startAngle;
 
