@@ -68,6 +68,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 {
                     double? value = axisView._scaleModel._value(_overlayView._varibility().join);
                     double valueRadius = (double)value.Value;
+                    radius = valueRadius;
                     info.point = GeometryFactory.buildPoint(MathHelper.cos(angle) * valueRadius + axisView.CenterX, MathHelper.sin(angle) * valueRadius + axisView.CenterY);
                 }
             }
