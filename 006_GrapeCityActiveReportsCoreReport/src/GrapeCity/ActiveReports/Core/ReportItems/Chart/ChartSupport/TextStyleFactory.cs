@@ -36,13 +36,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
         }
 
         /// <summary>
-        /// Default becomes Thin and Heavy becomes Black. The enum's numeric value is then returned
+        /// Default becomes W400 and Heavy becomes Black. The enum's numeric value is then returned
         /// as text.
         /// </summary>
         private static string ToFontWeightString(FontWeight fontWeight)
         {
             if (fontWeight == FontWeight.Default)
-                fontWeight = FontWeight.Thin;
+                fontWeight = FontWeight.W400;
             if (fontWeight == FontWeight.Heavy)
                 fontWeight = FontWeight.Black;
             return ((int)fontWeight).ToString();
