@@ -1,4 +1,4 @@
-using SOLDENIX.ActiveReports.Core.Rendering;
+using GrapeCity.ActiveReports.Core.Rendering;
 using System.Numerics;
 using System.Dynamic;
 using System.Text.Json;
@@ -8,7 +8,7 @@ using GrapeCity.DataVisualization.TypeScript;
 using GrapeCity.DataVisualization.Infrastructure;
 using GrapeCity.ActiveReports.Core.ReportItems.Chart.ActiveReports;
 using Control = GrapeCity.DataVisualization.TypeScript.TsObject;
-using Font = SOLDENIX.ActiveReports.Core.Rendering.Types.Font;
+using Font = GrapeCity.ActiveReports.Core.Rendering.Types.Font;
 using State = GrapeCity.ActiveReports.Core.ReportItems.Chart.ActiveReports.State;
 namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend{
 internal class DirectionPair{

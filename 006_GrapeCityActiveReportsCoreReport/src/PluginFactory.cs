@@ -2,7 +2,7 @@
 #pragma warning disable 114
 using System.Collections.Generic;
 using GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend;
-using SOLDENIX.ActiveReports.Core.Rdl;
+using GrapeCity.ActiveReports.Core.Rdl;
 namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 {
 	internal class PluginFactory
