@@ -63,7 +63,7 @@ namespace GrapeCity.Enterprise.Data.DataEngine
             // The context is made once, with no parameters, and shared by query processing,
             // lookups and tree generation.
             var ctx = makeContext(report, NoParameters);
-            var queryResult = MelleVelcessor.Process(report, ctx.DataSets);
+            var queryResult = QueryProcessor.Process(report, ctx.DataSets);
 
             var data = new QueryContext.EmptyScopeNode(ctx.DataSets, QueryContext.CreateLookup(report, ctx.DataSets, ctx.ExpressionContext), ctx.ExpressionContext, null);
 
@@ -89,7 +89,7 @@ namespace GrapeCity.Enterprise.Data.DataEngine
                 throw new ArgumentNullException(nameof(report));
             // The query is processed with no provider; the records come from the dictionary
             // instead.
-            var queryResult = MelleVelcessor.Process(report, null);
+            var queryResult = QueryProcessor.Process(report, null);
             var data = dataset.ToDictionary(t => t.Key, t => new RecordSet(t.Value));
             var provider = RecordSetProvider.Create(
                 args =>
@@ -144,7 +144,7 @@ namespace GrapeCity.Enterprise.Data.DataEngine
             if (report == null)
                 throw new ArgumentNullException(nameof(report));
             var ctx = makeContext.Invoke(report, NoParameters);
-            var queryResult = MelleVelcessor.Process(report, ctx.DataSets);
+            var queryResult = QueryProcessor.Process(report, ctx.DataSets);
             // The unfiltered records tree is kept and returned as RecordsTree so later Transform
             // calls can apply other slicers without querying again.
             var queryRecordsTree = RegionDataBuilder.BuildReportRegion(queryResult.Aggregate, makeContext);

@@ -10,7 +10,7 @@ using GrapeCity.Enterprise.Data.Expressions;
 
 using Parameter = GrapeCity.Enterprise.Data.DataEngine.Definitions.Parameter;
 
-	internal static class MelleVelcessor
+	internal static class QueryProcessor
 	{
 		public struct Pair<T>
 		{
