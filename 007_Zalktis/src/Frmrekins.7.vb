@@ -167,14 +167,14 @@ Partial Friend Class Frmrekins
             ubl.LegalMonetaryTotal_PrepaidAmount = Zalktis_Citi.Dažādi.Apalot(Decimal.Zero)
 
             ' rēķina rindi
-            Dim zerinas As New List(Of Zalktis_C.Models.UBL.UBLMessageDataLine)  ' klases, perti ievietosim rēķina rindas
+            Dim invoiceLines As New List(Of Zalktis_C.Models.UBL.UBLMessageDataLine)  ' klases, perti ievietosim rēķina rindas
 
             For i As Integer = 0 To IGrid1.Rows.Count - 1
-                Dim zeryina As New Zalktis_C.Models.UBL.UBLMessageDataLine ' klase, pēc kuras strādā e-rēķina ģenerators
+                Dim invoiceLine As New Zalktis_C.Models.UBL.UBLMessageDataLine ' klase, pēc kuras strādā e-rēķina ģenerators
                 ' Line IDs are 1-based, so grid row 0 becomes "1".
-                zeryina.LineID = Convert.ToString(i + 1)
-                zeryina.SellersItemIdentification = Convert.ToString(IGrid1.Cells(i, "Kods").Value)
-                zeryina.Name = Convert.ToString(IGrid1.Cells(i, "Nosaukums").Value)
+                invoiceLine.LineID = Convert.ToString(i + 1)
+                invoiceLine.SellersItemIdentification = Convert.ToString(IGrid1.Cells(i, "Kods").Value)
+                invoiceLine.Name = Convert.ToString(IGrid1.Cells(i, "Nosaukums").Value)
 
                 ' All lines share the single invoice rate. With -1, the category is "O" without a
                 ' VAT number and "E" with one. With 0 it is "Z". Any other value gives "S" with
@@ -182,41 +182,41 @@ Partial Friend Class Frmrekins
                 Select Case CInt(IGrid2.Cells(2, "Postenis").Value) ' posteņa rinda
                     Case -1
                         If Zalktis_DB.DatuIegūšana.GetAtslega("PVN").Trim.Length < 13 Then
-                            zeryina.TaxCategoryID = "O"
-                            zeryina.TaxPercent = 0 ' rindas PVN likme(%)
+                            invoiceLine.TaxCategoryID = "O"
+                            invoiceLine.TaxPercent = 0 ' rindas PVN likme(%)
                         Else
-                            zeryina.TaxCategoryID = "E"
-                            zeryina.TaxPercent = 0 ' rindas PVN likme(%)
+                            invoiceLine.TaxCategoryID = "E"
+                            invoiceLine.TaxPercent = 0 ' rindas PVN likme(%)
                         End If
 
                     Case 0
-                        zeryina.TaxCategoryID = "Z"
-                        zeryina.TaxPercent = 0 ' rindas PVN likme(%)
+                        invoiceLine.TaxCategoryID = "Z"
+                        invoiceLine.TaxPercent = 0 ' rindas PVN likme(%)
 
                     Case Else
-                        zeryina.TaxCategoryID = "S"
-                        zeryina.TaxPercent = CInt(IGrid2.Cells(2, "Postenis").Value) ' rindas PVN likme(%)
+                        invoiceLine.TaxCategoryID = "S"
+                        invoiceLine.TaxPercent = CInt(IGrid2.Cells(2, "Postenis").Value) ' rindas PVN likme(%)
                 End Select
 
-                zeryina.InvoicedQuantity = CDec(IGrid1.Cells(i, "Daudzums").Value)
-                zeryina.InvoicedQuantityUnitCode = UnitToCode(Convert.ToString(IGrid1.Cells(i, "Vieniba").Value))
-                zeryina.PriceAmount = CDec(IGrid1.Cells(i, "Cena").Value)
+                invoiceLine.InvoicedQuantity = CDec(IGrid1.Cells(i, "Daudzums").Value)
+                invoiceLine.InvoicedQuantityUnitCode = UnitToCode(Convert.ToString(IGrid1.Cells(i, "Vieniba").Value))
+                invoiceLine.PriceAmount = CDec(IGrid1.Cells(i, "Cena").Value)
                 ' A zero discount means no allowance. Otherwise indicator 2 carries the discount
                 ' as the factor, and the amount is Summa minus SummaVAL. For example, Summa 100
                 ' and SummaVAL 90 give 10.
                 If CDec(IGrid1.Cells(i, "Atlaide").Value) = 0 Then
-                    zeryina.CargeIndicator = 0
+                    invoiceLine.CargeIndicator = 0
                 Else
-                    zeryina.CargeIndicator = 2 'priekš atlaides
-                    zeryina.MultiplierFactorNumeric = CDec(IGrid1.Cells(i, "Atlaide").Value)
-                    zeryina.Charge_Amount = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid1.Cells(i, "Summa").Value) - CDec(IGrid1.Cells(i, "SummaVAL").Value))
+                    invoiceLine.CargeIndicator = 2 'priekš atlaides
+                    invoiceLine.MultiplierFactorNumeric = CDec(IGrid1.Cells(i, "Atlaide").Value)
+                    invoiceLine.Charge_Amount = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid1.Cells(i, "Summa").Value) - CDec(IGrid1.Cells(i, "SummaVAL").Value))
                 End If
                 ' The line amount is the post-discount SummaVAL, rounded by Apalot.
-                zeryina.LineExtensionAmount = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid1.Cells(i, "SummaVAL").Value))
-                zerinas.Add(zeryina)
+                invoiceLine.LineExtensionAmount = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid1.Cells(i, "SummaVAL").Value))
+                invoiceLines.Add(invoiceLine)
             Next
 
-            ubl.Lines = zerinas
+            ubl.Lines = invoiceLines
 
             Dim msg_erekins As String = Zalktis_C.UblLibraries.CreateLatvianEInvoice(ubl)
 
