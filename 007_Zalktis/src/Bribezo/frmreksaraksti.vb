@@ -1157,85 +1157,85 @@ L0:
 
     Private Sub Cms_EInvoice_ImportFile_Click(sender As Object, e As EventArgs) Handles cms_EInvoice_ImportFile.Click
         Try
-            Dim UBLData9500 As Zalktis_C.Models.UBL.UBLMessageData = DataFromImportUBLInvoiceFile()
-            If UBLData9500 Is Nothing Then Exit Sub
-            Dim cLienta_Red_number As String = ""
-            Dim cLienta_PVN_number As String = ""
+            Dim UBLData As Zalktis_C.Models.UBL.UBLMessageData = DataFromImportUBLInvoiceFile()
+            If UBLData Is Nothing Then Exit Sub
+            Dim pircējaRegNumurs As String = ""
+            Dim pircējaPvnNumurs As String = ""
             Dim ExistingCustomerID As Integer = -1
             ' The buyer's registration number comes from the legal-entity CompanyID. If that is
             ' blank, it falls back to the EndpointID, but only for scheme 0218. The VAT number
             ' does the same, from the tax scheme or from the EndpointID under scheme 9939.
-            If UBLData9500.Customer_CompanyID IsNot Nothing Then cLienta_Red_number = UBLData9500.Customer_CompanyID.Trim
-            If cLienta_Red_number = String.Empty Then
-                If UBLData9500.Customer_EndpointID_schemeID = "0218" Then cLienta_Red_number = UBLData9500.Customer_EndpointID.Trim
+            If UBLData.Customer_CompanyID IsNot Nothing Then pircējaRegNumurs = UBLData.Customer_CompanyID.Trim
+            If pircējaRegNumurs = String.Empty Then
+                If UBLData.Customer_EndpointID_schemeID = "0218" Then pircējaRegNumurs = UBLData.Customer_EndpointID.Trim
             End If
-            If UBLData9500.Customer_CompanyVATID IsNot Nothing Then cLienta_PVN_number = UBLData9500.Customer_CompanyVATID.Trim
-            If cLienta_PVN_number = String.Empty Then
-                If UBLData9500.Customer_EndpointID_schemeID = "9939" Then cLienta_PVN_number = UBLData9500.Customer_EndpointID.Trim
+            If UBLData.Customer_CompanyVATID IsNot Nothing Then pircējaPvnNumurs = UBLData.Customer_CompanyVATID.Trim
+            If pircējaPvnNumurs = String.Empty Then
+                If UBLData.Customer_EndpointID_schemeID = "9939" Then pircējaPvnNumurs = UBLData.Customer_EndpointID.Trim
             End If
-            If cLienta_Red_number = String.Empty AndAlso cLienta_PVN_number = String.Empty Then
+            If pircējaRegNumurs = String.Empty AndAlso pircējaPvnNumurs = String.Empty Then
                 Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Trūkst pircēja reģ.nr. un PVN reģ.numurs!" & Environment.NewLine & "Importēšana tiek pārtraukta.", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Warning, "")
                 Exit Sub
             End If
 
             ' Only the registration number is compared with this database's NMR key. A buyer
             ' identified only by a VAT number does not pass this check.
-            If cLienta_Red_number <> Zalktis_DB.DatuIegūšana.GetAtslega("NMR") Then
-                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķinu nevar importēt!" & Environment.NewLine & "E-rēķina failā norādītais pircējs nav šīs Bribezo datubāzes lietotājs!" & Environment.NewLine & "Importa e-rēķinā kā pircējs ir " & UBLData9500.Customer_CompanyName & ", " & Environment.NewLine & "Reģ. numurs: " & cLienta_Red_number, Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+            If pircējaRegNumurs <> Zalktis_DB.DatuIegūšana.GetAtslega("NMR") Then
+                Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķinu nevar importēt!" & Environment.NewLine & "E-rēķina failā norādītais pircējs nav šīs Bribezo datubāzes lietotājs!" & Environment.NewLine & "Importa e-rēķinā kā pircējs ir " & UBLData.Customer_CompanyName & ", " & Environment.NewLine & "Reģ. numurs: " & pircējaRegNumurs, Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
 
-            Dim PieņemošāKLIENTARednumurs As String = ""
+            Dim piegādātājaRegNumurs As String = ""
             ' The supplier is identified by EndpointID first, then CompanyID, then VAT id. An "lv"
             ' prefix in any letter case is cut off, so "LV123" is looked up as "123".
-            If UBLData9500.Supplier_EndpointID IsNot Nothing Then
-                PieņemošāKLIENTARednumurs = UBLData9500.Supplier_EndpointID.Trim
-            ElseIf UBLData9500.Supplier_CompanyID IsNot Nothing Then
-                PieņemošāKLIENTARednumurs = UBLData9500.Supplier_CompanyID.Trim
-            ElseIf UBLData9500.Supplier_CompanyVATID IsNot Nothing Then
-                PieņemošāKLIENTARednumurs = UBLData9500.Supplier_CompanyVATID.Trim
+            If UBLData.Supplier_EndpointID IsNot Nothing Then
+                piegādātājaRegNumurs = UBLData.Supplier_EndpointID.Trim
+            ElseIf UBLData.Supplier_CompanyID IsNot Nothing Then
+                piegādātājaRegNumurs = UBLData.Supplier_CompanyID.Trim
+            ElseIf UBLData.Supplier_CompanyVATID IsNot Nothing Then
+                piegādātājaRegNumurs = UBLData.Supplier_CompanyVATID.Trim
             End If
-            If PieņemošāKLIENTARednumurs = String.Empty Then
+            If piegādātājaRegNumurs = String.Empty Then
                 Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķins nav importēts!" & Environment.NewLine & "E-rēķina failā nav norādīts klienta EndPointID!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                 Exit Sub
             End If
-            If PieņemošāKLIENTARednumurs.ToLower.StartsWith("lv") Then PieņemošāKLIENTARednumurs = PieņemošāKLIENTARednumurs.Substring(2)
+            If piegādātājaRegNumurs.ToLower.StartsWith("lv") Then piegādātājaRegNumurs = piegādātājaRegNumurs.Substring(2)
 
-            Dim PersonalID As Integer = Zalktis_DB.DatuPārbaude.KlientsNMREksiste(PieņemošāKLIENTARednumurs)
+            Dim PersonalID As Integer = Zalktis_DB.DatuPārbaude.KlientsNMREksiste(piegādātājaRegNumurs)
             ' A supplier with no matching registration number is created from the file's name and
             ' numbers. A repeated import of the same supplier then finds that record.
             If PersonalID = -1 Then
-                PersonalID = DatuIevade.AddPersonal(-1, UBLData9500.Supplier_CompanyName, "", "", "", "", "", "", "", PieņemošāKLIENTARednumurs, UBLData9500.Supplier_CompanyVATID, "", 0, -1, "", "ieimportēts klients ar e-rēķinu", 0, "", "", 428, "", "", 1, 0, 0)
+                PersonalID = DatuIevade.AddPersonal(-1, UBLData.Supplier_CompanyName, "", "", "", "", "", "", "", piegādātājaRegNumurs, UBLData.Supplier_CompanyVATID, "", 0, -1, "", "ieimportēts klients ar e-rēķinu", 0, "", "", 428, "", "", 1, 0, 0)
             End If
 
-            Dim gramatojumsdata9005 As New GramatojumsData
-            gramatojumsdata9005.Avots = Me.Name & "Cms_EInvoice_ImportFile_Click"
-            gramatojumsdata9005.HronoID = -1
-            gramatojumsdata9005.Kontets = 1
-            gramatojumsdata9005.Datums = UBLData9500.IssueDate
-            gramatojumsdata9005.SagDatums = UBLData9500.IssueDate
-            gramatojumsdata9005.DatumsTerm = UBLData9500.DueDate
-            gramatojumsdata9005.Tips = 9
+            Dim gramatojums As New GramatojumsData
+            gramatojums.Avots = Me.Name & "Cms_EInvoice_ImportFile_Click"
+            gramatojums.HronoID = -1
+            gramatojums.Kontets = 1
+            gramatojums.Datums = UBLData.IssueDate
+            gramatojums.SagDatums = UBLData.IssueDate
+            gramatojums.DatumsTerm = UBLData.DueDate
+            gramatojums.Tips = 9
             ' The document name gets the "Avansa " prefix only for type code 386. The prepaid
             ' amount is kept in Rezerve2, next to the payment terms note.
-            gramatojumsdata9005.DocName = If(UBLData9500.InvoiceTypeCode_Value = "386", "Avansa ", "") & "E-rēķins"
-            gramatojumsdata9005.DocNr = UBLData9500.ID
-            gramatojumsdata9005.ValutasKods = UBLData9500.DocumentCurrencyCode
-            gramatojumsdata9005.PersonalID = PersonalID
-            gramatojumsdata9005.Pamatojums = UBLData9500.Note & ". Bankas konts: " & Convert.ToString(UBLData9500.PaymentMeans_Account)
-            gramatojumsdata9005.Rezerve1 = ""
-            gramatojumsdata9005.Rezerve2 = Convert.ToString(UBLData9500.PaymentTerms_Note) & "; avanss: " & UBLData9500.LegalMonetaryTotal_PrepaidAmount
-            gramatojumsdata9005.Rezerve3 = ""
-            gramatojumsdata9005.Fadr = ""
-            gramatojumsdata9005.Kadr = ""
-            gramatojumsdata9005.Links = ""
-            gramatojumsdata9005.Hronokonts = HronoKontsDataList(UBLData9500)
-            gramatojumsdata9005.PZRevizīti = PZRekvizitiDataList(UBLData9500)
+            gramatojums.DocName = If(UBLData.InvoiceTypeCode_Value = "386", "Avansa ", "") & "E-rēķins"
+            gramatojums.DocNr = UBLData.ID
+            gramatojums.ValutasKods = UBLData.DocumentCurrencyCode
+            gramatojums.PersonalID = PersonalID
+            gramatojums.Pamatojums = UBLData.Note & ". Bankas konts: " & Convert.ToString(UBLData.PaymentMeans_Account)
+            gramatojums.Rezerve1 = ""
+            gramatojums.Rezerve2 = Convert.ToString(UBLData.PaymentTerms_Note) & "; avanss: " & UBLData.LegalMonetaryTotal_PrepaidAmount
+            gramatojums.Rezerve3 = ""
+            gramatojums.Fadr = ""
+            gramatojums.Kadr = ""
+            gramatojums.Links = ""
+            gramatojums.Hronokonts = HronoKontsDataList(UBLData)
+            gramatojums.PZRevizīti = PZRekvizitiDataList(UBLData)
 
 
             ' AddGramatojumsData returns -1 on failure. Any other value is the new HronoID, which
             ' is opened for editing right after the message.
-            Dim HronoNr As Integer = DatuIevade.AddGramatojumsData(gramatojumsdata9005)
+            Dim HronoNr As Integer = DatuIevade.AddGramatojumsData(gramatojums)
             If HronoNr = -1 Then
 
                 Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķins nav importēts!" & Environment.NewLine & "", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
@@ -1272,45 +1272,45 @@ L0:
             Dim _PM As Decimal = 0.0
             Dim _Tax As String = ""
             Dim _ReverseTaxCategoryCode As String() = {"O", "E"}
-            Dim tdOmniva As DataTable = Nothing
+            Dim unitsTable As DataTable = Nothing
             Dim _MervienibaLV As String = ""
-            Dim KčInvoiceLine As HronokontData
+            Dim pvnLine As HronokontData
             For Each item As Zalktis_C.Models.UBL.UBLMessageDataLine In UBLData.Lines
 
-                Dim pErsonaLine As New HronokontData
+                Dim hronokontLine As New HronokontData
                 ' Apostrophes are doubled so a unit code containing one stays inside the string
                 ' literal. An unknown UNECE code falls back to the literal "C62".
-                tdOmniva = DBVistaDB.GetDTFromDBCode(Me.Name, "Select MervienibaLV from Units WHERE UneceCode = '" & Replace(item.InvoicedQuantityUnitCode, "'", "''") & "'")
+                unitsTable = DBVistaDB.GetDTFromDBCode(Me.Name, "Select MervienibaLV from Units WHERE UneceCode = '" & Replace(item.InvoicedQuantityUnitCode, "'", "''") & "'")
 
-                If tdOmniva.Rows.Count > 0 Then
-                    _MervienibaLV = tdOmniva.Rows(0)("MervienibaLV").ToString
+                If unitsTable.Rows.Count > 0 Then
+                    _MervienibaLV = unitsTable.Rows(0)("MervienibaLV").ToString
                 Else
                     _MervienibaLV = "C62"
                 End If
-                pErsonaLine.HronoKontID = -1
+                hronokontLine.HronoKontID = -1
 
-                pErsonaLine.DKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-debizdev")
-                pErsonaLine.DDaudzums = item.InvoicedQuantity
+                hronokontLine.DKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-debizdev")
+                hronokontLine.DDaudzums = item.InvoicedQuantity
 
-                pErsonaLine.KKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-kredkopej")
-                pErsonaLine.PreceID = "0"
+                hronokontLine.KKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-kredkopej")
+                hronokontLine.PreceID = "0"
                 ' Both amount columns get the same line amount. No conversion from the document
                 ' currency takes place.
-                pErsonaLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
-                pErsonaLine.Summa = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
-                pErsonaLine.Text = Convert.ToString(item.Name)
-                pErsonaLine.Tips = 1
+                hronokontLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
+                hronokontLine.Summa = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
+                hronokontLine.Text = Convert.ToString(item.Name)
+                hronokontLine.Tips = 1
                 ' A charge amount is stored only for allowances (indicator 2 from LinesData).
                 ' Convert.ToInt32 rounds to the nearest whole number, with halves going to even:
                 ' 2.5 becomes 2 and 3.5 becomes 4.
-                pErsonaLine.Rezerve1 = If(item.CargeIndicator = 2, Convert.ToInt32(item.Charge_Amount), 0).ToString
-                pErsonaLine.Rezerve2 = _MervienibaLV ' Adapteris no Standarta uz vardnīcas vērtību
-                pErsonaLine.Rezerve3 = Convert.ToString(item.SellersItemIdentification)
-                pErsonaLine.Cena = item.PriceAmount
-                pErsonaLine.PVN = item.TaxPercent.ToString.Replace(",", ".")
-                pErsonaLine.Partija = "."
-                pErsonaLine.AkcizeMarka = ""
-                hronokontdata.Add(pErsonaLine)
+                hronokontLine.Rezerve1 = If(item.CargeIndicator = 2, Convert.ToInt32(item.Charge_Amount), 0).ToString
+                hronokontLine.Rezerve2 = _MervienibaLV ' Adapteris no Standarta uz vardnīcas vērtību
+                hronokontLine.Rezerve3 = Convert.ToString(item.SellersItemIdentification)
+                hronokontLine.Cena = item.PriceAmount
+                hronokontLine.PVN = item.TaxPercent.ToString.Replace(",", ".")
+                hronokontLine.Partija = "."
+                hronokontLine.AkcizeMarka = ""
+                hronokontdata.Add(hronokontLine)
                 ' Across lines, _PM keeps the last non-zero percent and _Tax the last line's
                 ' category. Mixed-rate invoices are booked with a single VAT line using those
                 ' values.
@@ -1318,32 +1318,32 @@ L0:
                 _Tax = item.TaxCategoryID
             Next
 
-            KčInvoiceLine = New HronokontData
-            KčInvoiceLine.HronoKontID = -1
+            pvnLine = New HronokontData
+            pvnLine.HronoKontID = -1
 
-            KčInvoiceLine.DKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-debpvn18")
-            KčInvoiceLine.DDaudzums = 0
-            KčInvoiceLine.KKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-kredkopej")
-            KčInvoiceLine.PreceID = "0"
+            pvnLine.DKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-debpvn18")
+            pvnLine.DDaudzums = 0
+            pvnLine.KKonts = DatuIegūšana.GetAtslega("frmpzpar-ienrek-kredkopej")
+            pvnLine.PreceID = "0"
             ' The VAT line's amount is the invoice's tax-inclusive total minus its tax-exclusive
             ' total, not a sum over the lines. For example, 121.00 − 100.00 gives 21.00.
-            KčInvoiceLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
+            pvnLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
 
-            KčInvoiceLine.Summa = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
+            pvnLine.Summa = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
 
             ' Both Text and PVN get "-1" when the last line's tax category is O or E. Otherwise
             ' they get the last non-zero line percent, with a dot decimal, e.g. 21 becomes "21"
             ' and 5,5 becomes "5.5".
-            KčInvoiceLine.Text = If(_ReverseTaxCategoryCode.Contains(_Tax), "-1", _PM.ToString.Trim.Replace(",", "."))
-            KčInvoiceLine.Tips = 3
-            KčInvoiceLine.Rezerve1 = ""
-            KčInvoiceLine.Rezerve2 = ""
-            KčInvoiceLine.Rezerve3 = ""
-            KčInvoiceLine.Cena = 0
-            KčInvoiceLine.PVN = If(_ReverseTaxCategoryCode.Contains(_Tax), "-1", _PM.ToString.Trim.Replace(",", "."))
-            KčInvoiceLine.Partija = "."
-            KčInvoiceLine.AkcizeMarka = ""
-            hronokontdata.Add(KčInvoiceLine)
+            pvnLine.Text = If(_ReverseTaxCategoryCode.Contains(_Tax), "-1", _PM.ToString.Trim.Replace(",", "."))
+            pvnLine.Tips = 3
+            pvnLine.Rezerve1 = ""
+            pvnLine.Rezerve2 = ""
+            pvnLine.Rezerve3 = ""
+            pvnLine.Cena = 0
+            pvnLine.PVN = If(_ReverseTaxCategoryCode.Contains(_Tax), "-1", _PM.ToString.Trim.Replace(",", "."))
+            pvnLine.Partija = "."
+            pvnLine.AkcizeMarka = ""
+            hronokontdata.Add(pvnLine)
 
 
             Return hronokontdata
