@@ -1138,13 +1138,13 @@ L0:
 
             If Not String.IsNullOrEmpty(VATID) Then
                 sSQL = "SELECT PersonalID FROM Personal WHERE PvnNr = @VATID"
-                _personalID = DAL.SelectScalar(Me.Name, sSQL, New String() {"@VATID"}, New Object() {VATID.ToString})
+                _personalID = DAL.SelectScalar(Me.Name, sSQL, New String() {"@VATID"}, New Object() {VATID})
                 If _personalID IsNot Nothing AndAlso IsNumeric(_personalID) Then Return Convert.ToInt32(_personalID)
             End If
 
             If Not String.IsNullOrEmpty(ID) Then
                 sSQL = "SELECT PersonalID FROM Personal WHERE NmrNr = @CustomerID"
-                _personalID = DAL.SelectScalar(Me.Name, sSQL, New String() {"@CustomerID"}, New Object() {ID.ToString})
+                _personalID = DAL.SelectScalar(Me.Name, sSQL, New String() {"@CustomerID"}, New Object() {ID})
                 If _personalID IsNot Nothing AndAlso IsNumeric(_personalID) Then Return Convert.ToInt32(_personalID)
             End If
 
@@ -1161,7 +1161,6 @@ L0:
             If UBLData Is Nothing Then Exit Sub
             Dim pircējaRegNumurs As String = ""
             Dim pircējaPvnNumurs As String = ""
-            Dim ExistingCustomerID As Integer = -1
             ' The buyer's registration number comes from the legal-entity CompanyID. If that is
             ' blank, it falls back to the EndpointID, but only for scheme 0218. The VAT number
             ' does the same, from the tax scheme or from the EndpointID under scheme 9939.
@@ -1298,14 +1297,14 @@ L0:
                 ' currency takes place.
                 hronokontLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
                 hronokontLine.Summa = Zalktis_Citi.Dažādi.Apalot(item.LineExtensionAmount)
-                hronokontLine.Text = Convert.ToString(item.Name)
+                hronokontLine.Text = item.Name
                 hronokontLine.Tips = 1
                 ' A charge amount is stored only for allowances (indicator 2 from LinesData).
                 ' Convert.ToInt32 rounds to the nearest whole number, with halves going to even:
                 ' 2.5 becomes 2 and 3.5 becomes 4.
                 hronokontLine.Rezerve1 = If(item.CargeIndicator = 2, Convert.ToInt32(item.Charge_Amount), 0).ToString
                 hronokontLine.Rezerve2 = _MervienibaLV ' Adapteris no Standarta uz vardnīcas vērtību
-                hronokontLine.Rezerve3 = Convert.ToString(item.SellersItemIdentification)
+                hronokontLine.Rezerve3 = item.SellersItemIdentification
                 hronokontLine.Cena = item.PriceAmount
                 hronokontLine.PVN = item.TaxPercent.ToString.Replace(",", ".")
                 hronokontLine.Partija = "."
@@ -1327,9 +1326,9 @@ L0:
             pvnLine.PreceID = "0"
             ' The VAT line's amount is the invoice's tax-inclusive total minus its tax-exclusive
             ' total, not a sum over the lines. For example, 121.00 − 100.00 gives 21.00.
-            pvnLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
+            pvnLine.SummaLVL = Zalktis_Citi.Dažādi.Apalot(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount)
 
-            pvnLine.Summa = Zalktis_Citi.Dažādi.Apalot(CDec(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount))
+            pvnLine.Summa = Zalktis_Citi.Dažādi.Apalot(UBLData.LegalMonetaryTotal_TaxInclusiveAmount - UBLData.LegalMonetaryTotal_TaxExclusiveAmount)
 
             ' Both Text and PVN get "-1" when the last line's tax category is O or E. Otherwise
             ' they get the last non-zero line percent, with a dot decimal, e.g. 21 becomes "21"
