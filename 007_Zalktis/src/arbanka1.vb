@@ -91,52 +91,52 @@ Public Class arbanka1
         ' are read. Access date literals take month-first order, hence the "MM\/dd\/yyyy" format.
         ' The outer ORDER BY keeps all postings of one HronoID together, which GroupHeader1 relies
         ' on through GR.
-        Dim mypasService As String
-300:    mypasService = "SELECT Hrono.HronoID, GadaID, Datums AS Datums, Docnr AS Numurs, "
-310:    mypasService &= " Name + ' ' + Vards AS Klients, Pamatojums, Hronokont.Summa AS Debets, 0 AS Kredits, 'K' & KKonts AS Konts, "
-311:    mypasService &= " Hronokont.SummaLVL AS DebetsLs, 0 AS KreditsLs "
-320:    mypasService &= " FROM Hrono, Hronokont, Personal "
-330:    mypasService &= " WHERE DKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
-340:    mypasService &= "' AND KKonts <> '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
-350:    mypasService &= "' AND Hrono.HronoID = Hronokont.HronoID"
-360:    mypasService &= " AND Hrono.Kontets = 1"
-370:    mypasService &= " AND Hrono.PersonalID = Personal.PersonalID"
-380:    mypasService &= " AND Hrono.Datums > #"
-390:    mypasService &= frmbankaAR.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
-400:    mypasService &= " AND Hrono.Datums < #"
-410:    mypasService &= frmbankaAR.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
+        Dim sSQL As String
+300:    sSQL = "SELECT Hrono.HronoID, GadaID, Datums AS Datums, Docnr AS Numurs, "
+310:    sSQL &= " Name + ' ' + Vards AS Klients, Pamatojums, Hronokont.Summa AS Debets, 0 AS Kredits, 'K' & KKonts AS Konts, "
+311:    sSQL &= " Hronokont.SummaLVL AS DebetsLs, 0 AS KreditsLs "
+320:    sSQL &= " FROM Hrono, Hronokont, Personal "
+330:    sSQL &= " WHERE DKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
+340:    sSQL &= "' AND KKonts <> '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
+350:    sSQL &= "' AND Hrono.HronoID = Hronokont.HronoID"
+360:    sSQL &= " AND Hrono.Kontets = 1"
+370:    sSQL &= " AND Hrono.PersonalID = Personal.PersonalID"
+380:    sSQL &= " AND Hrono.Datums > #"
+390:    sSQL &= frmbankaAR.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
+400:    sSQL &= " AND Hrono.Datums < #"
+410:    sSQL &= frmbankaAR.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
 
-430:    mypasService &= "UNION ALL SELECT Hrono.HronoID, GadaID, Datums AS Datums, Docnr AS Numurs, "
-440:    mypasService &= " Name + ' ' + Vards AS Klients, Pamatojums, 0 AS Debets, Hronokont.Summa AS Kredits, 'D' & DKonts AS Konts, "
-441:    mypasService &= " 0 AS DebetsLs, Hronokont.SummaLVL AS KreditsLs "
-450:    mypasService &= " FROM Hrono, Hronokont, Personal "
-460:    mypasService &= " WHERE DKonts <> '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
-470:    mypasService &= "' AND KKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
-480:    mypasService &= "' AND Hrono.HronoID = Hronokont.HronoID"
-490:    mypasService &= " AND Hrono.Kontets = 1"
-500:    mypasService &= " AND Hrono.PersonalID = Personal.PersonalID"
-510:    mypasService &= " AND Hrono.Datums > #"
-520:    mypasService &= frmbankaAR.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
-530:    mypasService &= " AND Hrono.Datums < #"
-540:    mypasService &= frmbankaAR.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
+430:    sSQL &= "UNION ALL SELECT Hrono.HronoID, GadaID, Datums AS Datums, Docnr AS Numurs, "
+440:    sSQL &= " Name + ' ' + Vards AS Klients, Pamatojums, 0 AS Debets, Hronokont.Summa AS Kredits, 'D' & DKonts AS Konts, "
+441:    sSQL &= " 0 AS DebetsLs, Hronokont.SummaLVL AS KreditsLs "
+450:    sSQL &= " FROM Hrono, Hronokont, Personal "
+460:    sSQL &= " WHERE DKonts <> '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
+470:    sSQL &= "' AND KKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
+480:    sSQL &= "' AND Hrono.HronoID = Hronokont.HronoID"
+490:    sSQL &= " AND Hrono.Kontets = 1"
+500:    sSQL &= " AND Hrono.PersonalID = Personal.PersonalID"
+510:    sSQL &= " AND Hrono.Datums > #"
+520:    sSQL &= frmbankaAR.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
+530:    sSQL &= " AND Hrono.Datums < #"
+540:    sSQL &= frmbankaAR.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
 
-560:    mypasService &= "UNION ALL SELECT Hrono.HronoID, GadaID, Datums AS Datums, Docnr AS Numurs, "
-570:    mypasService &= " Name + ' ' + Vards AS Klients, Pamatojums, Hronokont.Summa AS Debets, Hronokont.Summa AS Kredits, 'DK' & DKonts AS Konts, "
-571:    mypasService &= " Hronokont.SummaLVL AS DebetsLs, Hronokont.SummaLVL AS KreditsLs "
-580:    mypasService &= " FROM Hrono, Hronokont, Personal "
-590:    mypasService &= " WHERE DKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
-600:    mypasService &= "' AND KKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
-610:    mypasService &= "' AND Hrono.HronoID = Hronokont.HronoID"
-620:    mypasService &= " AND Hrono.Kontets = 1"
-630:    mypasService &= " AND Hrono.PersonalID = Personal.PersonalID"
-640:    mypasService &= " AND Hrono.Datums > #"
-650:    mypasService &= frmbankaAR.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
-660:    mypasService &= " AND Hrono.Datums < #"
-670:    mypasService &= frmbankaAR.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
+560:    sSQL &= "UNION ALL SELECT Hrono.HronoID, GadaID, Datums AS Datums, Docnr AS Numurs, "
+570:    sSQL &= " Name + ' ' + Vards AS Klients, Pamatojums, Hronokont.Summa AS Debets, Hronokont.Summa AS Kredits, 'DK' & DKonts AS Konts, "
+571:    sSQL &= " Hronokont.SummaLVL AS DebetsLs, Hronokont.SummaLVL AS KreditsLs "
+580:    sSQL &= " FROM Hrono, Hronokont, Personal "
+590:    sSQL &= " WHERE DKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
+600:    sSQL &= "' AND KKonts = '" & Trim(Str(Val(frmbankaAR.Combo1.Text)))
+610:    sSQL &= "' AND Hrono.HronoID = Hronokont.HronoID"
+620:    sSQL &= " AND Hrono.Kontets = 1"
+630:    sSQL &= " AND Hrono.PersonalID = Personal.PersonalID"
+640:    sSQL &= " AND Hrono.Datums > #"
+650:    sSQL &= frmbankaAR.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
+660:    sSQL &= " AND Hrono.Datums < #"
+670:    sSQL &= frmbankaAR.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
 
-690:    mypasService = "SELECT * FROM (" & mypasService & ") ORDER BY Datums, Hrono.HronoID, Numurs"
+690:    sSQL = "SELECT * FROM (" & sSQL & ") ORDER BY Datums, Hrono.HronoID, Numurs"
 
-700:    cmd.CommandText = mypasService
+700:    cmd.CommandText = sSQL
 710:    dread = cmd.ExecuteReader
 9000:   Exit Sub
 ' Logs the error with the Erl line label and clears it. The report then continues.

@@ -85,8 +85,8 @@ Public Class arkizo
 910:    Label45.Text = "(" & DatuIegūšana.GetAtslega("kizo-vaditajs-paraksts-atsifrejums") & ")"
 920:    Label46.Text = "(" & DatuIegūšana.GetAtslega("kizo-kasieris-paraksts-atsifrejums") & ")"
         '*****************************************************************
-1260:   Dim roblezis As Integer = Val(DatuIegūšana.GetAtslega("kieo-tikaikasieris"))
-1261:   If roblezis = 1 Then
+1260:   Dim tikaiKasieris As Integer = Val(DatuIegūšana.GetAtslega("kieo-tikaikasieris"))
+1261:   If tikaiKasieris = 1 Then
 1262:       Label33.Visible = False
 1263:       Label45.Visible = False
 1264:       Label26.Visible = False

@@ -222,17 +222,17 @@ Partial Public Class arpavad10
 
 3780:       Me.Label71.Text = (CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString("0.00") 'Bruto
 
-3781:       Dim Camapielikums As String
+3781:       Dim valutasVards As String
             ' The singular currency name is used only when the last digit of the whole part of the
             ' gross is 1, otherwise the plural. For example, 21.50 gives "lats" and 20.50 gives
             ' "lati". The cents come from (gross - Int(gross)) * 100 with two digits, so 21.50
             ' shows "50".
             If Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
-3782:           Camapielikums = valuta
+3782:           valutasVards = valuta
 3783:       Else
-3784:           Camapielikums = Pielikums10
+3784:           valutasVards = Pielikums10
 3785:       End If
-3790:       Me.Label73.Text = CipariToTekstsLv(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & Camapielikums & " " & ((CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00") & " " & Pielikums11
+3790:       Me.Label73.Text = CipariToTekstsLv(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & valutasVards & " " & ((CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00") & " " & Pielikums11
 
             ' Each signature text is a setting. Placeholders in it are filled by Replaksis using
             ' the current document date.

@@ -143,7 +143,7 @@ Partial Public Class arpavad13
         Dim Konts As String = ""
         ' One command serves all queries on DBcnn. Each reader has to be closed before the next
         ' ExecuteReader on the same connection.
-        Using myCommand3300 As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
+        Using myCommand As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
 3300:       IzdrukasVeidlapasKods = IzdrukasVeidLapa
 3310:       If IzdrukasVeidlapasKods = 14 Or IzdrukasVeidlapasKods = 17 Then Label3.Text = VecakForma.DateTimePicker1.Value.ToString("MMM dd\, yyyy", CultureInfo.GetCultureInfo("en-US"))
 3320:       If IzdrukasVeidlapasKods <> 14 And IzdrukasVeidlapasKods <> 17 Then Label3.Text = VecakForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Zalktis_Citi.Dažādi.Menesis(VecakForma.DateTimePicker1.Value.Month)
@@ -153,8 +153,8 @@ Partial Public Class arpavad13
 3360:       Label21.Text = Zalktis_DB.DatuIegūšana.GetAtslega("PVN")
 3370:       Label22.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Adressstreet") & ", " & Zalktis_DB.DatuIegūšana.GetAtslega("Adresscity") & ", " & Zalktis_DB.DatuIegūšana.GetAtslega("PostalID")
 3380:       Label23.Text = VecakForma.Combo8.Text
-3390:       myCommand3300.CommandText = "SELECT Konts FROM Account WHERE Sinan = 1 AND Tips = 2"
-3391:       Dim read As OleDb.OleDbDataReader = myCommand3300.ExecuteReader
+3390:       myCommand.CommandText = "SELECT Konts FROM Account WHERE Sinan = 1 AND Tips = 2"
+3391:       Dim read As OleDb.OleDbDataReader = myCommand.ExecuteReader
 3400:       While read.Read
 3410:           Konts = CType(read.Item("Konts"), String).Trim
 3420:           If "1" = Zalktis_DB.DatuIegūšana.GetAtslega(Konts & "Pazime") Then
@@ -168,8 +168,8 @@ Partial Public Class arpavad13
 
             'Pircēja dati
 3520:       If VecakForma.cbx_Customer.SelectedIndex <> -1 Then
-3530:           myCommand3300.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & Convert.ToInt32(VecakForma.cbx_Customer.SelectedValue)
-3531:           Dim read2 As OleDb.OleDbDataReader = myCommand3300.ExecuteReader
+3530:           myCommand.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & Convert.ToInt32(VecakForma.cbx_Customer.SelectedValue)
+3531:           Dim read2 As OleDb.OleDbDataReader = myCommand.ExecuteReader
 3540:           If read2.Read Then
 3550:               Label37.Text = CType(read2.Item("Name"), String) & " " & CType(read2.Item("Vards"), String)
 3560:               If CType(read2.Item("Tips"), Integer) = 0 Then Label38.Text = CStr(read2.Item("NmrNr")) Else If CType(read2.Item("RaditPKrekinos"), Integer) = 1 Then Label38.Text = CStr(read2.Item("NmrNr")) Else Label38.Text = ""
@@ -194,11 +194,11 @@ Partial Public Class arpavad13
 3710:           lati = "EUR"
 3711:           centi = "centi"
 3712:       Else
-3713:           myCommand3300.CommandText = "SELECT * FROM Nauda WHERE Kods = ?"
+3713:           myCommand.CommandText = "SELECT * FROM Nauda WHERE Kods = ?"
                 ' OLE DB binds parameters by position to the ? placeholders, so the name "@Kods"
                 ' plays no part in matching; only the order counts.
-                myCommand3300.Parameters.AddWithValue("@Kods", VecakForma.ComboBox1.Text)
-3714:           Dim read3 As OleDb.OleDbDataReader = myCommand3300.ExecuteReader
+                myCommand.Parameters.AddWithValue("@Kods", VecakForma.ComboBox1.Text)
+3714:           Dim read3 As OleDb.OleDbDataReader = myCommand.ExecuteReader
 3715:           If read3.Read Then
 3716:               lai = CType(read3.Item("Nosaukums"), String).ToLower
 3717:               cenai = CType(read3.Item("Sika"), String).ToLower

@@ -63,7 +63,7 @@ Partial Public Class arpavad20
 40:     Dim par4 As String = ""
         Dim par5 As String = ""
 
-50:     Dim Lagenis As String
+50:     Dim valutasVards As String
 
 
         '***SQL****
@@ -201,11 +201,11 @@ Partial Public Class arpavad20
 3780:           Label71.Text = CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value).ToString("0.00")
 
 3781:           If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
-3782:               Lagenis = par
+3782:               valutasVards = par
 3783:           Else
-3784:               Lagenis = par3
+3784:               valutasVards = par3
 3785:           End If
-3790:           Label73.Text = CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & Lagenis & " " & ((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00") & " " & par4
+3790:           Label73.Text = CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & valutasVards & " " & ((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00") & " " & par4
 
 3799:           Label85.Text = (GetAtslega("ppr-datums")).Replace("{Datums}", VecakForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Menesii(VecakForma.DateTimePicker1.Value.Month))
 3800:           Label84.Text = GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)

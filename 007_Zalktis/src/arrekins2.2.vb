@@ -22,7 +22,7 @@ Partial Public Class arrekins2
         ' minor-unit name.
         Dim SantimuNosaukums As String = ""
 40:     Dim i As Integer
-41:     Dim lekuds As String = ""
+41:     Dim kontejumaTeksts As String = ""
 42:     Using cmd As New OleDb.OleDbCommand("", DBcnn)
 43:         Dim rst1 As OleDb.OleDbDataReader
 50:         topposition = CInt(Val(DatuIegūšana.GetAtslega("rekins-briva-augsa-cm")))
@@ -239,27 +239,27 @@ Partial Public Class arrekins2
 1030:               If Val(DatuIegūšana.GetAtslega("rekins-radit-unik0-vai-gada1")) = 0 Then
                         ' The unique number is the Hrono record ID itself. The yearly number is
                         ' looked up from Hrono.
-                        lekuds = "Unik.kārtas.nr." & Vecākforma.hronoidentifikācija
+                        kontejumaTeksts = "Unik.kārtas.nr." & Vecākforma.hronoidentifikācija
                     End If
 1040:               If Val(DatuIegūšana.GetAtslega("rekins-radit-unik0-vai-gada1")) = 1 Then
 1050:                   cmd.CommandText = "SELECT GadaID FROM Hrono WHERE HronoID = " & Vecākforma.hronoidentifikācija
-1060:                   lekuds = "Gada.kārtas.nr." & CStr(cmd.ExecuteScalar)
+1060:                   kontejumaTeksts = "Gada.kārtas.nr." & CStr(cmd.ExecuteScalar)
 1070:               End If
                 Else
                     ' No Hrono record exists yet (-1), so a blank is printed to be filled in by
                     ' hand. It follows the same numbering style setting.
                     If Val(DatuIegūšana.GetAtslega("rekins-radit-unik0-vai-gada1")) = 0 Then
-                        lekuds = "Unik.kārtas.nr. ____"
+                        kontejumaTeksts = "Unik.kārtas.nr. ____"
                     Else
-                        lekuds = "Gada.kārtas.nr. ____"
+                        kontejumaTeksts = "Gada.kārtas.nr. ____"
                     End If
 1080:           End If
 1100:           For i = 0 To Vecākforma.IGrid1.Rows.Count - 1
-1110:               lekuds = lekuds & vbNewLine & "D" & CStr(Vecākforma.IGrid1.Cells(i, "Debets").Value) & " K" & CStr(Vecākforma.IGrid1.Cells(i, "Kredits").Value) & " " & Vecākforma.IGrid1.Cells(i, "SummaBIL").Text
+1110:               kontejumaTeksts = kontejumaTeksts & vbNewLine & "D" & CStr(Vecākforma.IGrid1.Cells(i, "Debets").Value) & " K" & CStr(Vecākforma.IGrid1.Cells(i, "Kredits").Value) & " " & Vecākforma.IGrid1.Cells(i, "SummaBIL").Text
 1200:           Next
-1210:           If Not CDec(Vecākforma.IGrid2.Cells(0, "SummaVAL").Value) = 0 Then lekuds = lekuds & vbNewLine & "D" & CStr(Vecākforma.IGrid2.Cells(0, "Debets").Value) & " K" & CStr(Vecākforma.IGrid2.Cells(0, "Kredits").Value) & " " & Vecākforma.IGrid2.Cells(0, "SummaBIL").Text
-1220:           If Not CInt(Vecākforma.IGrid2.Cells(2, "Postenis").Value) = -1 Then lekuds = lekuds & vbNewLine & "D" & CStr(Vecākforma.IGrid2.Cells(2, "Debets").Value) & " K" & CStr(Vecākforma.IGrid2.Cells(2, "Kredits").Value) & " " & Vecākforma.IGrid2.Cells(2, "SummaBIL").Text
-1230:           TextBox2.Text = lekuds
+1210:           If Not CDec(Vecākforma.IGrid2.Cells(0, "SummaVAL").Value) = 0 Then kontejumaTeksts = kontejumaTeksts & vbNewLine & "D" & CStr(Vecākforma.IGrid2.Cells(0, "Debets").Value) & " K" & CStr(Vecākforma.IGrid2.Cells(0, "Kredits").Value) & " " & Vecākforma.IGrid2.Cells(0, "SummaBIL").Text
+1220:           If Not CInt(Vecākforma.IGrid2.Cells(2, "Postenis").Value) = -1 Then kontejumaTeksts = kontejumaTeksts & vbNewLine & "D" & CStr(Vecākforma.IGrid2.Cells(2, "Debets").Value) & " K" & CStr(Vecākforma.IGrid2.Cells(2, "Kredits").Value) & " " & Vecākforma.IGrid2.Cells(2, "SummaBIL").Text
+1230:           TextBox2.Text = kontejumaTeksts
 
             Else
                 ' Cleared so the bookkeeping block stays empty when entries are not shown.

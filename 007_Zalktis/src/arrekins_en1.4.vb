@@ -42,7 +42,7 @@ Partial Public Class arrekins_en1
 40:     '-------------------------------------------
         ' The same index is used by both the totals loop and the accounting-entries loop.
         Dim i As Integer
-        Dim vincas As String = ""
+        Dim konts As String = ""
         ' One reader is reused for every query, and each one is closed before the next
         ' ExecuteReader on the same connection.
         Dim dr As OleDb.OleDbDataReader
@@ -237,8 +237,8 @@ Partial Public Class arrekins_en1
             '-------------------------------------------------
 914:        Do While dr.Read
                 '-------------------------------------------------
-915:            vincas = Trim(dr("konts"))
-921:            If "1" = Zalktis_DB.DatuIegūšana.GetAtslega(vincas & "Pazime") Then Exit Do
+915:            konts = Trim(dr("konts"))
+921:            If "1" = Zalktis_DB.DatuIegūšana.GetAtslega(konts & "Pazime") Then Exit Do
                 '-------------------------------------------------
             Loop
             '-------------------------------------------------
