@@ -7,9 +7,9 @@ Friend Class frmAlgaVSAOIStatussJauns
         ' An unchecked end date is saved as 9999-01-01, meaning no end. The load code reads year
         ' 9999 back as open-ended, so both places must use the same year.
         If DateTimePickerLidz.Checked Then liz = DateTimePickerLidz.Value Else liz = New Date(9999, 1, 1)
-        Dim tatuss As Integer = vl.ItemData
+        Dim statuss As Integer = vl.ItemData
 
-140:    Zalktis_DB.DatuIevade.AddAlgaVSAOISTatuss(AlgaVSAOIStatussID, PersonalID, no, liz, tatuss)
+140:    Zalktis_DB.DatuIevade.AddAlgaVSAOISTatuss(AlgaVSAOIStatussID, PersonalID, no, liz, statuss)
 150:    frmdarbinieks.paradit()
 
 200:    Me.Close()

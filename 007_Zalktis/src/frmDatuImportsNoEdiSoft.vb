@@ -412,15 +412,15 @@ Kluda:
 1210:   Next
 
         ' Runs only after every document and its lines have been written.
-        For DB_draugs As Integer = 0 To IGrid1.Rows.Count - 1
+        For rinda As Integer = 0 To IGrid1.Rows.Count - 1
             ' Only the first row of each order carries a document ID in Tag, so each document gets
             ' exactly one VAT line.
-            If IsNumeric(IGrid1.Rows(DB_draugs).Tag) = True Then
+            If IsNumeric(IGrid1.Rows(rinda).Tag) = True Then
                 ' Adds up every line already posted to the document, including the stock write-off
                 ' lines, and books 21 percent of the total. For example, 200.00 becomes 42.00.
-                Dim PEPČpVN As Decimal = CDec(Zalktis_DAL.DAL.SelectScalar(Me.Name, "Select SUM(SummaLVL) FROM Hronokont Where HronoID = " & CInt(IGrid1.Rows(DB_draugs).Tag)))
-1501:           PEPČpVN = Zalktis_Citi.Dažādi.Apalot(PEPČpVN * CDec(21 / 100))
-1502:           Zalktis_DB.DatuIevade.AddHronoKont(-1, CInt(IGrid1.Rows(DB_draugs).Tag), Dkonts, 0, KkontsPvn, "0", PEPČpVN, PEPČpVN, "21", 3, "", "", "", 0, "", "", "")
+                Dim pvnSumma As Decimal = CDec(Zalktis_DAL.DAL.SelectScalar(Me.Name, "Select SUM(SummaLVL) FROM Hronokont Where HronoID = " & CInt(IGrid1.Rows(rinda).Tag)))
+1501:           pvnSumma = Zalktis_Citi.Dažādi.Apalot(pvnSumma * CDec(21 / 100))
+1502:           Zalktis_DB.DatuIevade.AddHronoKont(-1, CInt(IGrid1.Rows(rinda).Tag), Dkonts, 0, KkontsPvn, "0", pvnSumma, pvnSumma, "21", 3, "", "", "", 0, "", "", "")
             End If
         Next
 

@@ -360,7 +360,7 @@ ErrorHandler:
     ''' numeric cell holds a number.
     ''' </summary>
     Private Sub Parekinat_kopsummas()
-        Dim Summma As Decimal
+        Dim kolonnasSumma As Decimal
         Dim Kolonna, AR2 As Integer
         On Error GoTo ErrorHandler
 
@@ -377,19 +377,19 @@ ErrorHandler:
             ' Stops at Count - 2 so the newly added, still empty totals row is not summed into
             ' itself.
             For AR2 = 0 To IGrid1.Rows.Count - 2
-                Summma = Summma + CDec(IGrid1.Cells(AR2, Kolonna.ToString).Value)
+                kolonnasSumma = kolonnasSumma + CDec(IGrid1.Cells(AR2, Kolonna.ToString).Value)
             Next
-            IGrid1.Cells(IGrid1.Rows.Count - 1, Kolonna.ToString).Value = Summma
-            Summma = 0
+            IGrid1.Cells(IGrid1.Rows.Count - 1, Kolonna.ToString).Value = kolonnasSumma
+            kolonnasSumma = 0
         Next
         ' Columns 21 and 31 are included, so the totals row also carries the grand totals of both
         ' row sums.
         For Kolonna = 12 To 31
             For AR2 = 0 To IGrid1.Rows.Count - 2
-                Summma = Summma + CDec(IGrid1.Cells(AR2, Kolonna.ToString).Value)
+                kolonnasSumma = kolonnasSumma + CDec(IGrid1.Cells(AR2, Kolonna.ToString).Value)
             Next
-            IGrid1.Cells(IGrid1.Rows.Count - 1, Kolonna.ToString).Value = Summma
-            Summma = 0
+            IGrid1.Cells(IGrid1.Rows.Count - 1, Kolonna.ToString).Value = kolonnasSumma
+            kolonnasSumma = 0
         Next
 
 Ending:

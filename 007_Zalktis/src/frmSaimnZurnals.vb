@@ -72,15 +72,15 @@ Friend Class frmSaimnZurnals
         '-------------------------------------------------------------------------------------------------------------------------
         '(1) Sagatavo un izpilda SQL komandu
 303:    SqlCmd.CommandText = sSQL1
-304:    Dim rsutorasanas As OleDbDataReader = SqlCmd.ExecuteReader()
-310:    Do While rsutorasanas.Read
+304:    Dim reader As OleDbDataReader = SqlCmd.ExecuteReader()
+310:    Do While reader.Read
             'Parādam tikai tos žurnāla ierakstus kuri ir ar skaitliskām summām
-311:        If System.Math.Abs(CDec(rsutorasanas.Item("R7"))) + System.Math.Abs(CDec(rsutorasanas.Item("R8"))) + System.Math.Abs(CDec(rsutorasanas.Item("R9"))) + System.Math.Abs(CDec(rsutorasanas.Item("R10"))) + System.Math.Abs(CDec(rsutorasanas.Item("R11"))) + System.Math.Abs(CDec(rsutorasanas.Item("R12"))) + _
-                  System.Math.Abs(CDec(rsutorasanas.Item("R13"))) + System.Math.Abs(CDec(rsutorasanas.Item("R14"))) + System.Math.Abs(CDec(rsutorasanas.Item("R15"))) + System.Math.Abs(CDec(rsutorasanas.Item("R16"))) + System.Math.Abs(CDec(rsutorasanas.Item("R17"))) + System.Math.Abs(CDec(rsutorasanas.Item("R19"))) + _
-                  System.Math.Abs(CDec(rsutorasanas.Item("R20"))) + System.Math.Abs(CDec(rsutorasanas.Item("R21"))) + System.Math.Abs(CDec(rsutorasanas.Item("R22"))) + System.Math.Abs(CDec(rsutorasanas.Item("R23"))) > 0 Then
+311:        If System.Math.Abs(CDec(reader.Item("R7"))) + System.Math.Abs(CDec(reader.Item("R8"))) + System.Math.Abs(CDec(reader.Item("R9"))) + System.Math.Abs(CDec(reader.Item("R10"))) + System.Math.Abs(CDec(reader.Item("R11"))) + System.Math.Abs(CDec(reader.Item("R12"))) + _
+                  System.Math.Abs(CDec(reader.Item("R13"))) + System.Math.Abs(CDec(reader.Item("R14"))) + System.Math.Abs(CDec(reader.Item("R15"))) + System.Math.Abs(CDec(reader.Item("R16"))) + System.Math.Abs(CDec(reader.Item("R17"))) + System.Math.Abs(CDec(reader.Item("R19"))) + _
+                  System.Math.Abs(CDec(reader.Item("R20"))) + System.Math.Abs(CDec(reader.Item("R21"))) + System.Math.Abs(CDec(reader.Item("R22"))) + System.Math.Abs(CDec(reader.Item("R23"))) > 0 Then
 312:            i = i + 1
 
-320:            If CDate(rsutorasanas.Item("Datums")).ToString("yyyyMM") = sqldatums2.ToString("yyyyMM") Then
+320:            If CDate(reader.Item("Datums")).ToString("yyyyMM") = sqldatums2.ToString("yyyyMM") Then
 321:                IGrid1.Rows.Add()
                     ' Each amount cell of a new row gets a Decimal before the turnover and balance
                     ' loops read it with CDec.
@@ -89,46 +89,46 @@ Friend Class frmSaimnZurnals
 323:                Next ip
 
 329:                IGrid1.Cells(IGrid1.Rows.Count - 1, 0).Value = CDec(i)
-330:                IGrid1.Cells(IGrid1.Rows.Count - 1, 1).Value = CDate(rsutorasanas.Item("Datums"))
-340:                IGrid1.Cells(IGrid1.Rows.Count - 1, 2).Value = CStr(rsutorasanas.Item("DocName")) & " " & CStr(rsutorasanas.Item("Serija")) & " " & CStr(rsutorasanas.Item("DocNr"))
-350:                IGrid1.Cells(IGrid1.Rows.Count - 1, 3).Value = CStr(rsutorasanas.Item("Name")) & " " & CStr(rsutorasanas.Item("Vards"))
-360:                IGrid1.Cells(IGrid1.Rows.Count - 1, 4).Value = CStr(rsutorasanas.Item("Pamatojums"))
-370:                IGrid1.Cells(IGrid1.Rows.Count - 1, 5).Value = CStr(rsutorasanas.Item("HronoID"))
-380:                IGrid1.Cells(IGrid1.Rows.Count - 1, 6).Value = CDec(rsutorasanas.Item("R7"))
-390:                IGrid1.Cells(IGrid1.Rows.Count - 1, 7).Value = CDec(rsutorasanas.Item("R8"))
-510:                IGrid1.Cells(IGrid1.Rows.Count - 1, 8).Value = CDec(rsutorasanas.Item("R9"))
-520:                IGrid1.Cells(IGrid1.Rows.Count - 1, 9).Value = CDec(rsutorasanas.Item("R10"))
-560:                IGrid1.Cells(IGrid1.Rows.Count - 1, 10).Value = CDec(rsutorasanas.Item("R11"))
-570:                IGrid1.Cells(IGrid1.Rows.Count - 1, 11).Value = CDec(rsutorasanas.Item("R12"))
-610:                IGrid1.Cells(IGrid1.Rows.Count - 1, 12).Value = CDec(rsutorasanas.Item("R13"))
-660:                IGrid1.Cells(IGrid1.Rows.Count - 1, 13).Value = CDec(rsutorasanas.Item("R14"))
-710:                IGrid1.Cells(IGrid1.Rows.Count - 1, 14).Value = CDec(rsutorasanas.Item("R15"))
-760:                IGrid1.Cells(IGrid1.Rows.Count - 1, 15).Value = CDec(rsutorasanas.Item("R16"))
-810:                IGrid1.Cells(IGrid1.Rows.Count - 1, 16).Value = CDec(rsutorasanas.Item("R17"))
+330:                IGrid1.Cells(IGrid1.Rows.Count - 1, 1).Value = CDate(reader.Item("Datums"))
+340:                IGrid1.Cells(IGrid1.Rows.Count - 1, 2).Value = CStr(reader.Item("DocName")) & " " & CStr(reader.Item("Serija")) & " " & CStr(reader.Item("DocNr"))
+350:                IGrid1.Cells(IGrid1.Rows.Count - 1, 3).Value = CStr(reader.Item("Name")) & " " & CStr(reader.Item("Vards"))
+360:                IGrid1.Cells(IGrid1.Rows.Count - 1, 4).Value = CStr(reader.Item("Pamatojums"))
+370:                IGrid1.Cells(IGrid1.Rows.Count - 1, 5).Value = CStr(reader.Item("HronoID"))
+380:                IGrid1.Cells(IGrid1.Rows.Count - 1, 6).Value = CDec(reader.Item("R7"))
+390:                IGrid1.Cells(IGrid1.Rows.Count - 1, 7).Value = CDec(reader.Item("R8"))
+510:                IGrid1.Cells(IGrid1.Rows.Count - 1, 8).Value = CDec(reader.Item("R9"))
+520:                IGrid1.Cells(IGrid1.Rows.Count - 1, 9).Value = CDec(reader.Item("R10"))
+560:                IGrid1.Cells(IGrid1.Rows.Count - 1, 10).Value = CDec(reader.Item("R11"))
+570:                IGrid1.Cells(IGrid1.Rows.Count - 1, 11).Value = CDec(reader.Item("R12"))
+610:                IGrid1.Cells(IGrid1.Rows.Count - 1, 12).Value = CDec(reader.Item("R13"))
+660:                IGrid1.Cells(IGrid1.Rows.Count - 1, 13).Value = CDec(reader.Item("R14"))
+710:                IGrid1.Cells(IGrid1.Rows.Count - 1, 14).Value = CDec(reader.Item("R15"))
+760:                IGrid1.Cells(IGrid1.Rows.Count - 1, 15).Value = CDec(reader.Item("R16"))
+810:                IGrid1.Cells(IGrid1.Rows.Count - 1, 16).Value = CDec(reader.Item("R17"))
 811:                IGrid1.Cells(IGrid1.Rows.Count - 1, 17).Value = CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 12).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 13).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 14).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 15).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 16).Value) 'Kopā ieņēmumiem
 
 
-820:                IGrid1.Cells(IGrid1.Rows.Count - 1, 18).Value = CDec(rsutorasanas.Item("R19"))
-860:                IGrid1.Cells(IGrid1.Rows.Count - 1, 19).Value = CDec(rsutorasanas.Item("R20"))
-870:                IGrid1.Cells(IGrid1.Rows.Count - 1, 20).Value = CDec(rsutorasanas.Item("R21"))
-910:                IGrid1.Cells(IGrid1.Rows.Count - 1, 21).Value = CDec(rsutorasanas.Item("R22"))
-920:                IGrid1.Cells(IGrid1.Rows.Count - 1, 22).Value = CDec(rsutorasanas.Item("R23"))
+820:                IGrid1.Cells(IGrid1.Rows.Count - 1, 18).Value = CDec(reader.Item("R19"))
+860:                IGrid1.Cells(IGrid1.Rows.Count - 1, 19).Value = CDec(reader.Item("R20"))
+870:                IGrid1.Cells(IGrid1.Rows.Count - 1, 20).Value = CDec(reader.Item("R21"))
+910:                IGrid1.Cells(IGrid1.Rows.Count - 1, 21).Value = CDec(reader.Item("R22"))
+920:                IGrid1.Cells(IGrid1.Rows.Count - 1, 22).Value = CDec(reader.Item("R23"))
 930:                IGrid1.Cells(IGrid1.Rows.Count - 1, 23).Value = CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 18).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 19).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 20).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 21).Value) + CDec(IGrid1.Cells(IGrid1.Rows.Count - 1, 22).Value)
 
 940:            Else
-950:                IGrid1.Cells(0, 12).Value = CDec(rsutorasanas.Item("R13")) + CDec(IGrid1.Cells(0, 12).Value)
-960:                IGrid1.Cells(0, 13).Value = CDec(rsutorasanas.Item("R14")) + CDec(IGrid1.Cells(0, 13).Value)
-970:                IGrid1.Cells(0, 14).Value = CDec(rsutorasanas.Item("R15")) + CDec(IGrid1.Cells(0, 14).Value)
-980:                IGrid1.Cells(0, 15).Value = CDec(rsutorasanas.Item("R16")) + CDec(IGrid1.Cells(0, 15).Value)
-990:                IGrid1.Cells(0, 16).Value = CDec(rsutorasanas.Item("R17")) + CDec(IGrid1.Cells(0, 16).Value)
+950:                IGrid1.Cells(0, 12).Value = CDec(reader.Item("R13")) + CDec(IGrid1.Cells(0, 12).Value)
+960:                IGrid1.Cells(0, 13).Value = CDec(reader.Item("R14")) + CDec(IGrid1.Cells(0, 13).Value)
+970:                IGrid1.Cells(0, 14).Value = CDec(reader.Item("R15")) + CDec(IGrid1.Cells(0, 14).Value)
+980:                IGrid1.Cells(0, 15).Value = CDec(reader.Item("R16")) + CDec(IGrid1.Cells(0, 15).Value)
+990:                IGrid1.Cells(0, 16).Value = CDec(reader.Item("R17")) + CDec(IGrid1.Cells(0, 16).Value)
 
 991:                IGrid1.Cells(0, 17).Value = CDec(IGrid1.Cells(0, 12).Value) + CDec(IGrid1.Cells(0, 13).Value) + CDec(IGrid1.Cells(0, 14).Value) + CDec(IGrid1.Cells(0, 15).Value) + CDec(IGrid1.Cells(0, 16).Value)
 
-992:                IGrid1.Cells(0, 18).Value = CDec(rsutorasanas.Item("R19")) + CDec(IGrid1.Cells(0, 18).Value)
-993:                IGrid1.Cells(0, 19).Value = CDec(rsutorasanas.Item("R20")) + CDec(IGrid1.Cells(0, 19).Value)
-994:                IGrid1.Cells(0, 20).Value = CDec(rsutorasanas.Item("R21")) + CDec(IGrid1.Cells(0, 20).Value)
-995:                IGrid1.Cells(0, 21).Value = CDec(rsutorasanas.Item("R22")) + CDec(IGrid1.Cells(0, 21).Value)
-996:                IGrid1.Cells(0, 22).Value = CDec(rsutorasanas.Item("R23")) + CDec(IGrid1.Cells(0, 22).Value)
+992:                IGrid1.Cells(0, 18).Value = CDec(reader.Item("R19")) + CDec(IGrid1.Cells(0, 18).Value)
+993:                IGrid1.Cells(0, 19).Value = CDec(reader.Item("R20")) + CDec(IGrid1.Cells(0, 19).Value)
+994:                IGrid1.Cells(0, 20).Value = CDec(reader.Item("R21")) + CDec(IGrid1.Cells(0, 20).Value)
+995:                IGrid1.Cells(0, 21).Value = CDec(reader.Item("R22")) + CDec(IGrid1.Cells(0, 21).Value)
+996:                IGrid1.Cells(0, 22).Value = CDec(reader.Item("R23")) + CDec(IGrid1.Cells(0, 22).Value)
 
 997:                IGrid1.Cells(0, 23).Value = CDec(IGrid1.Cells(0, 18).Value) + CDec(IGrid1.Cells(0, 19).Value) + CDec(IGrid1.Cells(0, 20).Value) + CDec(IGrid1.Cells(0, 21).Value) + CDec(IGrid1.Cells(0, 22).Value)
 
@@ -138,34 +138,34 @@ Friend Class frmSaimnZurnals
 1110:   Loop
 
 1130:   IGrid1.EndUpdate()
-1131:   rsutorasanas.Close()
+1131:   reader.Close()
 
         '------------------------------------------------------------------------------------------------------------
 1135:   sSQL2 = "SELECT Parskkonts FROM Parskats, Parskchild WHERE Parskats.ParskID = ParskChild.ParskID AND Parskveids = 1 AND Parskatkods = 204"
 1136:   SqlCmd.CommandText = sSQL2
-1137:   rsutorasanas = SqlCmd.ExecuteReader()
-1138:   Do While rsutorasanas.Read
-1139:       IGrid1.Cells(0, 6).Value = CDec(IGrid1.Cells(0, 6).Value) + DatuIegūšana.Saldoapr("DTS", rsutorasanas.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1) - DatuIegūšana.Saldoapr("KTS", rsutorasanas.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1)
+1137:   reader = SqlCmd.ExecuteReader()
+1138:   Do While reader.Read
+1139:       IGrid1.Cells(0, 6).Value = CDec(IGrid1.Cells(0, 6).Value) + DatuIegūšana.Saldoapr("DTS", reader.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1) - DatuIegūšana.Saldoapr("KTS", reader.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1)
 1141:   Loop
-1142:   rsutorasanas.Close()
+1142:   reader.Close()
 
         '------------------------------------------------------------------------------------------------------------
 1143:   sSQL2 = "SELECT Parskkonts FROM Parskats, Parskchild WHERE Parskats.ParskID = ParskChild.ParskID AND Parskveids = 2 AND Parskatkods = 204"
 1144:   SqlCmd.CommandText = sSQL2
-1145:   rsutorasanas = SqlCmd.ExecuteReader()
-1146:   Do While rsutorasanas.Read
-1147:       IGrid1.Cells(0, 8).Value = CDec(IGrid1.Cells(0, 8).Value) + DatuIegūšana.Saldoapr("DTS", rsutorasanas.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1) - DatuIegūšana.Saldoapr("KTS", rsutorasanas.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1)
+1145:   reader = SqlCmd.ExecuteReader()
+1146:   Do While reader.Read
+1147:       IGrid1.Cells(0, 8).Value = CDec(IGrid1.Cells(0, 8).Value) + DatuIegūšana.Saldoapr("DTS", reader.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1) - DatuIegūšana.Saldoapr("KTS", reader.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1)
 1148:   Loop
-1149:   rsutorasanas.Close()
+1149:   reader.Close()
 
         '------------------------------------------------------------------------------------------------------------
 1150:   sSQL2 = "SELECT Parskkonts FROM Parskats, Parskchild WHERE Parskats.ParskID = ParskChild.ParskID AND Parskveids = 3 AND Parskatkods = 204"
 1151:   SqlCmd.CommandText = sSQL2
-1152:   rsutorasanas = SqlCmd.ExecuteReader()
-1153:   Do While rsutorasanas.Read
-1154:       IGrid1.Cells(0, 10).Value = CDec(IGrid1.Cells(0, 10).Value) + DatuIegūšana.Saldoapr("DTS", rsutorasanas.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1) - DatuIegūšana.Saldoapr("KTS", rsutorasanas.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1)
+1152:   reader = SqlCmd.ExecuteReader()
+1153:   Do While reader.Read
+1154:       IGrid1.Cells(0, 10).Value = CDec(IGrid1.Cells(0, 10).Value) + DatuIegūšana.Saldoapr("DTS", reader.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1) - DatuIegūšana.Saldoapr("KTS", reader.Item("Parskkonts"), sqldatums2, sqldatums2, "Ls", -1)
 1155:   Loop
-1160:   rsutorasanas.Close()
+1160:   reader.Close()
 
 1170:   SqlCmd.Dispose() 'OleDb komandas atblīvēšana
         '------------------------------------------------------------------------------------------------------------------------

@@ -577,7 +577,7 @@ Partial Friend Class frmalguatskaitesVSAOI
             Dim serializedJson As String = JsonConvert.SerializeObject(newDDZmodel, Formatting.Indented)
 
 
-            Dim stingInfo As String = ""
+            Dim infoTeksts As String = ""
             Dim ListInfo As String = ""
 
             MessageBox.Show(CalculateTalons())
@@ -594,52 +594,52 @@ Partial Friend Class frmalguatskaitesVSAOI
             ' Nothing, reading StatusaKods throws and the outer Catch only logs it.
             Select Case item.StatusaKods
                 Case 201
-                    stingInfo += "Datu savienojuma rezultāta kods: " & item.StatusaKods & Environment.NewLine &
+                    infoTeksts += "Datu savienojuma rezultāta kods: " & item.StatusaKods & Environment.NewLine &
                             "Darba devēja ziņojuma nodošana VID EDS ir veiksmīga!" & Environment.NewLine
                     ListInfo += "Kods:" & item.StatusaKods & ", " & "datu eksports veiksmīgs!" & Environment.NewLine & Environment.NewLine &
                                "Varat autorizēties VID EDS un pārbaudīt iesniegto ziņojumu un var izpildīt pēdējo soli - iesniegt!" & Environment.NewLine
                 Case 400
-                    stingInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Pieprasījuma dati ir kļūdaini!" & Environment.NewLine
+                    infoTeksts += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Pieprasījuma dati ir kļūdaini!" & Environment.NewLine
                     ListInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Pieprasījuma dati ir kļūdaini!" & Environment.NewLine &
                                     item.StatusaZina & Environment.NewLine
-                    ShowMessage(ZalktisVersija, stingInfo, MsgButtons.OK, MsgIcons.Error, "")
+                    ShowMessage(ZalktisVersija, infoTeksts, MsgButtons.OK, MsgIcons.Error, "")
                     ' New Exception carries no message or stack trace of its own, so the log
                     ' record is identified by the ListInfo text, which includes the service's
-                    ' StatusaZina. The user sees stingInfo, which leaves StatusaZina out.
+                    ' StatusaZina. The user sees infoTeksts, which leaves StatusaZina out.
                     WriterExceptionLogRecord(New Exception, ListInfo, Channels.FileDb)
                     Exit Sub
                 Case 401
-                    stingInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Lietotājs nav autentificēts." & Environment.NewLine
+                    infoTeksts += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Lietotājs nav autentificēts." & Environment.NewLine
                     ListInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Lietotājs nav autentificēts." & Environment.NewLine &
                                     item.StatusaZina & Environment.NewLine
-                    ShowMessage(ZalktisVersija, stingInfo, MsgButtons.OK, MsgIcons.Error, "")
+                    ShowMessage(ZalktisVersija, infoTeksts, MsgButtons.OK, MsgIcons.Error, "")
                     WriterExceptionLogRecord(New Exception, ListInfo, Channels.FileDb)
                     Exit Sub
                 Case 403
-                    stingInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Lietotājam nav tiesību veikt eksportu uz VID EDS." & Environment.NewLine
+                    infoTeksts += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Lietotājam nav tiesību veikt eksportu uz VID EDS." & Environment.NewLine
                     ListInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Lietotājam nav tiesību veikt eksportu uz VID EDS." & Environment.NewLine &
                                     item.StatusaZina & Environment.NewLine
-                    ShowMessage(ZalktisVersija, stingInfo, MsgButtons.OK, MsgIcons.Error, "")
+                    ShowMessage(ZalktisVersija, infoTeksts, MsgButtons.OK, MsgIcons.Error, "")
                     WriterExceptionLogRecord(New Exception, ListInfo, Channels.FileDb)
                     Exit Sub
                 Case 409
                     ' 409 means a document for this period already exists. Sending the same
                     ' report again gives the same code.
-                    stingInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Dokumenta unikalitātes ierobežojums. " &
+                    infoTeksts += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Dokumenta unikalitātes ierobežojums. " &
                                    "Dokuments par norādīto periodu jau izveidots. " &
                                    "Lai izveidotu atkārtoti, izmantojiet jaunu drošības talonu." & Environment.NewLine
                     ListInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Dokumenta unikalitātes ierobežojums. " &
                                     "Dokuments par norādīto periodu jau izveidots. " &
                                     "Lai izveidotu atkārtoti, izmantojiet jaunu drošības talonu." & Environment.NewLine &
                                   item.StatusaZina & Environment.NewLine
-                    ShowMessage(ZalktisVersija, stingInfo, MsgButtons.OK, MsgIcons.Error, "")
+                    ShowMessage(ZalktisVersija, infoTeksts, MsgButtons.OK, MsgIcons.Error, "")
                     WriterExceptionLogRecord(New Exception, ListInfo, Channels.FileDb)
                     Exit Sub
                 Case 429
-                    stingInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Pārsniegts izsaukumu skaita ierobežojums" & Environment.NewLine
+                    infoTeksts += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Pārsniegts izsaukumu skaita ierobežojums" & Environment.NewLine
                     ListInfo += "Kods:" & item.StatusaKods & ", datu eksports nav veiksmīgs. Pārsniegts izsaukumu skaita ierobežojums" & Environment.NewLine &
                                     item.StatusaZina & Environment.NewLine
-                    ShowMessage(ZalktisVersija, stingInfo, MsgButtons.OK, MsgIcons.Error, "")
+                    ShowMessage(ZalktisVersija, infoTeksts, MsgButtons.OK, MsgIcons.Error, "")
                     WriterExceptionLogRecord(New Exception, ListInfo, Channels.FileDb)
                     Exit Sub
                 ' Any code not listed, including other 2xx codes such as 200, is handled as a
@@ -653,7 +653,7 @@ Partial Friend Class frmalguatskaitesVSAOI
             End Select
 
             ' This line is reached only for 201.
-            ShowMessage(ZalktisVersija, stingInfo, MsgButtons.OK, MsgIcons.Information, "")
+            ShowMessage(ZalktisVersija, infoTeksts, MsgButtons.OK, MsgIcons.Information, "")
 
 
         Catch ex As Exception

@@ -1172,20 +1172,20 @@ Kluda:
     ''' viewer. No grid values or dates are passed to arpar02 in this call.
     ''' </summary>
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
-        Dim Riski As frmpirmsdruka
-        Dim ParadTaTa As arpar02
+        Dim pirmsdruka As frmpirmsdruka
+        Dim atskaite As arpar02
 10:
         On Error GoTo Kluda
 100:
-        Riski = New frmpirmsdruka
+        pirmsdruka = New frmpirmsdruka
 110:
-        ParadTaTa = New arpar02
+        atskaite = New arpar02
 120:
-        ParadTaTa.Run()
+        atskaite.Run()
 130:
-        Riski.Viewer1.Document = ParadTaTa.Document
+        pirmsdruka.Viewer1.Document = atskaite.Document
 150:
-        Dažādi.ParaditF(Riski)
+        Dažādi.ParaditF(pirmsdruka)
 200:
 210:
 220:

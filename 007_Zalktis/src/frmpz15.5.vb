@@ -294,13 +294,13 @@ Partial Class frmpz15
                     '==============================================================================================================
                     CustomerTable = DAL.GetDataTable(Me.Name, "SELECT PersonalID, Name + ' ' + Vards as CustomerName FROM Personal WHERE Tips < 5 ORDER BY Name, Vards")
                     'saraksta sākumā pievieno tukšu rindu ar kodu -1
-                    Dim troeicatable = CustomerTable.NewRow()
+                    Dim emptyRow = CustomerTable.NewRow()
                     ' The blank first row with code -1 lets the form open with no customer chosen,
                     ' and SelectedIndex = 0 below selects it.
-                    troeicatable("PersonalID") = -1
-                    troeicatable("CustomerName") = ""
+                    emptyRow("PersonalID") = -1
+                    emptyRow("CustomerName") = ""
 
-                    CustomerTable.Rows.InsertAt(troeicatable, 0)
+                    CustomerTable.Rows.InsertAt(emptyRow, 0)
 
                     ' The carrier list gets its own copy of the table. Two combo boxes bound to
                     ' the same DataTable share one binding position, so picking a customer would

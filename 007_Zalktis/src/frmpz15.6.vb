@@ -16,19 +16,19 @@ Partial Class frmpz15
     End Sub
     ''' <summary>
     ''' Refreshes the summary grid after a cell edit: VAT accounts, markup and VAT amounts in both
-    ''' currencies, and gross totals. Local = Apalot(Valurss * foreign), e.g. 0.70 * 100.00 = 70.00.
+    ''' currencies, and gross totals. Local = Apalot(kurss * foreign), e.g. 0.70 * 100.00 = 70.00.
     ''' There is no zero check here, so a zero rate gives zero local amounts.
     ''' </summary>
     Private Sub Uzstadīt_PVN_kontejumu(ro As Integer, co As Integer)
 
         Dim j As Integer
-        Dim Valurss As Decimal
+        Dim kurss As Decimal
 
         Try
 
             j = 50
 
-            Valurss = Zalktis_DB.DatuIegūšana.Valkurss(ComboBox1.Text, DateTimePicker1.Value)
+            kurss = Zalktis_DB.DatuIegūšana.Valkurss(ComboBox1.Text, DateTimePicker1.Value)
 
             j = 100
 
@@ -84,7 +84,7 @@ Partial Class frmpz15
                 j = 190
                 Parrekinat(0, IGrid1.Cols("NolCena").Index)
                 j = 191
-                IGrid2.Cells("rindaUzcenojums", "SummaLVL").Value = Zalktis_Citi.Dažādi.Apalot(Valurss * CDec(IGrid2.Cells("rindaUzcenojums", "SummaVAL").Value))
+                IGrid2.Cells("rindaUzcenojums", "SummaLVL").Value = Zalktis_Citi.Dažādi.Apalot(kurss * CDec(IGrid2.Cells("rindaUzcenojums", "SummaVAL").Value))
                 j = 192
             End If
 
@@ -97,7 +97,7 @@ Partial Class frmpz15
                 ' 42.00. With -1 this is skipped and the VAT sum keeps its previous value.
                 IGrid2.Cells("rindaPVN", "SummaVAL").Value = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid2.Cells("rindaPVN", "Postenis").Value) / 100 * CDec(IGrid2.Cells("rindaNeto", "SummaVAL").Value))
                 j = 202
-                IGrid2.Cells("rindaPVN", "SummaLVL").Value = Zalktis_Citi.Dažādi.Apalot(Valurss * CDec(IGrid2.Cells("rindaPVN", "SummaVAL").Value))
+                IGrid2.Cells("rindaPVN", "SummaLVL").Value = Zalktis_Citi.Dažādi.Apalot(kurss * CDec(IGrid2.Cells("rindaPVN", "SummaVAL").Value))
                 j = 203
             End If
 
@@ -106,7 +106,7 @@ Partial Class frmpz15
 
             If ro = IGrid2.Rows("rindaPVN").Index And co = IGrid2.Cols("SummaVAL").Index Then
                 j = 205
-                IGrid2.Cells("rindaPVN", "SummaLVL").Value = Zalktis_Citi.Dažādi.Apalot(Valurss * CDec(IGrid2.Cells("rindaPVN", "SummaVAL").Value))
+                IGrid2.Cells("rindaPVN", "SummaLVL").Value = Zalktis_Citi.Dažādi.Apalot(kurss * CDec(IGrid2.Cells("rindaPVN", "SummaVAL").Value))
                 j = 206
             End If
 

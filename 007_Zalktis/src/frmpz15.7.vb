@@ -113,10 +113,10 @@ Partial Class frmpz15
                             X = 2097 : C2.Parameters.Clear() : C2.CommandText = "SELECT SUM(DDaudzums) AS D FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID = " & hronoidentifikacija & " AND PreceID = ?"
                             C2.Parameters.AddWithValue("@PreceID", If(CStr(IGrid1.Cells(i2, "Nosaukums").Value), ""))
                             X = 2098 : If IsNothing(C2.ExecuteScalar()) = False Then
-                                X = 2099 : Dim SSS As Object = C2.ExecuteScalar()
+                                X = 2099 : Dim dokumentaDaudzums As Object = C2.ExecuteScalar()
                                 ' SUM returns DBNull when the document has no line for this item,
                                 ' and nothing is added then.
-                                X = 20991 : If IsDBNull(SSS) = False Then buves += CDec(C2.ExecuteScalar())
+                                X = 20991 : If IsDBNull(dokumentaDaudzums) = False Then buves += CDec(C2.ExecuteScalar())
                                 X = 2100
                             End If
                             X = 2101
