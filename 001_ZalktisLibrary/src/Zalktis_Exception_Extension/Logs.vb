@@ -21,89 +21,89 @@ Public Class Logs
     ''' 1-Negaidiet pazinojumu par kļūdu, iekļauj programmas manuālajā režīmsā.
     ''' </param>
     Public Shared Sub WriterExceptionLogRecord(ByVal ex As Exception, Optional ByVal Message As String = "", Optional ByVal Kanals As Channels = Channels.File_Db_Paz)
-        Dim looeData As New ExceptionData
+        Dim logData As New ExceptionData
 
         ' Any exception in this block ends the method quietly, so a failing detail lookup also
         ' skips the message box, the file write and the web post.
         Try
-            looeData.Datums = Now
-            looeData.App = My.Application.Info.AssemblyName
-            looeData.AppVersion = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision & "."
+            logData.Datums = Now
+            logData.App = My.Application.Info.AssemblyName
+            logData.AppVersion = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision & "."
             ' This assumes the executable file name is the assembly name plus ".exe".
-            looeData.AppDate = My.Computer.FileSystem.GetFileInfo(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe").LastWriteTime
+            logData.AppDate = My.Computer.FileSystem.GetFileInfo(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe").LastWriteTime
             ' HResult is a numeric error code, although the report labels it "ex type".
-            looeData.ExType = ex.HResult
+            logData.ExType = ex.HResult
 
             If IsNothing(ex.Source) Then
-                looeData.ExSource = "[Null]"
+                logData.ExSource = "[Null]"
             Else
-                looeData.ExSource = ex.Source
+                logData.ExSource = ex.Source
             End If
 
             ' Convert.ToString gives an empty string when TargetSite is Nothing.
-            looeData.ExMethod = System.Convert.ToString(ex.TargetSite)
+            logData.ExMethod = System.Convert.ToString(ex.TargetSite)
 
             If IsNothing(ex.StackTrace) Then
-                looeData.ExStackTrace = "[Null]"
+                logData.ExStackTrace = "[Null]"
             Else
-                looeData.ExStackTrace = ex.StackTrace
+                logData.ExStackTrace = ex.StackTrace
             End If
 
             If IsNothing(ex.InnerException) Then
-                looeData.ExInnerExcep = "[Null]"
+                logData.ExInnerExcep = "[Null]"
             Else
                 ' Only the first level of inner exception is recorded.
-                looeData.ExInnerExcep = ex.InnerException.StackTrace & ":" & ex.InnerException.Message
+                logData.ExInnerExcep = ex.InnerException.StackTrace & ":" & ex.InnerException.Message
             End If
 
-            looeData.ExMessage = ex.Message
+            logData.ExMessage = ex.Message
 
             ' Frame 1 is the caller of this method, so File, line and Method point to where the
             ' logger was called, not where the exception was thrown. Without debug symbols the
             ' file name is empty and the line is 0.
             Dim st As StackFrame = New StackFrame(1, True)
-            looeData.UserMessage = "File:" & st.GetFileName & ":" & st.GetFileLineNumber() & "; Method:" & st.GetMethod.ToString & Environment.NewLine & Message
+            logData.UserMessage = "File:" & st.GetFileName & ":" & st.GetFileLineNumber() & "; Method:" & st.GetMethod.ToString & Environment.NewLine & Message
 
-            looeData.MachineName = Zalktis_C.Citi.Dažādi.IegutDatorVardu
-            looeData.UserName = Zalktis_C.Citi.Dažādi.IegutLietotajVardu
+            logData.MachineName = Zalktis_C.Citi.Dažādi.IegutDatorVardu
+            logData.UserName = Zalktis_C.Citi.Dažādi.IegutLietotajVardu
 
             Dim Licenzija() As String = {"", "", ""}
-            looeData.LicInfo1 = CInt(Zalktis_C.Citi.Dažādi.Val(Licenzija(0)))
-            looeData.LicInfo2 = CInt(Zalktis_C.Citi.Dažādi.Val(Licenzija(1)))
-            looeData.licInfo3 = Convert.ToString(Licenzija(2))
+            logData.LicInfo1 = CInt(Zalktis_C.Citi.Dažādi.Val(Licenzija(0)))
+            logData.LicInfo2 = CInt(Zalktis_C.Citi.Dažādi.Val(Licenzija(1)))
+            logData.licInfo3 = Convert.ToString(Licenzija(2))
 
-            looeData.OsName = Environment.OSVersion.ToString()
-            looeData.ReleaseID = Zalktis_C.Class2.GetMachineReleaseID
+            logData.OsName = Environment.OSVersion.ToString()
+            logData.ReleaseID = Zalktis_C.Class2.GetMachineReleaseID
             ' Example: "{Width=1920, Height=1080}".
-            looeData.MonSize = Windows.Forms.Screen.PrimaryScreen.Bounds.Size.ToString
-            looeData.AppPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName.ToString & ".exe"
-            looeData.PathDB = Convert.ToString(DBcnn.DataSource.ToString)
-            looeData.PathDBType = ""
+            logData.MonSize = Windows.Forms.Screen.PrimaryScreen.Bounds.Size.ToString
+            logData.AppPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName.ToString & ".exe"
+            logData.PathDB = Convert.ToString(DBcnn.DataSource.ToString)
+            logData.PathDBType = ""
             ' This shows how the current culture formats numbers and currency. With en-US it gives
             ' "0.00; $0.00, 1.00, $1.00".
-            looeData.NumericFormat = Format(0, "0.00") & "; " & FormatCurrency(0) & ", " & (1).ToString("0.00") & ", " & (1).ToString("C")
-            looeData.MachineID = Zalktis_C.Citi.Dažādi.GetMachineGuid()
-            looeData.IP = ""
+            logData.NumericFormat = Format(0, "0.00") & "; " & FormatCurrency(0) & ", " & (1).ToString("0.00") & ", " & (1).ToString("C")
+            logData.MachineID = Zalktis_C.Citi.Dažādi.GetMachineGuid()
+            logData.IP = ""
 
             'Teksta veidošana ziņojumam par kļūdu
             Dim KluduTeksts As String = "Programmas kļūdu paziņojums:" & Environment.NewLine & Environment.NewLine
             ' The "o" round-trip format comes from a second Now call, so it can differ slightly
             ' from Datums.
             KluduTeksts += String.Format("******* exception time: {0} ********", DateTime.Now.ToString("o")) & Environment.NewLine
-            KluduTeksts += String.Format("**{0}**{1}**{2}**", looeData.App, looeData.AppVersion, looeData.AppDate) & Environment.NewLine
-            KluduTeksts += String.Format("ex type: {0}", looeData.ExType) & Environment.NewLine
-            KluduTeksts += String.Format("name of app or object causing ex: {0}", looeData.ExSource) & Environment.NewLine
-            KluduTeksts += String.Format("ex method: {0}", looeData.ExMethod) & Environment.NewLine
-            KluduTeksts += String.Format("ex stack: {0}", looeData.ExStackTrace) & Environment.NewLine
-            KluduTeksts += String.Format("ex inner: {0}", looeData.ExInnerExcep) & Environment.NewLine
-            KluduTeksts += String.Format("ex msg: {0}", looeData.ExMessage) & Environment.NewLine
-            KluduTeksts += String.Format("user msg: {0}", looeData.UserMessage) & Environment.NewLine & "----" & Environment.NewLine
-            KluduTeksts += String.Format("Name: {0}; User: {1}; L: {2}-{3}", looeData.MachineName, looeData.UserName, looeData.LicInfo1, looeData.LicInfo2) & Environment.NewLine
-            KluduTeksts += String.Format("OS: {0}; ReleaseID: {1}; Mon:{2}", looeData.OsName, looeData.ReleaseID, looeData.MonSize) & Environment.NewLine
-            KluduTeksts += String.Format("AppP: {0}", looeData.AppPath) & Environment.NewLine
-            KluduTeksts += String.Format("DBPType: {0}; DBP: {1}", looeData.PathDBType, looeData.PathDB) & Environment.NewLine
-            KluduTeksts += String.Format("MIP: {0};MID: {1}", looeData.IP, looeData.MachineID) & Environment.NewLine
-            KluduTeksts += String.Format("numb: {0}", looeData.NumericFormat) & Environment.NewLine
+            KluduTeksts += String.Format("**{0}**{1}**{2}**", logData.App, logData.AppVersion, logData.AppDate) & Environment.NewLine
+            KluduTeksts += String.Format("ex type: {0}", logData.ExType) & Environment.NewLine
+            KluduTeksts += String.Format("name of app or object causing ex: {0}", logData.ExSource) & Environment.NewLine
+            KluduTeksts += String.Format("ex method: {0}", logData.ExMethod) & Environment.NewLine
+            KluduTeksts += String.Format("ex stack: {0}", logData.ExStackTrace) & Environment.NewLine
+            KluduTeksts += String.Format("ex inner: {0}", logData.ExInnerExcep) & Environment.NewLine
+            KluduTeksts += String.Format("ex msg: {0}", logData.ExMessage) & Environment.NewLine
+            KluduTeksts += String.Format("user msg: {0}", logData.UserMessage) & Environment.NewLine & "----" & Environment.NewLine
+            KluduTeksts += String.Format("Name: {0}; User: {1}; L: {2}-{3}", logData.MachineName, logData.UserName, logData.LicInfo1, logData.LicInfo2) & Environment.NewLine
+            KluduTeksts += String.Format("OS: {0}; ReleaseID: {1}; Mon:{2}", logData.OsName, logData.ReleaseID, logData.MonSize) & Environment.NewLine
+            KluduTeksts += String.Format("AppP: {0}", logData.AppPath) & Environment.NewLine
+            KluduTeksts += String.Format("DBPType: {0}; DBP: {1}", logData.PathDBType, logData.PathDB) & Environment.NewLine
+            KluduTeksts += String.Format("MIP: {0};MID: {1}", logData.IP, logData.MachineID) & Environment.NewLine
+            KluduTeksts += String.Format("numb: {0}", logData.NumericFormat) & Environment.NewLine
             KluduTeksts += "*" & Environment.NewLine & Environment.NewLine
 
             ' The message box is modal, so the file and web writes happen only after the user
@@ -115,7 +115,7 @@ Public Class Logs
             Logieraksts(KluduTeksts)
             ' This is an Async Sub, so it returns at its first Await. The post finishes later, and
             ' its errors never reach this method.
-            WritetoLogdb(looeData)
+            WritetoLogdb(logData)
             KluduTeksts = Nothing
         Catch
 

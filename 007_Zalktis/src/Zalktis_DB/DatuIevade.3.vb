@@ -246,12 +246,12 @@ L0:
             'Katram konta grāmatojumam noskaidro konta valūtu
 790:        cmd.CommandText = "SELECT Valutaskods, Kontets FROM Hrono WHERE HronoID = " & CStr(HronoID)
 800:
-            Dim Olddatareadre As OleDbDataReader = cmd.ExecuteReader
-801:        Olddatareadre.Read()
-802:        Valuta = Olddatareadre("Valutaskods")
+            Dim oldDataReader As OleDbDataReader = cmd.ExecuteReader
+801:        oldDataReader.Read()
+802:        Valuta = oldDataReader("Valutaskods")
 
-803:        hronokontsNauds = Olddatareadre("Kontets")
-804:        Olddatareadre.Close()
+803:        hronokontsNauds = oldDataReader("Kontets")
+804:        oldDataReader.Close()
 
 
             '' Ja valūta ir Ls, uztaisit, lai Summa iegulst Summa Ls laukā, jo žurnālā tā ir vienīgā summa, kura tiek izm, un projekta progr tikai tā strādā
