@@ -150,24 +150,24 @@ Public Class fr_splash
         line2.Bounds = New RectangleF(0, 0, Units.Centimeters * 19, 0)
 
 
-        Dim total111 As New TextObject
-        total111.Name = "Text11"
-        total111.Bounds = New RectangleF(0, 0, Units.Centimeters * 5, Units.Centimeters * 0.3F)
+        Dim pageNumberText As New TextObject
+        pageNumberText.Name = "Text11"
+        pageNumberText.Bounds = New RectangleF(0, 0, Units.Centimeters * 5, Units.Centimeters * 0.3F)
         ' Evaluated for each printed page.
-        total111.Text = "[PageN]"
-        total111.Font = New Font("Tahoma", 6)
-        page1.PageFooter.Objects.Add(total111)
+        pageNumberText.Text = "[PageN]"
+        pageNumberText.Font = New Font("Tahoma", 6)
+        page1.PageFooter.Objects.Add(pageNumberText)
 
 
-        Dim total11 As New TextObject
-        total11.Name = "Text11"
+        Dim versionText As New TextObject
+        versionText.Name = "Text11"
         ' The 14 cm left edge plus 5 cm width ends at 19 cm, the right margin.
-        total11.Bounds = New RectangleF(Units.Centimeters * 14, 0, Units.Centimeters * 5, Units.Centimeters * 0.3F)
+        versionText.Bounds = New RectangleF(Units.Centimeters * 14, 0, Units.Centimeters * 5, Units.Centimeters * 0.3F)
         ' Fixed text taken once when the report is built.
-        total11.Text = Zalktis_Citi.Dažādi.ZalktisVersija()
-        total11.HorzAlign = HorzAlign.Right
-        total11.Font = New Font("Tahoma", 6)
-        page1.PageFooter.Objects.Add(total11)
+        versionText.Text = Zalktis_Citi.Dažādi.ZalktisVersija()
+        versionText.HorzAlign = HorzAlign.Right
+        versionText.Font = New Font("Tahoma", 6)
+        page1.PageFooter.Objects.Add(versionText)
 
         Dim printPreview As New frmfr_pirmsdruka
         ' Preview is assigned before Show so the report renders into this form's control.
