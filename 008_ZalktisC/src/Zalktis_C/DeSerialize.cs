@@ -21,7 +21,7 @@ namespace Zalktis_C
             {
                 // A null from DeSeXmlToInvoiceType is passed straight on, and the resulting
                 // exception is logged to the FileDbSyspaz channel, not FileDbPaz.
-                Zalktis_C.Models.UBL.UBLMessageData UBLMsgData = ReadInvopiceData(DeSeXmlToInvoiceType(xmlText));
+                Zalktis_C.Models.UBL.UBLMessageData UBLMsgData = ReadInvoiceData(DeSeXmlToInvoiceType(xmlText));
                 return UBLMsgData;
             }
             catch (Exception ex)
@@ -303,7 +303,7 @@ namespace Zalktis_C
         /// carries no invoice lines. A null invoice (failed parse) throws on invoice.ID and is
         /// logged, returning null.
         /// </summary>
-        private static Zalktis_C.Models.UBL.UBLMessageData ReadInvopiceData(InvoiceType invoice)
+        private static Zalktis_C.Models.UBL.UBLMessageData ReadInvoiceData(InvoiceType invoice)
         {
             try
             {
