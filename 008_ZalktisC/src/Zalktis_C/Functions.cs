@@ -106,10 +106,10 @@ namespace Zalktis_C
             // Allowed set: Baltic letters, a few typographic marks, ASCII letters, digits,
             // printable punctuation and space; duplicates in the list are harmless inside a
             // character class.
-            string krievasPamataRakstiLatviski = "ĄąČčĘęĖėĮįŠšŲųŪūŽžĀāČčĒēĢģĪīĶķĻļŅņŖŗŠšŪūŽžĄąČčĘęĖėĮįŠšŲųŪūŽž€„“”–—’0123456789abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ!\"#$%&'()*+,-./:;<=>?@[\\]^_`{|}~ ";
+            string windows1257Characters = "ĄąČčĘęĖėĮįŠšŲųŪūŽžĀāČčĒēĢģĪīĶķĻļŅņŖŗŠšŪūŽžĄąČčĘęĖėĮįŠšŲųŪūŽž€„“”–—’0123456789abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ!\"#$%&'()*+,-./:;<=>?@[\\]^_`{|}~ ";
             
             // Escaping lets "]", "\\" and "^" stand as literal members of the class.
-            Regex regex = new Regex("[^" + Regex.Escape(krievasPamataRakstiLatviski) + "]");
+            Regex regex = new Regex("[^" + Regex.Escape(windows1257Characters) + "]");
 
             // True when no character outside the set is found, so an empty string passes.
             return !regex.IsMatch(input);
