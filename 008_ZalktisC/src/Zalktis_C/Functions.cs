@@ -64,7 +64,7 @@ namespace Zalktis_C
         /// <summary>
         /// Does not check for negative maxLength or null text; both throw.
         /// </summary>
-        public static string SubStringLenght(string text, int maxLength)
+        public static string SubStringLength(string text, int maxLength)
         {
             if (text.Length > maxLength)
             {
