@@ -204,7 +204,7 @@ namespace Zalktis_C
                          Note = new List<TextType>{ new TextType { Value = MsgData.PaymentTerms_Note } }
                     }
                 },
-                TaxTotal = TaxTT(MsgData, dtLines)
+                TaxTotal = TaxTotals(MsgData, dtLines)
             };
             // Namespace prefixes are set before serialising so the XML uses cbc and cac rather
             // than generated prefixes.
@@ -290,7 +290,7 @@ namespace Zalktis_C
         /// Builds a single VAT total with one subtotal per grouped row; the header tax amount is
         /// taken from VATSumTotal, not summed from the rows.
         /// </summary>
-        private static List<TaxTotalType> TaxTT(UBLMessageData Data,DataTable dt)
+        private static List<TaxTotalType> TaxTotals(UBLMessageData Data,DataTable dt)
         {
             List<TaxTotalType> resultTax = new List<TaxTotalType>();
             TaxTotalType ResultVAT = new TaxTotalType
