@@ -50,9 +50,9 @@ namespace Zalktis_C
                 }
 
             }
-            catch (Exception execp)
+            catch (Exception ex)
             {
-                ErrRegister.ErrorReg(execp);
+                ErrRegister.ErrorReg(ex);
             }
 
             Atbilde.StatusaKods = -1;
