@@ -140,12 +140,12 @@ namespace Lorlarex.EInvoicing.EAddress
                         
                         using (IntegrationClient Client = new IntegrationClient(ConfigurationOptions))
                         {
-                            bool AommitOrReset = true;
-                            while (AommitOrReset)
+                            bool more = true;
+                            while (more)
                             {
                                 // The out flag tells whether to ask again. Each request starts
                                 // from the highest version stored so far.
-                                var Addresses = Client.GetChangedAddresseeRecords(Cache.MaxVersion, out AommitOrReset);
+                                var Addresses = Client.GetChangedAddresseeRecords(Cache.MaxVersion, out more);
                                 if (Addresses != null)
                                 {
                                     foreach (var address in Addresses)
