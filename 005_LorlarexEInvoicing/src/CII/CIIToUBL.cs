@@ -236,7 +236,7 @@ namespace Lorlarex.EInvoicing.CII
         /// <returns>UBL Invoice self-exported type</returns>
         public static InvoiceType ToUBL(this CrossIndustryInvoiceType cii)
         {
-            var inv = new InvoiceType
+            return new InvoiceType
             {
                 ID = new UnqualifiedDataTypes.IdentifierType { Value = cii?.ExchangedDocument?.ID?.Value },
                 CustomizationID = "urn:cen.eu:en16931:2017#compliant#urn:fdc:peppol.eu:2017:poacc:billing:3.0",
@@ -313,7 +313,6 @@ namespace Lorlarex.EInvoicing.CII
                     new XmlQualifiedName("cac", "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2")
                 })
             };
-            return inv;
         }
     }
 }

@@ -23,8 +23,7 @@ namespace Lorlarex.EInvoicing.EAddress
 
         public static EInvoiceService ConfigureEAddressConnection(ConfigurationOptions ConfigurationOptions)
         {
-            EInvoiceService connection = new EInvoiceService(ConfigurationOptions);
-            return connection;
+            return new EInvoiceService(ConfigurationOptions);
         }
 
         public bool TestEAddressConnection()
@@ -218,8 +217,7 @@ namespace Lorlarex.EInvoicing.EAddress
                     var file = new MessageFile(Encoding.UTF8.GetBytes(message.EInvoice.GetXML()), filename + ".xml") { MimeType = "text/xml" };
                     Message.Document.Files.Add(file);
                     Message.Document.Date = message.EInvoice.Document.IssueDate.Value;
-                    string MessageId = Client.SendMessage(Message);                                    
-                    return MessageId;
+                    return Client.SendMessage(Message);
                 }
             }
             catch (Exception ex)
