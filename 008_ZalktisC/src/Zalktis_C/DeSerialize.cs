@@ -21,8 +21,7 @@ namespace Zalktis_C
             {
                 // A null from DeSeXmlToInvoiceType is passed straight on, and the resulting
                 // exception is logged to the FileDbSyspaz channel, not FileDbPaz.
-                Zalktis_C.Models.UBL.UBLMessageData UBLMsgData = ReadInvoiceData(DeSeXmlToInvoiceType(xmlText));
-                return UBLMsgData;
+                return ReadInvoiceData(DeSeXmlToInvoiceType(xmlText));
             }
             catch (Exception ex)
             {
@@ -38,7 +37,7 @@ namespace Zalktis_C
         {
             try
             {
-                InvoiceType invoiceType = new InvoiceType();
+                InvoiceType invoiceType;
                 // An XmlSerializer is built on every call. The root element and namespace must
                 // match what InvoiceType declares, or Deserialize throws.
                 System.Xml.Serialization.XmlSerializer serializer =

@@ -355,8 +355,7 @@ namespace Zalktis_C
             // Cents are the digits after the separator as text, e.g. 12.5 gives "12.50" and cents
             // "50"; a value with no fraction part prints no cents.
             string cents = "";
-            string intvalue = value.ToString();
-            intvalue = (Math.Round(value, 2)).ToString();
+            string intvalue = (Math.Round(value, 2)).ToString();
             // Normalizes a comma decimal separator so the split also works under comma cultures.
             intvalue = intvalue.Replace(",", ".");
             if (intvalue.Contains("."))
@@ -379,8 +378,7 @@ namespace Zalktis_C
         public static string ToWordsWithDollars(this decimal value)
         {
             string cents = "";
-            string intvalue = value.ToString();
-            intvalue = Math.Round(value, 2).ToString();
+            string intvalue = Math.Round(value, 2).ToString();
             // Unlike ToWordsEur there is no comma replacement, so under a comma culture the whole
             // number with its comma reaches GetWords and fails to parse.
             if (intvalue.Contains("."))
