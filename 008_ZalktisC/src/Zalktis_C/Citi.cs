@@ -68,7 +68,7 @@ namespace Zalktis_C
 
             public static string IegutDatorVardu()
             {
-                return Environment.MachineName.ToString();
+                return Environment.MachineName;
             }
 
             public static bool CreateNewZipFileFrom2Files(string ZipFails, string File1, string File2)

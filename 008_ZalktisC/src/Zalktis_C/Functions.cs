@@ -365,7 +365,7 @@ namespace Zalktis_C
             }
             // A negative value leaves "-" in the text and int.Parse in GetWords throws.
             string result = GetWords(intvalue) + " Euro ";
-            if (cents.ToString().Length > 0)
+            if (cents.Length > 0)
             {
                 result = result + " and " + cents + " cents";
             }
@@ -387,7 +387,7 @@ namespace Zalktis_C
                 intvalue = intvalue.Remove(intvalue.IndexOf("."));
             }
             string result = GetWords(intvalue) + " Dollars";
-            if (cents.ToString().Length > 0)
+            if (cents.Length > 0)
             {
                 result = result + " and " + GetWords(cents) + " Cents";
             }

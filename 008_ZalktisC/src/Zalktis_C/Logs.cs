@@ -25,7 +25,7 @@ namespace Zalktis_C
             try
             {
                 logEntry.Datums = DateTime.Now;
-                logEntry.App = System.Reflection.Assembly.GetExecutingAssembly().FullName.ToString() + System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString();
+                logEntry.App = System.Reflection.Assembly.GetExecutingAssembly().FullName + System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString();
                 System.IO.FileInfo fi = new System.IO.FileInfo(System.Reflection.Assembly.GetExecutingAssembly().Location);
                 logEntry.AppDate = fi.LastWriteTime;
                 logEntry.ExType = ex.HResult;
@@ -113,7 +113,7 @@ namespace Zalktis_C
             // Takes the drive letter of the Windows system folder, e.g. "C:\Windows\system32"
             // gives "C:\Datubaze\Zalktis.log"; the folder must already exist or the write fails
             // silently.
-            string datuLogpath = System.Environment.SystemDirectory.ToString().Substring(0, 1) + @":\Datubaze\Zalktis.log";
+            string datuLogpath = System.Environment.SystemDirectory.Substring(0, 1) + @":\Datubaze\Zalktis.log";
 
             try
             {
@@ -149,7 +149,7 @@ namespace Zalktis_C
         {
             try
             {
-                using (System.IO.StreamWriter outputFile = new System.IO.StreamWriter(@System.Environment.SystemDirectory.ToString().Substring(0, 1) + @":\Datubaze\Zalktis.log", true, System.Text.Encoding.Unicode))
+                using (System.IO.StreamWriter outputFile = new System.IO.StreamWriter(@System.Environment.SystemDirectory.Substring(0, 1) + @":\Datubaze\Zalktis.log", true, System.Text.Encoding.Unicode))
                 {
                     outputFile.Write("." + Environment.NewLine + Environment.NewLine + Teksts);
                     outputFile.Flush();
@@ -173,7 +173,7 @@ namespace Zalktis_C
 
                 URL += "ErrMsg";
 
-                HttpContent content = new StringContent(Convert.ToString(JsonConvert.SerializeObject(er)), Encoding.UTF8, "application/json");
+                HttpContent content = new StringContent(JsonConvert.SerializeObject(er), Encoding.UTF8, "application/json");
 
                 var httpClient = new HttpClient();
                 var response = await httpClient.PostAsync(URL, content);
