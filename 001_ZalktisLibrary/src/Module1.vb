@@ -293,6 +293,7 @@ Module Module1
             hkTips.Clear()
             hkRezerve1.Clear()                      'Rezerve 1     (ja nepieciešams) 
             hkRezerve2.Clear()                      'Rezerve 2     (ja nepieciešams) 
+            hkRezerve3.Clear()                      'Rezerve 3    (ja nepieciešams)
             hkCena.Clear()
             hkPVN.Clear()                           'Tikai ieņēmumu gramatā 
             hkPartija.Clear()                       'partija (Vai palīgreģistrs?) 
