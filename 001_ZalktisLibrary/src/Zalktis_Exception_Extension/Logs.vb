@@ -151,12 +151,14 @@ Public Class Logs
             Dim jsonString As String = JsonConvert.SerializeObject(er)
             Dim content As New StringContent(jsonString, System.Text.Encoding.UTF8, "application/json")
 
-            Dim ht As New HttpClient()
-            Dim response As HttpResponseMessage = Await ht.PostAsync(url, content)
+            Using ht As New HttpClient()
+                Using response As HttpResponseMessage = Await ht.PostAsync(url, content)
 
-            If response.IsSuccessStatusCode Then
-                Dim responseString As String = response.Content.ReadAsStringAsync().Result
-            End If
+                    If response.IsSuccessStatusCode Then
+                        Dim responseString As String = response.Content.ReadAsStringAsync().Result
+                    End If
+                End Using
+            End Using
         Catch ex As Exception
 
         End Try
@@ -184,12 +186,14 @@ Public Class Logs
             Dim jsonString As String = JsonConvert.SerializeObject(er)
             Dim content As New StringContent(jsonString, System.Text.Encoding.UTF8, "application/json")
 
-            Dim ht As New HttpClient()
-            Dim response As HttpResponseMessage = Await ht.PostAsync(url, content)
+            Using ht As New HttpClient()
+                Using response As HttpResponseMessage = Await ht.PostAsync(url, content)
 
-            If response.IsSuccessStatusCode Then
-                Dim responseString As String = response.Content.ReadAsStringAsync.Result
-            End If
+                    If response.IsSuccessStatusCode Then
+                        Dim responseString As String = response.Content.ReadAsStringAsync.Result
+                    End If
+                End Using
+            End Using
         Catch ex As Exception
 
         End Try
