@@ -70,7 +70,7 @@ Namespace Zalktis_Citi
             For Each AktīvaisIeraksts In ComboBoks.Items
                 If AktīvaisIeraksts.ItemData = IerakstsID Then
                     ComboBoks.SelectedIndex = nr
-                    Exit For
+                    Return True
                 End If
                 nr = nr + 1
             Next
@@ -82,7 +82,7 @@ Namespace Zalktis_Citi
             For Each AktīvaisIeraksts In ComboBoks.Items
                 If AktīvaisIeraksts.alternatīvsID = AlternatīvsID Then
                     ComboBoks.SelectedIndex = nr
-                    Exit For
+                    Return True
                 End If
                 nr = nr + 1
             Next
@@ -238,7 +238,7 @@ Namespace Zalktis_Citi
                     End Using
                 Else
                     Using Epasts As New System.Net.Mail.MailMessage(FromEmailAdress, ToEMailAdress1)
-                        Dim SmtpClient As New System.Net.Mail.SmtpClient()
+                        Using SmtpClient As New System.Net.Mail.SmtpClient()
                         If Dažādi.DerigaEAdrese(ToEMailAdress2) Then
                             Epasts.To.Add(ToEMailAdress2)
                         End If
@@ -260,6 +260,7 @@ Namespace Zalktis_Citi
                         SmtpClient.Credentials = New System.Net.NetworkCredential(EMailFromUserName, EMailFromUserPass)
 
                         SmtpClient.Send(Epasts)
+                        End Using
                     End Using
                 End If
 
