@@ -130,6 +130,7 @@ Label99:
 9030:   ErrorSystem.Kluda("arbanka", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+9070:   If dread IsNot Nothing Then dread.Close()
     End Sub
 
     ''' <summary>
