@@ -164,6 +164,8 @@ ErrorHandler:
 9030:   Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+9070:   If dread IsNot Nothing Then dread.Close()
+9080:   cmd.Dispose()
     End Sub
 
     Private Sub arklientapgr2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
