@@ -191,11 +191,12 @@ Kļūda:
     End Sub
 
     ''' <summary>
-    ''' This handler has no On Error, so a conversion exception leaves the handler without being
-    ''' reported through ErrorSystem. For example, "1E+30" passes IsNumeric but is beyond the
+    ''' A conversion exception in this handler is reported through ErrorSystem. For example,
+    ''' "1E+30" passes IsNumeric but is beyond the
     ''' Decimal range, so CDec raises an overflow.
     ''' </summary>
     Private Sub IGridPVN1III_BeforeCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGBeforeCommitEditEventArgs) Handles IGridPVN1III.BeforeCommitEdit
+        On Error GoTo Kļūda
 
         ' Text that is not a date becomes the current date and time instead of being rejected, so
         ' the cell always ends up holding a date.
@@ -218,7 +219,10 @@ Kļūda:
             End If
         End If
 
-
+        Exit Sub
+Kļūda:
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        ErrorSystem.Kluda("frmpvn08", "IGridPVN1III_BeforeCommitEdit", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
 
