@@ -19,6 +19,7 @@ Partial Friend Class frmunirekins
     ''' </summary>
     Private Sub frmrekins_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
+        Dim Lasitajs As System.Data.OleDb.OleDbDataReader = Nothing
 30:     hronoidentifikācija = -1
 31:     JauninatKlientuSarakstu = True
 
@@ -98,7 +99,7 @@ Partial Friend Class frmunirekins
 230:        IGrid1.Cols("SummaVAL").CellStyle.TextAlign = iGContentAlignment.MiddleRight
 
 600:        Kom.CommandText = "SELECT Rezerve1 FROM Hrono GROUP BY Rezerve1 ORDER BY Rezerve1"
-601:        Dim Lasitajs As System.Data.OleDb.OleDbDataReader = Kom.ExecuteReader
+601:        Lasitajs = Kom.ExecuteReader
 610:        While Lasitajs.Read
 620:            Combo1.Items.Add(Convert.ToString(Lasitajs("Rezerve1")))
 640:
@@ -391,6 +392,7 @@ Partial Friend Class frmunirekins
 ' not clicked on this path.
 ErrorHandler:
 9030:   Cursor.Current = Cursors.Default
+        If Lasitajs IsNot Nothing AndAlso Not Lasitajs.IsClosed Then Lasitajs.Close()
 9040:   ErrorSystem.Kluda(Me.Name, "Form_Load", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
