@@ -96,7 +96,7 @@ ErrorHandler:
 300:        openCNN.CommandText = SQL
 
 
-301:        Dim dbReader As System.Data.OleDb.OleDbDataReader = openCNN.ExecuteReader()
+301:        Using dbReader As System.Data.OleDb.OleDbDataReader = openCNN.ExecuteReader()
 
 400:        While dbReader.Read()
 
@@ -162,6 +162,7 @@ ErrorHandler:
 910:        End While
 
 920:        dbReader.Close()
+            End Using
 
 1000:   End Using
 
@@ -231,7 +232,7 @@ ErrorHandler:
 
 300:        openCNN.CommandText = SQL
 
-310:        Dim dbReader As System.Data.OleDb.OleDbDataReader = openCNN.ExecuteReader()
+310:        Using dbReader As System.Data.OleDb.OleDbDataReader = openCNN.ExecuteReader()
 
             ' Nolieto tikai ja:
             ' Finanšu nolietojums un izvēlēts Fin.uzsk.,
@@ -294,6 +295,7 @@ ErrorHandler:
 910:        End While
 
 920:        dbReader.Close()
+            End Using
 
 1000:   End Using
 
@@ -409,6 +411,8 @@ ErrorHandler:
 ErrorHandler:
 
 9220:   Cursor = System.Windows.Forms.Cursors.Default
+        If dbReader IsNot Nothing Then dbReader.Close()
+        openCNN.Dispose()
 9230:   Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_KeyPress", Erl(), Err.Number, Err.Source, Err.Description)
 9240:   Err.Clear()
 
