@@ -10,7 +10,7 @@ Partial Friend Class Frmreceptes
 10:     On Error GoTo Errorhandler
 20:
 21:     Dim komanda_Recepšu_saraksts As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
-22:     Dim DB_Lasītājs As OleDb.OleDbDataReader
+22:     Dim DB_Lasītājs As OleDb.OleDbDataReader = Nothing
 31:     If IsNothing(iGrid1.CurRow) Then Exit Sub
 35:     komanda_Recepšu_saraksts.CommandText = "SELECT * FROM Rcp, Prece WHERE Rcp.PreceID = Prece.PreceID AND RcpSarakstsID = " & CInt(iGrid1.Cells(iGrid1.CurRow.Index(), 0).Value)
 
@@ -37,6 +37,9 @@ Partial Friend Class Frmreceptes
 ' procedure.
 Errorhandler:
 10010:  Cursor.Current = System.Windows.Forms.Cursors.Default
+        If Not IsNothing(DB_Lasītājs) Then DB_Lasītājs.Close()
+        If Not IsNothing(komanda_Recepšu_saraksts) Then komanda_Recepšu_saraksts.Dispose()
+        If Erl() > 60 And Erl() < 400 Then iGrid2.EndUpdate()
 10020:  Kluda(Name, "Sub Aizpildit_iGrid2", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
@@ -48,7 +51,7 @@ Errorhandler:
 10:     On Error GoTo Errorhandler
 
 25:     Dim komanda_Recepšu_saraksts As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
-26:     Dim DB_Lasītājs As OleDb.OleDbDataReader
+26:     Dim DB_Lasītājs As OleDb.OleDbDataReader = Nothing
 30:     komanda_Recepšu_saraksts.CommandText = "SELECT * FROM RcpSaraksts ORDER BY PreceID"
 40:     DB_Lasītājs = komanda_Recepšu_saraksts.ExecuteReader
 50:     iGrid1.Rows.Clear()
@@ -78,6 +81,9 @@ Errorhandler:
 9999:   Exit Sub
 Errorhandler:
 10010:  Cursor.Current = System.Windows.Forms.Cursors.Default
+        If Not IsNothing(DB_Lasītājs) Then DB_Lasītājs.Close()
+        If Not IsNothing(komanda_Recepšu_saraksts) Then komanda_Recepšu_saraksts.Dispose()
+        If Erl() > 60 And Erl() < 390 Then iGrid1.EndUpdate()
 10020:  Kluda(Name, "frmrcp_Activated", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
