@@ -127,11 +127,14 @@ Partial Friend Class Frmrekins
                 ' counts here, not the "@Valuta" name.
                 komanda.Parameters.AddWithValue("@Valuta", DatuIegūšana.GetAtslega("Bilancesvaluta"))
 701:                dbDatu_Lasītājs = komanda.ExecuteReader()
+                Try
 710:                While dbDatu_Lasītājs.Read()
 711:                    c5.Items.Add(CType(dbDatu_Lasītājs.Item("Konts"), String), CType(dbDatu_Lasītājs.Item("Konts"), String) + " - " + CType(dbDatu_Lasītājs.Item("Nosaukums"), String))
 750:
                 End While
+                Finally
 760:                dbDatu_Lasītājs.Close()
+                End Try
                 ' The same command object runs the later Prece and Nauda queries, so this
                 ' parameter must be removed before them.
                 komanda.Parameters.Clear()
@@ -243,7 +246,7 @@ Partial Friend Class Frmrekins
 
 1200:               IGrid2.Cells(0, "Postenis").Value = "Uzcenojums/atlaide(+/-)"
 1205:               IGrid2.Cells(1, "Postenis").Value = "Neto summa"
-1210:               IGrid2.Cells(2, "Postenis").Value = CDec(Val(DatuIegūšana.GetAtslega("PVNlikme")))
+1210:               If Trim(DatuIegūšana.GetAtslega("PVNlikme")) <> "" Then IGrid2.Cells(2, "Postenis").Value = CDec(Val(DatuIegūšana.GetAtslega("PVNlikme")))
 
 1220:               If IGrid2.Cells(2, "Postenis").Text = "" Then IGrid2.Cells(2, "Postenis").Value = 21D
 
