@@ -10,7 +10,7 @@ Partial Class Frmrekins
     ''' <summary>
     ''' lCol says which line column was edited and so which values are derived from the others. 3 or
     ''' 4 sets Summa = Daudzums × Cena. 5 keeps Summa and back-derives Cena. 6 only reapplies the
-    ''' discount. 7 keeps SummaVAL and back-derives Summa and Cena. 100 leaves a typed VAT amount in
+    ''' discount. 7 keeps SummaVAL and back-derives Summa, unless Atlaide is 100, and Cena. 100 leaves a typed VAT amount in
     ''' IGrid2 row 2 unless Postenis is -1. Any other value only recomputes the totals. Atlaide is
     ''' clamped to 0..100 first, so every formula sees a percentage in that range. Example: Summa
     ''' 200 and Atlaide 15 give SummaVAL 200 - Apalot(30) = 170. With a Postenis of 21, the VAT is
@@ -54,7 +54,7 @@ Partial Class Frmrekins
 0360:       End If
 
 0400:       If lCol = 7 Then
-0410:           IGrid1.Cells(i, "Summa").Value = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid1.Cells(i, "SummaVAL").Value) / ((100 - CDec(IGrid1.Cells(i, "Atlaide").Value)) * 0.01D))
+0410:           If CDec(IGrid1.Cells(i, "Atlaide").Value) <> 100 Then IGrid1.Cells(i, "Summa").Value = Zalktis_Citi.Dažādi.Apalot(CDec(IGrid1.Cells(i, "SummaVAL").Value) / ((100 - CDec(IGrid1.Cells(i, "Atlaide").Value)) * 0.01D))
 
 0420:           If CDec(IGrid1.Cells(i, "Daudzums").Value) = 0 Then
 
@@ -192,8 +192,8 @@ ErrorHandler:
     Private Sub IGrid1_AfterCommitEdit(ByVal sender As Object, ByVal e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid1.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 
+21:     Dim nPrecesTbl As OleDbDataReader = Nothing
 20:     Using nPreceCmd As New OleDbCommand("", DBcnn)
-21:     Dim nPrecesTbl As OleDbDataReader
 30:     Dim nPrecesCenas As PrecesCenas
 
         nPrecesCenas = New PrecesCenas
@@ -272,6 +272,7 @@ ErrorHandler:
 ErrorHandler:
 9030:   Me.Cursor = Cursors.Default
 9040:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "IGrid1_AfterCommitEdit", Erl, Err.Number, Err.Source, Err.Description)
+        If nPrecesTbl IsNot Nothing AndAlso Not nPrecesTbl.IsClosed Then nPrecesTbl.Close()
 9050:   Err.Clear()
     End Sub
 
@@ -296,9 +297,9 @@ ErrorHandler:
         nPartnersID = cbx_Klients.SelectedValue
 11:     If nPartnersID = -1 Then Exit Sub
 
+21:     Dim nTbl As OleDbDataReader = Nothing
 20:     Using nCmd As New OleDbCommand("", DBcnn)
 
-21:     Dim nTbl As OleDbDataReader
 25:     Dim IzsniedzejaAdrese As String
 26:     Dim SaņēmējaAdrese As String
 30:
@@ -353,6 +354,7 @@ ErrorHandler:
 ErrorHandler:
 9230:   Me.Cursor = Cursors.Default
 9240:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "cbx_Klients_SelectedIndexChange", Erl, Err.Number, Err.Source, Err.Description)
+        If nTbl IsNot Nothing AndAlso Not nTbl.IsClosed Then nTbl.Close()
     End Sub
 
 End Class
