@@ -248,8 +248,10 @@ Partial Friend Class Frmrekins
                 End If
             End If
         Catch ex As Exception
-            ' Exceptions are only logged, so the user sees no message when the export fails.
+            ' Exceptions are logged, and the user is told that the export failed.
             Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "btn_EInvoice_Click: e-rēķina izveide", Zalktis_Ex.Logs.Channels.FileDbPaz)
+            Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "E-rēķinu neizdevās izveidot vai saglabāt!" & Environment.NewLine &
+                                 ex.Message, Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
         End Try
     End Sub
 
