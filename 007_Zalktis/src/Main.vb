@@ -40,12 +40,12 @@ Module Main
         AddHandler Application.ThreadException, AddressOf MYThreadhandler
         'Ja vēlas, lai visi izņēmumi tiek apstrādāti lietotnes programmas kodā,
         'nepieciešams iekļaut tālāk esošo rindu kodu un nodrosināt šā notikuma apstrādātāja kodējumu
-        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
         ' This is set before Application.Run so frmMain already sees it. Sistēmdati is a module
         ' field, so this changes the shared value and not a copy.
         Sistēmdati.DemoID = 1
-        ' Under UnhandledExceptionMode.ThrowException, exceptions from UI event handlers leave
-        ' Application.Run and land in this Catch instead of in MYThreadhandler.
+        ' Under UnhandledExceptionMode.CatchException, exceptions from UI event handlers go to
+        ' MYThreadhandler; this Catch handles errors that still leave Application.Run.
         Try
             'frmmain tiks krauts ar splash ekrānu (tagad splash ekrānu uzstāda projekta paraguzstādījumos)
             Application.Run(frmMain)
