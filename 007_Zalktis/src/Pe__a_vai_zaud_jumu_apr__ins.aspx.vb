@@ -581,5 +581,9 @@ Uzticamiekluda:
 Uzticamiekluda:
 9010:   ErrorSystem.Kluda(Me.Name, "ToolStripButton3_Click", Erl(), Err.Number, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If Rep IsNot Nothing Then
+            If Rep.Document IsNot Nothing Then Rep.Document.Dispose()
+            Rep.Dispose()
+        End If
     End Sub
 End Class
