@@ -64,8 +64,8 @@ Pret:
 
     ''' <summary>
     ''' Every fetch first assumes more data. Any error is logged and then sets EOF, so the rows
-    ''' after it are not printed. The reader is closed and the command disposed only when Read
-    ''' returns False.
+    ''' after it are not printed. The reader is closed and the command disposed when Read
+    ''' returns False or after an error.
     ''' </summary>
     Private Sub arpvn2v01_FetchData(ByVal sender As Object, ByVal eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Pret
@@ -89,6 +89,8 @@ Pret:
 Pret:
 9030: ErrorSystem.Kluda("arpvn2v01_1", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040: Err.Clear()
+9050:  If dread IsNot Nothing Then dread.Close()
+9055:  cmd.Dispose()
 9060:  eArgs.EOF = True
     End Sub
 
