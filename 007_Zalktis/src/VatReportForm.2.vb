@@ -58,6 +58,7 @@ Partial Friend Class VatReportForm
 30:     Dim MyCommandSelect As New OleDbCommand("", DBcnn)
 40:     Dim MyReaderSelect As OleDbDataReader
 41:     Dim MyCommandSelect2 As New OleDbCommand("", DBcnn)
+        Dim MyReaderSelect2 As OleDbDataReader = Nothing
 42:
 50:     Cursor = Cursors.WaitCursor
 51:     PersonalIncomeGrid.Rows.Clear()
@@ -78,36 +79,40 @@ Partial Friend Class VatReportForm
             ' yields day 31.
             Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11
                 'mēneši
-72:             n = " AND Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+72:             n = " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
 73:             n = n & Val(ComboBox1.Text) & " 00:00:00 AM# "
 74:             n = n & " AND Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
 75:             n = n & Val(ComboBox1.Text) & " 23:59:59 PM# "
 76:         Case 12
                 '1.cet
-77:             n = " AND Datums > #01/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
+77:             n = " AND Datums >= #01/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
 78:             n = n & " AND Datums < #03/31/" & Val(ComboBox1.Text) & " 23:59:59 PM# "
 79:         Case 13
                 '2.cet
-80:             n = " AND Datums > #04/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
+80:             n = " AND Datums >= #04/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
 81:             n = n & " AND Datums < #06/30/" & Val(ComboBox1.Text) & " 23:59:59 PM# "
 82:         Case 14
                 '3.cet
-83:             n = " AND Datums > #07/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
+83:             n = " AND Datums >= #07/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
 84:             n = n & " AND Datums < #09/30/" & Val(ComboBox1.Text) & " 23:59:59 PM# "
 85:         Case 15
                 '4.cet
-86:             n = " AND Datums > #10/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
+86:             n = " AND Datums >= #10/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
 87:             n = n & " AND Datums < #12/31/" & Val(ComboBox1.Text) & " 23:59:59 PM# "
 88:         Case 16
                 'p.gads
-89:             n = " AND Datums > #01/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
+89:             n = " AND Datums >= #01/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
 90:             n = n & " AND Datums < #06/30/" & Val(ComboBox1.Text) & " 23:59:59 PM# "
 91:         Case 17
                 'otrais gads
-92:             n = " AND Datums > #07/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
+92:             n = " AND Datums >= #07/01/" & Val(ComboBox1.Text) & " 00:00:00 AM# "
 93:             n = n & " AND Datums < #12/31/" & Val(ComboBox1.Text) & " 23:59:59 PM# "
 94:         Case Else
 95:             MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                MyCommandSelect.Dispose()
+                MyCommandSelect2.Dispose()
+                Cursor = Cursors.Default
+                Exit Sub
 96:     End Select
         'atskaitāmie darījumi
 100:    m = "SELECT Parskkonts FROM Parskats INNER JOIN Parskchild ON Parskats.ParskID = ParskChild.ParskID WHERE Parskveids = 1 AND Parskatkods = 105"
@@ -130,7 +135,7 @@ Partial Friend Class VatReportForm
 140:        Do While MyReaderSelect.Read
 150:            f = "SELECT * FROM Hrono, Hronokont, Personal " & " WHERE Hrono.HronoID = Hronokont.HronoID " & " AND Hrono.PersonalID = Personal.PersonalID " & " AND Hrono.HronoID = " & CInt(MyReaderSelect.Item("HronoID"))
 160:            MyCommandSelect2.CommandText = f
-170:            Dim MyReaderSelect2 As OleDbDataReader = MyCommandSelect2.ExecuteReader
+170:            MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 180:            Do While MyReaderSelect2.Read
 181:                konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
 182:                debet = MyReaderSelect2.Item("PvnNr")
@@ -190,7 +195,7 @@ Partial Friend Class VatReportForm
 440:        Do While MyReaderSelect.Read
 450:            f = "SELECT * FROM Hrono, Hronokont, Personal " & " WHERE Hrono.HronoID = Hronokont.HronoID " & " AND Hrono.PersonalID = Personal.PersonalID " & " AND Hrono.HronoID = " & CInt(MyReaderSelect.Item("HronoID"))
 460:            MyCommandSelect2.CommandText = f
-470:            Dim MyReaderSelect2 As OleDbDataReader = MyCommandSelect2.ExecuteReader
+470:            MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 480:            Do While MyReaderSelect2.Read
 481:                konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
 482:                debet = MyReaderSelect2.Item("PvnNr")
@@ -246,7 +251,7 @@ Partial Friend Class VatReportForm
 740:        Do While MyReaderSelect.Read
 750:            f = "SELECT * FROM Hrono, Hronokont, Personal " & " WHERE Hrono.HronoID = Hronokont.HronoID " & " AND Hrono.PersonalID = Personal.PersonalID " & " AND Hrono.HronoID = " & CInt(MyReaderSelect.Item("HronoID"))
 760:            MyCommandSelect2.CommandText = f
-770:            Dim MyReaderSelect2 As OleDbDataReader = MyCommandSelect2.ExecuteReader
+770:            MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 780:            Do While MyReaderSelect2.Read
 781:                konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
 782:                debet = MyReaderSelect2.Item("PvnNr")
@@ -302,7 +307,7 @@ Partial Friend Class VatReportForm
 1040:       Do While MyReaderSelect.Read
 1050:           f = "SELECT * FROM Hrono, Hronokont, Personal " & "WHERE Hrono.HronoID = Hronokont.HronoID " & "AND Hrono.PersonalID = Personal.PersonalID " & "AND Hrono.HronoID = " & CInt(MyReaderSelect.Item("HronoID"))
 1060:           MyCommandSelect2.CommandText = f
-1070:           Dim MyReaderSelect2 As OleDbDataReader = MyCommandSelect2.ExecuteReader
+1070:           MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 1080:           Do While MyReaderSelect2.Read
 1081:               konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
 1082:               debet = MyReaderSelect2.Item("PvnNr")
@@ -359,7 +364,7 @@ Partial Friend Class VatReportForm
 1740:       Do While MyReaderSelect.Read
 1750:           f = "SELECT * FROM Hrono, Hronokont, Personal " & "WHERE Hrono.HronoID = Hronokont.HronoID " & "AND Hrono.PersonalID = Personal.PersonalID " & "AND Hrono.HronoID = " & CInt(MyReaderSelect.Item("HronoID"))
 1760:           MyCommandSelect2.CommandText = f
-1770:           Dim MyReaderSelect2 As OleDbDataReader = MyCommandSelect2.ExecuteReader
+1770:           MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 1780:           Do While MyReaderSelect2.Read
 1781:               konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
 1782:               debet = MyReaderSelect2.Item("PvnNr")
@@ -567,6 +572,10 @@ Partial Friend Class VatReportForm
 ' labels.
 ErrorHandler:
 9580:   Cursor = Cursors.Default
+        If MyReaderSelect2 IsNot Nothing AndAlso Not MyReaderSelect2.IsClosed Then MyReaderSelect2.Close()
+        If MyReaderSelect IsNot Nothing AndAlso Not MyReaderSelect.IsClosed Then MyReaderSelect.Close()
+        MyCommandSelect.Dispose()
+        MyCommandSelect2.Dispose()
 9590:   Zalktis_Citi.ErrorSystem.Kluda("frmpvn07", "AprekinatPVN1III", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
 
     End Sub
