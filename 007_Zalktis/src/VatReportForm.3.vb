@@ -80,6 +80,8 @@ Partial Friend Class VatReportForm
 ErrorHandler:
 
 9580:       Me.Cursor = Cursors.Default
+9582:       If SQLReader IsNot Nothing AndAlso Not SQLReader.IsClosed Then SQLReader.Close()
+9584:       If SQLcomm IsNot Nothing Then SQLcomm.Dispose()
 9590:       ErrorSystem.Kluda("frmpvn07", "AprekinatPVN2", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
 
@@ -102,35 +104,35 @@ ErrorHandler:
             ' 1 with year 2024 calls DateSerial(2024, 3, 0) and gives 29. Date literals are
             ' built as #MM/DD/YYYY#.
             Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11
-200:                ParSQL = " AND Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+200:                ParSQL = " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
 210:                ParSQL = ParSQL & Gads & " 00:00:00 AM# "
 220:                ParSQL = ParSQL & " AND Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
 230:                ParSQL = ParSQL & Gads & " 23:59:59 PM# "
 240:
             ' Indexes 12 to 15 are the four quarters of the year in ComboBox1.
             Case 12
-250:                ParSQL = " AND Datums > #01/01/" & Gads & " 00:00:00 AM# "
+250:                ParSQL = " AND Datums >= #01/01/" & Gads & " 00:00:00 AM# "
 260:                ParSQL = ParSQL & " AND Datums < #03/31/" & Gads & " 23:59:59 PM# "
 270:
             Case 13
-280:                ParSQL = " AND Datums > #04/01/" & Gads & " 00:00:00 AM# "
+280:                ParSQL = " AND Datums >= #04/01/" & Gads & " 00:00:00 AM# "
 290:                ParSQL = ParSQL & " AND Datums < #06/30/" & Gads & " 23:59:59 PM# "
 300:
             Case 14
-310:                ParSQL = " AND Datums > #07/01/" & Gads & " 00:00:00 AM# "
+310:                ParSQL = " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 320:                ParSQL = ParSQL & " AND Datums < #09/30/" & Gads & " 23:59:59 PM# "
 330:
             Case 15
-340:                ParSQL = " AND Datums > #10/01/" & Gads & " 00:00:00 AM# "
+340:                ParSQL = " AND Datums >= #10/01/" & Gads & " 00:00:00 AM# "
 350:                ParSQL = ParSQL & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
 360:
             ' Indexes 16 and 17 are the first and second half of the year.
             Case 16
-370:                ParSQL = " AND Datums > #01/01/" & Gads & " 00:00:00 AM# "
+370:                ParSQL = " AND Datums >= #01/01/" & Gads & " 00:00:00 AM# "
 380:                ParSQL = ParSQL & " AND Datums < #06/30/" & Gads & " 23:59:59 PM# "
 390:
             Case 17
-400:                ParSQL = " AND Datums > #07/01/" & Gads & " 00:00:00 AM# "
+400:                ParSQL = " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 410:                ParSQL = ParSQL & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
 420:
             ' Any other index only shows a message. ParSQL stays empty, so the query is still
