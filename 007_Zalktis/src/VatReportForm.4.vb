@@ -45,7 +45,7 @@ Partial Friend Class VatReportForm
             ' and "12345678901". Both kind lists must stay in step with the write loop.
             If CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "T" Or CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "N" Or CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "K" Then
             Else
-54:             If CStr(IGridPVN1I.Cells(i, "2").Value).Length < 3 Then
+54:             If IsNothing(IGridPVN1I.Cells(i, "2").Value) OrElse CStr(IGridPVN1I.Cells(i, "2").Value).Length < 3 Then
 55:                 MessageBox.Show("PVN1 I.daļas sarakstā darījuma partnerim nav norādīts PVN numurs!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 56:                 IGridPVN1I.SetCurCell(i, "2")
 57:                 IGridPVN1I.Cells(i, "2").EnsureVisible()
@@ -173,10 +173,13 @@ Partial Friend Class VatReportForm
             Case 16, 17
 2174:           writer_1.WriteElementString("TaksPusgads", ComboBox2.SelectedIndex - 15)
 2175:
-            ' Reached when no period is selected, for example SelectedIndex -1. Only a message is
-            ' shown; writing then continues with no period element at all.
+            ' Reached when no period is selected, for example SelectedIndex -1. A message is
+            ' shown and the partly written file is closed and removed.
             Case Else
 2176:           MessageBox.Show("Kļūda case izvēlē !!!!")
+                writer_1.Close()
+                My.Computer.FileSystem.DeleteFile(AsFilename)
+                Exit Sub
 2177:
         End Select
 2190:   writer_1.WriteElementString("NmrKods", Strings.Right(xmlTekstaParbaude(GetAtslega("NMR")), 11))
@@ -316,6 +319,10 @@ Partial Friend Class VatReportForm
 ' failing line label.
 Errorhand7:
 9201:
+        If writer_1 IsNot Nothing Then
+            writer_1.Close()
+            My.Computer.FileSystem.DeleteFile(AsFilename)
+        End If
 9210:   System.Windows.Forms.MessageBox.Show("Eksports nav izdevies!", "Neizdevusī operācija", MessageBoxButtons.OK, MessageBoxIcon.Error)
 9230:   Call ErrorSystem.Kluda("frmpvn07", "ToolStripButton3_Click", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
