@@ -47,6 +47,7 @@ Partial Friend Class VatReportForm
 46:             DateFrom = New Date(ComboBox1.Text, 6 * (ComboBox2.SelectedIndex - 15) - 5, 1)
 47:         Case Else
 48:             MessageBox.Show("Kļūda case izvēlē !!!!")
+                Exit Sub
 49:     End Select
 
 60:
@@ -116,6 +117,7 @@ Partial Friend Class VatReportForm
 ErrorHandler:
 9030:   Zalktis_Citi.ErrorSystem.Kluda("frmpvn07", "AprekinatPVN", Erl.ToString, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        Me.IGridPVN.Enabled = True
     End Sub
 #End Region
 
