@@ -85,6 +85,7 @@ Friend Class Dažādi
         ' Erl reports the last numbered label passed before the error, so new statements need
         ' labels for the log to point at them. After Err.Clear the routine returns normally.
         On Error GoTo Err_
+        Dim Rez As OleDb.OleDbDataReader = Nothing
 50:
         Using cmd As New OleDb.OleDbCommand("", DBcnn)
 60:
@@ -92,7 +93,7 @@ Friend Class Dažādi
             cmd.CommandText = "SELECT * FROM Hrono WHERE HronoID = " & IDE
 
 80:
-            Dim Rez As OleDb.OleDbDataReader = cmd.ExecuteReader
+            Rez = cmd.ExecuteReader
 
 90:
             If Rez.HasRows = False Then
@@ -345,6 +346,7 @@ Friend Class Dažādi
         Exit Sub
 Err_:
 2980:
+        If Rez IsNot Nothing AndAlso Not Rez.IsClosed Then Rez.Close()
 2990:
         ErrorSystem.Kluda("Zalktis_Citi", "AtvertGramatojumu", _
         CStr(Erl), CStr(Err.Number), _
@@ -917,7 +919,7 @@ Err_:
 130:
         Else
 140:
-            GetFailucelsbezfailanosaukuma = p
+            GetFailucelsbezfailanosaukuma = ""
 150:
         End If
 
@@ -1033,7 +1035,7 @@ Err_:
             ' so nothing is overwritten and False is returned.
             System.IO.Compression.ZipFile.ExtractToDirectory(ZipFile, DeZippingFolder)
         Catch ex As Exception
-            ErrorSystem.KludaEx("DeZipping;ZipFile:" & ZipFile & "; DeZippingFolder=" & DeZippingFolder, New Exception)
+            ErrorSystem.KludaEx("DeZipping;ZipFile:" & ZipFile & "; DeZippingFolder=" & DeZippingFolder, ex)
             Return False
         End Try
         Return True
@@ -1427,7 +1429,7 @@ Err_:
 10:
         Try
 15:
-            EksportsuzxlsX = True
+            EksportsuzxlsX = False
 20:
 
 21:
@@ -1534,6 +1536,7 @@ Err_:
 
 690:
             MessageBox.Show("Pabeigta eksportēšana uz XLSX !" & Environment.NewLine & " Faaila adrese: " & sSaglabasana, "Izpildīta darbība", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            EksportsuzxlsX = True
         Catch ex As Exception
             Logs.WriterExceptionLogRecord(ex, "EksportsuzxlsX; Avots: " & Avots, Logs.Channels.FileDbPaz)
         End Try
@@ -1550,7 +1553,7 @@ Err_:
     ''' <remarks></remarks>
     Friend Shared Function Eksports_NoiGrid_Uzxls(grid As iGrid, Avots As String) As Boolean
         Try
-            Eksports_NoiGrid_Uzxls = True
+            Eksports_NoiGrid_Uzxls = False
             ' Windows Explorer dialogs, lai sameklē un iestāda failu uz ko glabāt
             Dim sSaglabasana As String = FailuSistēma.GetNewSaveFile("Jauna Excel faila izveidošana", "*.xlsx", "Atvērtā tipa Excel formāts(*.xlsx)|*.xlsx", "")
             If sSaglabasana = "" Then
@@ -1589,6 +1592,7 @@ Err_:
                 excel.Save()
             End Using
             MessageBox.Show("Pabeigta eksportēšana uz Excel failu: " & sSaglabasana & " !", "Izpildīta darbība", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Eksports_NoiGrid_Uzxls = True
         Catch ex As Exception
             Logs.WriterExceptionLogRecord(ex, "Eksports_NoiGrid_Uzxlsx; Avots: " & Avots, Logs.Channels.FileDbPaz)
         End Try
@@ -1723,16 +1727,17 @@ Err_:
         ' Cleared on every call so messages from an earlier document are not counted.
         ValidatexmlfromxsdschemaText = ""
         Try
-            Dim objValidatingReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(xsdPath)
-            Dim objXmlDocument As New System.Xml.XmlDocument
-            objXmlDocument.LoadXml(strxml)
-            objXmlDocument.Schemas.Add("", objValidatingReader)
-            objXmlDocument.Validate(AddressOf ValidationEventHandler)
-            ' No collected messages means the document is valid; otherwise all messages are shown
-            ' together and False is returned.
-            If ValidatexmlfromxsdschemaText = "" Then Return True
-            MessageBox.Show(ValidatexmlfromxsdschemaText)
-            Return False
+            Using objValidatingReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(xsdPath)
+                Dim objXmlDocument As New System.Xml.XmlDocument
+                objXmlDocument.LoadXml(strxml)
+                objXmlDocument.Schemas.Add("", objValidatingReader)
+                objXmlDocument.Validate(AddressOf ValidationEventHandler)
+                ' No collected messages means the document is valid; otherwise all messages are shown
+                ' together and False is returned.
+                If ValidatexmlfromxsdschemaText = "" Then Return True
+                MessageBox.Show(ValidatexmlfromxsdschemaText)
+                Return False
+            End Using
         Catch ex As Exception
             ' After an exception the message is shown and the function returns its default, False.
             MessageBox.Show(ex.Message + Environment.NewLine + ex.StackTrace)
