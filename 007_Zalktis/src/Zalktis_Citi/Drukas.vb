@@ -30,15 +30,16 @@ Class Drukas
         Dim lasītājs_Dat As OleDb.OleDbDataReader = komanda_Dat.ExecuteReader
         '770: 
         If lasītājs_Dat.Read Then
+            Dim Klients As String = lasītājs_Dat.Item("Vards").ToString & " " & lasītājs_Dat.Item("Name").ToString
             '800: 
-            If Len(lasītājs_Dat.Item("Klients")) > 35 Then
+            If Len(Klients) > 35 Then
 801:
                 ' Names over 35 characters are split in two at the last space or comma found from
                 ' position 36 down to 30. With a space at 33, the first line gets characters 1–32
                 ' and the second line starts at 33.
                 For I = 36 To 30 Step -1
 802:
-                    If Mid(lasītājs_Dat.Item("Klients"), I, 1) = " " Or Mid(lasītājs_Dat.Item("Klients"), I, 1) = "," Then Exit For
+                    If Mid(Klients, I, 1) = " " Or Mid(Klients, I, 1) = "," Then Exit For
 803:
                 Next I
 804:
@@ -46,14 +47,14 @@ Class Drukas
                 ' cut after character 28.
                 I = I - 1
                 '810: 
-                Uzraksts1 = Left(lasītājs_Dat.Item("Klients"), I) & vbNewLine
+                Uzraksts1 = Left(Klients, I) & vbNewLine
                 '820: 
-                Uzraksts1 = Uzraksts1 & Mid(lasītājs_Dat.Item("Klients"), I + 1) & vbNewLine
+                Uzraksts1 = Uzraksts1 & Mid(Klients, I + 1) & vbNewLine
 821:
             Else
 822:
                 ' Only names of 35 characters or fewer are trimmed.
-                Uzraksts1 = Trim(lasītājs_Dat.Item("Klients")) & vbNewLine
+                Uzraksts1 = Trim(Klients) & vbNewLine
                 '830: 
             End If
             '840: 
@@ -90,6 +91,8 @@ Izbēgt:
 L0:
         '460: 
         Kluda("Zalktis_Citi", "tmpAdresuuzlime; ID = " & PersonalID, Erl, Err.Number, Err.Source, Err.Description)
+        If lasītājs_Dat IsNot Nothing Then lasītājs_Dat.Close()
+        If komanda_Dat IsNot Nothing Then komanda_Dat.Dispose()
     End Function
 
     ' *** Aploksnesizdruka
@@ -128,25 +131,26 @@ L0:
         Dim lasītājs_Dat As OleDb.OleDbDataReader = komanda_Dat.ExecuteReader
         '770: 
         If lasītājs_Dat.Read Then
+            Dim Klients As String = lasītājs_Dat.Item("Vards").ToString & " " & lasītājs_Dat.Item("Name").ToString
             '800: 
-            If Len(lasītājs_Dat.Item("Klients")) > 35 Then
+            If Len(Klients) > 35 Then
 801:
                 ' Same 35-character split as in tmpAdresuuzlime.
                 For I = 36 To 30 Step -1
 802:
-                    If Mid(lasītājs_Dat.Item("Klients"), I, 1) = " " Or Mid(lasītājs_Dat.Item("Klients"), I, 1) = "," Then Exit For
+                    If Mid(Klients, I, 1) = " " Or Mid(Klients, I, 1) = "," Then Exit For
 803:
                 Next I
 804:
                 I = I - 1
                 '810: 
-                Uzraksts1 = Left(lasītājs_Dat.Item("Klients"), I) & vbNewLine
+                Uzraksts1 = Left(Klients, I) & vbNewLine
                 '820: 
-                Uzraksts1 = Uzraksts1 & Mid(lasītājs_Dat.Item("Klients"), I + 1) & vbNewLine
+                Uzraksts1 = Uzraksts1 & Mid(Klients, I + 1) & vbNewLine
                 '821: 
             Else
                 '822: 
-                Uzraksts1 = Trim(lasītājs_Dat.Item("Klients")) & vbNewLine
+                Uzraksts1 = Trim(Klients) & vbNewLine
                 '830: 
             End If
             '840: 
@@ -214,6 +218,8 @@ Izbēgt:
 L0:
         '460: 
         Kluda("Zalktis_Citi", "Aploksnesizdruka; ID = " & PersonalID, Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+        If lasītājs_Dat IsNot Nothing Then lasītājs_Dat.Close()
+        If komanda_Dat IsNot Nothing Then komanda_Dat.Dispose()
     End Function
 
     ' svītrkoda iznesizdruka
@@ -256,6 +262,9 @@ L0:
         Else
 1059:
             GrapeCity.ActiveReports.PrintExtension.Print(Svītrkodaarskati.Document, False, False, False)
+            Svītrkodaarskati.Document.Dispose()
+            Svītrkodaarskati.Dispose()
+            Svītrkodadruka.Dispose()
             '1100: 
         End If
         '1110: 
@@ -321,6 +330,9 @@ L0:
         Else
 1060:
             GrapeCity.ActiveReports.PrintExtension.Print(Svītrkodaarskati.Document, False, False, False)
+            Svītrkodaarskati.Document.Dispose()
+            Svītrkodaarskati.Dispose()
+            Svītrkodadruka.Dispose()
 1061:
         End If
 1090:
