@@ -47,6 +47,7 @@ Friend Class ErrorSystem
         '----------------------------------------------------------------------------------------------------------------------
         Dim ForNrows1 As String = Forma.Text1.Text
 270:    Forma.ShowDialog()
+        Forma.Dispose()
         Zalktis_Ex.Logs.WriterExceptionLogRecord(New System.Exception, ForNrows1, Zalktis_Ex.Logs.Channels.FileDbPaz)
         '----------------------------------------------------------------------------------------------------------------------
 600:
