@@ -118,6 +118,7 @@ Friend Class FailuSistēma
 110:    Dim Fi1 As New System.IO.FileInfo(FileName)
 130:
 140:    Fi1.IsReadOnly = SetReadOnly
+150:    SetFileReadAccess = True
 900:    Exit Function
 ' Erl reports the last numeric line label reached before the error, so those labels must stay
 ' numeric for the log to point at the failing step.
@@ -314,10 +315,18 @@ Server_Err_Label:
                     OrElse (record(0) = &HFE AndAlso record(1) = &HFF) _
                     OrElse (record(0) = 0 AndAlso record(1) = 0 AndAlso record(2) = &HFE AndAlso record(3) = &HFF)
 
-                ' Every recognised mark maps to Encoding.Unicode; only the absence of a mark gives
+                ' Each recognised mark maps to its own encoding; only the absence of a mark gives
                 ' ASCII.
                 If ByteOrderMark Then
-                    FileEnc = System.Text.Encoding.Unicode
+                    If record(0) = &HEF Then
+                        FileEnc = System.Text.Encoding.UTF8
+                    ElseIf record(0) = &HFE Then
+                        FileEnc = System.Text.Encoding.BigEndianUnicode
+                    ElseIf record(0) = 0 Then
+                        FileEnc = New System.Text.UTF32Encoding(True, True)
+                    Else
+                        FileEnc = System.Text.Encoding.Unicode
+                    End If
                 Else
                     FileEnc = System.Text.Encoding.ASCII
                 End If
