@@ -351,6 +351,7 @@ Kļūda:
         Using Cnn = GetVistaDBConnection(Avots)
             Using cmd = New VistaDB.Provider.VistaDBCommand(sql, Cnn)
                 FillParametersVistaDBSQL(cmd, parameterNames, parameterVals)
+                Cnn.Open()
                 Return cmd.ExecuteScalar()
             End Using
         End Using
@@ -362,6 +363,7 @@ Kļūda:
 
         Using Cnn = GetVistaDBConnection(Avots)
             Using cmd = New VistaDB.Provider.VistaDBCommand(sql, Cnn)
+                Cnn.Open()
                 Return cmd.ExecuteScalar()
             End Using
         End Using
@@ -393,7 +395,7 @@ Kļūda:
         Exit Function
 Kļūda:
 9030:   ErrorSystem.Kluda("cls_Zalktis.DAL",
-                          "CRUD(4);Avots=" & Avots & ";sql=" & sql & ";" & parameterNames.ToString & ";" & parameterVals.ToString,
+                          "CRUD(4);Avots=" & Avots & ";sql=" & sql & ";" & Convert.ToString(parameterNames) & ";" & Convert.ToString(parameterVals),
                           Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Function
@@ -420,7 +422,7 @@ Kļūda:
         Exit Function
 Kļūda:
 9030:   ErrorSystem.Kluda("cls_Zalktis.DAL",
-                          "CRUDMSAccess; Avots=" & Avots & ";sql=" & sql & ";" & parameterNames.ToString & ";" & parameterVals.ToString,
+                          "CRUDMSAccess; Avots=" & Avots & ";sql=" & sql & ";" & Convert.ToString(parameterNames) & ";" & Convert.ToString(parameterVals),
                           Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Function
@@ -445,8 +447,8 @@ Kļūda:
         Exit Function
 Kļūda:
 9030:   ErrorSystem.Kluda("cls_Zalktis.DAL",
-                          "CRUDMSAzure; Avots=" & Avots & ";sql=" & sql & ";" & parameterNames.ToString & ";" & parameterVals.ToString,
-                          Erl.ToString, Err.Number.ToString, Err.Source, Err.Description & "papildus:" & sql & ";" & parameterNames.ToString & ";" & parameterVals.ToString)
+                          "CRUDMSAzure; Avots=" & Avots & ";sql=" & sql & ";" & Convert.ToString(parameterNames) & ";" & Convert.ToString(parameterVals),
+                          Erl.ToString, Err.Number.ToString, Err.Source, Err.Description & "papildus:" & sql & ";" & Convert.ToString(parameterNames) & ";" & Convert.ToString(parameterVals))
 9040:   Err.Clear()
     End Function
 
@@ -463,6 +465,7 @@ Kļūda:
 100:    Using Cnn = GetVistaDBConnection("cls_Zalktis_DAL")
 110:        Using cmd = New VistaDB.Provider.VistaDBCommand(sql, Cnn)
 120:            FillParametersVistaDBSQL(cmd, parameterNames, parameterVals)
+                Cnn.Open()
 130:            Return cmd.ExecuteNonQuery()
             End Using
         End Using
@@ -470,8 +473,8 @@ Kļūda:
         Exit Function
 Kļūda:
 9030:   ErrorSystem.Kluda("cls_Zalktis.DAL",
-                          "CRUDVistaDB; Avots=" & Avots & ";sql=" & sql & ";" & parameterNames.ToString & ";" & parameterVals.ToString,
-                          Erl.ToString, Err.Number.ToString, Err.Source, Err.Description & "papildus:" & sql & ";" & parameterNames.ToString & ";" & parameterVals.ToString)
+                          "CRUDVistaDB; Avots=" & Avots & ";sql=" & sql & ";" & Convert.ToString(parameterNames) & ";" & Convert.ToString(parameterVals),
+                          Erl.ToString, Err.Number.ToString, Err.Source, Err.Description & "papildus:" & sql & ";" & Convert.ToString(parameterNames) & ";" & Convert.ToString(parameterVals))
 9040:   Err.Clear()
     End Function
 
