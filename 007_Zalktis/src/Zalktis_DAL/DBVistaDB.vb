@@ -68,6 +68,7 @@ Namespace Zalktis_DAL
             Try
                 Dim Atgriezt As String
                 Using Conn = New VistaDBConnection(ConnectienStringForCode)
+                    Conn.Open()
                     Using MyCmd As New VistaDBCommand("", Conn)
                         ' The key is trimmed here just as SetAtslega trims it before storing, so
                         ' keys that differ only in outer spaces share one value.
@@ -105,6 +106,7 @@ Namespace Zalktis_DAL
                 Values = Values.Trim
                 Dim InsertOrUpdate As Integer
                 Using Conn = New VistaDBConnection(ConnectienStringForCode)
+                    Conn.Open()
                     Using MyCmd As New VistaDBCommand("", Conn)
                         MyCmd.CommandText = "SELECT count(*) FROM KeyPairs WHERE Atslega = '" & Atslega & "'"
                         ' The count decides between insert and update, so a key written only
