@@ -2636,11 +2636,13 @@ Partial Friend Class Apkope
 16738:      DatuIevade.AddSistemzurnals("Zalktis", "Datubāze modificēta uz 2025.2.544.versiju")
 16739:  End If
 16740:  If Val(DatuIegūšana.GetAtslega("versija")) = 544 Then
+16746:      Komanda.CommandText = "BEGIN TRANSACTION" : Komanda.ExecuteNonQuery()
 16741:      Komanda.CommandText = "ALTER TABLE Algassaraksts ADD COLUMN Sknauda Integer NOT NULL"
 16742:      Komanda.ExecuteNonQuery()
 16743:      Komanda.CommandText = "UPDATE Algassaraksts SET Sknauda = 0"
 16744:      Komanda.ExecuteNonQuery()
 16745:      DatuIevade.SetAtslega("versija", "546")
+16747:      Komanda.CommandText = "COMMIT TRANSACTION" : Komanda.ExecuteNonQuery()
 16748:      DatuIevade.AddSistemzurnals("Zalktis", "Datubāze modificēta uz 2025.2.546.versiju")
 16749:  End If
 16750:  If Val(DatuIegūšana.GetAtslega("versija")) = 546 Then
