@@ -34,6 +34,7 @@ Partial Friend Class Apkope
                 ' Val yields 0 for a missing or non-numeric "versija" key, so that value passes
                 ' the newer-build check and skips the upgrade step.
                 Konekcija.Open()
+                Komanda.Connection = Konekcija
 5486:           If ver = 324 Then
 5487:               Komanda.CommandText = "BEGIN TRANSACTION"
 5488:               Komanda.ExecuteNonQuery()
