@@ -148,6 +148,7 @@ errorhandler:
 errorhandler:
             'Atgriež kļūdas paziņojumu
 10000:      AddPreceCena = -1
+            If command IsNot Nothing Then command.Dispose()
 
 9050:       ErrorSystem.Kluda("cls_Zalktis_DB", "AddPreceCena;tmp:" & tmp, Erl().ToString(), Err.Number, Err.Source, Err.Description)
 9060:       Err.Clear()
