@@ -13,9 +13,9 @@ Partial Friend Class DatuIevade
 10:     On Error GoTo Kluda
 
 100:    Dim DBHrono As New GramatojumaKlase
+        Dim DBvienumaDatuLasitajs As OleDbDataReader = Nothing
 
 110:    Using DBvienumaDatuLasita As New OleDbCommand("SELECT * FROM Hrono, Hronokont WHERE Hrono.HronoID=Hronokont.HronoID AND Hrono.HronoID = " & HronoID & " ORDER BY HronokontID", DBcnn)
-120:        Dim DBvienumaDatuLasitajs As OleDbDataReader
 130:        Dim vieniba As Integer = 0
 
 200:        DBvienumaDatuLasitajs = DBvienumaDatuLasita.ExecuteReader()
@@ -88,6 +88,7 @@ Partial Friend Class DatuIevade
 Kluda:
 9050:   ErrorSystem.Kluda("cls_Zalktis_DB", "IegutGramatojumuNoDB; Avots-" & Avots & "; HronoID- " & HronoID, Erl, Err.Number, Err.Source, Err.Description)
 9060:   Err.Clear()
+        If DBvienumaDatuLasitajs IsNot Nothing AndAlso Not DBvienumaDatuLasitajs.IsClosed Then DBvienumaDatuLasitajs.Close()
         Exit Function
     End Function
     ''' <summary>
