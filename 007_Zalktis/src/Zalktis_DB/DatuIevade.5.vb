@@ -103,6 +103,13 @@ Partial Friend Class DatuIevade
          NumursLidz = NumursNo
       End If
 
+      If NumursLidz.ToString.Length > 6 Then
+         Msg.DMsg.ShowMessage(Dažādi.ZalktisVersija, "Nevar veikt ierakstu tabula KvitsIzlietojums, jo laukam NumursLidz vētība par garu, jabūt līdz 6 zīmēm." & Environment.NewLine &
+                                "NumursLidz = " & Chr(39) & NumursLidz & Chr(39), Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+         Return Atgr
+
+      End If
+
       ' The code must be digits only. A value with a dash, such as "12-34", is refused before
       ' anything is written.
       If Not IsNumeric(PersonasKods) Then
@@ -370,6 +377,7 @@ Error_Rutine:
 330:     System.Windows.Forms.MessageBox.Show("Nav iespējams klienta notikuma iegrāmatojums vai labojums noblokētā laika periodā." & Chr(13) & Chr(10) &
                                               "Parametru izmainīšanai skatieties Administratora rīkos !",
                                               "", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+         cmd.Dispose()
 350:     Return Atgr
 
       End If
@@ -433,6 +441,7 @@ Error_Jump:
 Error_Rutine:
 
 10000: Atgr = -1
+      If cmd IsNot Nothing Then cmd.Dispose()
 9050: ErrorSystem.Kluda("cls_Zalktis_DB", "AddKlientaNotikumsUniKlientsIDunTips; AvotsName:" & AvotsName &
                            " ;KlientsID:" & KlientsID & "; Kods:" & KlientaNotikumaKods & "; ValstsKods:" & KlientaNotikumaValstsKods & "; ProfKods:" & KlientaNotikumaProfKods,
                            Erl, Err.Number, Err.Source, Err.Description)
