@@ -129,6 +129,7 @@ RestartFunction:
 
 ErrorHandler:
 10000:  rezultats = -1
+        If objectCommand IsNot Nothing Then objectCommand.Dispose()
 9050:   ErrorSystem.Kluda("cls_Zalktis_DB", "AddProjekts;" & "ProjektsID: " & ProjektsID & " ;tmp: " & tmp, Erl(), Err.Number, Err.Source, Err.Description)
 9060:   Err.Clear()
         Return rezultats
@@ -228,6 +229,7 @@ ErrorHandler:
 1520:   tmp = Nothing
 9000:   Exit Function
 ErrorHandler:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
 9050:   ErrorSystem.Kluda("Cls_Zalktis_DB", "IegutDarbaTabelessarakstsNoDB; " & "Avots-" & Avots & "; DarbatabelessarakstsID- " & DarbaTabelessarakstsID, _
          Erl(), Err.Number, Err.Source, Err.Description)
 9060:   Err.Clear()
@@ -296,7 +298,7 @@ RestartFunction:
 
 1060:           objectCommand.CommandText = TekstRzlt
 1070:           lReturn = objectCommand.ExecuteNonQuery()
-
+                rezultats = DarbaTabeleID
 
             Else
 1090:           TekstRzlt = "INSERT INTO Darbatabele " &
