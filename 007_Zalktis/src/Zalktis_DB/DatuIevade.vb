@@ -62,7 +62,7 @@ Partial Friend Class DatuIevade
 160:
                 Else
 170:                .CommandText = "UPDATE Atslega SET [Value] = '" &
-                        Vertiba.Replace("'", "''") & "' WHERE Key = '" & Atslegaskods.Trim.Replace("'", "''") & "'"
+                        Vertiba.Replace("'", "''") & "' WHERE [Key] = '" & Atslegaskods.Trim.Replace("'", "''") & "'"
 180:
                 End If
 
@@ -220,7 +220,7 @@ ErrorHandler:
 100:    Dim Sīkāk As String
 
         'Ieraksta datums*/ datums
-110:    Sīkāk = Date.Now.ToString("dd.MM.yyyy hh:mm") & ", " & My.Application.Info.Version.Build & Environment.NewLine & Teksts
+110:    Sīkāk = Date.Now.ToString("dd.MM.yyyy HH:mm") & ", " & My.Application.Info.Version.Build & Environment.NewLine & Teksts
 350:    Using datnesRakstītājs = New IO.StreamWriter(Zalktis_Citi.FailuSistēma.DatubazeMape() & "\Zalktis.log", True, Encoding.Unicode)
 
             'Teksta rakstīšana datnē
@@ -434,6 +434,7 @@ ErrorHandler:
 
 ' The error is logged and tmpID is returned. It stays -1 unless the new ID had already been read.
 ErrorHandler:
+        If DBCommand IsNot Nothing Then DBCommand.Dispose()
 9050:   Zalktis_Citi.ErrorSystem.Kluda("cls_Zalktis_DB", "AddAC - ACID=; " & tmpID, Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9060:   Err.Clear()
 
@@ -476,9 +477,9 @@ ErrorHandler:
                                  ", RcpPapildizmaksas = " & Zalktis_Citi.Dažādi.xmlCiparuParbaude(RcpPapildizmaksas) &
                                                   " WHERE RcpSarakstsID = " & RcpSarakstsID,
                                                   New String() {"@RcpNr", "@RcpNosaukums", "@RcpPiezimes", "RcpDatums", "@PreceID"},
-                                                  New Object() {Zalktis_Citi.Dažādi.sql_txt(RcpNr),
-                                                                Zalktis_Citi.Dažādi.sql_txt(RcpNosaukums),
-                                                                Zalktis_Citi.Dažādi.sql_txt(RcpPiezimes),
+                                                  New Object() {RcpNr,
+                                                                RcpNosaukums,
+                                                                RcpPiezimes,
                                                                 New Date(RcpDatums.Year, RcpDatums.Month, RcpDatums.Day, 15, 0, 0),
                                                                 PreceID})
 
@@ -493,9 +494,9 @@ ErrorHandler:
                              " VALUES(@RcpNr, @RcpNosaukums, @RcpPiezimes, @RcpDatums, @PreceID, " & Zalktis_Citi.Dažādi.xmlCiparuParbaude(RcpDaudzums) &
                              ", " & Zalktis_Citi.Dažādi.xmlCiparuParbaude(RcpPapildizmaksas) & ")",
                              New String() {"@RcpNr", "@RcpNosaukums", "@RcpPiezimes", "@RcpDatums", "@PreceID"},
-                             New Object() {Zalktis_Citi.Dažādi.sql_txt(RcpNr),
-                                           Zalktis_Citi.Dažādi.sql_txt(RcpNosaukums),
-                                           Zalktis_Citi.Dažādi.sql_txt(RcpPiezimes),
+                             New Object() {RcpNr,
+                                           RcpNosaukums,
+                                           RcpPiezimes,
                                            New Date(RcpDatums.Year, RcpDatums.Month, RcpDatums.Day, 15, 0, 0),
                                            PreceID})
 
