@@ -209,7 +209,7 @@ Namespace Zalktis_DB
 
                 rez = True
 
-                AddUserEventList(LietotajsID, 3, "Mainīta Lietotāja dati, vārds:" & Vards & "; Uzvards:" & Uzvards & ";Loma:Loma")
+                AddUserEventList(LietotajsID, 3, "Mainīta Lietotāja dati, vārds:" & Vards & "; Uzvards:" & Uzvards & ";Loma:" & LomaID)
 
             Catch ex As Exception
                 rez = False
