@@ -373,6 +373,7 @@ Err_:
 
 10000:
         AddNealga = -1
+        If Cmd IsNot Nothing Then Cmd.Dispose()
 
 9050:
         ' tmp_nr in the log is the row count from the existence check, or 0 if the error came
