@@ -371,6 +371,8 @@ Kluda:
 Kluda:
 9020:       Atskrindsumma1 = Nothing
 9030:       ErrorSystem.Kluda("cls_Zalktis_DB", "Funkcija Atskrindsumma1; (" & ID & ", " & datums1 & ", " & datums2, Erl, Err.Number, Err.Source, Err.Description)
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
+            If D1 IsNot Nothing Then D1.Dispose()
 9040:       Err.Clear()
             Exit Function
         End Function
@@ -458,6 +460,8 @@ Kluda:
 10000:      GetKlientaNotikumsUniKlientsIDunTips = -1
 
 9050:       ErrorSystem.Kluda("cls_Zalktis_DB", "GetKlientaNotikumsUniKlientsIDunTips; AvotsName:" & KN.AvotsName & " ;KlientsID:" & KN.KlientsID & "; PersNotikKods:" & KN.KlientaNotikumaKods & "; ValstsKods:" & KN.KlientaNotikumaValstsKods & ";ProfKods:" & KN.KlientaNotikumaProfKods, Erl.ToString, Err.Number, Err.Source, Err.Description)
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
+            If Db IsNot Nothing Then Db.Dispose()
 9060:       Err.Clear()
             Exit Function
 
@@ -891,6 +895,7 @@ Kluda:
             '*************************************************************************************************************************************************
 50:         If Valkods = Sistēmdati.BilancesValuta Then
 60:             Valkurss = 1
+                Db.Dispose()
 70:             Exit Function
             End If
 
@@ -1019,8 +1024,8 @@ kluda:
             '***************************************************************************************
             '* Pieņemam, ka ir, bet tāda var arī nebūt
             '***************************************************************************************
+21:         Dim DR As OleDbDataReader = Nothing
 20:         Using Komanda As New OleDbCommand("", DBcnn)
-21:             Dim DR As OleDbDataReader
 30:             Komanda.CommandText = "SELECT * FROM Personal" _
                   & " WHERE PersonalID  = " & PersonalID
 
@@ -1060,6 +1065,7 @@ kluda:
 9010:       Exit Function
 kluda:
 9050:       ErrorSystem.Kluda("cls_Zalktis_DB", "DabutPersonalInfo; " & PersonalID, Erl, Err.Number, Err.Source, Err.Description)
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
 9060:       Err.Clear()
 
         End Function
