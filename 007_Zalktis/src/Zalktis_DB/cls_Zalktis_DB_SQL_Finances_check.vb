@@ -206,7 +206,7 @@ ErrorHandler:
     Friend Shared Function PrivateKlientsNosaukumsEksiste(VardsUzvards As String) As Integer
         Try
             VardsUzvards = Dažādi.sql_txt(VardsUzvards).Trim
-            If VardsUzvards = "" Then Exit Function
+            If VardsUzvards = "" Then Return -1
             ' Splits on single spaces. The first word is matched as Vards and the second as Name,
             ' and any further words are ignored. A single word has no second element, so the catch
             ' returns -1.
