@@ -25,7 +25,7 @@ Public Class SistemaTests
                     Galvenā.Close()
                 End Sub
             Pārbaude.Start()
-            Global.Zalktis.Main.Main()
+            AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmMain).Assembly.Location)
             AppDomain.CurrentDomain.SetData("Ziņas", Ziņas.Teksti.ToArray())
         End Using
     End Sub
@@ -189,7 +189,7 @@ Public Class SistemaTests
                     End Try
                 End Sub
             Solis.Start()
-            Global.Zalktis.Main.Main()
+            AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmMain).Assembly.Location)
             AppDomain.CurrentDomain.SetData("Ziņas", Ziņas.Teksti.ToArray())
         End Using
     End Sub

@@ -23,8 +23,8 @@ Public Class Logs
 
         Dim excDt As New ExceptionData
 
-        ' Any exception while gathering details is swallowed by the empty Catch, so the dialog,
-        ' the log file entry and the online send are all skipped when an earlier lookup throws.
+        ' An exception while gathering details stops the gathering, and the report is still shown,
+        ' logged and sent with the details collected so far.
         Try
             excDt.Datums = Now
             excDt.App = My.Application.Info.AssemblyName
@@ -67,8 +67,8 @@ Public Class Logs
             excDt.UserName = Zalktis_C.Citi.Dažādi.IegutLietotajVardu()
 
             Dim Registrācija As String()
-            ' The array must have at least three elements; a shorter one throws here and drops the
-            ' whole report.
+            ' The array must have at least three elements; a shorter one throws here and the
+            ' remaining details are left empty.
             Registrācija = Zalktis.Zalktis_Citi.FailuSistēma.LicInfoInRegister(FailuSistēma.ProgName.Zalktis, My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
             excDt.LicInfo1 = CInt(Zalktis_C.Citi.Dažādi.Val(Registrācija(0)))
             excDt.LicInfo2 = CInt(Zalktis_C.Citi.Dažādi.Val(Registrācija(1)))
@@ -86,7 +86,10 @@ Public Class Logs
             excDt.NumericFormat = Format(0, "0.00") & "; " & FormatCurrency(0) & ", " & (1).ToString("0.00") & ", " & (1).ToString("C")
             excDt.MachineID = Zalktis.Zalktis_Citi.FailuSistēma.GetMachineGuid
             excDt.IP = Zalktis.Zalktis_Citi.ErrorSystem.GetIP()
+        Catch
+        End Try
 
+        Try
             Dim pazinojums As String = "Programmas kļūdu paziņojums:" & Environment.NewLine & Environment.NewLine
             pazinojums += String.Format("******* exception time: {0} ********", DateTime.Now.ToString("o")) & Environment.NewLine
             pazinojums += String.Format("**{0}**{1}**{2}**", excDt.App, excDt.AppVersion, excDt.AppDate) & Environment.NewLine
@@ -186,14 +189,16 @@ Public Class Logs
             Dim oHttpContent = New StringContent(oJsonString, System.Text.Encoding.UTF8, "application/json")
 
             ' Make HTTP call using an HTTPClient.
-            Dim client As New HttpClient
+            Using client As New HttpClient
             ' The status and body of the reply are not used.
-            Dim response As Net.Http.HttpResponseMessage = Await client.PostAsync(url, oHttpContent)
+            Using response As Net.Http.HttpResponseMessage = Await client.PostAsync(url, oHttpContent)
 
             Dim result As String = ""
             If response.IsSuccessStatusCode Then
             Else
             End If
+            End Using
+            End Using
         Catch ex As Exception
         End Try
     End Sub
@@ -224,8 +229,8 @@ Public Class Logs
             Dim oHttpContent = New StringContent(oJsonString, System.Text.Encoding.UTF8, "application/json")
 
             ' Make HTTP call using an HTTPClient.
-            Dim client As New HttpClient
-            Dim response As Net.Http.HttpResponseMessage = Await client.PostAsync(url, oHttpContent)
+            Using client As New HttpClient
+            Using response As Net.Http.HttpResponseMessage = Await client.PostAsync(url, oHttpContent)
 
             ' Deconstruct response and use if needed
             Dim result As String
@@ -242,6 +247,8 @@ Public Class Logs
                 Sistēmdati.Starpdats = -1
                 Msg.DMsg.ShowMessage("WritetoLogDB", "Kļūdas kods: Cloud-85." & Environment.NewLine & "Nav iespējams nodot EMsg!", , Msg.DMsg.MsgIcons.Warning)
             End If
+            End Using
+            End Using
         Catch ex As Exception
             Msg.DMsg.ShowMessage("WriteLicenseRegistrationTodb", ex.Message)
         End Try
