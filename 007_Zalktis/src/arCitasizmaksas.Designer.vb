@@ -1427,15 +1427,15 @@ Partial Public Class arCitasizmaksas
         Me.TextBox24.Top = 0.0!
         Me.TextBox24.Width = 0.4724412!
         'TextBox25
-        Me.TextBox25.DataField = "papilduatvieglkods"
+        Me.TextBox25.DataField = ""
         Me.TextBox25.Height = 0.1574803!
         Me.TextBox25.Left = 6.614173!
         Me.TextBox25.Name = "TextBox25"
         Me.TextBox25.OutputFormat = resources.GetString("TextBox25.OutputFormat")
         Me.TextBox25.Style = "font-size: 8.25pt; text-align: right; ddo-char-set: 186"
-        Me.TextBox25.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
-        Me.TextBox25.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
-        Me.TextBox25.Text = "Papilduatvieglkods"
+        Me.TextBox25.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
+        Me.TextBox25.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.None
+        Me.TextBox25.Text = ""
         Me.TextBox25.Top = 0.0!
         Me.TextBox25.Width = 0.3937005!
         'TextBox26
