@@ -321,7 +321,7 @@ Partial Public Class arSaimnZurnals2_2022
         Me.Label34.Name = "Label34"
         Me.Label34.Style = "background-color: White; font-size: 9pt; text-align: center; vertical-align: mid" & _
             "dle; ddo-char-set: 0"
-        Me.Label34.Text = "Izdevumi, Ls"
+        Me.Label34.Text = "Izdevumi, EUR"
         Me.Label34.Top = 1.338583!
         Me.Label34.Width = 4.915354!
         '
@@ -337,7 +337,7 @@ Partial Public Class arSaimnZurnals2_2022
         Me.Label27.Name = "Label27"
         Me.Label27.Style = "background-color: White; font-size: 9pt; text-align: center; vertical-align: mid" & _
             "dle; ddo-char-set: 186"
-        Me.Label27.Text = "Ieņēmumi, Ls"
+        Me.Label27.Text = "Ieņēmumi, EUR"
         Me.Label27.Top = 1.338583!
         Me.Label27.Width = 5.084646!
         '
