@@ -151,6 +151,8 @@ Error1:
 Error1:
 9030:   Call ErrorSystem.Kluda("aralgaAutorligumuIzmaksa", System.Reflection.MethodBase.GetCurrentMethod.Name, Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
 9060:   eArgs.EOF = True
 
     End Sub
