@@ -1890,7 +1890,7 @@ Public Class aralguLapinasPaEpastu
 1010:
         ' This window must stay identical to the one in FetchData. Otherwise the label and the
         ' converted amount would show up independently of each other.
-        If AprekinaDatums >= #9/1/2013 12:00:01 AM# And AprekinaDatums <= #7/31/2014 11:59:59 PM# Then
+        If AprekinaDatums >= #9/1/2013# And AprekinaDatums <= #7/31/2014 11:59:59 PM# Then
 
             ' JA RĀDĪT LVL atalgojuma kopsummu par šo laika periodu
 1011:
@@ -1941,7 +1941,8 @@ errorhandler:
 
 50:
         ' After the last employee the reader and command are released here, not in Dispose.
-        If dread.Read = False Then
+        ' A reader already closed in DataInitialize (run without rows) also ends the report.
+        If dread.IsClosed OrElse dread.Read = False Then
 60:
             eArgs.EOF = True
             dread.Close()
@@ -2025,7 +2026,7 @@ errorhandler:
         ' jāveic pārrēķins šo laika periodu gadījumā
 500:
 510:
-        If AprekinaDatums >= #9/1/2013 12:00:01 AM# And AprekinaDatums <= #7/31/2014 11:59:59 PM# Then
+        If AprekinaDatums >= #9/1/2013# And AprekinaDatums <= #7/31/2014 11:59:59 PM# Then
 
             ' JA RĀDĪT LVL atalgojuma kopsummu par šo laika periodu
             If Sistēmdati.BilancesValuta = "LVL" Then
@@ -2079,6 +2080,8 @@ errorhandler:
         ' After logging, the report stops at the failing row so the same error is not repeated on
         ' every later payslip.
         eArgs.EOF = True
+        If dread IsNot Nothing Then dread.Close()
+        cmd.Dispose()
 
     End Sub
 
