@@ -44,7 +44,7 @@ Partial Public Class aralguatskaitesVSAOI1
 400:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 0 Then Label28.Text = "X"
 410:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 1 Then Label96.Text = "X"
 420:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 2 Then Label97.Text = "X"
-440:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 3 Then Label99.Text = "X"
+440:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 3 Then Label98.Text = "X"
 450:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 4 Then Label99.Text = "?"
 460:    If frmalguatskaitesVSAOI.TabControl1.SelectedIndex = 5 Then Label99.Text = "?"
 
