@@ -41,6 +41,7 @@ Partial Public Class aralgusaraksts
 61:         dread.Close()
 62:         cmd.Dispose()
 63:         Dispose()
+            Exit Sub
 64:     End If
 
 100:    Label18.Text = "Darba devēja nosaukums: " & DatuIegūšana.GetAtslega("Company")
@@ -149,7 +150,7 @@ ErrorHandler:
 
 30:     eArgs.EOF = False   'Pirm datu bloka nepārbauda, ka beidzies, tāpēc jāīsteno mākslīgi
 
-50:     If dread.Read = False Then            'Ja pēdējais ieraksts
+50:     If dread.IsClosed OrElse dread.Read = False Then            'Ja pēdējais ieraksts
 51:         dread.Close()
 52:         cmd.Dispose()
 60:         eArgs.EOF = True
@@ -200,6 +201,8 @@ ErrorHandler:
 ErrorHandler:
 9030:   ErrorSystem.Kluda("aralgusaraksts", System.Reflection.MethodInfo.GetCurrentMethod.Name, Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
