@@ -290,6 +290,8 @@ ErrorHandler:
 9030:   ErrorSystem.Kluda("aralgusaraksts1", "aralgasar1_FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+9070:   If dread IsNot Nothing Then dread.Close()
+9080:   cmd.Dispose()
 
     End Sub
 
