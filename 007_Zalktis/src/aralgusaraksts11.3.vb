@@ -46,6 +46,7 @@ Partial Public Class aralgusaraksts11
 61:         dread.Close()
 62:         cmd.Dispose()
 63:         Me.Dispose()
+64:         Exit Sub
         End If
 
 100:    Label18.Text = "Darba devēja nosaukums: " & Zalktis_DB.DatuIegūšana.GetAtslega("Company")
@@ -141,7 +142,7 @@ ErrorHandler:
 
 30:     eArgs.EOF = False
 
-50:     If dread.Read Then
+50:     If Not dread.IsClosed AndAlso dread.Read Then
         Else
 51:         dread.Close()
 52:         cmd.Dispose()
@@ -192,6 +193,8 @@ ErrorHandler:
 ErrorHandler:
 9030:   ErrorSystem.Kluda("aralgusaraksts", System.Reflection.MethodInfo.GetCurrentMethod.Name, Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+9055:   cmd.Dispose()
 9060:   eArgs.EOF = True
 
     End Sub
