@@ -63,6 +63,8 @@ Error_:
 9030:   Zalktis_Citi.ErrorSystem.Kluda(Reflection.MethodBase.GetCurrentMethod.DeclaringType.FullName + "." + Reflection.MethodBase.GetCurrentMethod.Name, "FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+        If dread IsNot Nothing Then dread.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
     End Sub
 
     Private Sub aralgusaraksts21_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
