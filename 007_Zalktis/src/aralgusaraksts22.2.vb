@@ -139,6 +139,8 @@ Kluda:
 9030:   Zalktis_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod.Name, "FetchData", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+        If dread IsNot Nothing Then dread.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
     End Sub
 
     Private Sub aralgusaraksts22_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
