@@ -50,6 +50,8 @@ errh:
 
 9060:
         eArgs.EOF = True
+        If dread IsNot Nothing Then dread.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
     End Sub
 
     Private Sub aralgusaraksts23_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
