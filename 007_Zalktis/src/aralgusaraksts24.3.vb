@@ -103,6 +103,9 @@ ErrorPoint:
 9030:   Zalktis_Citi.ErrorSystem.Kluda("aralgusaraksts24", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+        ' The reader is closed before the command that produced it is disposed.
+        If dread IsNot Nothing Then dread.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
     End Sub
 
     ''' <summary>
