@@ -57,6 +57,8 @@ ErrorHandler:
         Err.Clear()
         ' A failing row ends the report instead of being skipped.
         eArgs.EOF = True
+        If dread IsNot Nothing Then dread.Close()
+        cmd.Dispose()
 
     End Sub
 
