@@ -126,6 +126,8 @@ errorhandler:  'Kļūda!
                            System.Reflection.MethodBase.GetCurrentMethod().Name, "aralgusaraksts3_FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
