@@ -95,9 +95,9 @@ ErrorHandler:
         ' bg is Static, so it keeps its value between FetchData calls. The nth row printed gets
         ' number n.
         bg += 1
-101:    Me.Fields("2").Value = CStr(dread.Item("Vards"))
-102:    Me.Fields("3").Value = CStr(dread.Item("Name"))
-103:    Me.Fields("4").Value = CStr(dread.Item("NMRNr"))
+101:    Me.Fields("2").Value = Convert.ToString(dread.Item("Vards"))
+102:    Me.Fields("3").Value = Convert.ToString(dread.Item("Name"))
+103:    Me.Fields("4").Value = Convert.ToString(dread.Item("NMRNr"))
 104:    Me.Fields("5").Value = CDec(dread.Item("Izmaksa"))
 9000:   Exit Sub
 ' EOF is set to True so an error ends the report.
