@@ -105,10 +105,10 @@ Err_:
         ' The Static counter keeps its value between FetchData calls and numbers the rows from 1.
         skaititajs += 1
 
-101:    Fields("2").Value = CStr(dread("Vards"))
-102:    Fields("3").Value = CStr(dread("Name"))
-103:    Fields("4").Value = CStr(dread("NMRNr"))
-104:    Fields("5").Value = CStr(dread("Avanss"))
+101:    Fields("2").Value = dread("Vards").ToString()
+102:    Fields("3").Value = dread("Name").ToString()
+103:    Fields("4").Value = dread("NMRNr").ToString()
+104:    Fields("5").Value = dread("Avanss").ToString()
 
 9000:   Exit Sub
 
@@ -117,6 +117,8 @@ Err_:
 9030:   ErrorSystem.Kluda(Reflection.MethodBase.GetCurrentMethod.DeclaringType.FullName & "." & Reflection.MethodBase.GetCurrentMethod.Name, "FetchData", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
 
+        If dread IsNot Nothing Then dread.Close()
+        cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
