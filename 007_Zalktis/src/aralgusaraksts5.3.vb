@@ -21,7 +21,7 @@ Partial Public Class aralgusaraksts5
 200:    cmd.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & CInt(frmalguatskaites.IGrid4.Cells(frmalguatskaites.IGrid4.CurRow.Index, 0).Value)
 201:    dread = cmd.ExecuteReader
 210:    If dread.Read Then
-220:        Label29.Text = CStr(dread.Item("Adressstreet")) & ", " & CStr(dread.Item("Adresscity")) & ", " & CStr(dread.Item("Pastaindekss"))
+220:        Label29.Text = Convert.ToString(dread.Item("Adressstreet")) & ", " & Convert.ToString(dread.Item("Adresscity")) & ", " & Convert.ToString(dread.Item("Pastaindekss"))
 230:
         End If
 240:    dread.Close()
@@ -218,6 +218,8 @@ ErrorHandler:
 ErrorHandler:
 9030:   Zalktis_Citi.ErrorSystem.Kluda("aralgusaraksts5", "FetchData", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing Then dread.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
