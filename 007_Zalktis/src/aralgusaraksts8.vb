@@ -92,6 +92,8 @@ ErrorHandler:
 ErrorHandler:
 9030:   ErrorSystem.Kluda("aralgusaraksts8", "aralgusaraksts8_FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
