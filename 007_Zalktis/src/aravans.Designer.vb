@@ -1054,7 +1054,7 @@ Partial Public Class aravans
         Me.Field12.OutputFormat = "0.00"
         Me.Field12.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.Field12.SummaryGroup = "GroupHeader1"
-        Me.Field12.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field12.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.Group
         Me.Field12.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.Field12.Text = "9"
         Me.Field12.Top = 0!
