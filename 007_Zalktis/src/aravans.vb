@@ -64,7 +64,7 @@ Public Class aravans
 230:    cmd.CommandText = "SELECT NmrNr FROM Personal WHERE PersonalID = " & CInt(Frmavans.cbxDarbinieks.SelectedValue)
 231:    dread = cmd.ExecuteReader
 250:    If dread.Read Then
-260:        Label48.Text = dread.Item("NmrNr")
+260:        Label48.Text = Convert.ToString(dread.Item("NmrNr"))
 270:    End If
 280:    dread.Close()
 
@@ -151,10 +151,13 @@ Public Class aravans
 
 9000:   Exit Sub
 ' The numeric labels exist so Erl can report the failing step. After logging, the error is cleared
-' and the report carries on with whatever was set.
+' and the report is cancelled.
 labojums:
 9030:   Call ErrorSystem.Kluda("aravans", "DataInitialize", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing Then dread.Close()
+        cmd.Dispose()
+        Me.Cancel()
     End Sub
     ''' <summary>
     ''' Running document number. It only increases when HronoID changes, which depends on the ORDER
@@ -199,17 +202,18 @@ labojums:
 100:    Me.Fields("N2").Value = CInt(dread.Item("HronoID"))
 101:    Me.Fields("3").Value = CDate(dread.Item("Datums"))
 102:    Me.Fields("4").Value = dread.Item("Vards") & " " & dread.Item("Name") & Chr(13) & Chr(10) & dread.Item("PvnNr")
-103:    Me.Fields("5").Value = CStr(dread.Item("Docname"))
+103:    Me.Fields("5").Value = Convert.ToString(dread.Item("Docname"))
 
 104:    Me.Fields("6").Value = dread.Item("Serija") & " " & dread.Item("Docnr")
-105:    Me.Fields("7").Value = CStr(dread.Item("Pamatojums"))
+105:    Me.Fields("7").Value = Convert.ToString(dread.Item("Pamatojums"))
 106:    Me.Fields("8").Value = CStr(dread.Item("DKonts"))
-107:    Me.Fields("9").Value = CDec(dread.Item("SummaLVL"))
+107:    Me.Fields("9").Value = If(IsDBNull(dread.Item("SummaLVL")), Nothing, CObj(CDec(dread.Item("SummaLVL"))))
 
 9000:   Exit Sub
 labojums:
 9030:   Call ErrorSystem.Kluda("aravans", "FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread Is Nothing OrElse dread.IsClosed Then eArgs.EOF = True
     End Sub
 
     Private Sub aravans_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart

@@ -94,6 +94,10 @@ namespace GrapeCity.ActiveReports
         public PictureAlignment WatermarkAlignment { get; set; } = PictureAlignment.Center;
         public SizeModes WatermarkSizeMode { get; set; }
 
+        /// <summary>Stops the run: no more rows are fetched.</summary>
+        public void Cancel() => Cancelled = true;
+        internal bool Cancelled { get; private set; }
+
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
 
@@ -102,6 +106,7 @@ namespace GrapeCity.ActiveReports
         {
             Document.Pages.Clear();
             Document.Name = Name;
+            Cancelled = false;
             var runner = new ReportRunner(this, false);
             runner.Run();
             foreach (var page in runner.Pages) Document.Pages.Add(page);
@@ -173,7 +178,7 @@ namespace GrapeCity.ActiveReports
             int rows = 0;
             object[] keys = null;
             Dictionary<string, object> previous = null;
-            while (!_stopped)
+            while (!_stopped && !_report.Cancelled)
             {
                 var e = new SectionReport.FetchEventArgs();
                 _report.OnFetchData(e);
