@@ -481,6 +481,7 @@ ErrHandler:
 ErrHandler:
 9030:	Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:	Err.Clear()
+9050:	eArgs.EOF = True
     End Sub
 
     Private Sub aravansusaraksti_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
