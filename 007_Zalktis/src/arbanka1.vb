@@ -183,6 +183,8 @@ ErrorHandler:
 ErrorHandler:
 9030:   Call ErrorSystem.Kluda("arbanka1", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   If dread IsNot Nothing Then dread.Close()
+9055:   cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
