@@ -110,7 +110,7 @@ Partial Public Class arbanka2
         Me.Field5.Height = 0.1576389!
         Me.Field5.Left = 1.18125!
         Me.Field5.Name = "Field5"
-        Me.Field5.Style = "font-size: 8.5pt; text-align: left; white-space:Date.nowrap; ddo-char-set: 186"
+        Me.Field5.Style = "font-size: 8.5pt; text-align: left; white-space: nowrap; ddo-char-set: 186"
         Me.Field5.Text = "3"
         Me.Field5.Top = 0.0!
         Me.Field5.Width = 1.968056!
