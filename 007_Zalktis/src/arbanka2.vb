@@ -91,9 +91,9 @@ Errors_Renamed:
 
         ' *** Datums, numurs
 100:    Me.Fields("1").Value = CDate(dread("Datums"))
-110:    Me.Fields("2").Value = CStr(dread("Numurs"))
-120:    Me.Fields("3").Value = CStr(dread("Klients"))
-130:    Me.Fields("4").Value = CStr(dread("Pamatojums"))
+110:    Me.Fields("2").Value = dread("Numurs").ToString()
+120:    Me.Fields("3").Value = dread("Klients").ToString()
+130:    Me.Fields("4").Value = dread("Pamatojums").ToString()
 140:    Me.Fields("5").Value = CDec(dread("Summa"))
 
 9000:   Exit Sub
@@ -104,6 +104,8 @@ Errors_Renamed:
 9030:   Zalktis_Citi.ErrorSystem.Kluda("arbanka2", "FetchData", Erl(), Err().Number, Err().Source, Err().Description)
 9040:   Err().Clear()
 9060:   eArgs.EOF = True
+9070:   If dread IsNot Nothing Then dread.Close()
+9080:   cmd.Dispose()
     End Sub
 
     Private Sub arbanka2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
