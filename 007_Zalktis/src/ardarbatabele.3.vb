@@ -74,6 +74,8 @@ Partial Public Class ardarbatabele
 Kluda:
 9030:   Call Zalktis_Citi.ErrorSystem.Kluda(Reflection.MethodBase.GetCurrentMethod.DeclaringType.FullName & "." & Reflection.MethodBase.GetCurrentMethod.Name, Reflection.MethodBase.GetCurrentMethod.Name, Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   If dread IsNot Nothing Then dread.Close()
+9055:   If cmd IsNot Nothing Then cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
     ''' <summary>
