@@ -392,7 +392,7 @@ Partial Public Class ardarbatabele1
         Me.TextBox96.Height = 0.1574803!
         Me.TextBox96.Left = 8.188978!
         Me.TextBox96.Name = "TextBox96"
-        Me.TextBox96.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 177"
+        Me.TextBox96.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
         Me.TextBox96.Text = "D293"
         Me.TextBox96.Top = 0.472441!
         Me.TextBox96.Width = 0.2362208!
