@@ -87,6 +87,7 @@ Error_Exit:
 9030:   Zalktis_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name,
                                        "FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
 9080:   eArgs.EOF = True
     End Sub
 
