@@ -1016,7 +1016,7 @@ L0:
 
     ''' <summary>
     ''' nb is Static, so it is kept per instance across calls. It holds the grid row index of the
-    ''' next record and is not reset here. Rows run from 0 to Rows.Count - 1, and an empty grid ends
+    ''' next record and is set back to 0 when the run ends. Rows run from 0 to Rows.Count - 1, and an empty grid ends
     ''' at once, which leaves both totals at 0.00.
     ''' </summary>
     Private Sub argrama_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
@@ -1025,6 +1025,7 @@ L0:
 30:     eArgs.EOF = False
 50:     If Vecākforma.IGrid1.Rows.Count - 1 < nb Then
 60:         eArgs.EOF = True
+65:         nb = 0
 70:         Exit Sub
         End If
 103:    Me.Fields("1").Value = Vecākforma.IGrid1.Cells(nb, "1").Value
@@ -1040,6 +1041,7 @@ L0:
 L0:
 9030:   Zalktis_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "FetchData", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   nb = 0
 9060:   eArgs.EOF = True
     End Sub
 
