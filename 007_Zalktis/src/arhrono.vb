@@ -70,7 +70,7 @@ ErrorHandler:
 104:    End If
 110:    Me.Fields.Item("2").Value = VecākForma.IGrid2.Cells(nc, "3").Value
 120:    Me.Fields.Item("3").Value = VecākForma.IGrid2.Cells(nc, "4").Value
-130:    Me.Fields.Item("4").Value = VecākForma.IGrid2.Cells(nc, "5").Value.ToString & " " & VecākForma.IGrid2.Cells(nc, "6").Value.ToString
+130:    Me.Fields.Item("4").Value = Convert.ToString(VecākForma.IGrid2.Cells(nc, "5").Value) & " " & Convert.ToString(VecākForma.IGrid2.Cells(nc, "6").Value)
 140:    Me.Fields.Item("5").Value = VecākForma.IGrid2.Cells(nc, "7").Value
 150:    Me.Fields.Item("6").Value = VecākForma.IGrid2.Cells(nc, "8").Value
 160:    Me.Fields.Item("7").Value = VecākForma.IGrid2.Cells(nc, "9").Value
