@@ -13,7 +13,7 @@ Public Class arkase
   ''' </summary>
   Dim skaits As Integer
   ''' <summary>
-  ''' Each buffer holds indices 0 to 500, so at most 501 documents fit. Index i across all seven
+  ''' Each buffer starts with indices 0 to 500 and grows when more documents are read. Index i across all seven
   ''' arrays describes one report line.
   ''' </summary>
   Dim datums(500) As Date
@@ -31,7 +31,7 @@ Public Class arkase
   ''' </summary>
   Private Sub arkase_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10: On Error GoTo InitializeErr
-19:
+19: skaits = -1
 20:
 21: On Error GoTo InitializeErr
 30: Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Portrait
@@ -95,7 +95,7 @@ Public Class arkase
 650: vaic = vaic & frmkasear.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
 660: vaic = vaic & " AND Hrono.Datums < #"
 670: vaic = vaic & frmkasear.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
-690: vaic = "SELECT * FROM (" & vaic & ") ORDER BY Datums, Numurs"
+690: vaic = "SELECT * FROM (" & vaic & ") ORDER BY Datums, Numurs, HronoID"
 880: cmd.CommandText = vaic
     ' The query text holds six positional ? markers, two in each of the three UNION branches. OLE
     ' DB binds them by order and ignores the names, so all six get the same cash account code.
@@ -113,10 +113,19 @@ Public Class arkase
 1080:     Izdots(skaits) += CType(dread("Kredits"), Decimal)
 1090:   Else
 1100:     skaits += 1
+        If skaits > UBound(datums) Then
+          ReDim Preserve datums(skaits + 500)
+          ReDim Preserve Numurs(skaits + 500)
+          ReDim Preserve klients(skaits + 500)
+          ReDim Preserve saturs(skaits + 500)
+          ReDim Preserve KKonts(skaits + 500)
+          ReDim Preserve Saņemts(skaits + 500)
+          ReDim Preserve Izdots(skaits + 500)
+        End If
 1110:     datums(skaits) = CType(dread("Datums"), Date)
-1120:     Numurs(skaits) = CType(dread("Numurs"), String)
-1130:     klients(skaits) = CType(dread("Klients"), String)
-1140:     saturs(skaits) = CType(dread("Pamatojums"), String)
+1120:     Numurs(skaits) = dread("Numurs").ToString()
+1130:     klients(skaits) = dread("Klients").ToString()
+1140:     saturs(skaits) = dread("Pamatojums").ToString()
 1150:     KKonts(skaits) = CType(dread("Konts"), String) & "-" & (CType(dread("Debets"), Decimal) + CType(dread("Kredits"), Decimal)).ToString("0.00")
 1160:     Saņemts(skaits) = CType(dread("Debets"), Decimal)
 1170:     Izdots(skaits) = CType(dread("Kredits"), Decimal)
@@ -130,6 +139,8 @@ Public Class arkase
 ' the lines read so far, so renumbering the labels changes what the log shows.
 InitializeErr:
 9030: ErrorSystem.Kluda("arkase", "DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
+    If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+    cmd.Dispose()
 9040: Err.Clear()
   End Sub
 
