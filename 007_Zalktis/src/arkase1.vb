@@ -165,7 +165,7 @@ Public Class arkase1
 
 1110:           datums(skaits) = dread.Item("Datums")
 1120:           Numurs(skaits) = dread.Item("Numurs")
-1130:           klients(skaits) = dread.Item("Klients")
+1130:           klients(skaits) = If(IsDBNull(dread.Item("Klients")), "", CStr(dread.Item("Klients")))
 1140:           saturs(skaits) = dread.Item("Pamatojums")
 1150:           KKonts(skaits) = CStr(dread.Item("Konts")) & "-" & (CDec(dread.Item("Debets")) + CDec(dread.Item("Kredits"))).ToString("0.00")
 1160:           Saņemts(skaits) = dread.Item("Debets")
@@ -187,6 +187,8 @@ Public Class arkase1
 Kļūda:
 9030:   Kluda("arkase1", "DataInitialize", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
     End Sub
 
     ''' <summary>
