@@ -119,9 +119,9 @@ ErrorHandler:
         End If
 
 100:    Me.Fields.Item("1").Value = CDate(dread.Item("Datums"))
-110:    Me.Fields.Item("2").Value = CStr(dread.Item("Numurs"))
-120:    Me.Fields.Item("3").Value = CStr(dread.Item("Klients"))
-130:    Me.Fields.Item("4").Value = CStr(dread.Item("Pamatojums"))
+110:    Me.Fields.Item("2").Value = dread.Item("Numurs").ToString()
+120:    Me.Fields.Item("3").Value = dread.Item("Klients").ToString()
+130:    Me.Fields.Item("4").Value = dread.Item("Pamatojums").ToString()
 140:    Me.Fields.Item("5").Value = CDec(dread.Item("Debets"))
 150:    Me.Fields.Item("6").Value = CDec(dread.Item("Kredits"))
 160:
@@ -131,6 +131,8 @@ ErrorHandler:
 9030:   ErrorSystem.Kluda(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.FullName & "." & Reflection.MethodInfo.GetCurrentMethod.Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+9062:   If dread IsNot Nothing Then dread.Close()
+9064:   cmd.Dispose()
 
     End Sub
 
