@@ -152,9 +152,9 @@ Partial Public Class arkase5
                     ReDim Preserve Izdots(skaits + 500)
                 End If
 1110:           datums(skaits) = dread.Item("Datums")
-1120:           Numurs(skaits) = dread.Item("Numurs")
-1130:           klients(skaits) = dread.Item("Klients")
-1140:           saturs(skaits) = dread.Item("Pamatojums")
+1120:           Numurs(skaits) = dread.Item("Numurs").ToString()
+1130:           klients(skaits) = dread.Item("Klients").ToString()
+1140:           saturs(skaits) = dread.Item("Pamatojums").ToString()
 1150:           KKonts(skaits) = CStr(dread.Item("Konts")) & "-" & (CDec(dread.Item("Debets")) + CDec(dread.Item("Kredits"))).ToString("0.00")
 1160:           Saņemts(skaits) = dread.Item("Debets")
 1170:           Izdots(skaits) = dread.Item("Kredits")
@@ -170,6 +170,8 @@ Partial Public Class arkase5
 err_:
 9030:   Zalktis_Citi.ErrorSystem.Kluda(Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & Reflection.MethodBase.GetCurrentMethod().Name, "DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
 
     End Sub
 
