@@ -422,7 +422,7 @@ Partial Public Class arkases_agentukopsavilkums
         Me.Field8.OutputFormat = resources.GetString("Field8.OutputFormat")
         Me.Field8.Style = "text-align: right"
         Me.Field8.SummaryGroup = "GroupHeader1"
-        Me.Field8.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field8.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.Group
         Me.Field8.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.Field8.Text = "4"
         Me.Field8.Top = 0!
