@@ -1741,13 +1741,13 @@ Public Class arkieo
             iCb.Parameters.AddWithValue("PersonalID", frmkasesord.IGrid2.Cells(0, 0).Value)
 840:        tblNmr = iCb.ExecuteReader
 850:        If tblNmr.Read Then
-870:            Label13.Text = tblNmr.Item("NmrNr")
-880:            Label54.Text = tblNmr.Item("NmrNr")
-890:            Label28.Text = tblNmr.Item("PvnNr")
-900:            Label58.Text = tblNmr.Item("PvnNr")
-910:            Label11.Text = CStr(tblNmr.Item("Name")) & " " & CStr(tblNmr.Item("Vards"))
-920:            Label51.Text = CStr(tblNmr.Item("Name")) & " " & CStr(tblNmr.Item("Vards"))
-925:            Label66.Text = tblNmr.Item("PaseID")
+870:            Label13.Text = tblNmr.Item("NmrNr").ToString()
+880:            Label54.Text = tblNmr.Item("NmrNr").ToString()
+890:            Label28.Text = tblNmr.Item("PvnNr").ToString()
+900:            Label58.Text = tblNmr.Item("PvnNr").ToString()
+910:            Label11.Text = tblNmr.Item("Name").ToString() & " " & tblNmr.Item("Vards").ToString()
+920:            Label51.Text = tblNmr.Item("Name").ToString() & " " & tblNmr.Item("Vards").ToString()
+925:            Label66.Text = tblNmr.Item("PaseID").ToString()
 930:        End If
 940:        tblNmr.Close()
 960:    End If
@@ -1794,6 +1794,8 @@ Public Class arkieo
 
 9020:   'kļūdu apstrāde
 9030:   Call Zalktis_Citi.ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "DataInitialize", Erl(), Err.Number, Err.Source, Err.Description)
+        If tblNmr IsNot Nothing AndAlso Not tblNmr.IsClosed Then tblNmr.Close()
+        If iCb IsNot Nothing Then iCb.Dispose()
     End Sub
 
     ''' <summary>
