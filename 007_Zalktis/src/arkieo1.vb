@@ -99,13 +99,13 @@ Public Class arkieo1
 
 850:        If NaudasDr.Read() Then
 
-870:            Label13.Text = NaudasDr.Item("NmrNr")
+870:            Label13.Text = NaudasDr.Item("NmrNr").ToString()
 
-890:            Label28.Text = NaudasDr.Item("PvnNr")
+890:            Label28.Text = NaudasDr.Item("PvnNr").ToString()
 
 910:            Label11.Text = CStr(NaudasDr.Item("Name")) & " " & CStr(NaudasDr.Item("Vards"))
 
-925:            Label66.Text = NaudasDr.Item("PaseID")
+925:            Label66.Text = NaudasDr.Item("PaseID").ToString()
 
 930:        End If
 
