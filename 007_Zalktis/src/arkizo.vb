@@ -110,10 +110,10 @@ Public Class arkizo
             getValuta.Parameters.AddWithValue("@PersonalID", frmkasesord.IGrid2.Cells(0, 0).Value)
 2840:       readValuta = getValuta.ExecuteReader
 2850:       If readValuta.Read Then
-2870:           Label13.Text = readValuta("NmrNr")
-2890:           Label28.Text = readValuta("PvnNr")
-2910:           Label11.Text = CStr(readValuta("Name")) & " " & CStr(readValuta("Vards"))
-2925:           Label66.Text = readValuta("PaseID")
+2870:           Label13.Text = readValuta("NmrNr").ToString()
+2890:           Label28.Text = readValuta("PvnNr").ToString()
+2910:           Label11.Text = readValuta("Name").ToString() & " " & readValuta("Vards").ToString()
+2925:           Label66.Text = readValuta("PaseID").ToString()
 2930:       End If
 2940:       readValuta.Close()
 2960:   End If
@@ -128,6 +128,8 @@ Public Class arkizo
 3940:   Fields.Add("4")
 9000:   Exit Sub
 9030:   ErrorSystem.Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "DataInitialize", Erl(), Err.Number, Err.Source, Err.Description)
+        If readValuta IsNot Nothing AndAlso Not readValuta.IsClosed Then readValuta.Close()
+        If getValuta IsNot Nothing Then getValuta.Dispose()
     End Sub
 
     ''' <summary>
