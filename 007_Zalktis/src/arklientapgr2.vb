@@ -140,7 +140,7 @@ kluda:
 530:        Fields("5").Value = CDec(VecākForma.IGrid2.Cells(2, 2).Value).ToString("0.00")   'K
 540:        nf = 5
 550:    ElseIf nf = 5 Then
-560:        If frmklientapgr.DateTimePicker2.Value.Year = 2013 And VecākForma.DateTimePicker2.Value.Month = 12 And VecākForma.DateTimePicker2.Value.Day = 31 And VecākForma.Label4.Text = "LVL" Then
+560:        If VecākForma.DateTimePicker2.Value.Year = 2013 And VecākForma.DateTimePicker2.Value.Month = 12 And VecākForma.DateTimePicker2.Value.Day = 31 And VecākForma.Label4.Text = "LVL" Then
 561:            Fields("3").Value = "Beigu atlikums, EUR:"
 570:            Fields("4").Value = (CDec(VecākForma.IGrid2.Cells(2, 1).Value) / 0.702804D).ToString("0.00")  'D
 580:            Fields("5").Value = (CDec(VecākForma.IGrid2.Cells(2, 2).Value) / 0.702804D).ToString("0.00")   'K
@@ -159,6 +159,8 @@ kluda:
 9030:   Kluda(GetType(arklientapgr2).FullName & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
     End Sub
 
     Private Sub arklientapgr2_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
