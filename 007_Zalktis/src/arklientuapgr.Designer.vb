@@ -521,13 +521,13 @@ Partial Public Class arklientuapgr
         'Line4
         '
         Me.Line4.Height = 0.1574803!
-        Me.Line4.Left = 6.692914!
+        Me.Line4.Left = 0!
         Me.Line4.LineWeight = 1.0!
         Me.Line4.Name = "Line4"
         Me.Line4.Top = 0!
         Me.Line4.Width = 0!
-        Me.Line4.X1 = 6.692914!
-        Me.Line4.X2 = 6.692914!
+        Me.Line4.X1 = 0!
+        Me.Line4.X2 = 0!
         Me.Line4.Y1 = 0.1574803!
         Me.Line4.Y2 = 0!
         '
