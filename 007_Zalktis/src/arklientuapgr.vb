@@ -2,6 +2,7 @@ Public Class arklientuapgr
 
     Private univaigada As System.Int32
     Private VecākForma As frmklientuapgr
+    Private ng As Integer
 
     ''' <summary>
     ''' Call this before the report runs, because every event reads the dates and grids through
@@ -43,13 +44,12 @@ ExitHandler:
     End Sub
 
     ''' <summary>
-    ''' IGrid1 rows are read by index ng. Because ng is Static, it keeps its value after the report
-    ''' ends, so running the same instance again starts past the last row and prints no rows.
+    ''' IGrid1 rows are read by index ng. ReportStart sets ng back to the first row, so running the
+    ''' same instance again prints all rows again.
     ''' </summary>
     Private Sub arklientuapgr_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 
 10:     On Error GoTo ErrorHandler ' Enable error handling.
-20:     Static ng As Integer
 30:     eArgs.EOF = False
 50:     If (VecākForma.IGrid1.Rows.Count - 1) < ng Then
 60:         eArgs.EOF = True
@@ -82,6 +82,7 @@ ExitHandler:
 
 10:     On Error GoTo ErrorHandler
 
+20:     ng = 0
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)
 
 9000:   GoTo ExitHandler
