@@ -188,6 +188,8 @@ Public Class arkomunrek1
 ' Logs the error with its numbered line and leaves the labels filled so far. The report still
 ' runs.
 ErrorHandler:
+    ' Before line 1310 an open reader belongs to an earlier query, not to the line items.
+    If Erl() < 1000 AndAlso dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
 9030: ErrorSystem.Kluda("arkomunrek1", "DataInitialize", Erl(), Err.Number, Err.Source, Err.Description)
 9040: Err.Clear()
   End Sub
@@ -226,6 +228,8 @@ ErrorHandler:
 ErrorHandler:
 9030: ErrorSystem.Kluda("arkomunrek1", "FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040: Err.Clear()
+    If dread IsNot Nothing Then dread.Close()
+    cmd.Dispose()
 9183: eArgs.EOF = True
   End Sub
   ''''''''''''''''''''''''''''''''''''
