@@ -209,6 +209,8 @@ Partial Public Class arkvits
 ' what locate the failing step in the error report.
 errExit:
 9030:   Zalktis_Citi.ErrorSystem.Kluda(Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod.Name, "DataInitialize", Erl(), Err.Number, Err.Source, Err.Description)
+        If reader IsNot Nothing Then reader.Close()
+        cmd.Dispose()
     End Sub
 
 
