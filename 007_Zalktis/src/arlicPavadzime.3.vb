@@ -266,6 +266,7 @@ Partial Public Class arlicPavadzime
 ' log points to. After Err.Clear the sub just returns.
 ErrorExit:
 9030:   ErrorSystem.Kluda("arlicPavadzime", "DataInitialize", Erl(), Err.Number, Err.Source, Err.Description)
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
 9040:   Err.Clear()
 
     End Sub
