@@ -79,6 +79,8 @@ Err_:
 9030:   Zalktis_Citi.ErrorSystem.Kluda("arlicPavadzime", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+9070:   If dread IsNot Nothing Then dread.Close()
+9080:   If cmd IsNot Nothing Then cmd.Dispose()
 
     End Sub
 
