@@ -1898,7 +1898,7 @@ Partial Public Class armun
         Me.Label388.Left = 2.755905!
         Me.Label388.Name = "Label388"
         Me.Label388.Style = "font-family: Microsoft Sans Serif; font-size: 6.75pt; text-align: right; white-s" &
-    "pace:Date.nowrap; ddo-char-set: 186"
+    "pace: nowrap; ddo-char-set: 186"
         Me.Label388.Text = "Label388"
         Me.Label388.Top = 0.0!
         Me.Label388.Width = 4.330709!
