@@ -1741,7 +1741,7 @@ Partial Class armun1
         Me.Label388.Left = 2.755905!
         Me.Label388.Name = "Label388"
         Me.Label388.Style = "font-family: Microsoft Sans Serif; font-size: 6.75pt; text-align: right; white-spa" &
-    "ce:Date.nowrap; ddo-char-set: 186"
+    "ce: nowrap; ddo-char-set: 186"
         Me.Label388.Text = "Label388"
         Me.Label388.Top = 0.0!
         Me.Label388.Width = 4.330709!
@@ -1760,6 +1760,7 @@ Partial Class armun1
         '
         Me.MasterReport = False
         Me.PageSettings.Margins.Bottom = 0.5!
+        Me.PageSettings.Margins.Left = 0.5!
         Me.PageSettings.Margins.Right = 0.5!
         Me.PageSettings.Margins.Top = 0.5!
         Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Portrait
