@@ -330,7 +330,7 @@ Public Class arpar001_atsifr
         Me.TextBox6.OutputFormat = "0.00"
         Me.TextBox6.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.TextBox6.SummaryGroup = "GroupHeader1"
-        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
         Me.TextBox6.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox6.Text = "Summa"
         Me.TextBox6.Top = 0.03937008!
@@ -345,7 +345,7 @@ Public Class arpar001_atsifr
         Me.TextBox9.OutputFormat = "0.00"
         Me.TextBox9.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.TextBox9.SummaryGroup = "GroupHeader1"
-        Me.TextBox9.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox9.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
         Me.TextBox9.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox9.Text = "Summa1"
         Me.TextBox9.Top = 0.03937008!
@@ -480,7 +480,7 @@ Public Class arpar001_atsifr
 10:     On Error GoTo diErr
 
 50:     Dim Komanda As New OleDb.OleDbCommand("", DBcnn)
-51:     Dim DsTulkojums As OleDb.OleDbDataReader
+51:     Dim DsTulkojums As OleDb.OleDbDataReader = Nothing
 52:     Dim Skaititajs As Integer = 0
 53:     Dim BDate As Date = frmpar001.DateTimePicker1.Value
 54:     Dim EDate As Date = frmpar001.DateTimePicker2.Value
@@ -601,6 +601,8 @@ Public Class arpar001_atsifr
 diErr:
 9010:   Call Kluda("arpar01_atsifr", "arpar01_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If Not DsTulkojums Is Nothing Then DsTulkojums.Close()
+        Komanda.Dispose()
     End Sub
 
 
@@ -632,6 +634,7 @@ diErr:
 diErr:
 9010:   Call Kluda("arpar01_atsifr", "arpar01_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        eArgs.EOF = True
     End Sub
 
     Private Sub arpar011_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
