@@ -161,6 +161,7 @@ Exitsub:
 Kluda:
 9010:   ErrorSystem.Kluda("arpar01v3_atsifr", "arpar01_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If MyReader2 IsNot Nothing AndAlso Not MyReader2.IsClosed Then MyReader2.Close()
 
     End Sub
 
@@ -197,6 +198,7 @@ Exitsub:
 Kluda:
 9010:   ErrorSystem.Kluda("arpar01v3_atsifr", "arpar01v3_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        eArgs.EOF = True
     End Sub
 
     Private Sub arpar011_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
