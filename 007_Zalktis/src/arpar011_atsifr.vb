@@ -115,6 +115,8 @@ Public Class arpar011_atsifr
 Err_:
 9010:   Kluda("arpar011_atsifr", "arpar011_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If Not Dati Is Nothing AndAlso Not Dati.IsClosed Then Dati.Close()
+        If Not Kom Is Nothing Then Kom.Dispose()
     End Sub
 
     Private Sub arpar011_atsifr_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
