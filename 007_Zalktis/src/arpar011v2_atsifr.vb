@@ -127,8 +127,10 @@ Public Class arpar011v2_atsifr
 ' Any failure is logged with the label number from Erl and then cleared, so the report still runs
 ' with the rows read so far.
 err_:
+        Dim KludasRinda As Integer = Erl
 9010:   Kluda("arpar011v2_atsifr", "arpar01_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If KludasRinda < 1000 Then Resume 1000
     End Sub
 
     ''' <summary>
@@ -159,6 +161,7 @@ err_:
 err_:
 9010:   Kluda("arpar011v2_atsifr", "arpar01_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        eArgs.EOF = True
     End Sub
 
     Private Sub arpar011v2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
