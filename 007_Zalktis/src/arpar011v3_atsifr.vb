@@ -320,7 +320,7 @@ Public Class arpar011v3_atsifr
         Me.TextBox6.OutputFormat = "0.00"
         Me.TextBox6.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.TextBox6.SummaryGroup = "GroupHeader1"
-        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.Group
         Me.TextBox6.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox6.Text = "Summa"
         Me.TextBox6.Top = 0.03937008!
@@ -335,7 +335,7 @@ Public Class arpar011v3_atsifr
         Me.TextBox9.OutputFormat = "0.00"
         Me.TextBox9.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.TextBox9.SummaryGroup = "GroupHeader1"
-        Me.TextBox9.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox9.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.Group
         Me.TextBox9.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox9.Text = "Summa1"
         Me.TextBox9.Top = 0.03937008!
@@ -431,8 +431,8 @@ Public Class arpar011v3_atsifr
     Private WithEvents TextBox5 As GrapeCity.ActiveReports.SectionReportModel.TextBox
     Private WithEvents Label6 As GrapeCity.ActiveReports.SectionReportModel.Label
     ''' <summary>
-    ''' With SummaryRunning.All the "Kopā" values in TextBox6 and TextBox9 keep accumulating across
-    ''' groups rather than restarting at each ParskID.
+    ''' With SummaryRunning.Group the "Kopā" values in TextBox6 and TextBox9 restart at each
+    ''' ParskID.
     ''' </summary>
     Private WithEvents TextBox6 As GrapeCity.ActiveReports.SectionReportModel.TextBox
     Private WithEvents Line2 As GrapeCity.ActiveReports.SectionReportModel.Line
@@ -471,8 +471,9 @@ Public Class arpar011v3_atsifr
 
 10:     On Error GoTo ErrorHandler
 
+51:     Dim rdr As OleDb.OleDbDataReader = Nothing
+
 50:     Using cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
-51:         Dim rdr As OleDb.OleDbDataReader
 
             ' The String arrays take database values directly, so a NULL in any of these columns
             ' raises an error that jumps to ErrorHandler and stops reading.
@@ -599,6 +600,8 @@ Public Class arpar011v3_atsifr
 ErrorHandler:
 
 9010:   Kluda("arpar011v3_atsifr", "arpar011v3_atsifr_DataInitialize", Erl().ToString, Err.Number.ToString, Err.Source, Err.Description)
+
+        If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
 
 9020:   Err.Clear()
 
