@@ -50,7 +50,7 @@ Partial Public Class arpar02v1_atsifr
             " WHERE Parskatkods=201 " & _
             " AND Parskats.ParskID=Parskchild.ParskID " & _
             " AND Parskkonts=Konts " & _
-            " ORDER BY Parskveids"
+            " ORDER BY Parskveids, Parskats.ParskID"
 
 160:    RsIemaksas = cmd.ExecuteReader
 
@@ -172,6 +172,9 @@ ErrorHandler:
 
 9020:   Err.Clear()
 
+        If Not RsIemaksas Is Nothing AndAlso Not RsIemaksas.IsClosed Then RsIemaksas.Close()
+        cmd.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -210,6 +213,8 @@ ErrorHandler:
 9010:   Kluda("arpar02v1_atsifr", "arpar02v1_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 
 9020:   Err.Clear()
+
+        eArgs.EOF = True
 
     End Sub
 
