@@ -200,8 +200,8 @@ Partial Public Class arpavad10
 3717:               Centi = CType(Lasīt("Sika"), String).ToLower
 3718:               Pielikums10 = CType(Lasīt("NosaukumsDaudz"), String).ToLower
 3719:               Pielikums11 = CType(Lasīt("SikaDaudz"), String).ToLower
-3720:               Lasīt.Close()
-3721:           End If
+3720:           End If
+3721:           Lasīt.Close()
 3722:       End If
 3723:       Me.Label51.Text = Vecākforma.Combo6.Text
 3724:       Me.Label52.Text = Vecākforma.Combo7.Text
@@ -223,16 +223,17 @@ Partial Public Class arpavad10
 3780:       Me.Label71.Text = (CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString("0.00") 'Bruto
 
 3781:       Dim valutasVards As String
-            ' The singular currency name is used only when the last digit of the whole part of the
-            ' gross is 1, otherwise the plural. For example, 21.50 gives "lats" and 20.50 gives
+            ' The singular currency name is used only when the whole part of the gross ends in 1
+            ' but not in 11, otherwise the plural. For example, 21.50 gives "lats" and 20.50 gives
             ' "lati". The cents come from (gross - Int(gross)) * 100 with two digits, so 21.50
             ' shows "50".
-            If Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+            If Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Math.Abs(Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) Mod 100) <> 11 Then
 3782:           valutasVards = valuta
 3783:       Else
 3784:           valutasVards = Pielikums10
 3785:       End If
-3790:       Me.Label73.Text = CipariToTekstsLv(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & valutasVards & " " & ((CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00") & " " & Pielikums11
+            Dim CentuTeksts As String = ((CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00")
+3790:       Me.Label73.Text = CipariToTekstsLv(CDec(Vecākforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & valutasVards & " " & CentuTeksts & " " & If(CentuTeksts.EndsWith("1") AndAlso Not CentuTeksts.EndsWith("11"), Centi, Pielikums11)
 
             ' Each signature text is a setting. Placeholders in it are filled by Replaksis using
             ' the current document date.
