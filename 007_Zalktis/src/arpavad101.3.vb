@@ -137,12 +137,12 @@ Partial Public Class arpavad101
                             Me.Label38.Text = ""
                         End If
 
-3570:                   Me.Label39.Text = CStr(lasītājs("PvnNr"))
+3570:                   Me.Label39.Text = lasītājs("PvnNr").ToString()
 3580:                   Me.Label40.Text = CStr(lasītājs("Adressstreet")) & ", " & CStr(lasītājs("Adresscity")) & ", " & CStr(lasītājs("Pastaindekss"))
 3590:                   Me.Label41.Text = VecākForma.Combo9.Text
-3600:                   Me.Label34.Text = CStr(lasītājs("BankName"))
-3610:                   Me.Label35.Text = CStr(lasītājs("Bankcode"))
-3620:                   Me.Label36.Text = CStr(lasītājs("konts1"))
+3600:                   Me.Label34.Text = lasītājs("BankName").ToString()
+3610:                   Me.Label35.Text = lasītājs("Bankcode").ToString()
+3620:                   Me.Label36.Text = lasītājs("konts1").ToString()
 3630:
                     End If
 
@@ -193,9 +193,9 @@ Partial Public Class arpavad101
 3718:                   NosLatsSist = CStr(lasītājs("NosaukumsDaudz")).ToLower()
 3719:                   NosSantSist = CStr(lasītājs("SikaDaudz")).ToLower()
 
-3720:                   lasītājs.Close()
 3721:
                     End If
+3720:               lasītājs.Close()
 3722:
                 End If
 3723:           Me.Label51.Text = VecākForma.Combo6.Text
@@ -218,11 +218,12 @@ Partial Public Class arpavad101
 3780:           Me.Label71.Text = CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value).ToString("0.00")
 
                 ' Dzimums1 is singular when the integer part of the gross total ends in the digit
-                ' 1, and plural otherwise. For example, 21.50 gives "lats" and 25.00 gives "lati".
-                ' The cents word that follows always uses the plural form.
+                ' 1 but not in 11, and plural otherwise. For example, 21.50 gives "lats" and 25.00
+                ' or 11.00 gives "lati".
+                ' The cents word that follows takes the same rule.
                 Dim Dzimums1 As String
 
-3781:           If Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+3781:           If Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11", StringComparison.Ordinal) Then
 3782:               Dzimums1 = NosLats
 3783:
                 Else
@@ -230,7 +231,8 @@ Partial Public Class arpavad101
 3785:
                 End If
 
-3790:           Me.Label73.Text = CipariToTekstsLv(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & Dzimums1 & " " & (((CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00")) & " " & NosSantSist
+                Dim CentuTeksts As String = (((CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00"))
+3790:           Me.Label73.Text = CipariToTekstsLv(CDec(VecākForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & Dzimums1 & " " & CentuTeksts & " " & If(CentuTeksts.EndsWith("1") AndAlso Not CentuTeksts.EndsWith("11"), NosSant, NosSantSist)
 
                 ' All signature texts go through Replaksis so that the {Datums} and {Darbinieks}
                 ' placeholders are filled in.
