@@ -62,10 +62,11 @@ Partial Public Class arpavad11
 280:    le = le + 1
 
 9000:   Exit Sub
-' Errors are logged with their line number and cleared, so the report keeps running.
+' Errors are logged with their line number and cleared, and the report ends at the failing row.
 Kluda:
 9030:   ErrorSystem.Kluda("arpavad11", "FetchData", Erl(), Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9060:   eArgs.EOF = True
     End Sub
 
     Private Sub arpavad11_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
