@@ -98,7 +98,7 @@ Partial Public Class arpavad11
 60:         Dim CurrNameSmall As String = ""
 80:         Dim CurrNameSmallBig As String = ""
 100:        Dim CurrName2 As String = ""
-            ' Singular or plural currency word, chosen from the last digit of the integer part of
+            ' Singular or plural currency word, chosen from the last digits of the integer part of
             ' the rindaBruto row's SummaVAL. For example, 121.50 ends in "1" and takes CurrName,
             ' while 125.50 takes CurrName2. The cents are (total - Int(total)) * 100 shown as
             ' "00", so 12.34 gives "34".
@@ -137,14 +137,14 @@ Partial Public Class arpavad11
 3231:               rs = cmd.ExecuteReader
 3240:               If rs.Read Then
 
-3250:                   Label37.Text = CStr(rs("Name")) & " " & CStr(rs("Vards"))
-3260:                   If CInt(rs("Tips")) = 0 Then Label38.Text = rs("NmrNr") Else If CInt(rs("RaditPKrekinos")) = 1 Then Label38.Text = rs("NmrNr") Else Label38.Text = ""
-3270:                   Label39.Text = rs("PvnNr")
-3280:                   Label40.Text = CStr(rs("Adressstreet")) & ", " & CStr(rs("Adresscity")) & ", " & CStr(rs("Pastaindekss"))
+3250:                   Label37.Text = rs("Name").ToString & " " & rs("Vards").ToString
+3260:                   If CInt(rs("Tips")) = 0 Then Label38.Text = rs("NmrNr").ToString Else If CInt(rs("RaditPKrekinos")) = 1 Then Label38.Text = rs("NmrNr").ToString Else Label38.Text = ""
+3270:                   Label39.Text = rs("PvnNr").ToString
+3280:                   Label40.Text = rs("Adressstreet").ToString & ", " & rs("Adresscity").ToString & ", " & rs("Pastaindekss").ToString
 3290:                   Label41.Text = Vecakforma.Combo9.Text
-3300:                   Label34.Text = rs("BankName")
-3310:                   Label35.Text = rs("Bankcode")
-3320:                   Label36.Text = rs("konts1")
+3300:                   Label34.Text = rs("BankName").ToString
+3310:                   Label35.Text = rs("Bankcode").ToString
+3320:                   Label36.Text = rs("konts1").ToString
 3330:               End If
 3340:               rs.Close()
 3350:           End If
@@ -179,8 +179,8 @@ Partial Public Class arpavad11
 3717:                   CurrNameSmall = CStr(rs("Sika")).ToLower
 3718:                   CurrName2 = CStr(rs("NosaukumsDaudz")).ToLower
 3719:                   CurrNameSmallBig = CStr(rs("SikaDaudz")).ToLower
-3720:                   rs.Close()
 3721:               End If
+3720:               rs.Close()
 3722:           End If
 4455:           Label51.Text = Vecakforma.Combo6.Text
 4460:           Label52.Text = Vecakforma.Combo7.Text
@@ -199,12 +199,13 @@ Partial Public Class arpavad11
 4550:           Label69.Text = IIf(CInt(Vecakforma.IGrid2.Cells(2, 0).Value) = -1, "-", Format(CDec(Vecakforma.IGrid2.Cells(2, 1).Value), "0.00"))
 4560:           Label71.Text = Format(CDec(Vecakforma.IGrid2.Cells(3, 1).Value), "0.00")
 
-3781:           If Int(CDec(Vecakforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(Vecakforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+3781:           If Int(CDec(Vecakforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(Vecakforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(Vecakforma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 3782:               CurrCurrInt = CurrName
 3783:           Else
 3784:               CurrCurrInt = CurrName2
 3785:           End If
-4570:           Label73.Text = Dažādi.CipariToTekstsLv(Vecakforma.IGrid2.Cells(3, 1).Value) & " " & CurrCurrInt & " " & Format(((CDec(Vecakforma.IGrid2.Cells(3, 1).Value) - Int(CDec(Vecakforma.IGrid2.Cells(3, 1).Value))) * 100), "00") & " " & CurrNameSmallBig
+                Dim CentsTxt As String = Format(((CDec(Vecakforma.IGrid2.Cells(3, 1).Value) - Int(CDec(Vecakforma.IGrid2.Cells(3, 1).Value))) * 100), "00")
+4570:           Label73.Text = Dažādi.CipariToTekstsLv(Vecakforma.IGrid2.Cells(3, 1).Value) & " " & CurrCurrInt & " " & CentsTxt & " " & IIf(CentsTxt.EndsWith("1") AndAlso Not CentsTxt.EndsWith("11"), CurrNameSmall, CurrNameSmallBig)
 
                 Me.TextBox6.Text = Replaksis(DatuIegūšana.GetAtslega("ppr-v1-1paraksts"))
                 Me.TextBox8.Text = Replaksis(DatuIegūšana.GetAtslega("ppr-v1-2paraksts"))
