@@ -14,8 +14,8 @@ Partial Public Class arpavad12
     ''' only when Avots is "frmpz15". VecakForma must be assigned first. Errors jump to Kluda, and
     ''' Erl reports the last numbered label passed, so a failure on an unlabelled line is logged
     ''' under the label above it. The singular currency name is used when the integer part of the
-    ''' gross total ends in 1 (21 gives "lats", as does 11). The minor unit always takes the plural
-    ''' form and is printed as two digits: 21.05 ends in "05 santīmi".
+    ''' gross total ends in 1 but not in 11 (21 gives "lats", 11 gives "lati"). The minor unit follows
+    ''' the same rule and is printed as two digits: 21.05 ends in "05 santīmi".
     ''' </summary>
     Public Sub uzstadijumi(ByVal Avots As String)
 10:     On Error GoTo Kluda
@@ -75,13 +75,13 @@ Partial Public Class arpavad12
                                 Label38.Text = ""
                             End If
                         End If
-5570:                   Label39.Text = CStr(Lasitajs("PvnNr"))
+5570:                   Label39.Text = Lasitajs("PvnNr").ToString()
 5580:                   Label40.Text = CStr(Lasitajs("Adressstreet")) & ", " & CStr(Lasitajs("Adresscity")) & ", " & CStr(Lasitajs("Pastaindekss"))
 5590:                   Label41.Text = VecakForma.Combo9.Text
 
-5600:                   Label34.Text = CStr(Lasitajs("BankName"))
-5610:                   Label35.Text = CStr(Lasitajs("Bankcode"))
-5620:                   Label36.Text = CStr(Lasitajs("konts1"))
+5600:                   Label34.Text = Lasitajs("BankName").ToString()
+5610:                   Label35.Text = Lasitajs("Bankcode").ToString()
+5620:                   Label36.Text = Lasitajs("konts1").ToString()
 5630:               End If
 5640:               Lasitajs.Close()
 
@@ -133,8 +133,8 @@ Partial Public Class arpavad12
 3717:                   Sika = CStr(Lasitajs("Sika")).ToLower()
 3718:                   DaudzVards = CStr(Lasitajs("NosaukumsDaudz")).ToLower()
 3719:                   DaudzSika = CStr(Lasitajs("SikaDaudz")).ToLower()
-3720:                   Lasitajs.Close()
 3721:               End If
+3720:               Lasitajs.Close()
 
 3722:           End If
 
@@ -161,12 +161,13 @@ Partial Public Class arpavad12
 
                 'Ja pēdējais cipars 1, beidzas ar lats, eiro.
                 Dim DrukatVards As String
-3781:           If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+3781:           If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 3782:               DrukatVards = Vards
 3783:           Else
 3784:               DrukatVards = DaudzVards
 3785:           End If
-5790:           Label73.Text = Zalktis_Citi.Dažādi.CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & DrukatVards & " " & Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00") & " " & DaudzSika
+                Dim CentuTeksts As String = Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00")
+5790:           Label73.Text = Zalktis_Citi.Dažādi.CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & DrukatVards & " " & CentuTeksts & " " & If(CentuTeksts.EndsWith("1") AndAlso Not CentuTeksts.EndsWith("11"), Sika, DaudzSika)
 
                 ' First set of signature lines. Each one goes through Replaksis so the saved text
                 ' can contain {Datums} and {Darbinieks}.
