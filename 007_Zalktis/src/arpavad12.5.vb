@@ -50,7 +50,6 @@ Partial Public Class arpavad12
 240:            Fields("4").Value = frmRekins.IGrid1.Cells(lg, 3).Value
 250:            Fields("5").Value = frmRekins.IGrid1.Cells(lg, 4).Value
 260:            Fields("6").Value = frmRekins.IGrid1.Cells(lg, 7).Value
-261:            Fields("Svitrkods").Value = VecakForma.IGrid1.Cells(lg, "Svitrkods").Value
         End Select
 
 280:    lg = lg + 1
