@@ -136,7 +136,7 @@ Partial Public Class arpavad13
         Dim cenai As String = ""
         Dim centi As String = ""
         ' The singular currency word is used whenever the integer part of the gross total ends in
-        ' the digit 1. So 21.40 takes lai, 20.40 takes lati, and 11.00 also takes the singular.
+        ' the digit 1 but not in 11. So 21.40 takes lai, 20.40 takes lati, and 11.00 takes the plural.
         Dim teksts As String
         ' If no account has its Pazime key set to "1", the loop ends on the last row read, and
         ' that account's bank details are printed.
@@ -204,8 +204,8 @@ Partial Public Class arpavad13
 3717:               cenai = CType(read3.Item("Sika"), String).ToLower
 3718:               lati = CType(read3.Item("NosaukumsDaudz"), String).ToLower
 3719:               centi = CType(read3.Item("SikaDaudz"), String).ToLower
-3720:               read3.Close()
 3721:           End If
+3720:           read3.Close()
 3722:       End If
         End Using
 5714:   Label6.Text = VecakForma.Combo11.Text
@@ -298,9 +298,8 @@ Partial Public Class arpavad13
             Label57.Text = "Unit of measure"
             Label58.Text = "Quantity"
             Label59.Text = "Price"
-            ' The English caption names the balance currency code from Sistēmdati, while the
-            ' Latvian layouts name the currency chosen on the form.
-            Label60.Text = "Amount, " & Sistēmdati.BilancesValutaKods
+            ' The English caption names the currency chosen on the form, as the Latvian layouts do.
+            Label60.Text = "Amount, " & VecakForma.ComboBox1.Text
             Label72.Text = "The total amount (in words):"
             Label89.Text = "Premium / discount (+/-)"
             Label66.Text = "Amount"
@@ -316,12 +315,13 @@ Partial Public Class arpavad13
             Label61.Text = "Barcode"
         End If
 
-5881:   If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+5881:   If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" And Not Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 5882:       teksts = lai
 5883:   Else
 5884:       teksts = lati
 5885:   End If
-5890:   Label73.Text = Zalktis_Citi.Dažādi.CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & teksts & " " & Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00") & " " & centi
+        Dim centuSkaitlis As String = Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00")
+5890:   Label73.Text = Zalktis_Citi.Dažādi.CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & teksts & " " & centuSkaitlis & " " & IIf(centuSkaitlis.EndsWith("1") And Not centuSkaitlis.EndsWith("11"), cenai, centi).ToString
 
 5900:   Label84.Text = Zalktis_DB.DatuIegūšana.GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)
 5901:   Label85.Text = Zalktis_DB.DatuIegūšana.GetAtslega("ppr-datums").Replace("{Datums}", VecakForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Zalktis_Citi.Dažādi.Menesii(VecakForma.DateTimePicker1.Value.Month))
