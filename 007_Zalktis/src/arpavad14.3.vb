@@ -131,26 +131,26 @@ Partial Public Class arpavad14
 3531:           GetElement = cms.ExecuteReader()
 
 3540:           If GetElement.Read Then
-3550:               Label37.Text = CStr(GetElement.Item("Name")) & " " & CStr(GetElement.Item("Vards"))
+3550:               Label37.Text = GetElement.Item("Name").ToString & " " & GetElement.Item("Vards").ToString
 3560:               If CInt(GetElement.Item("Tips")) = 0 Then
                         ' For Tips 0 the registration number always prints. For any other type it
                         ' prints only when RaditPKrekinos is 1, and otherwise the label is
                         ' cleared.
-                        Label38.Text = GetElement.Item("NmrNr")
+                        Label38.Text = GetElement.Item("NmrNr").ToString
                     Else
                         If CInt(GetElement.Item("RaditPKrekinos")) = 1 Then
-                            Label38.Text = GetElement.Item("NmrNr")
+                            Label38.Text = GetElement.Item("NmrNr").ToString
                         Else
                             Label38.Text = ""
                         End If
                     End If
-3570:               Label39.Text = GetElement.Item("PvnNr")
-3580:               Label40.Text = CStr(GetElement.Item("Adressstreet")) & ", " & CStr(GetElement.Item("Adresscity")) & ", " & CStr(GetElement.Item("Pastaindekss"))
+3570:               Label39.Text = GetElement.Item("PvnNr").ToString
+3580:               Label40.Text = GetElement.Item("Adressstreet").ToString & ", " & GetElement.Item("Adresscity").ToString & ", " & GetElement.Item("Pastaindekss").ToString
 3590:               Label41.Text = VecakForma.Combo9.Text
 
-3600:               Label34.Text = GetElement.Item("BankName")
-3610:               Label35.Text = GetElement.Item("Bankcode")
-3620:               Label36.Text = GetElement.Item("konts1")
+3600:               Label34.Text = GetElement.Item("BankName").ToString
+3610:               Label35.Text = GetElement.Item("Bankcode").ToString
+3620:               Label36.Text = GetElement.Item("konts1").ToString
 3630:           End If
 3640:           GetElement.Close()
 3650:       End If
@@ -176,8 +176,8 @@ Partial Public Class arpavad14
 3717:               LVLsantims = CStr(GetElement.Item("Sika")).ToLower
 3718:               LVLkalpojumaVienibaD = CStr(GetElement.Item("NosaukumsDaudz")).ToLower
 3719:               LVLsantimsD = CStr(GetElement.Item("SikaDaudz")).ToLower
-3720:               GetElement.Close()
-3721:           End If
+3720:           End If
+3721:           GetElement.Close()
 3722:       End If
         End Using
 5714:
@@ -266,9 +266,8 @@ Partial Public Class arpavad14
             Label4.Text = "Amount" : Label93.Text = "Remark:" : Label74.Text = "Terms of payment:"
             Label56.Text = "Information about the items:"
             Label61.Text = "Code" : Label55.Text = "Nat. of the goods" : Label57.Text = "Unit of measure" : Label58.Text = "Quantity" : Label59.Text = "Price"
-            ' In the English layout this caption shows the balance currency code, not the document
-            ' currency from ComboBox1 that the Latvian caption uses.
-            Label60.Text = "Amount, " & Sistēmdati.BilancesValutaKods
+            ' The English caption names the currency chosen on the form, as the Latvian layouts do.
+            Label60.Text = "Amount, " & VecakForma.ComboBox1.Text
             Label72.Text = "The total amount (in words):"
             Label89.Text = "Premium / discount (+/-)"
             Label66.Text = "Amount"
@@ -288,18 +287,20 @@ Partial Public Class arpavad14
         End If
 
         ' The unit word follows the last digit of the whole-number part of the gross total. A last
-        ' digit of 1 takes the singular form and anything else takes the plural. For example,
+        ' digit of 1 takes the singular form, unless the number ends in 11, and anything else
+        ' takes the plural. For example,
         ' 21.57 in LVL gives "lats" and 22.57 gives "lati". The cents are the fraction times 100
-        ' formatted as two digits (21.57 gives "57"), and they always use the plural cents word.
+        ' formatted as two digits (21.57 gives "57"), and the cents word takes the same rule.
         Dim DefaultNauda As String
 
-5881:   If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+5881:   If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 5882:       DefaultNauda = LVLkalpojumaVieniba
 5883:   Else
 5884:       DefaultNauda = LVLkalpojumaVienibaD
 5885:   End If
 
-5890:   Label73.Text = CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & DefaultNauda & " " & Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00") & " " & LVLsantimsD
+        Dim CentuTeksts As String = Format(Math.Abs(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Fix(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00")
+5890:   Label73.Text = CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & DefaultNauda & " " & CentuTeksts & " " & If(CentuTeksts.EndsWith("1") AndAlso Not CentuTeksts.EndsWith("11"), LVLsantims, LVLsantimsD)
 
 5900:   Label84.Text = GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)
 5901:   Label85.Text = GetAtslega("ppr-datums").Replace("{Datums}", VecakForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Menesii(VecakForma.DateTimePicker1.Value.Month))
