@@ -40,8 +40,8 @@ Partial Public Class arpavad15
     Public Sub uzstadijumi(ByVal Avots As String)
 10:     On Error GoTo Kluda
 
+15:     Dim Lasitajs As System.Data.OleDb.OleDbDataReader = Nothing
 20:     Using Komanda As New OleDb.OleDbCommand("", DBcnn)
-30:         Dim Lasitajs As System.Data.OleDb.OleDbDataReader
 40:         Dim RacunaKonts As String = ""
 
 120:        DataAvots = Avots
@@ -82,20 +82,20 @@ Partial Public Class arpavad15
 4260:                       If CInt(Lasitajs.Item("Tips")) = 0 Then
                                 ' Customers with Tips 0 always show their registration number.
                                 ' Other types show it only when RaditPKrekinos is 1.
-                                Label38.Text = Lasitajs.Item("NmrNr")
+                                Label38.Text = Lasitajs.Item("NmrNr").ToString
                             Else
                                 If CInt(Lasitajs.Item("RaditPKrekinos")) = 1 Then
-                                    Label38.Text = Lasitajs.Item("NmrNr")
+                                    Label38.Text = Lasitajs.Item("NmrNr").ToString
                                 Else
                                     Label38.Text = ""
                                 End If
                             End If
-4270:                       Label39.Text = Lasitajs.Item("PvnNr")
-4280:                       Label40.Text = CStr(Lasitajs.Item("Adressstreet")) & ", " & CStr(Lasitajs.Item("Adresscity")) & ", " & CStr(Lasitajs.Item("Pastaindekss"))
+4270:                       Label39.Text = Lasitajs.Item("PvnNr").ToString
+4280:                       Label40.Text = Lasitajs.Item("Adressstreet").ToString & ", " & Lasitajs.Item("Adresscity").ToString & ", " & Lasitajs.Item("Pastaindekss").ToString
 4290:                       Label41.Text = .Combo9.Text
-4300:                       Label34.Text = Lasitajs.Item("BankName")
-4310:                       Label35.Text = Lasitajs.Item("Bankcode")
-4320:                       Label36.Text = Lasitajs.Item("konts1")
+4300:                       Label34.Text = Lasitajs.Item("BankName").ToString
+4310:                       Label35.Text = Lasitajs.Item("Bankcode").ToString
+4320:                       Label36.Text = Lasitajs.Item("konts1").ToString
 4330:                   End If
 4340:                   Lasitajs.Close()
 4350:               End If
@@ -144,15 +144,18 @@ Partial Public Class arpavad15
 4560:               Label71.Text = Format(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value), "0.00")
 
 5781:               Dim NaudasPantsivi As String
-                    ' The singular currency word is used only when the last digit of the whole
-                    ' part is "1", so 21.50 and 11.00 both take NaudasVards while 12.00 takes
-                    ' NaudasMazsVards. The cents word is always the plural form.
-                    If Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+                    ' The singular currency word is used only when the whole part ends in "1"
+                    ' but not "11", so 21.50 takes NaudasVards while 11.00 and 12.00 take
+                    ' NaudasMazsVards. The cents word follows the same rule.
+                    If Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 5782:                   NaudasPantsivi = NaudasVards
 5783:               Else
 5784:                   NaudasPantsivi = NaudasMazsVards
 5785:               End If
-4570:               Label73.Text = CipariToTekstsLv(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & NaudasPantsivi & " " & Format(((CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100), "00") & " " & NaudasSantimsMazs
+                    Dim SantimuTeksts As String = Format(((CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100), "00")
+                    Dim SantimuVards As String = NaudasSantimsMazs
+                    If SantimuTeksts.EndsWith("1") AndAlso Not SantimuTeksts.EndsWith("11") Then SantimuVards = NaudasSantims
+4570:               Label73.Text = CipariToTekstsLv(CDec(.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & NaudasPantsivi & " " & SantimuTeksts & " " & SantimuVards
 4580:               Label84.Text = GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)
 4581:               Label85.Text = GetAtslega("ppr-datums").Replace("{Datums}", .DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Dažādi.Menesii(.DateTimePicker1.Value.Month))
 4590:               TextBox5.Text = .Text1.Text
@@ -166,6 +169,7 @@ Partial Public Class arpavad15
 ' step keep their new text, and the rest keep their previous text.
 Kluda:
 9030:   Kluda("arpavad15", "Public sub uzstadijumi", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
+        If Lasitajs IsNot Nothing AndAlso Not Lasitajs.IsClosed Then Lasitajs.Close()
 9040:   Err.Clear()
     End Sub
 End Class
