@@ -55,6 +55,7 @@ Partial Public Class arpavad15
 ErrorYYY:
 9030:   Zalktis.Zalktis_Citi.ErrorSystem.Kluda("arpavad15", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   eArgs.EOF = True
     End Sub
 #End Region
 
@@ -97,6 +98,8 @@ Error_Renamed:
     Private Sub arpavad11_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo Error_Renamed
+20:     lm = 0
+30:     ln = 0
 100:    Zalktis.Zalktis_Citi.arDruka.arSetPortrets(Me)
 
 
