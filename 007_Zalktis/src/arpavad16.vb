@@ -89,8 +89,8 @@ Partial Public Class arpavad16
     ''' </summary>
     Public Sub uzstadijumi(ByVal Avots As String)
 10:         On Error GoTo Kluda
+            Dim KS As OleDb.OleDbDataReader = Nothing
 20:         Using KMD As New OleDb.OleDbCommand("", DBcnn)
-30:             Dim KS As OleDb.OleDbDataReader
 40:             Dim Konts As String = ""
 120:            DataAvots = Avots
 3900:           If DataAvots = "frmpz15" Then
@@ -186,9 +186,9 @@ Partial Public Class arpavad16
 
 3718:                           NosaukumsDaudz = KS("NosaukumsDaudz").ToString.ToLower
 3719:                           SikaDaudz = KS("SikaDaudz").ToString.ToLower
-3720:                           KS.Close()
 
 3721:                       End If
+                        KS.Close()
 3722:                   End If
                 End If
 4480:               Label54.Text = VecakForma.Combo11.Text
@@ -210,19 +210,20 @@ Partial Public Class arpavad16
 
                 'naudas vienibas un to daudzskaitli
 5781:               Dim Viens As String
-                ' The word form follows the last digit of the whole part of the gross total:
-                ' 21.40 ends in "1" and takes Nosaukums, while 25.40 takes NosaukumsDaudz.
-                ' Cents are always written with SikaDaudz, and (21.40 - 21) * 100 gives "40".
-                If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+                ' The word form follows the last digits of the whole part of the gross total:
+                ' 21.40 ends in "1" and takes Nosaukums, while 25.40 and 11.40 take NosaukumsDaudz.
+                ' Cents ending in "1" but not "11" use Sika, others use SikaDaudz, and (21.40 - 21) * 100 gives "40".
+                If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 5782:                   Viens = Nosaukums
 5783:               Else
 5784:                   Viens = NosaukumsDaudz
 5785:               End If
+                Dim Centi As String = Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00")
 
 4570:               Label73.Text = CipariToTekstsLv(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) & " " _
                             & Viens _
-                            & " " & Format((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100, "00") & " " _
-                            & SikaDaudz
+                            & " " & Centi & " " _
+                            & If(Centi.EndsWith("1") AndAlso Not Centi.EndsWith("11"), Sika, SikaDaudz)
 
                 'parakstitaji
 4580:               Label84.Text = GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)
@@ -245,5 +246,6 @@ Partial Public Class arpavad16
 Kluda:
 9030:       Zalktis_Citi.ErrorSystem.Kluda("arpavad16", "Public sub uzstadijumi", Erl, Err.Number, Err.Source, Err.Description)
 9040:       Err.Clear()
+            If KS IsNot Nothing AndAlso Not KS.IsClosed Then KS.Close()
     End Sub
 End Class
