@@ -137,8 +137,8 @@ Partial Public Class arpavad17
 3717:				SummaSantimosLatos = CType(mDRd.Item("Sika"), String).ToLower
 3718:				SummaEurosCentos = CType(mDRd.Item("NosaukumsDaudz"), String).ToLower
 3719:				SummaCentosCentos = CType(mDRd.Item("SikaDaudz"), String).ToLower
-3720:				mDRd.Close()
 3721:			End If
+3720:			mDRd.Close()
 3722:		End If
 
 5714:		Label6.Text = VecalForma.Combo11.Text
@@ -159,19 +159,20 @@ Partial Public Class arpavad17
 5789:		End If
 5790:		Label71.Text = CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value).ToString("0.00")
 
-		' The singular unit word is used when the whole part of the gross ends in the digit 1;
-		' otherwise the plural is used. For LVL, 21.50 picks "lats" and 25.50 picks "lati". The
+		' The singular unit word is used when the whole part of the gross ends in the digit 1 but
+		' not in 11; otherwise the plural is used. For LVL, 21.50 picks "lats" and 25.50 picks "lati". The
 		' cents are the fraction times 100 formatted as two digits, so both amounts print "50"
 		' followed by SummaCentosCentos.
 		Dim Piesaistīt As String
 
-5881:		If Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+5881:		If Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 5882:			Piesaistīt = SummaLatos
 5883:		Else
 5884:			Piesaistīt = SummaEurosCentos
 5885:		End If
 
-5890:		Label73.Text = Zalktis_Citi.Dažādi.CipariToTekstsLv(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)) & " " & Piesaistīt & " " & Format((CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value) - Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value))) * 100, "00") & " " & SummaCentosCentos
+		Dim Centi As String = Format((CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value) - Int(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value))) * 100, "00")
+5890:		Label73.Text = Zalktis_Citi.Dažādi.CipariToTekstsLv(CDec(VecalForma.IGrid2.Cells.Item("rindaBruto", "SummaVAL").Value)) & " " & Piesaistīt & " " & Centi & " " & If(Centi.EndsWith("1") AndAlso Not Centi.EndsWith("11"), SummaSantimosLatos, SummaCentosCentos)
 
 5900:		Label84.Text = DatuIegūšana.GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)
 5901:		Label85.Text = DatuIegūšana.GetAtslega("ppr-datums").Replace("{Datums}", VecalForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Zalktis_Citi.Dažādi.Menesii(VecalForma.DateTimePicker1.Value.Month))
