@@ -55,9 +55,9 @@ Partial Public Class arpavad20
 
 20:     Dim par As String = ""
 30:     Dim par2 As String = ""
-        ' par and par3 are the singular and plural main currency words, and par4 is the plural
-        ' minor word used for the amount in words. The singular applies when the whole part ends
-        ' in 1. For example, 21.05 LVL becomes "<words> lats 05 santīmi", while 12.50 LVL uses
+        ' par and par3 are the singular and plural main currency words, and par2 and par4 the
+        ' singular and plural minor words used for the amount in words. The singular applies when the whole part ends
+        ' in 1 but not in 11. For example, 21.05 LVL becomes "<words> lats 05 santīmi", while 12.50 LVL uses
         ' "lati".
         Dim par3 As String = ""
 40:     Dim par4 As String = ""
@@ -171,8 +171,8 @@ Partial Public Class arpavad20
 3718:                   par3 = CStr(objRead("NosaukumsDaudz")).ToLower
 3719:                   par4 = CStr(objRead("SikaDaudz")).ToLower
 
-3720:                   objRead.Close()
-3721:               End If
+3720:               End If
+3721:               objRead.Close()
 
 3722:           End If
 
@@ -200,12 +200,13 @@ Partial Public Class arpavad20
 3770:           Label69.Text = IIf(CDec(VecakForma.IGrid2.Cells("rindaPVN", "Postenis").Value) = -1, "-", CDec(VecakForma.IGrid2.Cells(2, 1).Value).ToString("0.00"))
 3780:           Label71.Text = CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value).ToString("0.00")
 
-3781:           If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" Then
+3781:           If Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Substring(Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.Length - 1, 1) = "1" AndAlso Not Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)).ToString.EndsWith("11") Then
 3782:               valutasVards = par
 3783:           Else
 3784:               valutasVards = par3
 3785:           End If
-3790:           Label73.Text = CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & valutasVards & " " & ((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00") & " " & par4
+                Dim CentuTeksts As String = ((CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value) - Int(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value))) * 100).ToString("00")
+3790:           Label73.Text = CipariToTekstsLv(CDec(VecakForma.IGrid2.Cells("rindaBruto", "SummaVAL").Value)) & " " & valutasVards & " " & CentuTeksts & " " & If(CentuTeksts.EndsWith("1") AndAlso Not CentuTeksts.EndsWith("11"), par2, par4)
 
 3799:           Label85.Text = (GetAtslega("ppr-datums")).Replace("{Datums}", VecakForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Menesii(VecakForma.DateTimePicker1.Value.Month))
 3800:           Label84.Text = GetAtslega("ppr-vards-uzv").Replace("{Darbinieks}", Sistēmdati.LietName)
