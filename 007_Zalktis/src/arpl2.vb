@@ -285,7 +285,10 @@ Public Class arpl2
 ' Errors are logged with the line label from Erl(). The report then goes on with whatever rows
 ' were already filled.
 ErrorHandler:
+        ReDim Preserve PLsarakstsID(If(Erl() < 1990, 0, i - 1))
 9030:   Zalktis_Citi.ErrorSystem.Kluda("arpl2", "DataInitialize: " & Avots, Erl(), Err.Number, Err.Source, Err.Description)
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+        cmd.Dispose()
     End Sub
 
     ''' <summary>
