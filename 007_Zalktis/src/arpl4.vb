@@ -177,6 +177,8 @@ ErrorHandler:
 ' error.
 ErrorHandler:
 9030:   Kluda(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
+9040:   If dread IsNot Nothing Then dread.Close()
+9050:   cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
