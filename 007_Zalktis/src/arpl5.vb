@@ -1314,6 +1314,8 @@ ErrorLabel:
 ' error. If DataInitialize failed before the reader was opened, the first Read lands here as well.
 ErrorLabel:
 9030:   Call ErrorSystem.Kluda(System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.FullName & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
+9040:   If dread IsNot Nothing Then dread.Close()
+9050:   cmd.Dispose()
 9060:   eArgs.EOF = True
     End Sub
 
