@@ -26,7 +26,7 @@ Public Class arprecusaraksts
 60:     Me.Label20.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company")
 70:     Me.Label21.Text = Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
 80:     Me.Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija()
-90:     Me.Label24.Text = "Atlase: Preču grupa: " & Vecakforms.IGrid3.Cells(Vecakforms.IGrid3.CurRow.Index, 1).Text & ", Rādīt cenu:" & Vecakforms.ComboBox1.Text
+90:     Me.Label24.Text = "Atlase: Preču grupa: " & If(Vecakforms.IGrid3.CurRow Is Nothing, "", Vecakforms.IGrid3.Cells(Vecakforms.IGrid3.CurRow.Index, 1).Text) & ", Rādīt cenu:" & Vecakforms.ComboBox1.Text
 
 100:    Fields.Add("1")
 110:    Fields.Add("2")
