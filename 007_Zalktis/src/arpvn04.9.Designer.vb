@@ -278,7 +278,7 @@ Partial Class arpvn04
         Me.Label388.HyperLink = Nothing
         Me.Label388.Left = 2.75625!
         Me.Label388.Name = "Label388"
-        Me.Label388.Style = "text-align: right; font-size: 7pt; white-space:Date.nowrap; "
+        Me.Label388.Style = "text-align: right; font-size: 7pt; white-space: nowrap; "
         Me.Label388.Text = "Label388"
         Me.Label388.Top = 0!
         Me.Label388.Width = 4.330555!
