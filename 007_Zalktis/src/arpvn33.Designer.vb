@@ -989,6 +989,7 @@ Partial Class arpvn33
         Me.Field3.Left = 8.956944!
         Me.Field3.Name = "Field3"
         Me.Field3.Style = "ddo-char-set: 186; font-size: 9pt; "
+        Me.Field3.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
         Me.Field3.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.PageCount
         Me.Field3.Text = "Lpp."
         Me.Field3.Top = 0.0!
@@ -1047,7 +1048,7 @@ Partial Class arpvn33
         Me.Field4.Left = 9.448611!
         Me.Field4.Name = "Field4"
         Me.Field4.Style = "ddo-char-set: 186; font-size: 9pt; "
-        Me.Field4.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field4.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
         Me.Field4.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.PageCount
         Me.Field4.Text = "Field4"
         Me.Field4.Top = 0.0!
