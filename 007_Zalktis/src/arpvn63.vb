@@ -110,11 +110,12 @@ Partial Public Class arpvn63
 200:    Fields.Add("11")
 210:    Fields.Add("12")
 9000:   Exit Sub
-' Any failure above lands here. After logging, the error is cleared and the sub returns normally,
-' so any fields not yet added stay missing. For example, a failure while reading the company name
-' leaves all twelve fields undefined, and the report still runs.
+' Any failure above lands here. After logging, the error is cleared and execution resumes at the
+' next statement, so the remaining fields are still added. For example, a failure while reading the
+' company name still leaves all twelve fields defined.
 ErrorHandler:   'Kļūdu paziņojumu veidošana
 9030:   Zalktis_Citi.ErrorSystem.Kluda(MethodBase.GetCurrentMethod().DeclaringType.FullName & "." & MethodBase.GetCurrentMethod.Name, "ActiveReport_DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9050:   Resume Next
     End Sub
 End Class
