@@ -582,7 +582,7 @@ Partial Public Class arpz04
         Me.Field23.Name = "Field23"
         Me.Field23.OutputFormat = resources.GetString("Field23.OutputFormat")
         Me.Field23.Style = "font-size: 8.5pt; font-weight: bold; text-align: center; ddo-char-set: 186"
-        Me.Field23.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.Group
+        Me.Field23.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
         Me.Field23.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
         Me.Field23.Text = "10"
         Me.Field23.Top = 0.0!
