@@ -64,6 +64,7 @@ Partial Public Class arpz14
     Private Sub arpz14_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Label9
 11:     Dim twips As Decimal
+        Dim RK As OleDb.OleDbDataReader = Nothing
 
 40:     Dim J As String = ""
 
@@ -96,7 +97,7 @@ Partial Public Class arpz14
 3382:   Using KK As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
 3383:
 3390:       KK.CommandText = "SELECT Konts FROM Account WHERE Sinan = 1 AND Tips = 2"
-3391:       Dim RK As OleDb.OleDbDataReader = KK.ExecuteReader
+3391:       RK = KK.ExecuteReader
 3400:       Do While RK.Read
 3410:           J = CType(RK.Item("Konts"), String).Trim
 3420:           If "1" = GetAtslega(J & "Pazime") Then
@@ -154,6 +155,7 @@ Partial Public Class arpz14
 ' with whatever was filled before the failure.
 Label9:
 9030:   Call Kluda("arpz14", "DataInitialize", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
+        If RK IsNot Nothing AndAlso Not RK.IsClosed Then RK.Close()
 9040:   Err.Clear()
     End Sub
 
