@@ -1039,6 +1039,7 @@ Public Class arpz17
     Me.TextBox5.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
     Me.TextBox5.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.GrandTotal
     Me.TextBox5.Text = "Uzcen%"
+    Me.TextBox5.Visible = False
     Me.TextBox5.Top = 0!
     Me.TextBox5.Width = 0.4724407!
     '
