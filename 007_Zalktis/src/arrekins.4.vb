@@ -34,7 +34,7 @@ Partial Public Class arrekins
 42:     Using komanda As New OleDb.OleDbCommand("", DBcnn)
 
 50:         Augšā = CInt(Val(Zalktis_DB.DatuIegūšana.GetAtslega("rekins-briva-augsa-cm")))
-60:         Augšā *= 0.03937D   '1 cm = 0.03937 col
+60:         Augšā *= 0.3937D   '1 cm = 0.3937 col
 70:         PageSettings.Margins.Top = CSng(Augšā)
 
             ' Advance invoices for a licence print no signature block, and their footer comes from
@@ -258,19 +258,19 @@ Partial Public Class arrekins
 820:                If CInt(tmp.Item("Tips")) = 0 Then
                         ' Tips 0 always shows the registration number. Other types show it only
                         ' when RaditPKrekinos is 1.
-                        Me.Label38.Text = tmp.Item("NmrNr")
+                        Me.Label38.Text = tmp.Item("NmrNr").ToString()
                     Else
                         If CInt(tmp.Item("RaditPKrekinos")) = 1 Then
-                            Me.Label38.Text = tmp.Item("NmrNr")
+                            Me.Label38.Text = tmp.Item("NmrNr").ToString()
                         Else
                             Me.Label38.Text = ""
                         End If
                     End If
 
-830:                Me.Label39.Text = tmp.Item("PvnNr")
-840:                Me.Label34.Text = tmp.Item("BankName")
-850:                Me.Label35.Text = tmp.Item("Bankcode")
-860:                Me.Label36.Text = tmp.Item("konts1")
+830:                Me.Label39.Text = tmp.Item("PvnNr").ToString()
+840:                Me.Label34.Text = tmp.Item("BankName").ToString()
+850:                Me.Label35.Text = tmp.Item("Bankcode").ToString()
+860:                Me.Label36.Text = tmp.Item("konts1").ToString()
                 End If
 880:            tmp.Close()
                 ' Cleared so the next query on komanda starts without this parameter.
