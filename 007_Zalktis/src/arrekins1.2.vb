@@ -19,13 +19,13 @@ Partial Public Class arrekins1
 41:     Dim piegādātājs As String = ""
 42:     Dim i1, q_Summa, q_SummaBezAtlaides, q_Kopā As Decimal
 49:     Dim Valuta As String = ""
+        Dim dr As OleDb.OleDbDataReader = Nothing
         ' If the currency code is not in Nauda, Valuta and Sika stay empty. The total in words
         ' then prints with no currency names.
         Dim Sika As String = ""
         '
 20:     Using cmd As New OleDb.OleDbCommand("", DBcnn)
             '
-21:         Dim dr As OleDb.OleDbDataReader
             ' The margin setting is stored in centimetres and converted to inches. CInt rounds it
             ' to a whole centimetre first, so "2.6" becomes 3, and 3 × 0.3937 gives 1.1811 in.
             Dim Apmerums As Decimal
@@ -361,6 +361,8 @@ Partial Public Class arrekins1
 DataInitialize_Error:
         '
 9030:   Zalktis_Citi.ErrorSystem.Kluda("arrekins1", "DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
+        '
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         '
 9040:   Err.Clear()
         '
