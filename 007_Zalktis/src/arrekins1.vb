@@ -94,5 +94,6 @@ Partial Public Class arrekins1
     ''' </summary>
     Public Function Uzstadijumi(f As Form) As Boolean
         VecākForma = f
+        Return True
     End Function
 End Class
