@@ -329,7 +329,7 @@ Partial Public Class arrekins11
 
 3840:   If VecākForma.cb_PrintTemplate.SelectedIndex = 6 And VecākForma.DateTimePicker1.Value.ToString("yyyyMM") < "201110" Then
 3850:       Label96.Text = "APMAKSAI SUMMA: (" & Format(VecākForma.IGrid2.Cells(1, "SummaVAL").Value, "0.00") & " Ls) " & CipariToTekstsLv(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value)) & _
-                            " lati " & Format((CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value) - Int(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value))) * 100, "00") & " santīmi"
+                            " lati " & Format(Math.Abs(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value) - Fix(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value))) * 100, "00") & " santīmi"
 3860:
         End If
 
@@ -362,6 +362,8 @@ Partial Public Class arrekins11
 L0:
 9030:   Call ErrorSystem.Kluda("arrekins11", "DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+        If rss IsNot Nothing AndAlso Not rss.IsClosed Then rss.Close()
+        NmrCom.Dispose()
     End Sub
 
 
