@@ -149,25 +149,25 @@ Public Class arrekins12
 
 650:            If myReader.Read Then
 
-670:                Label37.Text = CStr(myReader("Name")) & " " & CStr(myReader("Vards"))
+670:                Label37.Text = Convert.ToString(myReader("Name")) & " " & Convert.ToString(myReader("Vards"))
 
-680:                Label40.Text = CStr(myReader("Adressstreet")) & ", " & CStr(myReader("Adresscity")) & ", " & CStr(myReader("Pastaindekss"))  ' Adrese
+680:                Label40.Text = Convert.ToString(myReader("Adressstreet")) & ", " & Convert.ToString(myReader("Adresscity")) & ", " & Convert.ToString(myReader("Pastaindekss"))  ' Adrese
 
 690:                If CInt(myReader("Tips")) = 0 Then ' Ir klients
                         ' For Tips 0 the registration number is always printed.
-                        Label38.Text = CStr(myReader("NmrNr"))
+                        Label38.Text = Convert.ToString(myReader("NmrNr"))
                     Else
                         ' For other types the personal code is printed only when RaditPKrekinos is
                         ' 1.
                         If CInt(myReader("RaditPKrekinos")) = 1 Then
-                            Label38.Text = CStr(myReader("NmrNr"))  ' Ir personas kods
+                            Label38.Text = Convert.ToString(myReader("NmrNr"))  ' Ir personas kods
                         Else
                             ' An empty label leaves the code off the invoice.
                             Label38.Text = ""
                         End If
                     End If
 
-700:                Label39.Text = CStr(myReader("PvnNr"))  ' Ir PVN Nr
+700:                Label39.Text = Convert.ToString(myReader("PvnNr"))  ' Ir PVN Nr
 750:            End If
 
 760:            myReader.Close()
