@@ -37,12 +37,13 @@ Partial Public Class arrekins_akts2
 700:        Label3.Text = VecākForma.DateTimePicker1.Value.ToString("yyyy\.\g\a\d\a dd\.") & Zalktis.Zalktis_Citi.Dažādi.Menesii(VecākForma.DateTimePicker1.Value.Month)
 762:        If VecākForma.cbx_Klients.SelectedIndex <> -1 Then
 770:            DB.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & CType(VecākForma.cbx_Klients.SelectedValue, Integer)
-781:            Dim Rk As OleDbDataReader = DB.ExecuteReader
+781:            Using Rk As OleDbDataReader = DB.ExecuteReader
 790:            If Rk.Read = True Then
 800:                KLIENTSNOSAUKUMS = CStr(Rk("Name")) & " " & CStr(Rk("Vards"))
 820:                KLIENTSNR = Rk("NmrNr")
 870:            End If
 880:            Rk.Close()
+            End Using
 881:        End If
 1270:   End Using
 1290:   TextBox1.Text = "Akts sastādīts saskaņā ar " & KLIENTSNOSAUKUMS & " (reģistrācijas Nr. " & KLIENTSNR & ", turpmāk tekstā ""Pasūtītājs"")  pasūtītā un " &
