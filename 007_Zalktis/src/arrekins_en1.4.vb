@@ -45,7 +45,7 @@ Partial Public Class arrekins_en1
         Dim konts As String = ""
         ' One reader is reused for every query, and each one is closed before the next
         ' ExecuteReader on the same connection.
-        Dim dr As OleDb.OleDbDataReader
+        Dim dr As OleDb.OleDbDataReader = Nothing
 42:     Using dro As New OleDb.OleDbCommand("", DBcnn)
 43:         '-------------------------------------------
 50:         Augša = CInt(Val(Zalktis_DB.DatuIegūšana.GetAtslega("rekins-briva-augsa-cm")))
@@ -323,6 +323,7 @@ Partial Public Class arrekins_en1
 ' Erl reports the numeric label of the failing step. The steps after it are skipped, and the
 ' report prints with whatever was already set.
 Err_:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
 9030:   Zalktis_Citi.ErrorSystem.Kluda("arrekins_en1", "DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
