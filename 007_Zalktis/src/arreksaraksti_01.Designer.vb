@@ -595,8 +595,8 @@ Partial Public Class arreksaraksti_01
         Me.TextBox2.OutputFormat = resources.GetString("TextBox2.OutputFormat")
         Me.TextBox2.Style = "font-size: 8.25pt; font-weight: bold; text-align: right; ddo-char-set: 186"
         Me.TextBox2.SummaryGroup = "GroupHeader1"
-        Me.TextBox2.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
-        Me.TextBox2.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.PageTotal
+        Me.TextBox2.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
+        Me.TextBox2.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox2.Text = "9"
         Me.TextBox2.Top = 7.450581E-09!
         Me.TextBox2.Width = 0.7874017!
@@ -612,8 +612,8 @@ Partial Public Class arreksaraksti_01
         Me.TextBox3.OutputFormat = resources.GetString("TextBox3.OutputFormat")
         Me.TextBox3.Style = "font-size: 8.25pt; font-weight: bold; text-align: right; ddo-char-set: 186"
         Me.TextBox3.SummaryGroup = "GroupHeader1"
-        Me.TextBox3.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
-        Me.TextBox3.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.PageTotal
+        Me.TextBox3.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
+        Me.TextBox3.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox3.Text = "7"
         Me.TextBox3.Top = 0!
         Me.TextBox3.Width = 0.7877681!
