@@ -135,10 +135,10 @@ ERR_:
 103:    End If
 
 110:    Fields.Item("2").value = CDate(dread("Datums"))
-120:    Fields.Item("3").value = CStr(dread("DocName"))
-130:    Fields.Item("4").value = CStr(dread("Rezerve1"))
-140:    Fields.Item("5").value = CStr(dread("DocNr"))
-150:    Fields.Item("6").value = CStr(dread("Name")) + CStr(dread("Vards"))
+120:    Fields.Item("3").value = dread("DocName").ToString()
+130:    Fields.Item("4").value = dread("Rezerve1").ToString()
+140:    Fields.Item("5").value = dread("DocNr").ToString()
+150:    Fields.Item("6").value = dread("Name").ToString() + dread("Vards").ToString()
 160:    Fields.Item("7").value = CDec(dread("DDaudzums"))
 180:    Fields.Item("9").value = CDec(dread("SummaLVL"))
 
@@ -149,6 +149,8 @@ ERR_:
 9030:   ErrorSystem.Kluda("arreksaraksti_01", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+        If dread IsNot Nothing AndAlso Not dread.IsClosed Then dread.Close()
+        cmd.Dispose()
     End Sub
 
     Private Sub arreksaraksts_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
