@@ -698,7 +698,7 @@ Partial Public Class arsasaite
         Me.Field16.OutputFormat = resources.GetString("Field16.OutputFormat")
         Me.Field16.Style = "font-size: 8.5pt; text-align: right; ddo-char-set: 186"
         Me.Field16.SummaryGroup = "GroupHeader1"
-        Me.Field16.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.Field16.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
         Me.Field16.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.Field16.Text = "10"
         Me.Field16.Top = 0!
