@@ -81,6 +81,8 @@ ErrorHandler:
 ErrorHandler:
 9030:   Kluda("arsasaite", "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
+9041:   If dread IsNot Nothing Then dread.Close()
+9042:   cmd.Dispose()
 9050:   eArgs.EOF = True
     End Sub
 
