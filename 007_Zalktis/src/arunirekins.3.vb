@@ -453,6 +453,8 @@ ErrorHandler:
     Kluda("arunirekins", "DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
     '9040:
     Err.Clear()
+    If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+    If c IsNot Nothing Then c.Dispose()
   End Sub
 
   ''' <summary>
