@@ -231,19 +231,19 @@ Partial Public Class arunirekinsArApmaksu
 820:        If dr1.Item("Tips") = 0 Then
                 ' When Tips is 0 the number always prints. For other Tips values it prints only
                 ' when RaditPKrekinos is 1.
-                Label38.Text = dr1.Item("NmrNr")
+                Label38.Text = dr1.Item("NmrNr").ToString
             Else
                 If dr1.Item("RaditPKrekinos") = 1 Then
-                    Label38.Text = dr1.Item("NmrNr")
+                    Label38.Text = dr1.Item("NmrNr").ToString
                 Else
                     Label38.Text = ""
                 End If
             End If
 
-830:        Label39.Text = dr1.Item("PvnNr")
-840:        Label34.Text = dr1.Item("BankName")
-850:        Label35.Text = dr1.Item("Bankcode")
-860:        Label36.Text = dr1.Item("konts1")
+830:        Label39.Text = dr1.Item("PvnNr").ToString
+840:        Label34.Text = dr1.Item("BankName").ToString
+850:        Label35.Text = dr1.Item("Bankcode").ToString
+860:        Label36.Text = dr1.Item("konts1").ToString
 870:    End If
 
 880:    dr1.Close()
