@@ -85,6 +85,8 @@ ErrorHandler:
 9030:   ErrorSystem.Kluda(Reflection.MethodBase.GetCurrentMethod.DeclaringType.FullName & "." & Reflection.MethodBase.GetCurrentMethod.Name, "FetchData", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
 9060:   eArgs.EOF = True
+        If dread IsNot Nothing Then dread.Close()
+        cmd.Dispose()
 
     End Sub
 
