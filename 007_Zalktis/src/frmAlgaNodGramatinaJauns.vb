@@ -11,9 +11,11 @@ Friend Class frmAlgaNodGramatinaJauns
     Private JaunaStatusaIevade As Boolean = False
     Private AlgaNodGramatinaID As Integer
     Private PersonalID As Integer
+    Private IrSaglabats As Boolean = False
 
     Sub saglabat()
 10:     On Error GoTo Err_
+        IrSaglabats = False
         Dim No As DateTime = DateTimePickerNo.Value
         Dim Lidz As DateTime
 
@@ -26,6 +28,7 @@ Friend Class frmAlgaNodGramatinaJauns
         End If
 
 140:    Zalktis_DB.DatuIevade.AddAlgaGramatina(AlgaNodGramatinaID, PersonalID, No, Lidz)
+        IrSaglabats = True
 
 150:    frmdarbinieks.paradit()
 
@@ -115,7 +118,7 @@ Err_:
 
 520:    saglabat()
 
-530:    Me.Close()
+530:    If IrSaglabats Then Me.Close()
 
 9999:   Exit Sub
 Err_:
