@@ -43,7 +43,7 @@ ErrorHandler:
 110:
 200:        cmd.CommandText = "SELECT * FROM AlgaNeapliekMin WHERE AlgaNeapliekMInID = ?"
             cmd.Parameters.AddWithValue("@AlgaNeapliekMInID", AlgaNeapliekMinimumsID)
-210:        Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
+210:        Using reader As OleDb.OleDbDataReader = cmd.ExecuteReader
             If reader.Read Then
                 JaunaStatusaIevade = False
                 ' Needs an employee selected in frmdarbinieks.List1, or ToString fails and loading
@@ -60,6 +60,7 @@ ErrorHandler:
                 numtxt_NeapliekMin.Value = 0
             End If
 260:        reader.Close()
+            End Using
 270:
         End Using
 
