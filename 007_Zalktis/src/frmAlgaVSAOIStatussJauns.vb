@@ -22,6 +22,7 @@ Err_:
 
     Private Sub frmCitasIzmaksasJauns_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 10:       On Error GoTo Err_
+        Dim g As OleDb.OleDbDataReader = Nothing
         AlgaVSAOIStatussID = frmdarbinieks.IGridVSAOIStatuss.Tag
 50:       PersonalID = frmdarbinieks.KlientsID
         ComboBox3.Items.Add(New Zalktis_Citi.ComboIeraksts(0, "Vispārējā likme"))
@@ -36,7 +37,6 @@ Err_:
         ComboBox3.Items.Add(New Zalktis_Citi.ComboIeraksts(100, "Neapdrošināts"))
 
 100:    Using komanda As New OleDb.OleDbCommand("", DBcnn)
-110:        Dim g As OleDb.OleDbDataReader
 200:        komanda.CommandText = "SELECT * FROM AlgaVSAOIStatuss WHERE AlgaVSAOIStatussID = ?"
             ' OleDb binds "?" parameters by position, so the parameter name is ignored and the
             ' order must match the SQL.
@@ -82,6 +82,7 @@ Err_:
         End If
 9999:   Exit Sub
 Err_:
+        If g IsNot Nothing AndAlso Not g.IsClosed Then g.Close()
 10020:  Zalktis_Citi.ErrorSystem.Kluda(Me.Name, NameOf(frmCitasIzmaksasJauns_Load), Erl(), Err.Number, Err.Source, Err.Description)
 10030:  Err.Clear()
     End Sub
