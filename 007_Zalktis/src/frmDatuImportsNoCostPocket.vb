@@ -34,7 +34,7 @@ Public Class frmDatuImportsNoCostPocket
                     Exit Sub
                 End If
                 ' Every loop below writes straight into grid cells. An exception is logged at the
-                ' Catch, and the grid keeps whatever rows were filled before it.
+                ' Catch, and the grid is cleared there so no half-filled rows remain.
                 Try
                     '1. loks rindas pievienošanai
                     For Each row As DataRow In xmlDS.Tables("XDoc").Rows
@@ -119,6 +119,7 @@ Public Class frmDatuImportsNoCostPocket
                     Next
                 Catch ex As Exception
                     Zalktis_Citi.ErrorSystem.KludaEx(Me.Name & " Button1.click", ex)
+                    DataGridView1.Rows.Clear()
                 Finally
 
                 End Try
@@ -151,6 +152,8 @@ Public Class frmDatuImportsNoCostPocket
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Set when any row has rate 0. The zero-rate account pair is checked only in that case.
         Dim PVNLikmju0bez As Boolean = False
+        ' Number of leading grid rows already posted in this save.
+        Dim Saglabati As Integer = 0
         Try
             If DataGridView1.Rows.Count = 0 Then
                 Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Nevienu rēķinu informācija nav ielādēta!", Msg.DMsg.MsgButtons.OKOnly, Msg.DMsg.MsgIcons.imgError, "")
@@ -217,8 +220,8 @@ Public Class frmDatuImportsNoCostPocket
             End If
 
             ' From here on rows are written one by one, with no shared rollback in this method. If
-            ' a row fails, the invoices already posted stay posted and the grid is not cleared.
-            ' Pressing save again posts every row once more.
+            ' a row fails, the invoices already posted stay posted and their rows are removed from
+            ' the grid, so pressing save again posts only the remaining rows.
             For RR As Integer = 0 To DataGridView1.Rows.Count - 1
                 ' -1 means no supplier has been found yet. Lookups run in order: registration
                 ' number, then VAT number, then name. Each one runs only while nothing has been
@@ -280,6 +283,7 @@ Public Class frmDatuImportsNoCostPocket
                 Else
                     Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Problēma, netiek saglabāts! PVN likme: " & CInt(DataGridView1.Rows(RR).Cells("PVNLikme").Value), Msg.DMsg.MsgButtons.OKOnly, Msg.DMsg.MsgIcons.imgWarning, "")
                 End If
+                Saglabati += 1
             Next
             Msg.DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija, "Visi " & DataGridView1.Rows.Count.ToString.ToString & " rēķini saglabāti!", Msg.DMsg.MsgButtons.OKOnly, Msg.DMsg.MsgIcons.imgWarning, "")
             ' Clearing after a full save keeps the same rows from being posted twice by another
@@ -287,6 +291,9 @@ Public Class frmDatuImportsNoCostPocket
             DataGridView1.Rows.Clear()
         Catch ex As Exception
             Zalktis_Citi.ErrorSystem.KludaEx("Kļūda saglabājot grāmatojumus", ex)
+            For i As Integer = 1 To Saglabati
+                DataGridView1.Rows.RemoveAt(0)
+            Next
         End Try
     End Sub
 
