@@ -112,7 +112,7 @@ Public Class frmDatuImportsNoDAIS
 
 700:
 710:    For j = 0 To IGrid1.Rows.Count - 1
-720:        If Zalktis_DB.DatuPārbaude.KlientsNMREksiste(CStr(IGrid1.Cells(j, "PVNkods").Value)) = -1 Then
+720:        If Zalktis_DB.DatuPārbaude.KlientsNMREksiste(If(Strings.Left(CStr(IGrid1.Cells(j, "PVNkods").Value), 2) = "LV", Mid(CStr(IGrid1.Cells(j, "PVNkods").Value), 3), CStr(IGrid1.Cells(j, "PVNkods").Value))) = -1 Then
 730:            IGrid1.Cells(j, "PVNkods").BackColor = Color.Yellow
 740:            v = 1
 750:        End If
@@ -212,7 +212,7 @@ frmDazaduDatuImportsEksports_Error:
         ' Every row needs a VAT code, because the client is found or created by it.
         For i = 0 To IGrid1.Rows.Count - 1
 
-170:        If CStr(IGrid1.Cells(i, "PVNkods").Value).Length = 0 Then
+170:        If String.IsNullOrEmpty(CStr(IGrid1.Cells(i, "PVNkods").Value)) Then
 180:            MessageBox.Show("Jums sarakstā ir klienti, kad nav PVN reģ.numurs. Saglabāšana nav iespējama!", "", MessageBoxButtons.OK)
 182:            Exit Sub
             End If
