@@ -54,6 +54,7 @@ Public Class frmDatuImportsNoEstonia12xml
             End Using
 
             For Each Rēķins As Zalktis_C.Models.EE_EInvoice12.Invoice In EI12.Invoice
+                RekTips = ""
                 ' The company's own registration number decides the type; the seller is tested
                 ' first, so an invoice where it is on both sides counts as a sale.
                 If Rēķins.InvoiceParties.SellerParty.RegNumber = AtslēgaNMR Then
@@ -92,9 +93,10 @@ Public Class frmDatuImportsNoEstonia12xml
             Next
 
         Catch ex As Exception
-            ' Errors are logged, not shown; the grid keeps whatever rows were added before the
-            ' failure.
+            ' Errors are logged and shown; the grid is cleared so no partial list can be saved.
             WriterExceptionLogRecord(ex, Me.Name + " Button1.click", FileDbPaz)
+            DataGridView1.Rows.Clear()
+            MessageBox.Show("Datu failu neizdevās nolasīt!" + Environment.NewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally
 
         End Try
@@ -118,6 +120,7 @@ Public Class frmDatuImportsNoEstonia12xml
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
         Dim ir_PVN As Boolean = False
+        Dim Saglabati As Integer = 0
 
         Try
 
@@ -155,8 +158,11 @@ Public Class frmDatuImportsNoEstonia12xml
                         ShowMessage(ZalktisVersija(), "Reķina tips '" + Convert.ToString(DataGridView1.Rows(x).Cells("RekTips").Value) + "' nav noteikts! Pārtraukta saglabāšana!!!", Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
                         Exit Sub
                     End If
-                    ' Any invoice with zero VAT makes the no-VAT accounts below mandatory.
+                    ' Any invoice with zero VAT or with a 0% item makes the no-VAT accounts below
+                    ' mandatory.
                     If CDec(DataGridView1.Rows(x).Cells("PVN").Value) = 0 Then ir_PVN = True
+                    Dim PārbRēķID As String = Convert.ToString(DataGridView1.Rows(x).Cells("ID").Value)
+                    If EI12.Invoice.Where(Function(r) r.invoiceId = PārbRēķID).Any(Function(r) r.InvoiceItem.InvoiceItemGroup.Any(Function(g) g.ItemEntry.Any(Function(it) Convert.ToDecimal(it.VAT.VATRate) = 0))) Then ir_PVN = True
                     ' Only EUR passes, which is why "EUR" is written as the currency when the
                     ' entry is added.
                     If Convert.ToString(DataGridView1.Rows(x).Cells("Valuta").Value) <> "EUR" Then
@@ -402,6 +408,7 @@ Public Class frmDatuImportsNoEstonia12xml
                                 ShowMessage(ZalktisVersija(), "Problēma, netiek saglabāts rēķins ar ID:" + Convert.ToString(DataGridView1.Rows(MEK_Rek).Cells("ID").Value) + "! PVN likme: " + rinda("PVNlikme").ToString,
                          Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Warn, "")
                                 Nesaglabats = Nesaglabats + 1
+                                NoņemtSaglabātos(Saglabati)
                                 Exit Sub
 
                             End If
@@ -426,6 +433,7 @@ Public Class frmDatuImportsNoEstonia12xml
                                 ShowMessage(ZalktisVersija(), "Problēma, netiek saglabāts rēķins ar ID:" + Convert.ToString(DataGridView1.Rows(MEK_Rek).Cells("ID").Value) + "! PVN likme: " + rinda("PVNlikme").ToString,
                           Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Warn, "")
                                 Nesaglabats = Nesaglabats + 1
+                                NoņemtSaglabātos(Saglabati)
                                 Exit Sub
                             End If
                         End If
@@ -540,6 +548,7 @@ Public Class frmDatuImportsNoEstonia12xml
                 ' The invoice date is used for both date arguments; currency is always "EUR"
                 ' because other currencies were rejected above.
                 Dim HronoID = AddHrono(Me.Name, -1, 1, Datums, Datums, Apm_dat, Tips, RakstsP, NumursP, "EUR", ID, Komment, "", "", "", "", "", -1)
+                Saglabati = Saglabati + 1
                 For Each rindaKonts As DataRow In Rēķina_izkl.Rows
                     ' Both amount arguments get the same rounded sum. The rate is cast to Integer,
                     ' which is exact here because only 0, 5, 12 and 21 reach this point.
@@ -554,7 +563,15 @@ Public Class frmDatuImportsNoEstonia12xml
 
         Catch ex As Exception
             WriterExceptionLogRecord(ex, "Kļūda saglabājot grāmatojumus", FileDbPaz)
+            ShowMessage(ZalktisVersija(), "Kļūda saglabājot grāmatojumus! Saglabāti rēķini: " + Saglabati.ToString + "." + Environment.NewLine + ex.Message, Msg.DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
+            NoņemtSaglabātos(Saglabati)
         End Try
+    End Sub
+
+    Private Sub NoņemtSaglabātos(Skaits As Integer)
+        For i = 1 To Math.Min(Skaits, DataGridView1.Rows.Count)
+            DataGridView1.Rows.RemoveAt(0)
+        Next
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
