@@ -169,14 +169,16 @@ Button1.Click
                 End If
                 ' -1 marks "customer not found" for the checks below.
                 dt.Rows(i).Item("KlientsID") = -1
-                ' Only the first of Company ID, VAT ID and Name that is longer than 3 characters
-                ' is searched. If that search returns -1, the other identifiers are not tried and
-                ' a new customer is created.
+                ' Company ID, VAT ID and Name that are longer than 3 characters are searched in
+                ' that order until one finds the customer. If none does, a new customer is
+                ' created.
                 If Convert.ToString(dt.Rows(i).Item("Company ID")).Length > 3 Then
                     dt.Rows(i).Item("KlientsID") = DatuPārbaude.KlientsNMREksiste(dt.Rows(i).Item("Company ID"))
-                ElseIf CInt(dt.Rows(i).Item("KlientsID")) = -1 And Convert.ToString(dt.Rows(i).Item("VAT ID")).Length > 3 Then
+                End If
+                If CInt(dt.Rows(i).Item("KlientsID")) = -1 And Convert.ToString(dt.Rows(i).Item("VAT ID")).Length > 3 Then
                     dt.Rows(i).Item("KlientsID") = DatuPārbaude.KlientsPVNnrEksiste(dt.Rows(i).Item("VAT ID"))
-                ElseIf CInt(dt.Rows(i).Item("KlientsID")) = -1 And Convert.ToString(dt.Rows(i).Item("Name")).Length > 3 Then
+                End If
+                If CInt(dt.Rows(i).Item("KlientsID")) = -1 And Convert.ToString(dt.Rows(i).Item("Name")).Length > 3 Then
                     dt.Rows(i).Item("KlientsID") = DatuPārbaude.KlientsNosaukumsEksiste(dt.Rows(i).Item("Name"), "")
                 End If
 
@@ -222,7 +224,7 @@ Button1.Click
                     ' The order's gross Total is kept for the rounding correction when the
                     ' document is saved.
                     Total = Dažādi.CipObjToDec(dt.Rows(i).Item("Total"))
-                    ' The count includes orders whose save failed and was only logged.
+                    ' A failed save stops the run before the success message is shown.
                     gr = gr + 1
                     ' The VAT rate is reset per order and set only by that order's VAT line.
                     PVNLikmeR = 0
@@ -293,8 +295,8 @@ Button1.Click
     ''' <summary>
     ''' Books one order. With a VAT rate, product lines are turned from gross to net and the first
     ''' line absorbs any rounding gap to the order total. Without one, every line is moved to the
-    ''' no-VAT accounts. Errors are logged and not rethrown, so the caller goes on with the next
-    ''' order.
+    ''' no-VAT accounts. Errors are logged and rethrown, so the caller stops the run and reports
+    ''' the error.
     ''' </summary>
     Private Sub SaveGramatojumsWithVATCorrect(ByVal Gramatojums As Zalktis_C.Models.Zalktis.Hrono, ByVal Total As Decimal, ByVal PVNLikme As Decimal)
         Dim SummaS As Decimal
@@ -344,6 +346,7 @@ Button1.Click
         Catch ex As Exception
             Gramatojums.Hronokonts.Clear()
             Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "SaveGramatojumsWithVATCorrect", Zalktis_Ex.Logs.Channels.FileDbPaz)
+            Throw
         End Try
     End Sub
 
