@@ -183,6 +183,7 @@ Public Class frmDatuImportsNoSis01
             Catch ex As Exception
                 Button2.Enabled = False
                 Logs.WriterExceptionLogRecord(ex, "GetInfoFromEinvoice", Logs.Channels.FileDbPaz)
+                Throw
             Finally
             End Try
         End Using
@@ -231,6 +232,7 @@ Public Class frmDatuImportsNoSis01
         Dim PVNK As String = ""
 
         For i As Integer = 0 To Dgv.Rows.Count - 1
+            If DatuPārbaude.IrBloketsDatums(Convert.ToDateTime(Dgv.Rows(i).Cells("Datums").Value)) Then Continue For
             ' Holds the customer id stored in the Tag during import.
             KlientaNr = CInt(Dgv.Rows(i).Cells("KlientsNr").Tag)
 
