@@ -108,6 +108,7 @@ Public Class frmDatuImportsNoWooCommerce
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Dim iSaglabati As Integer = 0
         Try
             Dim ii As Integer
 
@@ -203,6 +204,7 @@ Public Class frmDatuImportsNoWooCommerce
                     Msg.DMsg.ShowMessage(Dažādi.ZalktisVersija(), "Problēma, netiek saglabāts! PVN likme: " & CType(DataGridView1.Rows(iWooRekiniSaraksts).Cells("PVNLikme").Value, Integer), Msg.DMsg.MsgButtons.TrešaZiņaSlēgt, Msg.DMsg.MsgIcons.Informācija, "")
                 End If
 
+                iSaglabati += 1
             Next
 
             ' The grid is cleared only after every row is saved, so saving again cannot book the
@@ -211,8 +213,11 @@ Public Class frmDatuImportsNoWooCommerce
             'notīram ekrānu no ievadītajiem datiem
             DataGridView1.Rows.Clear()
         Catch ex As Exception
-            ' If an error occurs mid-loop, the rows before it are already booked and the grid is
-            ' not cleared. Saving again would book those rows a second time.
+            ' If an error occurs mid-loop, the rows before it are already booked and are removed
+            ' from the grid, so saving again does not book them a second time.
+            For iNonemt As Integer = 1 To iSaglabati
+                DataGridView1.Rows.RemoveAt(0)
+            Next
             ErrorSystem.KludaEx("Kļūda saglabājot grāmatojumus", ex)
         End Try
     End Sub
