@@ -37,7 +37,7 @@ Public Class frmDazaduDatuImportsEksports
         End If
         'Nolasām un salīdzinām
 300:    Do
-310:        tr.Read()
+310:        If tr.Read() = False Then Exit Do
 320:        If tr.Name = "DmCtrlDocs" Then
 330:            Exit Do
             End If
@@ -57,6 +57,7 @@ Public Class frmDazaduDatuImportsEksports
 ' Erl reports the numeric line label, so the labels must stay on the lines.
 ErrorHandler:
 9220:   Cursor = Cursors.Default
+        If tr IsNot Nothing Then tr.Close()
 9230:   ErrorSystem.Kluda(Me.Name, "Button1_Click", Erl, Err.Number, Err.Source, Err.Description)
 9240:   Err.Clear()
     End Sub
