@@ -25,7 +25,7 @@ Partial Friend Class frmMain
     Sub mnuparole_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
 10:         On Error GoTo ErrorHandler
-20:
+20:         Dim SQL As OleDbCommand = Nothing
 30:
 50:         If Sistēmdati.LietID = 0 Then
 60:             MessageBox.Show("Lietotājs nav noteikts. Vispirms ievadiet sevi datubāzes lietotāju sarakstā, tad pēc tam var uzlikt savu paroli.", String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -41,7 +41,7 @@ Partial Friend Class frmMain
 200:        Dim NZiņa As String = Trim(InputBox(Sistēmdati.LietName + ", ievadiet savu jaunu paroli !" + vbCrLf + vbCrLf + "Jāievēro, ka parolē ir nozīme lieliem vai maziem burtiem!" + vbCrLf + "Jāievēro, ka parolē jāievada tikai cipari un latīņu burti bez latviešu valodas īpatnējiem burtiem!" + vbCrLf + "Piemēram: 12346bcdfABDF-derīgi simboli." + vbCrLf + "Piemēram: \/.,+?!<>šžčķļņīūāē-neiesakāmi simboli."))
 
 210:        If NZiņa <> String.Empty Then
-211:            Dim SQL As New OleDbCommand(String.Empty, DBcnn)
+211:            SQL = New OleDbCommand(String.Empty, DBcnn)
 220:            SQL.CommandText = "Update Personal SET P = ? WHERE PersonalID = ?"
             SQL.Parameters.AddWithValue("@P", NZiņa)
             SQL.Parameters.AddWithValue("@PersonalID", Sistēmdati.LietID)
@@ -60,6 +60,7 @@ Partial Friend Class frmMain
 9000:       Exit Sub
 
 ErrorHandler:
+        If SQL IsNot Nothing Then SQL.Dispose()
 9020:       ErrorSystem.Kluda(Me.Name, "mnuparole", Erl(), Err.Number, Err.Source, Err.Description)
 9030:       Err.Clear()
     End Sub
@@ -704,6 +705,8 @@ ErrorHandler:
 
 
         Catch ex As Exception
+
+            ErrorSystem.KludaEx("LietotājiToolStripMenuItem_Click", ex)
 
         End Try
     End Sub
