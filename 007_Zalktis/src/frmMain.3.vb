@@ -6,6 +6,7 @@ Partial Friend Class frmMain
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmlietotajuAutZurn)
         Catch ex As Exception
+            Call Zalktis_Citi.ErrorSystem.KludaEx("LietotājuAutentifikācijasŽurnālsToolStripMenuItem_Click", ex)
 
         End Try
     End Sub
@@ -14,6 +15,7 @@ Partial Friend Class frmMain
         Try
             Call Zalktis_Citi.Dažādi.ParaditF(frmlietotajuDatuIzmZurn)
         Catch ex As Exception
+            Call Zalktis_Citi.ErrorSystem.KludaEx("LietotājuDatuIzmaiņuŽurnālsToolStripMenuItem_Click", ex)
 
         End Try
     End Sub
