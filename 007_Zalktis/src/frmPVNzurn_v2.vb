@@ -12,6 +12,8 @@ Friend Class frmPVNzurn_v2
 
         Dim R, i As Integer
         Dim SQL1 As String
+        Dim savaR As OleDb.OleDbDataReader = Nothing
+        Dim gridUpdating As Boolean = False
 
         Using cmd As New OleDb.OleDbCommand("", DBcnn)
 
@@ -62,9 +64,10 @@ Friend Class frmPVNzurn_v2
             " ORDER BY Datums, Hrono.HronoID"
 
             IGrid1.BeginUpdate()
+            gridUpdating = True
 
             cmd.CommandText = SQL1
-            Dim savaR As OleDb.OleDbDataReader = cmd.ExecuteReader
+            savaR = cmd.ExecuteReader
 
             While savaR.Read
                 ' Documents whose report columns are all zero get no row and no sequence number.
@@ -137,6 +140,7 @@ Friend Class frmPVNzurn_v2
 
 
             IGrid1.EndUpdate()
+            gridUpdating = False
 
             savaR.Close()
         End Using
@@ -152,6 +156,8 @@ Ending:
 ErrorHandler:
         Cursor = Cursors.Default
         Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Sub Command1_Click", Erl(), Err.Number, Err.Source, Err.Description)
+        If gridUpdating Then IGrid1.EndUpdate()
+        If savaR IsNot Nothing AndAlso Not savaR.IsClosed Then savaR.Close()
         Err.Clear()
     End Sub
     ''' <summary>
@@ -191,13 +197,12 @@ ErrorHandler:
         Aprekinatsub1 = Teksts
 
 Ending:
-        Cursor = Cursors.Default
         Exit Function
 
 ErrorHandler:
         Cursor = Cursors.Default
         Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Function Aprekinatsub1", Erl(), Err.Number, Err.Source, Err.Description)
-        Err.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Function
 
     Private Sub frmPVNzurn_v2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -256,40 +261,40 @@ ErrorHandler:
         IGrid1.Cols.Add("33", "Atz.par sam., sam.summa ar PVN")
         IGrid1.Cols.Add("34", "Cita info")
 
-        IGrid1.Cols("1").CellStyle.ValueType = System.Type.GetType("Integer")
-        IGrid1.Cols("2").CellStyle.ValueType = System.Type.GetType("Date")
-        IGrid1.Cols("3").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("4").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("5").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("6").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("7").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("8").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("9").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("10").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("11").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("12").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("13").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("14").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("15").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("16").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("17").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("18").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("19").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("20").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("21").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("22").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("23").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("24").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("25").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("26").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("27").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("28").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("29").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("30").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("31").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("32").CellStyle.ValueType = System.Type.GetType("String")
-        IGrid1.Cols("33").CellStyle.ValueType = System.Type.GetType("Decimal")
-        IGrid1.Cols("34").CellStyle.ValueType = System.Type.GetType("String")
+        IGrid1.Cols("1").CellStyle.ValueType = GetType(Integer)
+        IGrid1.Cols("2").CellStyle.ValueType = GetType(Date)
+        IGrid1.Cols("3").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("4").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("5").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("6").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("7").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("8").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("9").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("10").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("11").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("12").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("13").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("14").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("15").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("16").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("17").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("18").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("19").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("20").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("21").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("22").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("23").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("24").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("25").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("26").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("27").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("28").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("29").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("30").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("31").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("32").CellStyle.ValueType = GetType(String)
+        IGrid1.Cols("33").CellStyle.ValueType = GetType(Decimal)
+        IGrid1.Cols("34").CellStyle.ValueType = GetType(String)
 
         IGrid1.Cols("8").CellStyle.TextAlign = TenTec.Windows.iGridLib.iGContentAlignment.MiddleRight
         IGrid1.Cols("9").CellStyle.TextAlign = TenTec.Windows.iGridLib.iGContentAlignment.MiddleRight
