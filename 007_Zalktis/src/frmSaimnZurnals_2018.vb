@@ -7,6 +7,8 @@ Friend Class frmSaimnZurnals_2018
 10:     On Error GoTo ErrorHandler
 20:
 30:     Dim DT1 As Date = New Date(CInt(CBgads.Text), ComboIeraksts.IegūtComboIerakstsID(CBmenesis), 1)
+        Dim DR1 As OleDb.OleDbDataReader = Nothing
+        Dim Atjauno As Boolean = False
 40:     Cursor = Cursors.WaitCursor
 50:     IGrid1.Rows.Clear()
 60:     IGrid1.Rows.Add()
@@ -59,15 +61,17 @@ Friend Class frmSaimnZurnals_2018
 269:        Command1 &= Aprekinatsub1(12, "DKonts", "R22") & ", "
 
 270:        Command1 &= Aprekinatsub1(13, "DKonts", "R23")
+            Cursor = Cursors.WaitCursor
 
 
 300:        Command1 &= " FROM Hrono, Hronokont, Personal WHERE Hrono.HronoID = Hronokont.HronoID AND FORMAT(Datums,'YYYY') = '" & DT1.Year.ToString & "' AND FORMAT(Datums,'MM') <= '" & DT1.Month.ToString("00") & "' AND Kontets = 1 AND Hrono.PersonalID = Personal.PersonalID GROUP BY Hrono.HronoID, Datums, Name, Vards, PvnNr, Pamatojums, Hrono.Rezerve1, Docnr, DocName, Kontets ORDER BY Datums, Hrono.HronoID"
 
 301:        IGrid1.BeginUpdate()
+            Atjauno = True
 
 303:        DBc1.CommandText = Command1
 
-304:        Dim DR1 As OleDb.OleDbDataReader = DBc1.ExecuteReader
+304:        DR1 = DBc1.ExecuteReader
 310:        Do While DR1.Read
 311:            If Math.Abs(CDec(DR1.Item("R7"))) + Math.Abs(CDec(DR1.Item("R8"))) + Math.Abs(CDec(DR1.Item("R9"))) + Math.Abs(CDec(DR1.Item("R10"))) + Math.Abs(CDec(DR1.Item("R11"))) + Math.Abs(CDec(DR1.Item("R12"))) + Math.Abs(CDec(DR1.Item("R13"))) + Math.Abs(CDec(DR1.Item("R14"))) + Math.Abs(CDec(DR1.Item("R15"))) + Math.Abs(CDec(DR1.Item("R16"))) + Math.Abs(CDec(DR1.Item("R17"))) + Math.Abs(CDec(DR1.Item("R19"))) + Math.Abs(CDec(DR1.Item("R191"))) + Math.Abs(CDec(DR1.Item("R201"))) + Math.Abs(CDec(DR1.Item("R211"))) + Math.Abs(CDec(DR1.Item("R20"))) + Math.Abs(CDec(DR1.Item("R21"))) + Math.Abs(CDec(DR1.Item("R22"))) + Math.Abs(CDec(DR1.Item("R23"))) > 0 Then
                     '11=2011.
@@ -84,9 +88,9 @@ Friend Class frmSaimnZurnals_2018
 
 330:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "1").Value = CDate(DR1.Item("Datums"))
 
-340:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "2").Value = CStr(DR1.Item("DocName")) & " " & CStr(DR1.Item("Serija")) & " " & CStr(DR1.Item("DocNr"))
+340:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "2").Value = CStr(DR1.Item("DocName")) & " " & DR1.Item("Serija").ToString & " " & DR1.Item("DocNr").ToString
 
-350:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "3").Value = CStr(DR1.Item("Name")) & " " & CStr(DR1.Item("Vards"))
+350:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "3").Value = CStr(DR1.Item("Name")) & " " & DR1.Item("Vards").ToString
 
 360:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "4").Value = CStr(DR1.Item("Pamatojums"))
 
@@ -146,6 +150,7 @@ Friend Class frmSaimnZurnals_2018
 1110:       Loop
 
 1130:       IGrid1.EndUpdate()
+            Atjauno = False
 1131:       DR1.Close()
 
 1135:       Command1 = "SELECT Parskkonts FROM Parskats, Parskchild WHERE Parskats.ParskID = ParskChild.ParskID AND Parskveids = 1 AND Parskatkods = 204"
@@ -219,6 +224,8 @@ Friend Class frmSaimnZurnals_2018
 ' this method.
 ErrorHandler:
 9020:   Cursor = Cursors.Default
+        If DR1 IsNot Nothing AndAlso Not DR1.IsClosed Then DR1.Close()
+        If Atjauno Then IGrid1.EndUpdate()
 9030:   Kluda(Me.Name, "Sub Button2_Click", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
