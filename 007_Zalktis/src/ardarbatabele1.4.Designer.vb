@@ -31,7 +31,7 @@ Partial Public Class ardarbatabele1
         Me.TextBox28.Height = 0.1574803!
         Me.TextBox28.Left = 8.188981!
         Me.TextBox28.Name = "TextBox28"
-        Me.TextBox28.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 177"
+        Me.TextBox28.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
         Me.TextBox28.Text = "D291"
         Me.TextBox28.Top = 0.1574803!
         Me.TextBox28.Width = 0.2362208!
@@ -619,7 +619,7 @@ Partial Public Class ardarbatabele1
         Me.TextBox62.Height = 0.1574803!
         Me.TextBox62.Left = 8.18898!
         Me.TextBox62.Name = "TextBox62"
-        Me.TextBox62.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 177"
+        Me.TextBox62.Style = "font-size: 8.5pt; text-align: center; ddo-char-set: 186"
         Me.TextBox62.Text = "D292"
         Me.TextBox62.Top = 0.3149607!
         Me.TextBox62.Width = 0.2362208!
