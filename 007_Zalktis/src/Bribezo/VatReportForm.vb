@@ -24,7 +24,7 @@ Partial Friend Class VatReportForm
             Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11
                 ' Jet date literals are read as month/day/year. The month is padded to two digits,
                 ' so index 2 gives "03".
-                Nosaci = Nosaci & " AND Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+                Nosaci = Nosaci & " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
                 Nosaci = Nosaci & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/"
                 ' Day 0 of the following month is the last day of the chosen month, so the range
@@ -34,22 +34,22 @@ Partial Friend Class VatReportForm
                 Nosaci = Nosaci & DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
                 Nosaci = Nosaci & Gads & " 23:59:59 PM# "
             Case 12
-                Nosaci = Nosaci & " AND Datums > #01/01/" & Gads & " 00:00:00 AM# "
+                Nosaci = Nosaci & " AND Datums >= #01/01/" & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #03/31/" & Gads & " 23:59:59 PM# "
             Case 13
-                Nosaci = Nosaci & " AND Datums > #04/01/" & Gads & " 00:00:00 AM# "
+                Nosaci = Nosaci & " AND Datums >= #04/01/" & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #06/30/" & Gads & " 23:59:59 PM# "
             Case 14
-                Nosaci = Nosaci & " AND Datums > #07/01/" & Gads & " 00:00:00 AM# "
+                Nosaci = Nosaci & " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #09/30/" & Gads & " 23:59:59 PM# "
             Case 15
-                Nosaci = Nosaci & " AND Datums > #10/01/" & Gads & " 00:00:00 AM# "
+                Nosaci = Nosaci & " AND Datums >= #10/01/" & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
             Case 16
-                Nosaci = Nosaci & " AND Datums > #01/01/" & Gads & " 00:00:00 AM# "
+                Nosaci = Nosaci & " AND Datums >= #01/01/" & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #06/30/" & Gads & " 23:59:59 PM# "
             Case 17
-                Nosaci = Nosaci & " AND Datums > #07/01/" & Gads & " 00:00:00 AM# "
+                Nosaci = Nosaci & " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
                 Nosaci = Nosaci & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
             Case Else
                 ' This also catches -1, when no item is selected.
