@@ -128,6 +128,8 @@ Partial Friend Class VatReportForm
 ' line numbers. Unnumbered lines report the number above them.
 Label0:
 9580:   Cursor = Cursors.Default
+        If dr1 IsNot Nothing AndAlso Not dr1.IsClosed Then dr1.Close()
+        cmd5.Dispose()
 9590:   Zalktis_Citi.ErrorSystem.Kluda("frmpvn07", "AprekinatPVN1II", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
 
