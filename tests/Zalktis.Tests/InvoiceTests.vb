@@ -175,6 +175,26 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub AmountAfterDiscountTypedBesideAFreeLineGivesTheTotals()
+        ' Line 1 is free (discount 100 %); line 2's amount after discount is typed as 40:
+        ' 40.00 net, 8.40 VAT at 21 %, 48.40 in all.
+        Dim f = Atvērt(New Frmrekins())
+        Aizpildīt(f, {New Decimal() {2D, 50D}, New Decimal() {1D, 30D}})
+        Labot(f, f.IGrid1, 0, "Atlaide", 100D)
+        Labot(f, f.IGrid1, 1, "SummaVAL", 40D)
+        Assert.Equal(40D, CDec(f.IGrid1.Cells(1, "Summa").Value))
+        Assert.Equal({40D, 8.4D, 48.4D}, {CDec(f.IGrid2.Cells(1, "SummaVAL").Value), CDec(f.IGrid2.Cells(2, "SummaVAL").Value), CDec(f.IGrid2.Cells(3, "SummaVAL").Value)})
+        Assert.Empty(Ziņas.Teksti)
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceWithNoVatRateSetTakesTheDefault21Percent()
+        DatuIevade.SetAtslega("PVNlikme", "")
+        Dim id = Rēķins("R-1", {1D, 100D})
+        Assert.Equal(21D, CDec(DAL.SelectScalar("tests", "SELECT SummaLVL FROM Hronokont WHERE Tips = 3 AND DKonts = '2310' AND KKonts = '5721' AND HronoID = " & id)))
+    End Sub
+
+    <Fact>
     Public Sub UniversalInvoiceKeepsAVatLineForEachRateAndPrintsThem()
         Dim f = Atvērt(New frmunirekins())
         f.DateTimePicker1.Value = Datums
