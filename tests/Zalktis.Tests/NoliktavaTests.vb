@@ -135,6 +135,20 @@ Public Class NoliktavaTests
     End Sub
 
     <Fact>
+    Public Sub WaybillWritesOneCentInTheSingular()
+        ' 1 at 1.00 with 21 % VAT: 1.21 in all, in words "... 21 cents" (template 4, arpavad11).
+        Dim pz15 = Atvert(New frmpz15)
+        pz15.Text2.Text = "IZ-2"
+        pz15.cbx_Customer.SelectedValue = Pircejs
+        pz15.cbx_PrintTemplates.SelectedIndex = 1
+        Ievadit(pz15.IGrid1, 0, "Nosaukums", "Galds")
+        Ievadit(pz15.IGrid1, 0, "Daudzums", "1")
+        Ievadit(pz15.IGrid1, 0, "Cena", "1")
+        pz15.btn_Print.PerformClick()
+        Assert.Contains(Priekšskats(), Function(x) x.EndsWith(" 21 cents"))
+    End Sub
+
+    <Fact>
     Public Sub SavedReceiptIsInTheJournalAndTheDocumentList()
         Sanemt("IP-2")
         ' The saved receipt leaves an empty new one behind, its totals with it.
