@@ -435,6 +435,20 @@ Public Class AlgaTests
     End Sub
 
     <Fact>
+    Public Sub TimesheetSavedAgainKeepsItsRows()
+        Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
+        Dim f = Atvērt(Formas.frmalgastabelej1)
+        f.DateTimePicker1.Value = Marts
+        f.Jauns()
+        f.Text1.Text = "T-03"
+        Dim tabula = f.Saglabat()
+        f.IGrid1.Cells(0, "3").Value = "0"
+        Assert.Equal(tabula, f.Saglabat())
+        Assert.Equal(tabula, f.Saglabat())
+        Assert.Equal(5, Skaits("SELECT COUNT(*) FROM Darbatabele WHERE DarbatabelessarakstsID = " & tabula))
+    End Sub
+
+    <Fact>
     Public Sub TimesheetDayTypedWithADecimalCommaGivesThePayrollItsHalfHour()
         InTheUsersCulture(
             Sub()
