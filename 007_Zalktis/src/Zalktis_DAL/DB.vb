@@ -59,6 +59,7 @@ Namespace Zalktis_DAL
         ''' </summary>
         Friend Shared Function DabutPersonalInfo(ByVal PersonalID As Integer) As PersonalInfo
             Dim Atgriezam As New PersonalInfo
+            Dim datareader As OleDbDataReader = Nothing
             Try
 20:
                 Using cmdi As New System.Data.OleDb.OleDbCommand("", DBcnn)
@@ -67,7 +68,7 @@ Namespace Zalktis_DAL
 30:
                         .CommandText = "SELECT * FROM Personal WHERE PersonalID  = " & PersonalID
 31:
-                        Dim datareader As OleDbDataReader = cmdi.ExecuteReader
+                        datareader = cmdi.ExecuteReader
 40:
                         If datareader.Read Then
 50:
@@ -124,6 +125,7 @@ Namespace Zalktis_DAL
                 End Using
                 Return Atgriezam
             Catch ex As Exception
+                If datareader IsNot Nothing AndAlso Not datareader.IsClosed Then datareader.Close()
                 Logs.WriterExceptionLogRecord(ex, "DabutPersonalInfo.PersonalID:" & PersonalID, Logs.Channels.FileDbPaz)
                 Return Nothing
             End Try
