@@ -23,8 +23,8 @@ Public Class Logs
     Public Shared Sub WriterExceptionLogRecord(ByVal ex As Exception, Optional ByVal Message As String = "", Optional ByVal Kanals As Channels = Channels.File_Db_Paz)
         Dim logData As New ExceptionData
 
-        ' Any exception in this block ends the method quietly, so a failing detail lookup also
-        ' skips the message box, the file write and the web post.
+        ' An exception while gathering details stops the gathering, and the report is still shown,
+        ' logged and sent with the details collected so far.
         Try
             logData.Datums = Now
             logData.App = My.Application.Info.AssemblyName
@@ -84,7 +84,10 @@ Public Class Logs
             logData.NumericFormat = Format(0, "0.00") & "; " & FormatCurrency(0) & ", " & (1).ToString("0.00") & ", " & (1).ToString("C")
             logData.MachineID = Zalktis_C.Citi.Dažādi.GetMachineGuid()
             logData.IP = ""
+        Catch
+        End Try
 
+        Try
             'Teksta veidošana ziņojumam par kļūdu
             Dim KluduTeksts As String = "Programmas kļūdu paziņojums:" & Environment.NewLine & Environment.NewLine
             ' The "o" round-trip format comes from a second Now call, so it can differ slightly
