@@ -114,6 +114,7 @@ Public Class Logs
                 Dim frm As New frmzinojums
                 frm.Text1.Text = pazinojums
                 frm.ShowDialog()
+                frm.Dispose()
             End If
 
             If Kanals = Channels.FileDbSyspaz Then
