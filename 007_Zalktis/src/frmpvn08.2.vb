@@ -61,7 +61,7 @@ Partial Friend Class frmpvn08
                     Case 0 To 11
                         ' The index plus one is the month number. The literal is built in
                         ' #MM/DD/YYYY# order.
-                        SQLDateFrom = " AND Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+                        SQLDateFrom = " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
                         SQLDateFrom = SQLDateFrom & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         ' DateSerial with day 0 of the next month gives the last day of the
                         ' selected month. For index 1 in 2024 this is DateSerial(2024, 3, 0),
@@ -71,23 +71,23 @@ Partial Friend Class frmpvn08
                         SQLDateFrom = SQLDateFrom & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                         ' Ceturksnis
                     Case 12
-                        SQLDateFrom = " AND Datums > #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+                        SQLDateFrom = " AND Datums >= #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #03/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                     Case 13
-                        SQLDateFrom = " AND Datums > #04/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+                        SQLDateFrom = " AND Datums >= #04/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #06/30/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                     Case 14
-                        SQLDateFrom = " AND Datums > #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+                        SQLDateFrom = " AND Datums >= #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #09/30/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                     Case 15
-                        SQLDateFrom = " AND Datums > #10/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+                        SQLDateFrom = " AND Datums >= #10/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #12/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                         ' Puse
                     Case 16
-                        SQLDateFrom = " AND Datums > #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+                        SQLDateFrom = " AND Datums >= #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #06/30/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                     Case 17
-                        SQLDateFrom = " AND Datums > #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+                        SQLDateFrom = " AND Datums >= #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #12/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
                     ' SQLDateFrom stays empty here, so the queries below run with no date
                     ' condition.

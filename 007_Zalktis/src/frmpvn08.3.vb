@@ -103,7 +103,7 @@ Partial Class frmpvn08
                     ' no per-month table is needed. The # literals are written month first, in
                     ' the order Jet SQL reads them.
                     Case 0 To 11
-72:                         _SQL = " And Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+72:                         _SQL = " And Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
 73:                         _SQL = _SQL & _Gads & " 00:00:00 AM# "
 74:                         _SQL = _SQL & " And Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(CInt(Val(ComboBox1.Text)), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
 75:                         _SQL = _SQL & _Gads & " 23:59:59 PM# "
@@ -111,27 +111,27 @@ Partial Class frmpvn08
                     ' Indexes 12 to 15 are quarters and 16 to 17 are half-years, with fixed
                     ' first and last days.
                     Case 12
-77:                         _SQL = " And Datums > #01/01/" & _Gads & " 00:00:00 AM# "
+77:                         _SQL = " And Datums >= #01/01/" & _Gads & " 00:00:00 AM# "
 78:                         _SQL = _SQL & " And Datums < #03/31/" & _Gads & " 23:59:59 PM# "
 79:
                     Case 13
-80:                         _SQL = " And Datums > #04/01/" & _Gads & " 00:00:00 AM# "
+80:                         _SQL = " And Datums >= #04/01/" & _Gads & " 00:00:00 AM# "
 81:                         _SQL = _SQL & " And Datums < #06/30/" & _Gads & " 23:59:59 PM# "
 82:
                     Case 14
-83:                         _SQL = " And Datums > #07/01/" & _Gads & " 00:00:00 AM# "
+83:                         _SQL = " And Datums >= #07/01/" & _Gads & " 00:00:00 AM# "
 84:                         _SQL = _SQL & " And Datums < #09/30/" & _Gads & " 23:59:59 PM# "
 85:
                     Case 15
-86:                         _SQL = " And Datums > #10/01/" & _Gads & " 00:00:00 AM# "
+86:                         _SQL = " And Datums >= #10/01/" & _Gads & " 00:00:00 AM# "
 87:                         _SQL = _SQL & " And Datums < #12/31/" & _Gads & " 23:59:59 PM# "
 88:
                     Case 16
-89:                         _SQL = " And Datums > #01/01/" & _Gads & " 00:00:00 AM# "
+89:                         _SQL = " And Datums >= #01/01/" & _Gads & " 00:00:00 AM# "
 90:                         _SQL = _SQL & " And Datums < #06/30/" & _Gads & " 23:59:59 PM# "
 91:
                     Case 17
-92:                         _SQL = " And Datums > #07/01/" & _Gads & " 00:00:00 AM# "
+92:                         _SQL = " And Datums >= #07/01/" & _Gads & " 00:00:00 AM# "
 93:                         _SQL = _SQL & " And Datums < #12/31/" & _Gads & " 23:59:59 PM# "
 94:
                     ' The message does not stop the method. _SQL keeps its empty start value,

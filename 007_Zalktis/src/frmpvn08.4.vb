@@ -78,35 +78,35 @@ ErrorHandler:
             ' Month is index plus one. Day 0 of the next month is the last day of this one, so
             ' index 1 in 2024 gives 29.
             Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11
-200:            DatumParbaude = " And Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+200:            DatumParbaude = " And Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
 210:            DatumParbaude = DatumParbaude & Gads & " 00:00:00 AM# "
 220:            DatumParbaude = DatumParbaude & " And Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(CInt(Val(ComboBox1.Text)), (ComboBox2.SelectedIndex + 1) + 1, 0).Day.ToString("00") & "/"
 230:            DatumParbaude = DatumParbaude & Gads & " 23:59:59 PM# "
 240:
             ' Quarters use fixed end days, so leap years do not matter here.
             Case 12
-250:            DatumParbaude = " And Datums > #01/01/" & Gads & " 00:00:00 AM# "
+250:            DatumParbaude = " And Datums >= #01/01/" & Gads & " 00:00:00 AM# "
 260:            DatumParbaude = DatumParbaude & " And Datums < #03/31/" & Gads & " 23:59:59 PM# "
 270:
             Case 13
-280:            DatumParbaude = " And Datums > #04/01/" & Gads & " 00:00:00 AM# "
+280:            DatumParbaude = " And Datums >= #04/01/" & Gads & " 00:00:00 AM# "
 290:            DatumParbaude = DatumParbaude & " And Datums < #06/30/" & Gads & " 23:59:59 PM# "
 300:
             Case 14
-310:            DatumParbaude = " And Datums > #07/01/" & Gads & " 00:00:00 AM# "
+310:            DatumParbaude = " And Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 320:            DatumParbaude = DatumParbaude & " And Datums < #09/30/" & Gads & " 23:59:59 PM# "
 330:
             Case 15
-340:            DatumParbaude = " And Datums > #10/01/" & Gads & " 00:00:00 AM# "
+340:            DatumParbaude = " And Datums >= #10/01/" & Gads & " 00:00:00 AM# "
 350:            DatumParbaude = DatumParbaude & " And Datums < #12/31/" & Gads & " 23:59:59 PM# "
 360:
             ' Half-years span two quarters each.
             Case 16
-370:            DatumParbaude = " And Datums > #01/01/" & Gads & " 00:00:00 AM# "
+370:            DatumParbaude = " And Datums >= #01/01/" & Gads & " 00:00:00 AM# "
 380:            DatumParbaude = DatumParbaude & " And Datums < #06/30/" & Gads & " 23:59:59 PM# "
 390:
             Case 17
-400:            DatumParbaude = " And Datums > #07/01/" & Gads & " 00:00:00 AM# "
+400:            DatumParbaude = " And Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 410:            DatumParbaude = DatumParbaude & " And Datums < #12/31/" & Gads & " 23:59:59 PM# "
 420:
             ' DatumParbaude stays empty, so the query still runs over all dates.

@@ -118,7 +118,7 @@ Partial Friend Class frmpvn08
                         ' day comes from DateSerial with day 0 of the following month, which is
                         ' the last day of the chosen month. Example: for index 1, month 3 day 0
                         ' gives 28 or 29.
-                        Konts = " AND Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+                        Konts = " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
 81:                     Konts = Konts & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 82:                     Konts = Konts & " AND Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
 83:                     Konts = Konts & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
@@ -126,27 +126,27 @@ Partial Friend Class frmpvn08
                     ' Indexes 12 to 15 are quarters and 16 to 17 are half-years. Their end days
                     ' are fixed because none of them ends in February.
                     Case 12
-85:                     Konts = " AND Datums > #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+85:                     Konts = " AND Datums >= #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 86:                     Konts = Konts & " AND Datums < #03/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
 87:
                     Case 13
-88:                     Konts = " AND Datums > #04/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+88:                     Konts = " AND Datums >= #04/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 89:                     Konts = Konts & " AND Datums < #06/30/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
 90:
                     Case 14
-91:                     Konts = " AND Datums > #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+91:                     Konts = " AND Datums >= #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 92:                     Konts = Konts & " AND Datums < #09/30/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
 93:
                     Case 15
-94:                     Konts = " AND Datums > #10/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+94:                     Konts = " AND Datums >= #10/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 95:                     Konts = Konts & " AND Datums < #12/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
 96:
                     Case 16
-97:                     Konts = " AND Datums > #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+97:                     Konts = " AND Datums >= #01/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 98:                     Konts = Konts & " AND Datums < #06/30/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
 99:
                     Case 17
-100:                    Konts = " AND Datums > #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
+100:                    Konts = " AND Datums >= #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
 101:                    Konts = Konts & " AND Datums < #12/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
 102:
                     Case Else

@@ -142,7 +142,7 @@ Partial Class frmpvn09
                     Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11
                         ' Jet date literals between # signs are read month first, so the month
                         ' is written before the day here and in every case below.
-                        n = " AND Datums > #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+                        n = " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
 81:                         n = n & Gads & " 00:00:00 AM# "
 82:                         n = n & " AND Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(CInt(Val(ComboBox1.Text)), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
 83:                         n = n & Gads & " 23:59:59 PM# "
@@ -150,29 +150,29 @@ Partial Class frmpvn09
                     ' Indices 12 to 15 are the quarters. Their start and end days are fixed,
                     ' so no DateSerial is needed.
                     Case 12
-85:                         n = " AND Datums > #01/01/" & Gads & " 00:00:00 AM# "
+85:                         n = " AND Datums >= #01/01/" & Gads & " 00:00:00 AM# "
 86:                         n = n & " AND Datums < #03/31/" & Gads & " 23:59:59 PM# "
 87:
                     Case 13
-88:                         n = " AND Datums > #04/01/" & Gads & " 00:00:00 AM# "
+88:                         n = " AND Datums >= #04/01/" & Gads & " 00:00:00 AM# "
 89:                         n = n & " AND Datums < #06/30/" & Gads & " 23:59:59 PM# "
 90:
                     Case 14
-91:                         n = " AND Datums > #07/01/" & Gads & " 00:00:00 AM# "
+91:                         n = " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 92:                         n = n & " AND Datums < #09/30/" & Gads & " 23:59:59 PM# "
 93:
                     Case 15
-94:                         n = " AND Datums > #10/01/" & Gads & " 00:00:00 AM# "
+94:                         n = " AND Datums >= #10/01/" & Gads & " 00:00:00 AM# "
 95:                         n = n & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
 96:
                     ' Indices 16 and 17 are the half-years, January to June and July to
                     ' December.
                     Case 16
-97:                         n = " AND Datums > #01/01/" & Gads & " 00:00:00 AM# "
+97:                         n = " AND Datums >= #01/01/" & Gads & " 00:00:00 AM# "
 98:                         n = n & " AND Datums < #06/30/" & Gads & " 23:59:59 PM# "
 99:
                     Case 17
-100:                        n = " AND Datums > #07/01/" & Gads & " 00:00:00 AM# "
+100:                        n = " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 101:                        n = n & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
 102:
                     Case Else

@@ -47,7 +47,7 @@ Partial Class frmpvn09
                     Case 0 To 11  ' // 1 To 12
 
                         ' Dates are written month first, as the # date literal reads them.
-                        mekletajs = " AND Datums > #" & CInt(ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+                        mekletajs = " AND Datums >= #" & CInt(ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
                         mekletajs = mekletajs & gads & " 00:00:00 AM# "
                         ' Day 0 of the following month is the last day of the chosen month. For
                         ' example, index 1 (February) in a leap year gives 29. For index 11, month
@@ -57,32 +57,32 @@ Partial Class frmpvn09
 
                     Case 12 ' (1k)
 
-                        mekletajs = " AND Datums > #" & "01/01/" & gads & " 00:00:00 AM# "
+                        mekletajs = " AND Datums >= #" & "01/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "03/31/" & gads & " 23:59:59 PM# "
 
                     Case 13 ' (2k)
 
-                        mekletajs = " AND Datums > #" & "04/01/" & gads & " 00:00:00 AM# "
+                        mekletajs = " AND Datums >= #" & "04/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "06/30/" & gads & " 23:59:59 PM# "
 
                     Case 14 ' (3k)
 
-                        mekletajs = " AND Datums > #" & "07/01/" & gads & " 00:00:00 AM# "
+                        mekletajs = " AND Datums >= #" & "07/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "09/30/" & gads & " 23:59:59 PM# "
 
                     Case 15 ' (4k)
 
-                        mekletajs = " AND Datums > #" & "10/01/" & gads & " 00:00:00 AM# "
+                        mekletajs = " AND Datums >= #" & "10/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "12/31/" & gads & " 23:59:59 PM# "
 
                     Case 16 ' (1-2k)
 
-                        mekletajs = " AND Datums > #" & "01/01/" & gads & " 00:00:00 AM# "
+                        mekletajs = " AND Datums >= #" & "01/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "06/30/" & gads & " 23:59:59 PM# "
 
                     Case 17 ' (3-4k)
 
-                        mekletajs = " AND Datums > #" & "07/01/" & gads & " 00:00:00 AM# "
+                        mekletajs = " AND Datums >= #" & "07/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "12/31/" & gads & " 23:59:59 PM# "
 
                     ' An empty selection (index -1) also ends up here. mekletajs then stays empty,

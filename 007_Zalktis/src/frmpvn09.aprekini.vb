@@ -92,7 +92,7 @@ Partial Class frmpvn09
                     ' Index 11 gives DateSerial(year, 13, 0), which is 31 December. Dates are
                     ' written month first, as Access SQL reads #...# literals.
                     Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11
-72:                     DatuNosac = " And Datums > #" + (ComboBox2.SelectedIndex + 1).ToString("00") + "/01/"
+72:                     DatuNosac = " And Datums >= #" + (ComboBox2.SelectedIndex + 1).ToString("00") + "/01/"
 73:                     DatuNosac = DatuNosac + Gads + " 00:00:00 AM# "
 74:                     DatuNosac = DatuNosac + " And Datums < #" + (ComboBox2.SelectedIndex + 1).ToString("00") + "/" + DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") + "/"
 75:                     DatuNosac = DatuNosac + Gads + " 23:59:59 PM# "
@@ -100,22 +100,22 @@ Partial Class frmpvn09
                     ' ComboBox2's items must keep the order of twelve months, four quarters, two
                     ' half-years.
                     Case 12
-77:                     DatuNosac = " And Datums > #01/01/" + Gads + " 00:00:00 AM# "
+77:                     DatuNosac = " And Datums >= #01/01/" + Gads + " 00:00:00 AM# "
 78:                     DatuNosac = DatuNosac + " And Datums < #03/31/" + Gads + " 23:59:59 PM# "
                     Case 13
-80:                     DatuNosac = " And Datums > #04/01/" + Gads + " 00:00:00 AM# "
+80:                     DatuNosac = " And Datums >= #04/01/" + Gads + " 00:00:00 AM# "
 81:                     DatuNosac = DatuNosac + " And Datums < #06/30/" + Gads + " 23:59:59 PM# "
                     Case 14
-83:                     DatuNosac = " And Datums > #07/01/" + Gads + " 00:00:00 AM# "
+83:                     DatuNosac = " And Datums >= #07/01/" + Gads + " 00:00:00 AM# "
 84:                     DatuNosac = DatuNosac + " And Datums < #09/30/" + Gads + " 23:59:59 PM# "
                     Case 15
-86:                     DatuNosac = " And Datums > #10/01/" + Gads + " 00:00:00 AM# "
+86:                     DatuNosac = " And Datums >= #10/01/" + Gads + " 00:00:00 AM# "
 87:                     DatuNosac = DatuNosac + " And Datums < #12/31/" + Gads + " 23:59:59 PM# "
                     Case 16
-89:                     DatuNosac = " And Datums > #01/01/" + Gads + " 00:00:00 AM# "
+89:                     DatuNosac = " And Datums >= #01/01/" + Gads + " 00:00:00 AM# "
 90:                     DatuNosac = DatuNosac + " And Datums < #06/30/" + Gads + " 23:59:59 PM# "
                     Case 17
-92:                     DatuNosac = " And Datums > #07/01/" + Gads + " 00:00:00 AM# "
+92:                     DatuNosac = " And Datums >= #07/01/" + Gads + " 00:00:00 AM# "
 93:                     DatuNosac = DatuNosac + " And Datums < #12/31/" + Gads + " 23:59:59 PM# "
                     Case Else
 95:                     MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
