@@ -76,8 +76,8 @@
     Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
     Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
     Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-    Me.TableLayoutPanel1.Controls.Add(Me.Button1, 0, 0)
-    Me.TableLayoutPanel1.Controls.Add(Me.Button8, 0, 0)
+    Me.TableLayoutPanel1.Controls.Add(Me.Button1, 2, 0)
+    Me.TableLayoutPanel1.Controls.Add(Me.Button8, 1, 0)
     Me.TableLayoutPanel1.Controls.Add(Me.Button7, 0, 0)
     Me.TableLayoutPanel1.Location = New System.Drawing.Point(4, 480)
     Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
