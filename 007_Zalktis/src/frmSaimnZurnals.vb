@@ -27,6 +27,8 @@ Friend Class frmSaimnZurnals
 31:     Dim sqldatums2 As Date
 32:     Dim sSQL1, sSQL2 As String
 33:     Dim Summa As Decimal
+        Dim reader As OleDbDataReader = Nothing
+        Dim Atjauno As Boolean = False
         ' First day of the chosen month. It is both the SQL filter and the date passed to Saldoapr
         ' for the opening fund balances. The SQL compares the month as two-digit text, which is
         ' why it is formatted "00": '09' <= '10' holds as text only with the leading zero. An
@@ -64,15 +66,17 @@ Friend Class frmSaimnZurnals
 265:    sSQL1 = sSQL1 + Aprekinatsub1(11, "DKonts", "R21") + ", "
 266:    sSQL1 = sSQL1 + Aprekinatsub1(12, "DKonts", "R22") + ", "
 267:    sSQL1 = sSQL1 + Aprekinatsub1(13, "DKonts", "R23")
+        Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
 300:    sSQL1 = sSQL1 & " FROM Hrono, Hronokont, Personal WHERE Hrono.HronoID = Hronokont.HronoID AND FORMAT(Datums,'YYYY') = '" & sqldatums2.Year & "' AND FORMAT(Datums,'MM') <= '" & sqldatums2.Month.ToString("00") & "' AND Kontets = 1 AND Hrono.PersonalID = Personal.PersonalID GROUP BY Hrono.HronoID, Datums, Name, Vards, PvnNr, Pamatojums, Hrono.Rezerve1, Docnr, DocName, Kontets ORDER BY Datums, Hrono.HronoID"
 
         '-------------------------------------------------------------------------------------------------------------------------
 301:    IGrid1.BeginUpdate()
+        Atjauno = True
         '-------------------------------------------------------------------------------------------------------------------------
         '(1) Sagatavo un izpilda SQL komandu
 303:    SqlCmd.CommandText = sSQL1
-304:    Dim reader As OleDbDataReader = SqlCmd.ExecuteReader()
+304:    reader = SqlCmd.ExecuteReader()
 310:    Do While reader.Read
             'Parādam tikai tos žurnāla ierakstus kuri ir ar skaitliskām summām
 311:        If System.Math.Abs(CDec(reader.Item("R7"))) + System.Math.Abs(CDec(reader.Item("R8"))) + System.Math.Abs(CDec(reader.Item("R9"))) + System.Math.Abs(CDec(reader.Item("R10"))) + System.Math.Abs(CDec(reader.Item("R11"))) + System.Math.Abs(CDec(reader.Item("R12"))) + _
@@ -90,8 +94,8 @@ Friend Class frmSaimnZurnals
 
 329:                IGrid1.Cells(IGrid1.Rows.Count - 1, 0).Value = CDec(i)
 330:                IGrid1.Cells(IGrid1.Rows.Count - 1, 1).Value = CDate(reader.Item("Datums"))
-340:                IGrid1.Cells(IGrid1.Rows.Count - 1, 2).Value = CStr(reader.Item("DocName")) & " " & CStr(reader.Item("Serija")) & " " & CStr(reader.Item("DocNr"))
-350:                IGrid1.Cells(IGrid1.Rows.Count - 1, 3).Value = CStr(reader.Item("Name")) & " " & CStr(reader.Item("Vards"))
+340:                IGrid1.Cells(IGrid1.Rows.Count - 1, 2).Value = CStr(reader.Item("DocName")) & " " & reader.Item("Serija").ToString & " " & reader.Item("DocNr").ToString
+350:                IGrid1.Cells(IGrid1.Rows.Count - 1, 3).Value = CStr(reader.Item("Name")) & " " & reader.Item("Vards").ToString
 360:                IGrid1.Cells(IGrid1.Rows.Count - 1, 4).Value = CStr(reader.Item("Pamatojums"))
 370:                IGrid1.Cells(IGrid1.Rows.Count - 1, 5).Value = CStr(reader.Item("HronoID"))
 380:                IGrid1.Cells(IGrid1.Rows.Count - 1, 6).Value = CDec(reader.Item("R7"))
@@ -138,6 +142,7 @@ Friend Class frmSaimnZurnals
 1110:   Loop
 
 1130:   IGrid1.EndUpdate()
+        Atjauno = False
 1131:   reader.Close()
 
         '------------------------------------------------------------------------------------------------------------
@@ -209,6 +214,8 @@ Friend Class frmSaimnZurnals
 ' already written stay in the grid.
 ErrorHandler:
 9020:   Me.Cursor = System.Windows.Forms.Cursors.Default
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+        If Atjauno Then IGrid1.EndUpdate()
         '----------------------------------------------------------------------------------------------------
 9030:   ErrorSystem.Kluda(Me.Name, "Sub Command1_Click", Erl(), Err.Number, Err.Source, Err.Description)
         '----------------------------------------------------------------------------------------------------'
