@@ -10,6 +10,8 @@ Friend Class frmSaimnZurnals_2022
     Dim DPeriods As New Date(CInt(CBgads.Text), Zalktis_Citi.ComboIeraksts.IegūtComboIerakstsID(CBmenesis), 1)
     Dim DateText2 As String
     Dim SqlR As String
+    Dim Rs As OleDb.OleDbDataReader = Nothing
+    Dim Atjauno As Boolean = False
 
     Cursor = Cursors.WaitCursor
     '==================================================================
@@ -56,6 +58,7 @@ Friend Class frmSaimnZurnals_2022
       DateText2 = DateText2 + Aprekinatsub1(11, "DKonts", "R21") + ", "
       DateText2 = DateText2 + Aprekinatsub1(12, "DKonts", "R22") + ", "
       DateText2 = DateText2 + Aprekinatsub1(13, "DKonts", "R23")
+      Cursor = Cursors.WaitCursor
       ' Income and expense entries come from January up to the chosen month, and each is one row
       ' per entry. The MM test is a text comparison that works because months are zero-padded: for
       ' March, '01' to '03' pass and '10' does not.
@@ -72,9 +75,10 @@ Friend Class frmSaimnZurnals_2022
 
       ' Painting is held back while rows are added.
       IGrid1.BeginUpdate()
+      Atjauno = True
 
       CMD.CommandText = SqlR
-      Dim Rs As OleDb.OleDbDataReader = CMD.ExecuteReader
+      Rs = CMD.ExecuteReader
       While (Rs.Read())
         ' Entries with no amount in any reported column are skipped and get no number. Absolute
         ' values are added so amounts of opposite sign cannot cancel to zero.
@@ -157,6 +161,7 @@ Friend Class frmSaimnZurnals_2022
       End While
 
       IGrid1.EndUpdate()
+      Atjauno = False
       Rs.Close()
       '=====
 
@@ -244,6 +249,8 @@ Friend Class frmSaimnZurnals_2022
     Exit Sub
 Errors:
     Cursor = Cursors.Default
+    If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+    If Atjauno Then IGrid1.EndUpdate()
     Zalktis_Citi.ErrorSystem.Kluda(Name, "Sub Command1_Click", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
     Err.Clear()
   End Sub
