@@ -282,6 +282,21 @@ Public Class ImportTests
         Assert.Equal({"", "Galds", "PVN 21%"}, f.Dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Product name").Value)))
     End Sub
 
+    <Fact>
+    Public Sub MozelloOrderWithANewCompanyIdFindsTheCustomerByItsVatId()
+        Iestatīt(Formas.frmDatuImportsNoMozelloUzstadijumi, "2310", "6110", "2310", "5721", "2310", "6120", "Mozello pasūtījums")
+        Dim f = Atvērt(Formas.frmDatuImportsNoMozello)
+        Fails("mozello.csv", """Order ID"",""Created at"",""Currency"",""Name"",""Company ID"",""VAT ID"",""Payment method"",""Payment reference"",""Discount Code"",""Shipping address"",""Total"",""Product name"",""Product quantity"",""Product price"",""Product SKU""" & vbLf &
+                             """M-2"",""2024-03-06"",""EUR"",""SIA Pircējs"",""40000000009"",""LV40000000002"",""Karte"",""124"","""",""Tirgus 5, Rīga"",""12.10"","""","""","""",""""" & vbLf &
+                             """M-2"","""",""EUR"","""","""","""","""","""","""","""","""",""Krēsls"",""1"",""12.10"",""K1""" & vbLf &
+                             """M-2"","""",""EUR"","""","""","""","""","""","""","""","""",""PVN 21%"",""1"",""2.10"",""""" & vbLf)
+        f.Button1.PerformClick()
+        f.Button2.PerformClick()
+        Assert.Equal("Iegrāmatošana ir pabeigta ar 1 grāmatojumiem!", Zinas.Teksti.Last())
+        Assert.Equal(Klients, CInt(DAL.SelectScalar("tests", "SELECT PersonalID FROM Hrono WHERE Docnr = 'M-2'")))
+        Assert.Equal(2, Skaits("SELECT COUNT(*) FROM Personal"))
+    End Sub
+
     Private Const CostPocketFails As String = "<E_Invoice><Header><Date>2024-03-07</Date><Version>1.2</Version></Header>" &
         "<XDocs><XDoc><RowNo>1</RowNo><IssuedDate>2024-03-07</IssuedDate><DocumentNumber>CP-1</DocumentNumber><SupplierName>SIA Degviela</SupplierName>" &
         "<SupplierRegCode>40000000005</SupplierRegCode><SupplierVATNumber>LV40000000005</SupplierVATNumber></XDoc></XDocs>" &
