@@ -154,6 +154,22 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceListWithQuantitiesTotalsEachProductOnItsOwn()
+        Rēķins("R-1", {2D, 50D}, {1D, 30D})
+        Dim s = Atvērt(New frmreksaraksti())
+        s.DateTimePicker1.Value = Datums.AddDays(-1)
+        s.DateTimePicker2.Value = Datums.AddDays(1)
+        s.Command4.PerformClick()
+        s.Menu_RekSarArDaudzumiem.PerformClick()
+        ' Each product's footer (amount, quantity) follows its one line: 2 x 50, then 1 x 30.
+        Dim teksti = Izdruka(Priekšskatījums())
+        Dim kājene = Function(prece As String) teksti.Skip(teksti.IndexOf("Pr./Pak.nosaukums:" & prece) + 9).Take(2)
+        Assert.Equal({Summa(100D), "2"}, kājene("Pakalpojums 1"))
+        Assert.Equal({Summa(30D), "1"}, kājene("Pakalpojums 2"))
+        Assert.Empty(Ziņas.Teksti)
+    End Sub
+
+    <Fact>
     Public Sub PurchaseInvoicePostsTheCostAndItsVatAgainstTheCreditor()
         DatuIevade.AddAccount("5310", "Parādi piegādātājiem", "EUR", 1, 0, "", "", 0, 0, 1)
         DatuIevade.AddAccount("7550", "Pakalpojumu izdevumi", "EUR", 1, 0, "", "", 0, 0, 1)
