@@ -330,7 +330,7 @@ Partial Public Class arrekins1
         '
 3830:
 3840:   If VecākForma.cb_PrintTemplate.SelectedIndex = 6 And VecākForma.DateTimePicker1.Value.ToString("yyyyMM") < "201110" Then
-3850:       Label96.Text = "APMAKSAI SUMMA: " & "(" & Format(VecākForma.IGrid2.Cells(1, "SummaVAL").Value, "0.00") & " Ls)" & " " & Zalktis_Citi.Dažādi.CipariToTekstsLv(VecākForma.IGrid2.Cells(1, "SummaVAL").Value) & " lati " & Format((CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value) - Int(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value))) * 100, "00") & " santīmi"
+3850:       Label96.Text = "APMAKSAI SUMMA: " & "(" & Format(VecākForma.IGrid2.Cells(1, "SummaVAL").Value, "0.00") & " Ls)" & " " & Zalktis_Citi.Dažādi.CipariToTekstsLv(VecākForma.IGrid2.Cells(1, "SummaVAL").Value) & " lati " & Format(Math.Abs(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value) - Fix(CDec(VecākForma.IGrid2.Cells(1, "SummaVAL").Value))) * 100, "00") & " santīmi"
 3860:   End If
         '
 4300:
