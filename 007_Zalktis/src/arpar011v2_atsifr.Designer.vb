@@ -322,7 +322,7 @@ Partial Public Class arpar011v2_atsifr
         Me.TextBox6.OutputFormat = "0.00"
         Me.TextBox6.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.TextBox6.SummaryGroup = "GroupHeader1"
-        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox6.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
         Me.TextBox6.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox6.Text = "Summa"
         Me.TextBox6.Top = 0.03937008!
@@ -337,7 +337,7 @@ Partial Public Class arpar011v2_atsifr
         Me.TextBox9.OutputFormat = "0.00"
         Me.TextBox9.Style = "font-size: 9pt; text-align: right; ddo-char-set: 186"
         Me.TextBox9.SummaryGroup = "GroupHeader1"
-        Me.TextBox9.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.All
+        Me.TextBox9.SummaryRunning = GrapeCity.ActiveReports.SectionReportModel.SummaryRunning.None
         Me.TextBox9.SummaryType = GrapeCity.ActiveReports.SectionReportModel.SummaryType.SubTotal
         Me.TextBox9.Text = "Summa1"
         Me.TextBox9.Top = 0.03937008!
