@@ -92,6 +92,23 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub CashBookListsEveryDocumentOfABusyPeriod()
+        For n As Integer = 1 To 502
+            Grāmatot(New Date(2025, 8, 1 + n Mod 28), "2610", "6110", 1D, "Ieņēmumi " & n)
+        Next
+        Dim kase = Atvērt(Formas.frmkasear)
+        kase.Combo1.SelectedIndex = kase.KontsSarakstsPieCombo1.IndexOf("2610")
+        kase.DateTimePicker1.Value = New Date(2025, 8, 1)
+        kase.DateTimePicker2.Value = New Date(2025, 8, 31)
+        Dim grāmata As New arkase
+        Using zinas As New Dialogi
+            grāmata.Run()
+            Assert.Empty(zinas.Teksti)
+        End Using
+        Assert.Equal(502, DokumentaTeksti(grāmata).FindAll(Function(t) t = "6110-1.00").Count)
+    End Sub
+
+    <Fact>
     Public Sub OrdersRegisterListsOnlyTheChosenKindOfOrder()
         Orderis(4, "2610", New Date(2025, 3, 5), "KIEO-7", "2310", 12.5D)
         Orderis(5, "2610", New Date(2025, 3, 6), "KIZO-7", "5310", 4D)
