@@ -166,6 +166,7 @@ Exitsub:
 Kluda:
 9010:   ErrorSystem.Kluda("arpar001v2_atsifr", "arpar01_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If MyReader2 IsNot Nothing AndAlso Not MyReader2.IsClosed Then MyReader2.Close()
 
     End Sub
 
@@ -202,6 +203,7 @@ Exitsub:
 Kluda:
 9010:   ErrorSystem.Kluda("arpar001v2_atsifr", "arpar001v2_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        eArgs.EOF = True
     End Sub
 
     Private Sub arpar011_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
