@@ -105,6 +105,8 @@ Public Class arpar02v2_atsifr
 EndSub:
 9010:   Zalktis_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "arpar02v2_atsifr_DataInitialize", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If Not DB2reader Is Nothing AndAlso Not DB2reader.IsClosed Then DB2reader.Close()
+        DB2est.Dispose()
 
     End Sub
 
@@ -160,6 +162,7 @@ EndSub:
 EndSub:
 9010:   Zalktis_Citi.ErrorSystem.Kluda("arpar02v2_atsifr", "arpar02v1_atsifr_FetchData", Erl.ToString, Err.Number.ToString, Err.Source, Err.Description)
 9020:   Err.Clear()
+        eArgs.EOF = True
 
     End Sub
 
