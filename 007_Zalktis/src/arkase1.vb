@@ -86,8 +86,8 @@ Public Class arkase1
                       - Saldoapr("KTB", frmkasear.KontsSarakstsPieCombo1.Item(frmkasear.Combo1.SelectedIndex), frmkasear.DateTimePicker1.Value, frmkasear.DateTimePicker2.Value, "Ls", -1)).ToString("0.00")
 
         ' Holds the HronoID of the previous row. Consecutive rows with the same HronoID are merged
-        ' into one printed line. The merge only works while rows of one document arrive next to
-        ' each other in the ORDER BY Datums, Numurs output.
+        ' into one printed line. The ORDER BY Datums, Numurs, HronoID output keeps the rows of one
+        ' document next to each other.
         Dim hronoid As Integer
 340:    programma = "SELECT Hrono.HronoID, Datums AS Datums, Docnr AS Numurs, "
 350:    programma = programma & " Name + ' ' + Vards AS Klients, Pamatojums, Hronokont.Summa AS Debets, "
@@ -128,7 +128,7 @@ Public Class arkase1
 650:    programma = programma & frmkasear.DateTimePicker1.Value.ToString("MM\/dd\/yyyy") & " 02:00:00 PM#"
 660:    programma = programma & " AND Hrono.Datums < #"
 670:    programma = programma & frmkasear.DateTimePicker2.Value.ToString("MM\/dd\/yyyy") & " 04:00:00 PM#"
-690:    programma = "SELECT * FROM (" & programma & ") ORDER BY Datums, Numurs"
+690:    programma = "SELECT * FROM (" & programma & ") ORDER BY Datums, Numurs, HronoID"
 
 880:    cmd.CommandText = programma
         ' Cleared first so the command always holds exactly six parameters.
