@@ -144,7 +144,7 @@ ErrorHandler:
 530:        Me.Fields("5").Value = CDec(Me.VecākForma.IGrid2.Cells(2, 2).Value).ToString("0.00")
 540:        it = 5
 550:      ElseIf it = 5 Then
-560:          If frmklientapgr.DateTimePicker2.Value.Year = 2013 And VecākForma.DateTimePicker2.Value.Month = 12 And VecākForma.DateTimePicker2.Value.Day = 31 And VecākForma.Label4.Text = "LVL" Then
+560:          If VecākForma.DateTimePicker2.Value.Year = 2013 And VecākForma.DateTimePicker2.Value.Month = 12 And VecākForma.DateTimePicker2.Value.Day = 31 And VecākForma.Label4.Text = "LVL" Then
 561:              Me.Fields("3").Value = "Beigu atlikums, EUR:"
 570:              Me.Fields("4").Value = (CDec(Me.VecākForma.IGrid2.Cells(2, 1).Value) / 0.702804D).ToString("0.00")
 580:              Me.Fields("5").Value = (CDec(Me.VecākForma.IGrid2.Cells(2, 2).Value) / 0.702804D).ToString("0.00")
