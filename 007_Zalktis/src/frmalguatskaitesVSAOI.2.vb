@@ -344,6 +344,10 @@ Partial Friend Class frmalguatskaitesVSAOI
 ' failure left it changed.
 ErrorHandler:
 9201:   FileClose()
+        If xmlXTfails IsNot Nothing Then
+            xmlXTfails.Close()
+            IO.File.Delete(Fails)
+        End If
 9220:   Cursor.Current = Cursors.Default
 9230:   ErrorSystem.Kluda(Me.Name, "Sub Eksport_To_VIDEDS_2020_xxxx", Erl, Err.Number, Err.Source, Err.Description)
 
