@@ -15,8 +15,10 @@ Partial Friend Class frmalguatskaitesVSAOI
     ' Every step, from the confirmation to the final message, is inside this block. Any failure,
     ' including a cell that cannot be converted, skips the "Eksports ir pabeigts" message and goes
     ' to the log instead.
+    Dim FailaNosaukums As String = ""
+    Dim txtFails As XmlTextWriter = Nothing
     Try
-19:   Dim FailaNosaukums As String = ""
+19:   FailaNosaukums = ""
 
 
 111:  If MessageBox.Show("Vai izveidot eksportējamo failu uz VID EDS ?", ZalktisVersija, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
@@ -39,7 +41,7 @@ Partial Friend Class frmalguatskaitesVSAOI
 210:    Exit Sub
       End If
 
-2090: Dim txtFails As New XmlTextWriter(FailaNosaukums, System.Text.Encoding.UTF8)
+2090: txtFails = New XmlTextWriter(FailaNosaukums, System.Text.Encoding.UTF8)
 
 2110: txtFails.WriteStartDocument()
 2120: txtFails.WriteStartElement("DokDDZv4")
@@ -263,7 +265,7 @@ Partial Friend Class frmalguatskaitesVSAOI
 4390:   txtFails.WriteElementString("Iemaksas", xmlCiparuParbaude(CDec(IGrid6.Cells(I, "3").Value)))
 4400:   If CDec(IGrid6.Cells(I, "4").Value) <> 0 Then txtFails.WriteElementString("PrecizetieIenakumi", xmlCiparuParbaude(CDec(IGrid6.Cells(I, "4").Value)))
 4410:   If CDec(IGrid6.Cells(I, "5").Value) <> 0 Then txtFails.WriteElementString("PrecizetasIemaksas", xmlCiparuParbaude(CDec(IGrid6.Cells(I, "5").Value)))
-4420:   txtFails.WriteElementString("IeturetaisdzNodoklis", xmlCiparuParbaude(CDec(IGrid6.Cells(I, "6").Value)))
+4420:   txtFails.WriteElementString("IeturetaisNodoklis", xmlCiparuParbaude(CDec(IGrid6.Cells(I, "6").Value)))
 4430:   txtFails.WriteElementString("DarbaVeids", "1")
 4440:   txtFails.WriteElementString("RiskaNodevasPazime", CStr(IIf(CDec(IGrid6.Cells(I, "7").Value) > 0, 1, 0)))
 4450:   If CDec(IGrid6.Cells(I, "7").Value) > 0 Then txtFails.WriteElementString("RiskaNodeva", xmlCiparuParbaude(CDec(IGrid6.Cells(I, "7").Value)))
@@ -399,6 +401,10 @@ Partial Friend Class frmalguatskaitesVSAOI
       ' The method name is passed as the log tag, so log entries for this export can be told apart
       ' from other exports that write to the same channel.
       Logs.WriterExceptionLogRecord(ex, "Eksport_To_VIDEDS_2022", Logs.Channels.FileDbPaz)
+      If txtFails IsNot Nothing Then
+        txtFails.Close()
+        IO.File.Delete(FailaNosaukums)
+      End If
     Finally
       ' FileClose with no arguments closes every file opened with the Visual Basic FileOpen
       ' numbers. It runs on both success and failure, and it does not act on the XmlTextWriter.
