@@ -21,9 +21,10 @@ Partial Friend Class frmalguatskaitesVSAOI
     ''' </summary>
     Private Sub Eksport_To_VIDEDS_2025()
         Dim Line As Integer
+        Dim FileName As String = ""
+        Dim xmlFile As XmlTextWriter = Nothing
         Try
             Line = 19
-            Dim FileName As String = ""
 
             Line = 111
             ' Answering No ends the export before a file is chosen.
@@ -55,7 +56,7 @@ Partial Friend Class frmalguatskaitesVSAOI
             Line = 2090
             ' Encoding.UTF8 writes a byte order mark before the XML declaration. No indentation is
             ' set on the writer, so the whole document is written without line breaks.
-            Dim xmlFile As XmlTextWriter = New XmlTextWriter(FileName, System.Text.Encoding.UTF8)
+            xmlFile = New XmlTextWriter(FileName, System.Text.Encoding.UTF8)
             Line = 2110
             xmlFile.WriteStartDocument()
             Line = 2120
@@ -575,10 +576,15 @@ Partial Friend Class frmalguatskaitesVSAOI
         Catch ex As Exception
             ' Any exception from a cell conversion or from writing is logged here, and the success
             ' message is not shown.
+            If xmlFile IsNot Nothing Then
+                xmlFile.Close()
+                File.Delete(FileName)
+            End If
             WriterExceptionLogRecord(ex, "Eksport_To_VIDEDS_2025", Channels.FileDbPaz)
         Finally
             ' FileClose with no arguments closes the files opened through the VB FileOpen
-            ' function. The XmlTextWriter is closed only by the Close call above.
+            ' function. The XmlTextWriter is closed by the Close call above, or in the Catch block
+            ' when writing fails.
             FileClose()
         End Try
     End Sub
