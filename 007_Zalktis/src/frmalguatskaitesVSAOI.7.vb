@@ -19,7 +19,7 @@ Partial Friend Class frmalguatskaitesVSAOI
     ''' Builds the DDZv4 report from eight grids, one table per grid, each with a fixed status.
     ''' It checks the registration number, phone and API certificate data, posts the JSON to VID
     ''' EDS and reports the returned status code. A failed check stops with a message before
-    ''' posting; an exception is only logged.
+    ''' posting; an exception is logged and shown to the user.
     ''' </summary>
     Private Async Sub Button4_Click(sender As Object, e As EventArgs) Handles btnOnline_vid_eds.Click
 
@@ -80,8 +80,8 @@ Partial Friend Class frmalguatskaitesVSAOI
             '7.Aprēķinātā nodokļa informācijas (DDZv4 personas grupa).
             For i = 0 To IGrid1.Rows.Count - 1
                 ' An empty PK cell converts to Nothing, and Replace on it throws. The outer
-                ' Catch then only writes a log record, so nothing is sent and no message is
-                ' shown. Hyphens and surrounding spaces are removed, e.g. "123456-12345"
+                ' Catch then writes a log record and shows an error message, so nothing is
+                ' sent. Hyphens and surrounding spaces are removed, e.g. "123456-12345"
                 ' becomes "12345612345".
                 newDDZItem.PersonasKods = CType(IGrid1.Cells(i, "PK").Value, String) _
                                     .Replace("-", "").Trim()
@@ -591,7 +591,7 @@ Partial Friend Class frmalguatskaitesVSAOI
 
             ' Only 201 reaches the information message after the Select. Every listed failure
             ' code shows an error, writes a log record and leaves. If the call returns
-            ' Nothing, reading StatusaKods throws and the outer Catch only logs it.
+            ' Nothing, reading StatusaKods throws and the outer Catch logs it and shows an error.
             Select Case item.StatusaKods
                 Case 201
                     infoTeksts += "Datu savienojuma rezultāta kods: " & item.StatusaKods & Environment.NewLine &
@@ -658,8 +658,8 @@ Partial Friend Class frmalguatskaitesVSAOI
 
         Catch ex As Exception
             ' Every exception above, from a bad cell to a failed request, ends here. It is
-            ' logged to FileDbPaz and the user gets no message, while status code failures are
-            ' shown and go to FileDb.
+            ' logged to FileDbPaz, which shows it to the user in the error form, while status
+            ' code failures are shown and go to FileDb.
             WriterExceptionLogRecord(ex, "", Channels.FileDbPaz)
         End Try
     End Sub
