@@ -368,6 +368,7 @@ Partial Friend Class frmalguatskaitesVSAOI
 ' which shows the failing query or grid.
 ErrorHandler:
 9020:   Cursor.Current = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
 9030:   Zalktis_Citi.ErrorSystem.Kluda(Name, "Sub Command1_Click", Erl, Err.Number, Err.Source, Err.Description)
 9040:   Err.Clear()
     End Sub
