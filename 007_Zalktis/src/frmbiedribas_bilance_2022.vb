@@ -817,22 +817,26 @@ Friend Class frmbiedribas_bilance_2022
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim iecnum As Integer
+        Dim rep As arbiedribas_bilance_2022 = Nothing
         Try
             iecnum = 110
-            Dim rep As New arbiedribas_bilance_2022
+            rep = New arbiedribas_bilance_2022
             iecnum = 120
             rep.Run()
             iecnum = 130
             ' The document and the report are disposed right after this call returns. Printing
             ' must be finished with the document by then.
             GrapeCity.ActiveReports.PrintExtension.Print(rep.Document, False, True, False)
-            iecnum = 200
-            rep.Document.Dispose()
-            iecnum = 210
-            rep.Dispose()
 
         Catch ex As Exception
             WriterExceptionLogRecord(ex, , Channels.FileDbPaz)
+        Finally
+            If rep IsNot Nothing Then
+                iecnum = 200
+                If rep.Document IsNot Nothing Then rep.Document.Dispose()
+                iecnum = 210
+                rep.Dispose()
+            End If
         End Try
 
 
