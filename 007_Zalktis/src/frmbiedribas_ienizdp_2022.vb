@@ -620,24 +620,27 @@ Friend Class frmbiedribas_ienizdp_2022
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim v As Integer
+        Dim Bd As arbiedribas_ienizdp_2022 = Nothing
         Try
 
             v = 110
-            Dim Bd As New arbiedribas_ienizdp_2022
+            Bd = New arbiedribas_ienizdp_2022
             v = 120
             Bd.Run()
             v = 130
             ' Quick print sends the generated document straight to the printer without a preview.
             PrintExtension.Print(Bd.Document, False, True, False)
             v = 200
-            ' The document and the report are released only after printing returns. If an
-            ' exception occurs before this point, the error is logged and these two calls are
-            ' skipped.
-            Bd.Document.Dispose()
-            v = 210
-            Bd.Dispose()
+            ' The document and the report are released after printing returns, and also when an
+            ' exception occurs, in which case the error is logged first.
         Catch ex As Exception
             Logs.WriterExceptionLogRecord(ex, "Button2_Click", Logs.Channels.FileDbPaz)
+        Finally
+            If Bd IsNot Nothing Then
+                Bd.Document.Dispose()
+                v = 210
+                Bd.Dispose()
+            End If
         End Try
     End Sub
 End Class
