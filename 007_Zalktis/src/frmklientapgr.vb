@@ -281,7 +281,7 @@ ErrorHandler:
 2012:
 2230:       DBcmd1.CommandText = AprekinatSQL()
 
-2231:       Dim DBreader1 As OleDbDataReader = DBcmd1.ExecuteReader
+2231:       Using DBreader1 As OleDbDataReader = DBcmd1.ExecuteReader
 
 2240:       Do While DBreader1.Read = True
 
@@ -303,6 +303,7 @@ ErrorHandler:
             Loop
 
 2361:       DBreader1.Close()
+            End Using
 2362:
         End Using
 
@@ -547,12 +548,13 @@ ErrorHandler:
 
 210:    If Not CInt(IGrid3.Cells(0, 0).Value) = -1 Then
 220:        DBcmd1.CommandText = "SELECT * FROM Personal WHERE PersonalID = " & CInt(IGrid3.Cells(0, 0).Value)
-230:        Dim DBreader1 As OleDbDataReader = DBcmd1.ExecuteReader()
+230:        Using DBreader1 As OleDbDataReader = DBcmd1.ExecuteReader()
 
 240:        DBreader1.Read()
 250:        IGrid3.Tag = CStr(DBreader1.Item("NMRnr"))
 260:        Command1.Tag = CStr(DBreader1.Item("Adressstreet")) & ", " & CStr(DBreader1.Item("Adresscity")) & ", " & CStr(DBreader1.Item("Pastaindekss"))
 270:        DBreader1.Close()
+            End Using
 280:        DBcmd1.Dispose()
 300:
         End If
@@ -562,6 +564,7 @@ ErrorHandler:
 ErrorHandler:
 10010:  Me.Cursor = System.Windows.Forms.Cursors.Default
 10020:  ErrorSystem.Kluda(Me.Name, "IGrid3_AfterCommitEdit", Erl, Err.Number, Err.Source, Err.Description)
+        If DBcmd1 IsNot Nothing Then DBcmd1.Dispose()
 10030:  Err.Clear()
     End Sub
     ''' <summary>
