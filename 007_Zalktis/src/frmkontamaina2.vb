@@ -9,8 +9,8 @@ Friend Class frmkontamaina2
 	Inherits System.Windows.Forms.Form
 	
 	''' <summary>
-	''' The equal-index check runs first, so with nothing chosen in either list (-1 = -1) the "same
-	''' account" message shows instead of "not selected".
+	''' The equal-index check ignores -1, so with nothing chosen in either list the "not selected"
+	''' message shows instead of "same account".
 	''' </summary>
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 
@@ -25,7 +25,7 @@ Friend Class frmkontamaina2
         Dim ValutasTips As Integer
         Dim LauciKopa As Boolean = False
 
-60:     If Combo1.SelectedIndex = ComboBox1.SelectedIndex Then
+60:     If Combo1.SelectedIndex = ComboBox1.SelectedIndex AndAlso Combo1.SelectedIndex <> -1 Then
 70:         MessageBox.Show("Nevar izvēlēties vienādu kontu!" & vbNewLine & "Mēģiniet vēlreiz !", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 80:         Exit Sub
 90:     End If
