@@ -108,7 +108,7 @@ ErrorHandler:
 310:    IGrid1.Cells(1, "2").DropDownControl = ddl1
 320:    IGrid1.Cells(1, "2").TypeFlags = TenTec.Windows.iGridLib.iGCellTypeFlags.ComboPreferValue
 321:    IGrid1.Cells(1, "2").SingleClickEdit = TenTec.Windows.iGridLib.iGBool.True
-330:    IGrid1.Cells(1, "2").BackColor = Color.Gray
+330:    IGrid1.Cells(1, "3").BackColor = Color.Gray
 
 335:    IGrid1.Cells(2, "1").Value = "PVN 0%"
 336:    IGrid1.Cells(2, "2").DropDownControl = ddl1
