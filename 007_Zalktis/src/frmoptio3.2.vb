@@ -189,8 +189,16 @@ Partial Public Class frmoptio3
                     ' The image is loaded only when the file exists; otherwise the box keeps
                     ' whatever image it already had. Image.FromFile keeps the file locked while
                     ' the image is in use.
-                    If Zalktis_Citi.Dažādi.ExistFile(Label46.Text) Then PictureBox1.Image = Image.FromFile(Label46.Text)
-                    If Zalktis_Citi.Dažādi.ExistFile(Label40.Text) Then PictureBoxPavadzimeV3.Image = Image.FromFile(Label40.Text)
+                    If Zalktis_Citi.Dažādi.ExistFile(Label46.Text) Then
+                        Dim oldImage As Image = PictureBox1.Image
+                        PictureBox1.Image = Image.FromFile(Label46.Text)
+                        If oldImage IsNot Nothing Then oldImage.Dispose()
+                    End If
+                    If Zalktis_Citi.Dažādi.ExistFile(Label40.Text) Then
+                        Dim oldImage As Image = PictureBoxPavadzimeV3.Image
+                        PictureBoxPavadzimeV3.Image = Image.FromFile(Label40.Text)
+                        If oldImage IsNot Nothing Then oldImage.Dispose()
+                    End If
 
                 Case "Banka".ToLower  'Tika atvērta Banka tabulapa!
                     Dim dt As DataTable
@@ -227,6 +235,7 @@ Partial Public Class frmoptio3
                     pos = 3590
                     dt = Zalktis_DAL.DAL.GetDataTable(Name, "SELECT * FROM Account WHERE Tips=2 ORDER BY Konts")
                     pos = 3600
+                    ComboBox1.Items.Clear()
                     For Each Dr As DataRow In dt.Rows
                         pos = 3610 : ComboBox1.Items.Add(CType(Dr("Konts"), String) & " - " & CType(Dr("Nosaukums"), String))
                         ' The flag key is the account number followed by "Pazime", e.g. account
@@ -240,6 +249,8 @@ Partial Public Class frmoptio3
                 Case "ParejieDati".ToLower   'Tika atvērta otrā tabulīte
                     pos = 5300
                     pos = 5310
+                    Combo6.Items.Clear()
+                    ComboBox4.Items.Clear()
                     For Each pn As String In Printing.PrinterSettings.InstalledPrinters
                         pos = 5320 : Combo6.Items.Add(pn)
                         pos = 5321 : ComboBox4.Items.Add(pn)
@@ -309,6 +320,7 @@ Partial Public Class frmoptio3
 
 
                 Case "Druka".ToLower
+                    ComboBox7.Items.Clear()
                     pos = 5470 : ComboBox7.Items.Add("Neatļaut sūtīt izdrukas pa e-pastu")
                     pos = 5472 : ComboBox7.Items.Add("Sūtīt, izmantojot jūsu e-pasta SMTP serveri")
 
