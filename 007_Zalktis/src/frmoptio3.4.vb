@@ -203,6 +203,7 @@ Partial Public Class frmoptio3
 
 	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 		Dim PasākumaNr As Integer
+		Dim Key As Microsoft.Win32.RegistryKey = Nothing
 
         Try
 
@@ -214,7 +215,7 @@ Partial Public Class frmoptio3
 
             ' This opens the current user's regional settings for writing. Changes apply only to
             ' this Windows user.
-            Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey( _
+            Key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey( _
                     "Control Panel\International", True)
 
             PasākumaNr = 105
@@ -317,6 +318,7 @@ Partial Public Class frmoptio3
             PasākumaNr = 9999
         Catch ex As Exception
             Logs.WriterExceptionLogRecord(ex, "", Logs.Channels.FileDbPaz)
+            If Key IsNot Nothing Then Key.Close()
             DMsg.ShowMessage(Zalktis_Citi.Dažādi.ZalktisVersija(), "Kļūda, ievadot jaunu PVN likmi!", DMsg.MsgButtons.OK, Msg.DMsg.MsgIcons.Error, "")
         End Try
 	End Sub
@@ -417,7 +419,9 @@ Partial Public Class frmoptio3
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Label46.Text = ""
+        Dim oldImage As Image = PictureBox1.Image
         PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 
@@ -445,7 +449,9 @@ Partial Public Class frmoptio3
                 If Zalktis_Citi.Dažādi.ExistFile(f.FileName) Then
                     Label46.Text = f.FileName
                     ' Image.FromFile keeps the file locked while the image is loaded.
+                    Dim oldImage As Image = PictureBox1.Image
                     PictureBox1.Image = Image.FromFile(f.FileName)
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                 End If
             End Using
         Catch ex As Exception
@@ -585,8 +591,8 @@ Partial Public Class frmoptio3
 
             ' This clears the name, the date and the stored certificate text, then empties the Tag
             ' holding the file path.
-            Zalktis_DB.DatuIevade.SetAtslega("vid-eds-api-sertifikats", "")
-            Zalktis_DB.DatuIevade.SetAtslega("vid-eds-api-datums", "")
+            Zalktis_DB.DatuIevade.SetAtslegaByUserID("vid-eds-api-sertifikats", "")
+            Zalktis_DB.DatuIevade.SetAtslegaByUserID("vid-eds-api-datums", "")
             Zalktis_DB.DatuIevade.SetAtslegaLong("vid-eds-api-sertifikats-" & Sistēmdati.LietID, "")
             tb_VIDEDSAPICertificate.Text = ""
             tb_VIDEDSCertificateDate.Text = ""
