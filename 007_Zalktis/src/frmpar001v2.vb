@@ -597,6 +597,10 @@ ErrorHandler:
 ErrorHandler:
 9010:   ErrorSystem.Kluda(Name, "ToolStripButton3_Click", Erl(), Err.Number, Err.Source, Err.Description)
 9020:   Err.Clear()
+        If rep1 IsNot Nothing Then
+            If rep1.Document IsNot Nothing Then rep1.Document.Dispose()
+            rep1.Dispose()
+        End If
 
     End Sub
 End Class
