@@ -457,7 +457,7 @@ Err_Renamed:
 9560:   Exit Sub
 Err_Renamed:
 9580:   Me.Cursor = Cursors.Default
-9590:   Kluda(Me.Name, "Command1_Click", Erl(), Err.Number, Err.Source, Err.Description) '
+9590:   Kluda(Me.Name, "Sub frmpar01_Load", Erl(), Err.Number, Err.Source, Err.Description) '
 
 
     End Sub
