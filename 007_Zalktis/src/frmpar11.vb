@@ -109,6 +109,8 @@ Friend Class frmpar11
 ErrorHandler:
 9020:   Me.Cursor = System.Windows.Forms.Cursors.Default
 9030:   Call ErrorSystem.Kluda(Me.Name, "Sub Command1_Click", Erl, Err.Number, Err.Source, Err.Description)
+        If Not rsK Is Nothing AndAlso Not rsK.IsClosed Then rsK.Close()
+        If Not cmdPar Is Nothing Then cmdPar.Dispose()
 9040:   Call Err.Clear()
     End Sub
 
