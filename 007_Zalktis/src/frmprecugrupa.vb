@@ -109,13 +109,15 @@ Private Sub frmprgru_Activated(ByVal eventSender As System.Object, ByVal eventAr
 10: On Error GoTo ErrorHandler
 
 15:	Dim saraksts1 As New OleDb.OleDbCommand("", DBcnn)
-20:	Dim lasitais As OleDb.OleDbDataReader
+20:	Dim lasitais As OleDb.OleDbDataReader = Nothing
+	Dim atjauno As Boolean = False
 
 30:	saraksts1.CommandText = "SELECT * FROM Prece WHERE PakPreGru = 1 ORDER BY Nosaukums"
 40:	lasitais = saraksts1.ExecuteReader
 
 50:	IGrid1.Rows.Clear()
 60:	IGrid1.BeginUpdate()
+	atjauno = True
 
 200: Do While lasitais.Read()
 210:	IGrid1.Rows.Add()
@@ -125,6 +127,7 @@ Private Sub frmprgru_Activated(ByVal eventSender As System.Object, ByVal eventAr
 380: lasitais.Close()
 385: saraksts1.Dispose()
 390: IGrid1.EndUpdate()
+	atjauno = False
 
 
 510: IGrid1.AutoWidthColMode = TenTec.Windows.iGridLib.iGAutoWidthColMode.HeaderAndCells
@@ -135,6 +138,9 @@ Private Sub frmprgru_Activated(ByVal eventSender As System.Object, ByVal eventAr
 
 ErrorHandler:  
 10010: System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+	If Not lasitais Is Nothing Then lasitais.Close()
+	saraksts1.Dispose()
+	If atjauno Then IGrid1.EndUpdate()
 10020: Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_Activate", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 End Sub
 
