@@ -36,7 +36,7 @@ Partial Friend Class frmpvn08
             If CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "T" Or CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "I" Or CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "N" Or CStr(IGridPVN1I.Cells(i, "DarVeids").Value) = "K" Then
 
             Else
-54:             If CStr(IGridPVN1I.Cells(i, "2").Value).Length < 3 Then
+54:             If Len(CStr(IGridPVN1I.Cells(i, "2").Value)) < 3 Then
 55:                 MessageBox.Show("PVN1 I.daļas sarakstā darījuma partnerim nav norādīts PVN numurs!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 56:                 IGridPVN1I.SetCurCell(i, "2")
 57:                 IGridPVN1I.Cells(i, "2").EnsureVisible()
@@ -104,7 +104,7 @@ Partial Friend Class frmpvn08
 
 185:    For i As Integer = 0 To IGridPVN2.Rows.Count - 1
 
-186:        If CStr(IGridPVN2.Cells(i, "PvnNr").Value).Length < 3 Then
+186:        If Len(CStr(IGridPVN2.Cells(i, "PvnNr").Value)) < 3 Then
 187:            MessageBox.Show("Sarakstā darījuma partnerim nav norādīts korekts PVN numurs!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 188:            IGridPVN2.SetCurCell(i, "PvnNr")
 189:            IGridPVN2.Cells(i, "PvnNr").EnsureVisible()
@@ -117,7 +117,7 @@ Partial Friend Class frmpvn08
 
 285:    For i As Integer = 0 To IGridPVN2.Rows.Count - 1
 
-286:        If CStr(IGridPVN2.Cells(i, "ValstsKods").Value).Length < 2 Then
+286:        If Len(CStr(IGridPVN2.Cells(i, "ValstsKods").Value)) < 2 Then
 287:            MessageBox.Show("Sarakstā darījuma partnerim nav norādīts korekts valsts kods!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 288:            IGridPVN2.SetCurCell(i, "ValstsKods")
 289:            IGridPVN2.Cells(i, "ValstsKods").EnsureVisible()
@@ -196,10 +196,13 @@ Partial Friend Class frmpvn08
             Case 16 To 17
 2174:           xmlWriter.WriteElementString("TaksPusgads", ComboBox2.SelectedIndex - 15)
 2175:
-            ' This branch only shows a message. The export carries on, and the file is written
-            ' without any period element.
+            ' This branch shows a message, closes and removes the unfinished file and stops
+            ' the export.
             Case Else
 2176:           MessageBox.Show("Kļūda case izvēlē !!!!")
+                xmlWriter.Close()
+                My.Computer.FileSystem.DeleteFile(Paskarta)
+                Exit Sub
 2177:
         End Select
 
@@ -286,7 +289,7 @@ Partial Friend Class frmpvn08
 5232:               xmlWriter.WriteElementString("DpValsts", "LV")
 5233:
                 Else
-5234:               If CStr(IGridPVN1I.Cells(i, "2").Value).Length = 0 Then ' ja nav norādīts darījuma partnera PVN numurs, tas ir Latvijas darījuma partneris
+5234:               If Len(CStr(IGridPVN1I.Cells(i, "2").Value)) = 0 Then ' ja nav norādīts darījuma partnera PVN numurs, tas ir Latvijas darījuma partneris
 5235:                   xmlWriter.WriteElementString("DpValsts", "LV")
 5236:
                     Else
@@ -432,6 +435,10 @@ ErrorHandler1:
 9201:
 9210:   MessageBox.Show("Eksports nav izdevies!", "Neizdevusī operācija", MessageBoxButtons.OK, MessageBoxIcon.Error)
 9230:   Zalktis_Citi.ErrorSystem.Kluda("frmpvn08", "ToolStripButton3_Click", Erl, Err.Number, Err.Source, Err.Description)
+        If xmlWriter IsNot Nothing Then
+            xmlWriter.Close()
+            My.Computer.FileSystem.DeleteFile(Paskarta)
+        End If
 
     End Sub
 
