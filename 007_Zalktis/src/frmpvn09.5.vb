@@ -447,6 +447,7 @@ Partial Class frmpvn09
 4060:   MessageBox.Show("Eksports ir pabeigts!" & vbNewLine & "Faila adrese:" & file_path, My.Application.Info.AssemblyName, MessageBoxButtons.OK,
                         MessageBoxIcon.Information)
 
+        EksportsUzVIDEDS = True
 9200:   Exit Function
 
 ' Shows a failure message and logs the last passed label (Erl) with the error number, source and
@@ -455,6 +456,10 @@ ErrorHandler:
 9201:
 9210:   MessageBox.Show("Eksports nav izdevies!", "Neizdevusī operācija", MessageBoxButtons.OK, MessageBoxIcon.Error)
 9230:   ErrorSystem.Kluda("frmpvn09", "Function EksportsUzVIDEDS()", Erl, Err.Number, Err.Source, Err.Description)
+        If xn IsNot Nothing Then
+            xn.Close()
+            If My.Computer.FileSystem.FileExists(file_path) Then My.Computer.FileSystem.DeleteFile(file_path)
+        End If
     End Function
 
 End Class
