@@ -44,6 +44,7 @@ Partial Friend Class frmpz15
 		Dim tips As Integer
 		
 		Dim i As Integer
+		Dim DBrīkst As OleDb.OleDbDataReader = Nothing
 		
 		Try
 30:
@@ -58,7 +59,6 @@ Partial Friend Class frmpz15
 				' This is an inner join to Prece, so any Hronokont row whose PreceID has no Prece
 				' row is left out of every pass, including the markup and VAT passes.
 				DBkom.CommandText = "SELECT * FROM Hrono, Hronokont, Prece " & " WHERE Hronokont.PreceID = Prece.PreceID " & " And Hrono.HronoID = Hronokont.HronoID " & " And Hrono.HronoID = " & IDE & " ORDER BY HronokontID"
-				Dim DBrīkst As OleDb.OleDbDataReader
 41:
 				DBrīkst = DBkom.ExecuteReader
 				
@@ -445,6 +445,7 @@ Partial Friend Class frmpz15
 			
 		Catch ex As Exception
 			' Errors are only logged, so the form may stay partly filled.
+			If DBrīkst IsNot Nothing AndAlso Not DBrīkst.IsClosed Then DBrīkst.Close()
 			Cursor = Cursors.Default
 			Logs.WriterExceptionLogRecord(ex, "", Logs.Channels.FileDbPaz)
 		End Try
@@ -502,6 +503,7 @@ Partial Friend Class frmpz15
 	End Sub
 	
 	Private Sub cbx_Customer_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbx_Customer.SelectedIndexChanged
+		Dim DBrīkst As OleDb.OleDbDataReader = Nothing
 		Try
 			
 20:
@@ -531,7 +533,6 @@ Partial Friend Class frmpz15
 				' Own-company addresses are Tips 10 rows belonging to the own PersonalID, plus all
 				' Tips 2 rows.
 				DBkom.CommandText = "SELECT Adresscity,Adressstreet, Pastaindekss FROM Personal" & " WHERE ((Tips = 10 And Tips1 = " & DatuIegūšana.PasuPersonalID() & ") Or Tips = 2)" & " ORDER BY Tips"
-				Dim DBrīkst As OleDb.OleDbDataReader
 101:
 				DBrīkst = DBkom.ExecuteReader
 110:
@@ -595,6 +596,7 @@ Partial Friend Class frmpz15
 			End Using
 			
 		Catch ex As Exception
+			If DBrīkst IsNot Nothing AndAlso Not DBrīkst.IsClosed Then DBrīkst.Close()
 			Cursor.Current = Cursors.Default
 			Logs.WriterExceptionLogRecord(ex, "", Logs.Channels.FileDbPaz)
 		End Try
