@@ -242,9 +242,9 @@ Partial Friend Class frmpz15
 240:            IGrid1.Cols("NolDebets").Visible = True
 250:            IGrid1.Cols("NolKredits").Visible = True
 
-260:            IGrid2.Cols("SummaVAL").Visible = False
+260:            IGrid2.Cols("SummaVAL").Visible = True
 
-270:            IGrid2.Cols("SummaLVL").Visible = False
+270:            IGrid2.Cols("SummaLVL").Visible = True
 
 280:            IGrid2.Cols("Debets").Visible = True
 290:            IGrid2.Cols("Kredits").Visible = True
