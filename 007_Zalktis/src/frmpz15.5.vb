@@ -346,6 +346,7 @@ Partial Class frmpz15
                     klaida = 950
                     Dim DebKredDropDown As iGDropDownList
                     DebKredDropDown = New iGDropDownList
+                    Try
 
                     klaida = 970
                     Combo3.Items.Clear()
@@ -371,7 +372,9 @@ Partial Class frmpz15
                         klaida = 1090
                     Loop
                     klaida = 1100
+                    Finally
                     rs_Konts.Close()
+                    End Try
                     ' The parameter is cleared once the account reader is closed. The following
                     ' queries on this command have no "?" placeholder and must not carry the
                     ' currency value.
@@ -549,13 +552,13 @@ Partial Class frmpz15
                     IGrid2.Cells("rindaPVN", "Postenis").SingleClickEdit = iGBool.True   'noklusēti tiek aktivizēta rediģējamā kolonna bez papildus dubult-klikšķa
 
                     klaida = 2270
-                    ' Val makes this a number even when the setting is missing, giving 0 in that
-                    ' case.
+                    ' Val makes this a number even when the setting is missing; the default below
+                    ' then replaces it.
                     IGrid2.Cells("rindaPVN", "Postenis").Value = CDec(Val(GetAtslega("PVNlikme")))
 
-                    'ja iepriekš nav definēta vērtība tad jāievada 22% 
+                    'ja iepriekš nav definēta vērtība tad jāievada 21% 
                     klaida = 2280
-                    If IGrid2.Cells("rindaPVN", "Postenis").Text = "" Then IGrid2.Cells("rindaPVN", "Postenis").Value = CDec(22)
+                    If GetAtslega("PVNlikme") = "" Then IGrid2.Cells("rindaPVN", "Postenis").Value = CDec(21)
 
                     '1
                     klaida = 2281
