@@ -234,7 +234,8 @@ Partial Class frmpz15
 
 
             Using Komanda As OleDbCommand = New OleDbCommand("", DBcnn)
-                Dim DtReader As OleDbDataReader
+                Dim DtReader As OleDbDataReader = Nothing
+                Try
 
                 j = 312
 
@@ -362,6 +363,9 @@ Partial Class frmpz15
 
 
                 j = 450
+                Finally
+                    If DtReader IsNot Nothing AndAlso Not DtReader.IsClosed Then DtReader.Close()
+                End Try
 
             End Using
             j = 500
@@ -482,7 +486,8 @@ Partial Class frmpz15
             j = 30
             Using Komanda As OleDbCommand = New OleDbCommand("", DBcnn)
                 j = 40
-                Dim dtReader As OleDbDataReader
+                Dim dtReader As OleDbDataReader = Nothing
+                Try
 
                 j = 100
                 If e.ColIndex = IGrid1.Cols("CenasCombo").Index And CStr(IGrid1.Cells(e.RowIndex, "Nosaukums").Value) <> "" Then
@@ -542,6 +547,9 @@ Partial Class frmpz15
                 j = 310
                 IGrid1.Cols("CenasCombo").CellStyle.SingleClickEdit = TenTec.Windows.iGridLib.iGBool.True
                 j = 350
+                Finally
+                    If dtReader IsNot Nothing AndAlso Not dtReader.IsClosed Then dtReader.Close()
+                End Try
             End Using
 
 
