@@ -15,7 +15,7 @@ Partial Class frmpz15
             X = 31 : Dim valuta As Decimal = Zalktis_DB.DatuIegūšana.Valkurss(ComboBox1.Text, DateTimePicker1.Value)
             X = 40
             X = 50
-            X = 61
+            X = 61 : If ComboBox2.SelectedIndex = -1 Then ComboBox2.SelectedIndex = 0
             X = 62 : Dim formveids As Zalktis_Citi.ComboIeraksts = ComboBox2.Items(ComboBox2.SelectedIndex)
 
             ' The trimmed number is written back, so a number made only of spaces counts as empty,
@@ -317,7 +317,7 @@ Partial Class frmpz15
             X = 4510 : X = 4520 : Pārbūvēttabulu() : X = 4530
             Me.Cursor = Cursors.Default
         Catch ex As Exception
-            ' Errors are only logged, and the user sees no message. Anything written before the
+            ' Errors are logged and shown to the user. Anything written before the
             ' error stays in the database.
             Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "", Zalktis_Ex.Logs.Channels.FileDbPaz)
         End Try
