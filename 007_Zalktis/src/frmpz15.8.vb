@@ -181,6 +181,8 @@ Beigas:
             ' Errors are logged to FileDbPaz and not rethrown, so the user gets no message.
             WriterExceptionLogRecord(ex, , Logs.Channels.FileDbPaz)
 
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
@@ -554,6 +556,8 @@ Beigas:
             Dim Atskaite17 = New arpavad17
             Dim Atskaite20 = New arpavad20
 
+            Try
+
             ' Same discount total as in btn_Print_Click. Any nonzero sum prints the discount
             ' layout.
             For ir = 0 To IGrid1.Rows.Count - 1
@@ -648,17 +652,20 @@ Beigas:
 
                 Case Else
 
-                    ' An unlisted template number jumps past the Dispose calls below, so nothing
-                    ' is printed or disposed.
+                    ' An unlisted template number jumps to the end, so nothing is printed; the
+                    ' reports are still disposed below.
                     GoTo Beigas
 
             End Select
 
+            Finally
             Me.Cursor = Cursors.Default
             ' The Document and the report are disposed for all ten reports, including the nine
             ' that were never run for this template.
             Atskaite10.Document.Dispose()
             Atskaite10.Dispose()
+            Atskaite101.Document.Dispose()
+            Atskaite101.Dispose()
             Atskaite11.Document.Dispose()
             Atskaite11.Dispose()
             Atskaite12.Document.Dispose()
@@ -675,6 +682,7 @@ Beigas:
             Atskaite17.Dispose()
             Atskaite20.Document.Dispose()
             Atskaite20.Dispose()
+            End Try
 
 Beigas:
         Catch ex As Exception
