@@ -446,6 +446,7 @@ ErrorHandler:
 
 250:    Exit Sub
 ErrorHandler:
+225:    Me.Cursor = Cursors.Default
 230:    ErrorSystem.Kluda(Me.Name, "ToolStripButton2_Click", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
 
