@@ -105,7 +105,7 @@ Partial Friend Class Frmrekins
 723:                    IGrid1.Cells((IGrid1.Rows.Count - 1), "Cena").Value = CDec(reader("Cena"))
 725:                Else
 730:                    If CDbl(reader("Cena")) = 0 Then
-731:                        IGrid1.Cells((IGrid1.Rows.Count - 1), "Cena").Value = Dažādi.Apalot(CDec(reader("Summa")) / (CDec(reader("DDaudzums")) * 10000) * 0.0001D)
+731:                        IGrid1.Cells((IGrid1.Rows.Count - 1), "Cena").Value = Dažādi.Apalot(CDec(reader("Summa")) / CDec(reader("DDaudzums")) * 10000) * 0.0001D
 732:                    Else
 733:                        IGrid1.Cells((IGrid1.Rows.Count - 1), "Cena").Value = CDec(reader("Cena"))
 734:                    End If
@@ -190,6 +190,7 @@ Partial Friend Class Frmrekins
 ' the error log to point anywhere.
 Label1:
 9060:    Me.Cursor = Cursors.Default
+    If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
 9070:    Call ErrorSystem.Kluda(Me.Name, "Function uzstādījumi", Erl, Err.Number, Err.Source, Err.Description)
         Exit Function
     End Function
