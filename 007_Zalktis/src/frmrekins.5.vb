@@ -41,7 +41,7 @@ Partial Friend Class Frmrekins
 
             'Klienta kods, no kartiņas 
 21:
-            Dim KlientaKods As Integer = CInt(cbx_Klients.SelectedValue)
+            Dim KlientaKods As Integer = If(cbx_Klients.SelectedValue Is Nothing, -1, CInt(cbx_Klients.SelectedValue))
             'Projekta kods, no kartiņas 
             Dim ProjektaKods As Integer = If(cb_Project.SelectedValue Is Nothing, -1, CInt(cb_Project.SelectedValue))
             'Ja nav projekts specifiskām regulām ProjektaKods = -1
