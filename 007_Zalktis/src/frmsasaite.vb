@@ -257,6 +257,8 @@ Friend Class frmsasaite
 Kluda:
 10010:  Me.Cursor = Cursors.Default
 10020:  Call Kluda(Me.Name, "Sub Aprekinat", Erl(), Err.Number, Err.Source, Err.Description)
+        If Repo IsNot Nothing AndAlso Not Repo.IsClosed Then Repo.Close()
+        DB2.Dispose()
     End Sub
 
     ''' <summary>
@@ -680,6 +682,8 @@ Kluda:
 Kluda:
 10010:  Me.Cursor = Cursors.Default
 10020:  Call Kluda(Me.Name, "IGrid3_AfterCommitEdit", Erl(), Err.Number, Err.Source, Err.Description)
+        If mlist IsNot Nothing AndAlso Not mlist.IsClosed Then mlist.Close()
+        sqlcommand.Dispose()
     End Sub
 
     ''' <summary>
