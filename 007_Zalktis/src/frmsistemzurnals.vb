@@ -57,6 +57,7 @@ Friend Class frmsistemzurnals
 ' which step failed.
 ErrorHandler:
 9030:   Cursor.Current = Cursors.Default
+9035:   If Erl >= 170 AndAlso Erl < 300 Then IGrid1.EndUpdate()
 9040:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_Load", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
 9050:   Err.Clear()
     End Sub
