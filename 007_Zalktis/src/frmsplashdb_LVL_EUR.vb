@@ -30,7 +30,7 @@ Friend Class frmsplashdb_LVL_EUR
     Dim htPreceID As New Hashtable
     ''' <summary>
     ''' This value is overwritten for every row in the conversion loop. The base amount finally
-    ''' written is always derived from htSumma.
+    ''' written is derived from htSumma for LVL and EUR rows, and from the LVL base for other rows.
     ''' </summary>
     Dim htSummaLVL As New Hashtable
     ''' <summary>
@@ -56,7 +56,7 @@ Friend Class frmsplashdb_LVL_EUR
     ''' the first message.
     ''' </summary>
     Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
-        Dim OleDbDataReader1 As OleDb.OleDbDataReader
+        Dim OleDbDataReader1 As OleDb.OleDbDataReader = Nothing
 10:     On Error GoTo ErrorHandler
 
 20:     Using OleDbCommand1 As New OleDb.OleDbCommand("", DBcnn)
@@ -106,6 +106,12 @@ Friend Class frmsplashdb_LVL_EUR
 ' Logs the error with the Erl label and returns. The grid may be left partly filled.
 ErrorHandler:
 9230:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Combo1_SelectedIndexChanged", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
+        If OleDbDataReader1 IsNot Nothing AndAlso Not OleDbDataReader1.IsClosed Then
+            OleDbDataReader1.Close()
+        End If
+        If DBcnn.State = ConnectionState.Open Then
+            DBcnn.Close()
+        End If
 9240:   Err.Clear()
     End Sub
 
@@ -166,6 +172,11 @@ ErrorHandler:
 2202:           If CInt(Val(Zalktis_DB.DatuIegūšana.GetAtslega("versija"))) <> My.Application.Info.Version.Build Then
 2203:               MessageBox.Show("LVL datubāzei ir cita versija(" & Zalktis_DB.DatuIegūšana.GetAtslega("versija") & ") nekā Zalktis programmas versijai(" & My.Application.Info.Version.Build.ToString & "). Lūdzu vispirms ar Zalkti pieslēdzies LVL datubāzei, lai datubāzei strutūra tiktu uzlabota atbilstoši Zalktis patreizējai versijai", "Zalktis", MessageBoxButtons.OK, MessageBoxIcon.Error)
 2204:               DBcnn.Close()
+                    System.IO.File.Delete(Text2.Text)
+                    Me.Cursor = Cursors.Default
+                    IGrid1.Enabled = True
+                    Combo1.Enabled = True
+                    Text2.Enabled = True
 2205:               Exit Sub
                 End If
 
@@ -368,12 +379,12 @@ ErrorHandler:
 7070:                   htSumma.Item(i) = Zalktis_Citi.Dažādi.Apalot(CDec(htSumma.Item(i)) / 0.702804D)
 
 7090:               Else
-                        ' Non-LVL rows keep their currency and amount. Both branches set the base
-                        ' amount to the rounded htSumma.
+                        ' Non-LVL rows keep their currency and amount. EUR rows set the base
+                        ' amount to the rounded htSumma, other rows convert the LVL base to EUR.
                         If CStr(htValutaskods.Item(i)) = "EUR" Then
 7100:                       htSummaLVL.Item(i) = Zalktis_Citi.Dažādi.Apalot(htSumma.Item(i))
 7110:                   Else
-7120:                       htSummaLVL.Item(i) = Zalktis_Citi.Dažādi.Apalot(htSumma.Item(i))
+7120:                       htSummaLVL.Item(i) = Zalktis_Citi.Dažādi.Apalot(CDec(htSummaLVL.Item(i)) / 0.702804D)
 7130:                   End If
                     End If
                 Next i
@@ -406,6 +417,9 @@ ErrorHandler:
 ' Any failure after the target checks deletes the target file, so a half-built copy is not left
 ' behind. Text2 did not exist before the copy, because the check at the start exits when it does.
 ErrorHandler:
+        If DBcnn.State = ConnectionState.Open Then
+            DBcnn.Close()
+        End If
 9210:   System.IO.File.Delete(Text2.Text)
 9220:   Me.Cursor = Cursors.Default
 9230:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "ToolStripButton1_Click", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
