@@ -13,6 +13,7 @@ Partial Friend Class frmunirekins
 	''' </summary>
 	Public Function uzstādījumi(ByRef IDE As Integer) As Integer
 10:		On Error GoTo kluda
+		Dim datareader As OleDbDataReader = Nothing
 		hronoidentifikācija = -1
 		Label5.Text = ""
 		
@@ -21,7 +22,7 @@ Partial Friend Class frmunirekins
 31:		Using DataComm As New OleDbCommand("", DBcnn)
 			
 40:			DataComm.CommandText = "SELECT * FROM Hrono, Hronokont WHERE Hrono.HronoID = Hronokont.HronoID AND Hrono.HronoID = " & IDE & " ORDER BY HronokontID"
-41:			Dim datareader As OleDbDataReader = DataComm.ExecuteReader
+41:			datareader = DataComm.ExecuteReader
 			
 			
 50:			If Not datareader.Read Then
@@ -108,7 +109,7 @@ Partial Friend Class frmunirekins
 723:						.Cells(.Rows.Count - 1, "Cena").Value = CDec(datareader("Cena"))
 725:					Else
 730:						If CDbl(datareader("Cena")) = 0 Then
-731:							.Cells(.Rows.Count - 1, "Cena").Value = Apalot(CDec(datareader("Summa")) / (CDec(datareader("DDaudzums")) * 10000) * 0.0001D)
+731:							.Cells(.Rows.Count - 1, "Cena").Value = Apalot(CDec(datareader("Summa")) / CDec(datareader("DDaudzums")) * 10000) * 0.0001D
 732:						Else
 733:							.Cells(.Rows.Count - 1, "Cena").Value = CDec(datareader("Cena"))
 734:						End If
@@ -245,6 +246,7 @@ kluda:
 9060:	Me.Cursor = Cursors.Default
 		
 9070:	ErrorSystem.Kluda(Me.Name, "Function uzstādījumi", Erl(), Err.Number, Err.Source, Err.Description)
+		If datareader IsNot Nothing AndAlso Not datareader.IsClosed Then datareader.Close()
 		
 	End Function
 	
@@ -365,8 +367,8 @@ kluda:
 1750:		IGrid1.Cols("Kredits").CellStyle.SingleClickEdit = iGBool.True
 		End With
 		
-		' Only VAT rows 0 and 2 get the account dropdown. Row 1 and the totals row keep the cell
-		' style they already have.
+		' VAT rows 0 to 2 get the account dropdown. The totals row keeps the cell
+		' style it already has.
 		With IGrid2
 1760:		.Cells(0, "Debets").DropDownControl = konts
 1770:		IGrid2.SelCellsBackColorNoFocus = Color.White
@@ -377,6 +379,14 @@ kluda:
 1810:		IGrid2.SelCellsBackColorNoFocus = Color.White
 1820:		.Cells(0, "Kredits").TypeFlags = CType(12, iGCellTypeFlags)
 1830:		.Cells(0, "Kredits").SingleClickEdit = iGBool.True
+			
+			.Cells(1, "Debets").DropDownControl = konts
+			.Cells(1, "Debets").TypeFlags = CType(12, iGCellTypeFlags)
+			.Cells(1, "Debets").SingleClickEdit = iGBool.True
+			
+			.Cells(1, "Kredits").DropDownControl = konts
+			.Cells(1, "Kredits").TypeFlags = CType(12, iGCellTypeFlags)
+			.Cells(1, "Kredits").SingleClickEdit = iGBool.True
 			
 1840:		.Cells(2, "Debets").DropDownControl = konts
 1850:		IGrid2.SelCellsBackColorNoFocus = Color.White
@@ -408,6 +418,9 @@ kluda:
 		
 2010:	IGrid2.Cells(0, "Debets").Value = IGrid2.Cells(0, "Debets").Value
 2020:	IGrid2.Cells(0, "Kredits").Value = IGrid2.Cells(0, "Kredits").Value
+		
+		IGrid2.Cells(1, "Debets").Value = IGrid2.Cells(1, "Debets").Value
+		IGrid2.Cells(1, "Kredits").Value = IGrid2.Cells(1, "Kredits").Value
 		
 2030:	IGrid2.Cells(2, "Debets").Value = IGrid2.Cells(2, "Debets").Value
 2040:	IGrid2.Cells(2, "Kredits").Value = IGrid2.Cells(2, "Kredits").Value
