@@ -221,6 +221,8 @@ ErrorHandler:
 9000:   Exit Sub
 ErrorHandler:
 9030:   Call Zalktis_Citi.ErrorSystem.Kluda(Name, "Form_Activate", Erl, Err.Number, Err.Source, Err.Description)
+        If RSrekins IsNot Nothing AndAlso Not RSrekins.IsClosed Then RSrekins.Close()
+        RSrekins = Nothing
 
     End Sub
 
