@@ -273,8 +273,8 @@ ErrorHandler:
   Private Sub IGrid1_AfterCommitEdit(sender As Object, e As TenTec.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles IGrid1.AfterCommitEdit
 10:     On Error GoTo ErrorHandler
 
+15:     Dim RdSQL As OleDb.OleDbDataReader = Nothing
 20:     Using SQL As New OleDb.OleDbCommand("", DBcnn)
-21:       Dim RdSQL As OleDb.OleDbDataReader
 30:       Dim Cenas As New PrecesCenas
 
       ''pārveido cenu
@@ -356,6 +356,7 @@ ErrorHandler:
 
 ErrorHandler:
 9030:   Me.Cursor = Cursors.Default
+9035:   If RdSQL IsNot Nothing AndAlso Not RdSQL.IsClosed Then RdSQL.Close()
 9040:   Call Zalktis_Citi.ErrorSystem.Kluda(Name, "IGrid1_AfterCommitEdit", Erl, Err.Number, Err.Source, Err.Description)
 9050:   Err.Clear()
 
