@@ -15,6 +15,7 @@ Partial Friend Class frmunirekins
 5:      On Error GoTo Error_
 
 10:     Dim Epasts As String = ""
+        Dim VestuleNosutita As Boolean = False
 
 11:     Dim paz As Integer = Val(DatuIegūšana.GetAtslega("automatizetais-epasta-sutisanas-veids"))
 
@@ -114,6 +115,7 @@ Partial Friend Class frmunirekins
                 ' The log entry is written only when the built-in mailer reports success.
                 DatuIevade.AddEPastsZurnals(ComboIeraksts.IegūtComboIerakstsID(ComboBox1),
                                             AR_KO_SUTIT, Combo101.Text + " Nr." + txtFields.Text, hronoidentifikācija)
+                VestuleNosutita = True
 
             End If
 4390:
@@ -145,22 +147,34 @@ Partial Friend Class frmunirekins
             ' Outlook gives no result flag here, so the log entry is written whenever Send()
             ' returns without raising an error.
             DatuIevade.AddEPastsZurnals(ComboIeraksts.IegūtComboIerakstsID(ComboBox1),
-                                        AR_KO_SUTIT, Combo101.Text, hronoidentifikācija)
+                                        AR_KO_SUTIT, Combo101.Text + " Nr." + txtFields.Text, hronoidentifikācija)
+            VestuleNosutita = True
 4440:
         End If
 
 4510:   System.IO.File.Delete(msAttachmentHTML)
 4520:   System.IO.File.Delete(msAttachment)
 
-4530:   MessageBox.Show("Šī vēstule jau ir izsūtīta!", "Zalktis", MessageBoxButtons.OK, MessageBoxIcon.Information)
+4530:   If VestuleNosutita Then MessageBox.Show("Šī vēstule jau ir izsūtīta!", "Zalktis", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 
 9010:   Exit Sub
 ' Erl reports the numeric label of the failing statement. That is why statements in this method
 ' carry line labels.
 Error_:
+        Cursor = Cursors.Default
 9040:   ErrorSystem.Kluda(Me.Name, "Button6_Click", Erl, Err.Number, Err.Source, Err.Description)
+        DzestPagaiduFailu(msAttachmentHTML)
+        DzestPagaiduFailu(msAttachment)
 
+    End Sub
+
+    Private Sub DzestPagaiduFailu(cels As String)
+        If String.IsNullOrEmpty(cels) Then Exit Sub
+        Try
+            System.IO.File.Delete(cels)
+        Catch
+        End Try
     End Sub
 
     ''' <summary>
@@ -218,6 +232,9 @@ Error_:
             ErrorSystem.KludaEx("", ex)
         Finally
             Cursor = Cursors.Default
+            frm.Dispose()
+            Arekd1.Dispose()
+            ArEkd2.Dispose()
         End Try
 
     End Sub
