@@ -223,7 +223,9 @@ ErrorHandler:
 
         Try
 
-            Aprekinat()
+            If Me.Combo1.Items.Count > 0 Then
+                Aprekinat()
+            End If
 
         Catch ex As Exception
             ErrorSystem.KludaEx("MyBase.Activated", ex)
