@@ -356,7 +356,7 @@ Public Class iGMultiColDropDownList
         End If
 
         For Each iGRow As iGRow In fGrid.Rows
-            If iGRow.Cells(fValueColIndex).Value Is value Then
+            If Object.Equals(iGRow.Cells(fValueColIndex).Value, value) Then
                 Return New iGMultiColDropDownListItem(iGRow.Key, Me)
             End If
         Next iGRow
