@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ' ReSharper disable IdentifierTypo
 Module modPiemeri
     ' ReSharper restore IdentifierTypo
-    Private filebytes() As Byte
+    Private filebytes() As Byte = New Byte() {}
     Private base64 As String = Convert.ToBase64String(filebytes)
     Private bytes() As Byte = Convert.FromBase64String(base64)
 
@@ -27,7 +27,7 @@ Module modPiemeri
         ' ReSharper disable once IdentifierTypo
         Dim sql As String = "Select * FROM records where recorddate between @p1 AND @p2"
         Using con As New OleDbConnection("ssss")
-            Using com As New OleDbCommand("sql", con)
+            Using com As New OleDbCommand(sql, con)
                 con.Open()
 
                 ' ReSharper disable once IdentifierTypo
