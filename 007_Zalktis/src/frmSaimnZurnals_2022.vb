@@ -97,7 +97,7 @@ Friend Class frmSaimnZurnals_2022
             IGrid1.Cells(IGrid1.Rows.Count - 1, "2").Value = CDate(Rs("Datums"))
             IGrid1.Cells(IGrid1.Rows.Count - 1, "3").Value = Rs("DocName") & " " & Rs("Serija") & " " & Rs("DocNr")
             IGrid1.Cells(IGrid1.Rows.Count - 1, "4").Value = Rs("Name") & " " & Rs("Vards")
-            IGrid1.Cells(IGrid1.Rows.Count - 1, "5").Value = CStr(Rs("Pamatojums"))
+            IGrid1.Cells(IGrid1.Rows.Count - 1, "5").Value = Rs("Pamatojums").ToString()
             IGrid1.Cells(IGrid1.Rows.Count - 1, "6").Value = CStr(Rs("HronoID"))
             IGrid1.Cells(IGrid1.Rows.Count - 1, "7").Value = CDec(Rs("R7"))
             IGrid1.Cells(IGrid1.Rows.Count - 1, "8").Value = CDec(Rs("R8"))
@@ -292,8 +292,7 @@ Errors:
     Exit Function
 Errors:
     Cursor = Cursors.Default
-    Zalktis_Citi.ErrorSystem.Kluda(Name, "Function Aprekinatsub1", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
-    Err.Clear()
+    Err.Raise(Err.Number, Err.Source, Err.Description)
   End Function
   Private Sub frmpar14_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
     Dim iCol As Integer
@@ -470,9 +469,10 @@ Errors:
       iCol = 210
       iCol = 220
     Catch ex As Exception
+      Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "print", Zalktis_Ex.Logs.Channels.FileDbPaz)
 
     Finally
-      Cursor.Current = Cursors.WaitCursor
+      Cursor.Current = Cursors.Default
     End Try
   End Sub
 
@@ -514,7 +514,7 @@ Errors:
       Zalktis_Ex.Logs.WriterExceptionLogRecord(ex, "print", Zalktis_Ex.Logs.Channels.FileDbPaz)
 
     Finally
-      Cursor.Current = Cursors.WaitCursor
+      Cursor.Current = Cursors.Default
     End Try
   End Sub
 
