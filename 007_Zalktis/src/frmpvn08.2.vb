@@ -27,6 +27,8 @@ Partial Friend Class frmpvn08
 10:     On Error GoTo lINI_ERR
 
 20:     Dim MySQL, MySQL2 As String
+        Dim MyREADER As OleDb.OleDbDataReader = Nothing
+        Dim MyREADER2 As OleDb.OleDbDataReader = Nothing
 21:
 22:     Dim SQLDateFrom As String = ""
 25:     Dim rezultats As Boolean = True                                ' Tiks izdarīts SQL pieprasījums
@@ -49,7 +51,6 @@ Partial Friend Class frmpvn08
             ' document loop.
             Using MyCOMMAND2 As OleDb.OleDbCommand = _
                 New OleDbCommand("", DBcnn)
-31:             Dim MyREADER As OleDb.OleDbDataReader
 
 40:             Me.Cursor = Cursors.WaitCursor
 
@@ -89,10 +90,11 @@ Partial Friend Class frmpvn08
                     Case 17
                         SQLDateFrom = " AND Datums >= #07/01/" & CInt(Val(ComboBox1.Text)) & " 00:00:00 AM# "
                         SQLDateFrom = SQLDateFrom & " AND Datums < #12/31/" & CInt(Val(ComboBox1.Text)) & " 23:59:59 PM# "
-                    ' SQLDateFrom stays empty here, so the queries below run with no date
-                    ' condition.
+                    ' With no period chosen the calculation stops after the message.
                     Case Else ' Pārējie..kļūda
                         MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
                 End Select
                 ' Nepieciešams izveidot daļu no vaicājuma
                 ' kuram jābūt: Formas 1.-2. izveidē \ ierakstu atlasei
@@ -114,7 +116,7 @@ Partial Friend Class frmpvn08
 111:            Else
                     ' Jāpilda masīvs ar kontiem
 112:                Do While MyREADER.Read
-113:                    Konti.Add(CStr(MyREADER("Parskkonts")), CStr(MyREADER("Parskkonts")))
+113:                    If Not Konti.ContainsKey(CStr(MyREADER("Parskkonts"))) Then Konti.Add(CStr(MyREADER("Parskkonts")), CStr(MyREADER("Parskkonts")))
 114:                Loop
 115:            End If
 116:            MyREADER.Close()
@@ -158,13 +160,12 @@ Partial Friend Class frmpvn08
 
                         ' The detail reader is closed before the outer reader moves to the next
                         ' document.
-                        Dim MyREADER2 As OleDb.OleDbDataReader
 170:                    MyREADER2 = MyCOMMAND2.ExecuteReader
 180:                    Do While MyREADER2.Read
                             ' Vārds un uzvārds
 190:                        Name = CStr(MyREADER2!Name) & " " & CStr(MyREADER2!Vards)
                             ' PVNnr
-191:                        PVNnr = MyREADER2!PvnNr
+191:                        PVNnr = If(IsDBNull(MyREADER2!PvnNr), "", CStr(MyREADER2!PvnNr))
 192:                        If Konti.ContainsValue(CStr(MyREADER2!DKonts)) = False Then
                                 ' An entry whose debit account is not a reporting account adds to
                                 ' 2-1 in SummaLVL and to 2-3 in Summa.
@@ -221,10 +222,11 @@ Partial Friend Class frmpvn08
 800:    Me.Cursor = Cursors.Default
 9560:   Exit Sub
 
-' Rows already added stay in the grid. Erl reports the numeric label of the failing line, such as
-' 113 when an account repeats in Konti.
+' Rows already added stay in the grid. Erl reports the numeric label of the failing line.
 lINI_ERR:
 9580:   Me.Cursor = Cursors.Default
+        If MyREADER2 IsNot Nothing AndAlso Not MyREADER2.IsClosed Then MyREADER2.Close()
+        If MyREADER IsNot Nothing AndAlso Not MyREADER.IsClosed Then MyREADER.Close()
 9590:   ErrorSystem.Kluda("frmpvn07", "AprekinatPVN1II", Erl, Err.Number, Err.Source, Err.Description)
     End Sub
 
