@@ -134,10 +134,12 @@ Partial Class frmpvn08
 92:                         _SQL = " And Datums >= #07/01/" & _Gads & " 00:00:00 AM# "
 93:                         _SQL = _SQL & " And Datums < #12/31/" & _Gads & " 23:59:59 PM# "
 94:
-                    ' The message does not stop the method. _SQL keeps its empty start value,
-                    ' so the document queries below run with no date condition at all.
+                    ' After the message the method ends, so no document query runs without a
+                    ' date condition.
                     Case Else
 95:                         MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                        Cursor = Cursors.Default
+                        Exit Sub
 96:                 End Select
 
 100:                _refresh = "SELECT Parskkonts FROM Parskats INNER JOIN "
