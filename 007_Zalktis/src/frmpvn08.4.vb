@@ -18,6 +18,7 @@ Partial Friend Class frmpvn08
 20:     Dim ValstsKods As String = ""
 21:     Dim pvnnr As String = ""
 22:     Dim Name As String = ""
+23:     Dim SQLReader As OleDb.OleDbDataReader = Nothing
 25:
 30:     Using SQLCmd As New OleDb.OleDbCommand("", DBcnn)
 40:
@@ -25,7 +26,7 @@ Partial Friend Class frmpvn08
 60:         IGridPVN2.Rows.Clear()
 61:         Label3.Text = ""
 620:        SQLCmd.CommandText = AprekinatSqlPVN2()
-630:        Dim SQLReader As OleDb.OleDbDataReader = SQLCmd.ExecuteReader
+630:        SQLReader = SQLCmd.ExecuteReader
 640:        While SQLReader.Read
 730:            PVN2_rindinas_pievienosana()
 740:            IGridPVN2.Cells(IGridPVN2.Rows.Count - 1, "Klients").Value = CStr(SQLReader.Item("Name")) & " " & CStr(SQLReader.Item("Vards"))
@@ -56,6 +57,7 @@ Partial Friend Class frmpvn08
 ' The numbered labels above are what Erl reports to the error log, so keep them when editing.
 ErrorHandler:
 9580:   Cursor = Cursors.Default
+9585:   If SQLReader IsNot Nothing Then SQLReader.Close()
 9590:   Zalktis_Citi.ErrorSystem.Kluda("frmpvn08", "AprekinatPVN2", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
