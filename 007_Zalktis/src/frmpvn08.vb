@@ -61,6 +61,10 @@ Partial Friend Class frmpvn08
         Dim PartI As New Hashtable
         ' This holds column "1" of the row that starts a merge and is copied to the new V row.
         Dim sPvn As String
+        Dim ReadSQL2 As OleDb.OleDbDataReader = Nothing
+        ' This reader is reused for the account list and then for the document list. It
+        ' must be closed before ComSQL is executed again.
+        Dim ReadSQL As OleDb.OleDbDataReader = Nothing
 55:
         ' These are the tags the partner merge never touches. That leaves A rows as the only ones
         ' merged. "V" is listed so that rows created by the merge itself are never merged again.
@@ -102,10 +106,7 @@ Partial Friend Class frmpvn08
 41:
                 Dim strSQL As String
 42:
-                Dim ReadSQL2 As OleDb.OleDbDataReader
-                ' This reader is reused for the account list and then for the document list. It
-                ' must be closed before ComSQL is executed again.
-                Dim ReadSQL As OleDb.OleDbDataReader
+
 
 50:             Cursor = Cursors.WaitCursor
 51:             IGridPVN1I.Rows.Clear()
@@ -1179,6 +1180,8 @@ Partial Friend Class frmpvn08
 ErrorHandler:
 9580:   Cursor = Cursors.Default
 9590:   Call ErrorSystem.Kluda("frmpvn08", "AprekinatPVN1I", CStr(Erl()), Err.Number, Err.Source, Err.Description)
+        If ReadSQL2 IsNot Nothing AndAlso Not ReadSQL2.IsClosed Then ReadSQL2.Close()
+        If ReadSQL IsNot Nothing AndAlso Not ReadSQL.IsClosed Then ReadSQL.Close()
 
     End Sub
 
