@@ -65,6 +65,11 @@ Partial Class frmpvn09
         ' Starts at -1. Negative IDs are skipped when merging, and -2 is used there to mark
         ' rows for removal.
         Dim PersRekins As Integer = -1
+        ' Reused for every query on Contextr. Each reader is closed before Contextr
+        ' runs again.
+        Dim rsr As OleDb.OleDbDataReader = Nothing
+        ' Must be closed before the next document's entries are queried on Contextr1.
+        Dim rsr1 As OleDb.OleDbDataReader = Nothing
 27:
 28:
         ' Account codes of the group being processed; key and value are the same code. Add
@@ -117,12 +122,7 @@ Partial Class frmpvn09
             ' which is why the inner query has a command of its own.
             Using Contextr1 As New OleDb.OleDbCommand("", DBcnn)
 41:
-                ' Reused for every query on Contextr. Each reader is closed before Contextr
-                ' runs again.
-                Dim rsr As OleDb.OleDbDataReader
 42:
-                ' Must be closed before the next document's entries are queried on Contextr1.
-                Dim rsr1 As OleDb.OleDbDataReader
 
 50:                 Cursor = Cursors.WaitCursor
 51:                 IGridPVN1I.Rows.Clear()
@@ -177,6 +177,8 @@ Partial Class frmpvn09
 102:
                     Case Else
 103:                        MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                        Cursor = Cursors.Default
+                        Exit Sub
 104:
                 End Select
 105:
@@ -239,6 +241,7 @@ Partial Class frmpvn09
 321:                        IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = Rekina
 
 322:                        PirmVards = ""
+                        PersRekins = -1
                         ' Reset after each grid row, because the sums add up entry by entry.
                         ' Without this, one document's amounts would carry into the next row.
                         ' A document whose entry query returns nothing still gets a row,
@@ -310,6 +313,7 @@ Partial Class frmpvn09
 621:                        IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 622:                        PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -377,6 +381,7 @@ Partial Class frmpvn09
 1621:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 1622:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -444,6 +449,7 @@ Partial Class frmpvn09
 1921:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 1922:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -511,6 +517,7 @@ Partial Class frmpvn09
 2021:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 2022:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -578,6 +585,7 @@ Partial Class frmpvn09
 2066:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 2067:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -645,6 +653,7 @@ Partial Class frmpvn09
 2113:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 2114:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -712,6 +721,7 @@ Partial Class frmpvn09
 2158:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 2159:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -779,6 +789,7 @@ Partial Class frmpvn09
 2203:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 2204:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -846,6 +857,7 @@ Partial Class frmpvn09
 2248:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 
 2249:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -913,6 +925,7 @@ Partial Class frmpvn09
 2311:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 6
 
 2312:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -981,6 +994,7 @@ Partial Class frmpvn09
 2491:                       IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 3
 
 2492:                       PirmVards = ""
+                        PersRekins = -1
                         PVNNr = ""
                         SummaBezPVN = 0
                         SummaPVN = 0
@@ -1184,6 +1198,8 @@ Partial Class frmpvn09
 Error_Handler:
 9580:       Cursor = Cursors.Default
 9590:       ErrorSystem.Kluda("frmpvn09", "AprekinatPVN1I", Erl(), Err.Number, Err.Source, Err.Description)
+            If rsr1 IsNot Nothing AndAlso Not rsr1.IsClosed Then rsr1.Close()
+            If rsr IsNot Nothing AndAlso Not rsr.IsClosed Then rsr.Close()
     End Sub
 
 End Class
