@@ -13,6 +13,7 @@ Partial Class frmpvn09
 
 20:     Dim zinojums As String
 21:     Dim rs As OleDbDataReader
+        Dim rs1 As OleDbDataReader = Nothing
 22:     Dim mekletajs As String = ""
 25:     Dim Noraide As Boolean = True
 26:     Dim Konti As New Hashtable
@@ -85,11 +86,12 @@ Partial Class frmpvn09
                         mekletajs = " AND Datums >= #" & "07/01/" & gads & " 00:00:00 AM# "
                         mekletajs = mekletajs & " AND Datums < #" & "12/31/" & gads & " 23:59:59 PM# "
 
-                    ' An empty selection (index -1) also ends up here. mekletajs then stays empty,
-                    ' so the query runs with no date limit.
+                    ' An empty selection (index -1) also ends up here, and then no query is run.
                     Case Else
 
                         MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
 
                 End Select
 
@@ -133,7 +135,6 @@ Partial Class frmpvn09
 160:                    sqlrad1.CommandText = zinojums
                         ' The name, VAT number, currency, number and date come from the last
                         ' detail row read for the document.
-                        Dim rs1 As OleDbDataReader
 170:                    rs1 = sqlrad1.ExecuteReader
 
 180:                    While rs1.Read
@@ -212,6 +213,8 @@ Partial Class frmpvn09
 ProcedurasKluda:
 
 9580:   Me.Cursor = Cursors.Default
+        If rs1 IsNot Nothing AndAlso Not rs1.IsClosed Then rs1.Close()
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
 9590:   ErrorSystem.Kluda("frmpvn07", "AprekinatPVN1II", Erl, Err.Number, Err.Source, Err.Description)
 
     End Sub
