@@ -53,6 +53,8 @@ Partial Class frmpvn09
 
 27:     Dim Konti As New Hashtable
 28:     Dim KontiAtstaj As New Hashtable
+        Dim DBread As OleDb.OleDbDataReader = Nothing
+        Dim DBread1 As OleDb.OleDbDataReader = Nothing
 
         ' These hold row i's PersonalID, column "1" and column "2", which are copied into the V
         ' row.
@@ -74,7 +76,6 @@ Partial Class frmpvn09
                 ' run through Error_Handler. Konti is cleared between sections so that each
                 ' section sees only its own accounts, and so that an account shared by two lists
                 ' does not throw.
-                Dim DBread As OleDb.OleDbDataReader
 57:             DBread = DBkom.ExecuteReader
 
 61:             While DBread.Read
@@ -119,6 +120,8 @@ Partial Class frmpvn09
 93:                     DatuNosac = DatuNosac + " And Datums < #12/31/" + Gads + " 23:59:59 PM# "
                     Case Else
 95:                     MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                        Cursor = Cursors.Default
+                        Exit Sub
                 End Select
 
                 'Konstruējam SQL kādi kontu tipi ir deklarācijas 1.daļa (ienākumi, no kuriem ievākts nodoklis).
@@ -141,7 +144,6 @@ Partial Class frmpvn09
                 ' nothing; it is set back to True before the next section. A document whose
                 ' postings hit several lists gets one row in each matching section. The outer
                 ' reader on DBkom stays open while DBkom1 reads each document's postings.
-                Dim DBread1 As OleDb.OleDbDataReader
 
                 'Apstrādājam 1. daļa datus
 112:            If PVN1III Then
@@ -233,7 +235,9 @@ Partial Class frmpvn09
 323:                    Nosaukums = ""
                         ' These resets keep documents apart: SummaNod and PvnNod add up every
                         ' posting of a document, so without zeroing them the next row would
-                        ' include this one's totals. Personals is not reset here.
+                        ' include this one's totals. Personals and Rinda1 are reset as well.
+                        Personals = -1
+                        Rinda1 = 0
                         Reg_Nr = ""
                         SummaNod = 0
                         PvnNod = 0
@@ -332,6 +336,7 @@ Partial Class frmpvn09
 621:                    IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 
 623:                    Nosaukums = ""
+                        Personals = -1
                         Reg_Nr = ""
                         SummaNod = 0
                         PvnNod = 0
@@ -428,6 +433,7 @@ Partial Class frmpvn09
 921:                    IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 
 923:                    Nosaukums = ""
+                        Personals = -1
                         Reg_Nr = ""
                         SummaNod = 0
                         PvnNod = 0
@@ -526,6 +532,7 @@ Partial Class frmpvn09
 1221:                   IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 
 1223:                   Nosaukums = ""
+                        Personals = -1
                         Reg_Nr = ""
                         SummaNod = 0
                         ' In this section net is taken from postings whose KKonts is in Konti, and
@@ -625,6 +632,7 @@ Partial Class frmpvn09
 1521:                   IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 
 1530:                   Nosaukums = ""
+                        Personals = -1
                         Reg_Nr = ""
                         SummaNod = 0
                         PvnNod = 0
@@ -1032,6 +1040,8 @@ Partial Class frmpvn09
 Error_Handler:
 9580:   Cursor = Cursors.Default
 9590:   ErrorSystem.Kluda("frmpvn09", "AprekinatPVN1III", Erl(), Err.Number, Err.Source, Err.Description)
+        If DBread1 IsNot Nothing AndAlso Not DBread1.IsClosed Then DBread1.Close()
+        If DBread IsNot Nothing AndAlso Not DBread.IsClosed Then DBread.Close()
         Exit Sub
     End Sub
 
