@@ -96,7 +96,7 @@ Friend Class frmSaimnZurnals
 330:                IGrid1.Cells(IGrid1.Rows.Count - 1, 1).Value = CDate(reader.Item("Datums"))
 340:                IGrid1.Cells(IGrid1.Rows.Count - 1, 2).Value = CStr(reader.Item("DocName")) & " " & reader.Item("Serija").ToString & " " & reader.Item("DocNr").ToString
 350:                IGrid1.Cells(IGrid1.Rows.Count - 1, 3).Value = CStr(reader.Item("Name")) & " " & reader.Item("Vards").ToString
-360:                IGrid1.Cells(IGrid1.Rows.Count - 1, 4).Value = CStr(reader.Item("Pamatojums"))
+360:                IGrid1.Cells(IGrid1.Rows.Count - 1, 4).Value = reader.Item("Pamatojums").ToString
 370:                IGrid1.Cells(IGrid1.Rows.Count - 1, 5).Value = CStr(reader.Item("HronoID"))
 380:                IGrid1.Cells(IGrid1.Rows.Count - 1, 6).Value = CDec(reader.Item("R7"))
 390:                IGrid1.Cells(IGrid1.Rows.Count - 1, 7).Value = CDec(reader.Item("R8"))
@@ -229,15 +229,14 @@ ErrorHandler:
     ''' report kind Parskveids under report code 204. For accounts A and B this gives "
     ''' SUM(IIF(Hronokont.DKonts IN ('A', 'B'),SummaLVL,0)) AS R7 ". With no accounts it returns a
     ''' constant zero under the same alias, so the caller can always read that alias. konts and
-    ''' rinda go into the SQL unquoted and must be column and alias names. After an error the
-    ''' function returns an empty string.
+    ''' rinda go into the SQL unquoted and must be column and alias names. An error is passed on
+    ''' to the caller.
     ''' </summary>
     Function Aprekinatsub1(ByRef Parskveids As Integer, ByRef konts As String, ByRef rinda As String) As String
         'Izveidos SQL komandas stabu
         '------------------------------------------------------------------------------------------------------------
 10:     On Error GoTo ErrorHandler
 20:     Dim List As String
-        ' sSQL2 stays unset when the reader throws, so the function result is then empty.
         Dim sSQL1, sSQL2 As String
         '---------------------------------------------------- -------------------------------------
 30:     Dim sqlComm1 As OleDbCommand = New OleDbCommand("", DBcnn)
@@ -264,14 +263,12 @@ ErrorHandler:
 8000:   Me.Cursor = System.Windows.Forms.Cursors.Default
         '---------------------------------------------------- -------------------------------------
 9000:   Exit Function
-' The error is logged and the function returns with no expression. The caller then builds an
-' incomplete SELECT, which fails in its own handler.
+' The error is passed on to the caller, which reports it in its own handler.
 ErrorHandler:
 9020:   Me.Cursor = System.Windows.Forms.Cursors.Default
         '----------------------------------------------------------------------------------------------------
-9030:   ErrorSystem.Kluda(Me.Name, "Function Aprekinatsub1", Erl(), Err.Number, Err.Source, Err.Description)
+9030:   Err.Raise(Err.Number, Err.Source, Err.Description)
         '----------------------------------------------------------------------------------------------------'
-9040:   Err.Clear()
     End Function
 
     ''' <summary>
