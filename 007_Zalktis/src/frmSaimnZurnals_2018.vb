@@ -92,7 +92,7 @@ Friend Class frmSaimnZurnals_2018
 
 350:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "3").Value = CStr(DR1.Item("Name")) & " " & DR1.Item("Vards").ToString
 
-360:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "4").Value = CStr(DR1.Item("Pamatojums"))
+360:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "4").Value = DR1.Item("Pamatojums").ToString
 
 370:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "5").Value = CStr(DR1.Item("HronoID"))
 
@@ -263,11 +263,10 @@ ErrorHandler:
 
 8000:   Cursor = Cursors.Default
 9000:   Exit Function
-' After an error the function returns without setting a result.
+' The error is passed on to the caller, which reports it in its own handler.
 ErrorHandler:
 9020:   Cursor = Cursors.Default
-9030:   Kluda(Me.Name, "Function Aprekinatsub1", Erl, Err.Number, Err.Source, Err.Description)
-9040:   Err.Clear()
+9030:   Err.Raise(Err.Number, Err.Source, Err.Description)
     End Function
 
     ''' <summary>
