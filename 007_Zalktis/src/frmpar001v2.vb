@@ -432,7 +432,7 @@ ErrorHandler:
 9560:   Exit Sub
 ErrorHandler:
 9580:   Cursor = Cursors.Default
-9590:   ErrorSystem.Kluda(Name, "Command1_Click", Erl(), Err.Number, Err.Source, Err.Description)
+9590:   ErrorSystem.Kluda(Name, "Sub frmpar01_Load", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
 
     ''' <summary>
