@@ -467,7 +467,7 @@ Uzticamiekluda:
 9580:
         Me.Cursor = Cursors.Default
 9590:
-        ErrorSystem.Kluda(Me.Name, "Command1_Click", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
+        ErrorSystem.Kluda(Me.Name, "Sub frmpar01_Load", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
     End Sub
 
     Private Sub Parekinat()
