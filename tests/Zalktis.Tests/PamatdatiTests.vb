@@ -191,6 +191,14 @@ Public Class PamatdatiTests
     End Sub
 
     <Fact>
+    Public Sub AccountMergeWithNoAccountChosenAsksForTheAccountToReplace()
+        DatuIevade.AddAccount("2310", "Pircēju parādi", "EUR", 1, 0, "", "", 0, 0, 1)
+        Izvēlne(Of frmkontuplans)(Formas.frmMain.mnukontuplans).ToolStripButtonApvienot.PerformClick()
+        Formas.frmkontamaina2.Command1.PerformClick()
+        Assert.StartsWith("Nav izvēlēts nomaināms konts", Assert.Single(Zinas.Teksti))
+    End Sub
+
+    <Fact>
     Public Sub CurrencyAndRateEnteredInFrmValutaAreUsedByThePostingAndInvoiceWindows()
         Dim v = Izvēlne(Of frmValuta)(Formas.frmMain.mnuValûta)
         v.Option1.Checked = True
