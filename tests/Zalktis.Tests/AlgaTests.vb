@@ -390,6 +390,23 @@ Public Class AlgaTests
     End Sub
 
     <Fact>
+    Public Sub VsaoiExportOf2024WritesTheWithheldTaxOfATab6Row()
+        Dim fails = IO.Path.Combine(IO.Path.GetTempPath(), "zalktis-ddz-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim vsaoi = Atvērt(Formas.frmalguatskaitesVSAOI)
+        vsaoi.DateTimePicker1.Value = New Date(2024, 3, 15)
+        vsaoi.TabControl1.SelectedTab = vsaoi.TabPage6
+        vsaoi.Command4.PerformClick()
+        vsaoi.IGrid6.Cells(0, "PK").Value = "32111111114"
+        vsaoi.IGrid6.Cells(0, "VU").Value = "Jānis Bērziņš"
+        vsaoi.IGrid6.Cells(0, "6").Value = 42.5D
+        Zinas.Faili.Enqueue(fails)
+        vsaoi.Button3.PerformClick()
+        Dim rinda = System.Xml.Linq.XDocument.Load(fails).Root.Element("Tab6").Element("R")
+        IO.File.Delete(fails)
+        Assert.Equal("42.50", CStr(rinda.Element("IeturetaisNodoklis")))
+    End Sub
+
+    <Fact>
     Public Sub PayrollListRefusesALockedMonthAndAMissingNumber()
         Darbinieks("Jānis", "Bērziņš", "32111111114", 1500D)
         Dim f = Atvērt(Formas.frmalgusar_saraksti)
