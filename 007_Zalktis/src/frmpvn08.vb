@@ -152,6 +152,8 @@ Partial Friend Class frmpvn08
 102:
                     Case Else
 103:                    MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                        Cursor = Cursors.Default
+                        Exit Sub
 104:
                 End Select
 105:
@@ -224,6 +226,7 @@ Partial Friend Class frmpvn08
 320:                    IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "A"
 321:                    IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = p6
 322:                    p1 = ""
+                        pid = -1
                         ' p3 and p4 are running totals. Without this reset the next document's row
                         ' would include this document's amounts.
                         p2 = ""
@@ -296,6 +299,7 @@ Partial Friend Class frmpvn08
 620:                IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R1"
 621:                IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 622:                p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -365,6 +369,7 @@ Partial Friend Class frmpvn08
 1620:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R2"
 1621:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 1622:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -434,6 +439,7 @@ Partial Friend Class frmpvn08
 1920:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R3"
 1921:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 1922:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -504,6 +510,7 @@ Partial Friend Class frmpvn08
 2020:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R4"
 2021:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 2022:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -573,6 +580,7 @@ Partial Friend Class frmpvn08
 2065:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R5"
 2066:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 2067:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -642,6 +650,7 @@ Partial Friend Class frmpvn08
 2112:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R6"
 2113:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 2114:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -711,6 +720,7 @@ Partial Friend Class frmpvn08
 2157:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R7"
 2158:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 2159:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -780,6 +790,7 @@ Partial Friend Class frmpvn08
 2202:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R8"
 2203:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 2204:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -849,6 +860,7 @@ Partial Friend Class frmpvn08
 2247:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "R9"
 2248:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 1
 2249:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -919,6 +931,7 @@ Partial Friend Class frmpvn08
 2310:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "I"
 2311:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 3
 2312:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
@@ -989,6 +1002,7 @@ Partial Friend Class frmpvn08
 2490:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "DarVeids").Value = "K"
 2491:               IGridPVN1I.Cells(IGridPVN1I.Rows.Count - 1, "6").Value = 3
 2492:               p1 = ""
+                    pid = -1
                     p2 = ""
                     p3 = 0
                     p4 = 0
