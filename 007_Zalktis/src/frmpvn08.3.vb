@@ -49,7 +49,8 @@ Partial Class frmpvn08
         Dim _SummaPVN As Decimal = 0
         Dim _Dokum As String = ""
         Dim _Datums As Date = DateTime.Now
-        ' Not cleared between documents. It is overwritten by every posting read.
+        ' Overwritten by every posting read, and set back to -1 after each row the partner merge
+        ' may take, so a document with no posting read stays out of the merge.
         Dim _persid As Integer = -1
 27:
         ' Accounts of the current report row. It is cleared after every section, because
@@ -212,6 +213,8 @@ Partial Class frmpvn08
 320:                        IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "3").Value = "41"
 321:                        IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = _Tips
 323:                        _Nosauk = ""       'nodzēšam, jo citādi stāsies vērtibas kuras var nepietikties
+                        _persid = -1
+                        _Tips = 0
                         ' Clear the carried values so the next document starts from zero sums.
                         ' _Datums = Nothing stores Date.MinValue.
                         _Pvnn = ""
@@ -280,6 +283,7 @@ Partial Class frmpvn08
 620:                        IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "3").Value = "42"
 621:                        IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 623:                        _Nosauk = ""       'nodzēšam, jo citādi stāsies vērtibas kuras var nepietikties
+                        _persid = -1
                         _Pvnn = ""
                         _SummaOB = 0
                         _SummaPVN = 0
@@ -346,6 +350,7 @@ Partial Class frmpvn08
 920:                        IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "3").Value = "44"
 921:                        IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 923:                        _Nosauk = ""       'nodzēšam, jo citādi stāsies vērtibas kuras var nepietikties
+                        _persid = -1
                         _Pvnn = ""
                         _SummaOB = 0
                         _SummaPVN = 0
@@ -415,6 +420,7 @@ Partial Class frmpvn08
 1220:                       IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "3").Value = "48.2"
 1221:                       IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 1223:                       _Nosauk = ""       'nodzēšam, jo citādi stāsies vērtibas kuras var nepietikties
+                        _persid = -1
                         _Pvnn = ""
                         _SummaOB = 0
                         _SummaPVN = 0
@@ -482,6 +488,7 @@ Partial Class frmpvn08
 1520:                       IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "3").Value = "42.1"
 1521:                       IGridPVN1III.Cells(IGridPVN1III.Rows.Count - 1, "6").Value = "1"
 1530:                       _Nosauk = ""       'nodzēšam, jo citādi stāsies vērtibas kuras var nepietikties
+                        _persid = -1
                         _Pvnn = ""
                         _SummaOB = 0
                         _SummaPVN = 0
@@ -728,6 +735,8 @@ Partial Class frmpvn08
 ' numbers. The cursor is restored before the error is logged.
 ERR_:
 9580:       Cursor = Cursors.Default
+            If _Datuk IsNot Nothing AndAlso Not _Datuk.IsClosed Then _Datuk.Close()
+            If _DrSql IsNot Nothing AndAlso Not _DrSql.IsClosed Then _DrSql.Close()
 9590:       Zalktis_Citi.ErrorSystem.Kluda("frmpvn08", "AprekinatPVN1III", Erl(), Err.Number, Err.Source, Err.Description)
     End Sub
 
