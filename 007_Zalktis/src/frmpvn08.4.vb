@@ -26,6 +26,10 @@ Partial Friend Class frmpvn08
 60:         IGridPVN2.Rows.Clear()
 61:         Label3.Text = ""
 620:        SQLCmd.CommandText = AprekinatSqlPVN2()
+            If SQLCmd.CommandText = "" Then
+                Cursor = Cursors.Default
+                Exit Sub
+            End If
 630:        SQLReader = SQLCmd.ExecuteReader
 640:        While SQLReader.Read
 730:            PVN2_rindinas_pievienosana()
@@ -111,9 +115,10 @@ ErrorHandler:
 400:            DatumParbaude = " And Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 410:            DatumParbaude = DatumParbaude & " And Datums < #12/31/" & Gads & " 23:59:59 PM# "
 420:
-            ' DatumParbaude stays empty, so the query still runs over all dates.
+            ' With no period chosen the function returns Nothing, and AprekinatPVN2 stops.
             Case Else
 430:            MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                Exit Function
 440:
         End Select
 450:
