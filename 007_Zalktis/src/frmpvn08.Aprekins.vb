@@ -31,6 +31,7 @@ Partial Friend Class frmpvn08
 46:             d1 = New Date(CInt(ComboBox1.Text), (ComboBox2.SelectedIndex - 15) * 6 - 5, 1)
 47:         Case Else
 48:             MessageBox.Show("Kļūda case izvēlē !!!!")
+                Exit Sub
 49:     End Select
 60:     Select Case ComboBox2.SelectedIndex
             Case 0 To 11 'mēnešiem
