@@ -111,7 +111,7 @@ Partial Class frmpvn09
 
 112:                While rs.Read
 
-113:                    Konti.Add(CStr(rs.Item("Parskkonts")), CStr(rs.Item("Parskkonts")))
+113:                    If Not Konti.ContainsKey(CStr(rs.Item("Parskkonts"))) Then Konti.Add(CStr(rs.Item("Parskkonts")), CStr(rs.Item("Parskkonts")))
 
 114:                End While
 
@@ -140,7 +140,7 @@ Partial Class frmpvn09
 180:                    While rs1.Read
 
 190:                        nosaukums = CStr(rs1.Item("Name")) & " " & CStr(rs1.Item("Vards"))
-191:                        pvnnr = rs1.Item("PvnNr")
+191:                        pvnnr = If(IsDBNull(rs1.Item("PvnNr")), "", CStr(rs1.Item("PvnNr")))
 
 192:                        If Not Konti.ContainsValue(CStr(rs1.Item("DKonts"))) Then
 
