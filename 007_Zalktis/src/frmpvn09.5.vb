@@ -33,12 +33,12 @@ Partial Class frmpvn09
 53:     For I = 0 To IGridPVN1I.Rows.Count - 1
             ' Rows of type T, I, N or K skip the VAT number check. Every other row needs at least
             ' 3 characters in column "2". The export splits that value into a 2-character country
-            ' prefix and the rest as the number, so "LV123" becomes "LV" and "123". CStr of an
-            ' empty cell gives "", so an empty cell fails here too.
+            ' prefix and the rest as the number, so "LV123" becomes "LV" and "123". Len of an
+            ' empty cell gives 0, so an empty cell fails here too.
             If CStr(IGridPVN1I.Cells(I, "DarVeids").Value) = "T" Or CStr(IGridPVN1I.Cells(I, "DarVeids").Value) = "I" Or CStr(IGridPVN1I.Cells(I, "DarVeids").Value) = "N" Or CStr(IGridPVN1I.Cells(I, "DarVeids").Value) = "K" Then
 
             Else
-54:             If CStr(IGridPVN1I.Cells(I, "2").Value).Length < 3 Then
+54:             If Len(CStr(IGridPVN1I.Cells(I, "2").Value)) < 3 Then
 55:                 MessageBox.Show("PVN1 I.daļas sarakstā darījuma partnerim nav norādīts PVN numurs!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 56:                 IGridPVN1I.SetCurCell(I, "2")
 57:                 IGridPVN1I.Cells(I, "2").EnsureVisible()
@@ -99,7 +99,7 @@ Partial Class frmpvn09
         End If
 
 185:    For I = 0 To IGridPVN2.Rows.Count - 1
-186:        If CStr(IGridPVN2.Cells(I, "PvnNr").Value).Length < 3 Then
+186:        If Len(CStr(IGridPVN2.Cells(I, "PvnNr").Value)) < 3 Then
 187:            MessageBox.Show("Sarakstā darījuma partnerim nav norādīts korekts PVN numurs!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 188:            IGridPVN2.SetCurCell(I, "PvnNr")
 189:            IGridPVN2.Cells(I, "PvnNr").EnsureVisible()
@@ -111,7 +111,7 @@ Partial Class frmpvn09
 
         'ārvalstu darījuma partneriem jābūt norādītam ISO valsts kodam, citādi nevar eksportēt 
 285:    For I = 0 To IGridPVN2.Rows.Count - 1
-286:        If CStr(IGridPVN2.Cells(I, "ValstsKods").Value).Length < 2 Then
+286:        If Len(CStr(IGridPVN2.Cells(I, "ValstsKods").Value)) < 2 Then
 287:            MessageBox.Show("Sarakstā darījuma partnerim nav norādīts korekts valsts kods!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 288:            IGridPVN2.SetCurCell(I, "ValstsKods")
 289:            IGridPVN2.Cells(I, "ValstsKods").EnsureVisible()
@@ -201,10 +201,13 @@ Partial Class frmpvn09
             Case 16, 17 'Kalendārais taksācijas gads
 2174:           xn.WriteElementString("TaksPusgads", ComboBox2.SelectedIndex - 15)
 2175:
-            ' An unknown index only shows a message. The export goes on and the file gets no
-            ' period element.
+            ' An unknown index shows a message, closes and removes the unfinished file and stops
+            ' the export.
             Case Else
 2176:           MessageBox.Show("Kļūda case izvēlē !!!!")
+                xn.Close()
+                My.Computer.FileSystem.DeleteFile(file_path)
+                Return False
 2177:
         End Select
 
