@@ -54,6 +54,9 @@ Partial Friend Class VatReportForm
             Case Else
                 ' This also catches -1, when no item is selected.
                 MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                cmd5.Dispose()
+                Cursor = Cursors.Default
+                Exit Sub
         End Select
 
         'Meklējam visus parskaidrojumus 
@@ -100,7 +103,7 @@ Partial Friend Class VatReportForm
 230:        PaymentsGrid.Rows.Add()
 
 240:        PaymentsGrid.Cells(PaymentsGrid.Rows.Count - 1, "1").Value = CStr(dr1("Name")) & " " & CStr(dr1("Vards"))
-250:        PaymentsGrid.Cells(PaymentsGrid.Rows.Count - 1, "2").Value = CStr(dr1("PvnNr"))
+250:        PaymentsGrid.Cells(PaymentsGrid.Rows.Count - 1, "2").Value = If(IsDBNull(dr1("PvnNr")), "", CStr(dr1("PvnNr")))
 260:        PaymentsGrid.Cells(PaymentsGrid.Rows.Count - 1, "4").Value = CDec(dr1("Suma"))
 270:        PaymentsGrid.Cells(PaymentsGrid.Rows.Count - 1, "5").Value = CDec(dr1("PVN"))
 280:        PaymentsGrid.Cells(PaymentsGrid.Rows.Count - 1, "6").Value = CDec(dr1("SumaV"))
