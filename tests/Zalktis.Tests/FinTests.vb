@@ -177,6 +177,23 @@ Public Class FinTests
     End Sub
 
     <Fact>
+    Public Sub VatAnnexIiTakesAnAccountLinkedOnBothSidesOnce()
+        Piesaistīt(104, 1, "5722", "AD+")
+        Piesaistīt(104, 1, "5722", "AK-")
+        PārdošanaUnPirkums()
+
+        Atvērt("Command2")
+        Dim f = Formas.frmpvn08
+        f.ComboBox1.Text = "2024"
+        f.ComboBox2.SelectedIndex = 2
+        f.ToolStripButton1.PerformClick()
+        Assert.Equal(1, f.IGridPVN1II.Rows.Count)
+        Assert.Equal(400D, CDec(f.IGridPVN1II.Cells(0, "4").Value))
+        Assert.Equal(84D, CDec(f.IGridPVN1II.Cells(0, "5").Value))
+        Assert.Empty(Ziņas.Teksti)
+    End Sub
+
+    <Fact>
     Public Sub ProfitAndLossLinesSumTheLinkedTurnoverAndPrint()
         Piesaistīt(200, 1, "6110", "AK+")
         Piesaistīt(200, 2, "7110", "AD-")
