@@ -189,7 +189,7 @@ Partial Friend Class frmpvn08
 170:                    ReadSQL2 = ComSQL2.ExecuteReader
 180:                    While ReadSQL2.Read
 190:                        p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-191:                        p2 = ReadSQL2("PvnNr")
+191:                        p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 192:                        If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                                 ' This block handles Parskveids 1 and tags its rows "A". Each line
                                 ' of the document goes into exactly one of p3 and p4. A line whose
@@ -273,7 +273,7 @@ Partial Friend Class frmpvn08
 470:                ReadSQL2 = ComSQL2.ExecuteReader
 480:                While ReadSQL2.Read
 490:                    p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-491:                    p2 = ReadSQL2("PvnNr")
+491:                    p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 492:                    If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 2 and tags its rows R1. Column "6" is
                             ' always 1 here.
@@ -344,7 +344,7 @@ Partial Friend Class frmpvn08
 1470:               ReadSQL2 = ComSQL2.ExecuteReader
 1480:               While ReadSQL2.Read
 1490:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-1491:                   p2 = ReadSQL2("PvnNr")
+1491:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 1492:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 3 and tags its rows R2.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -414,7 +414,7 @@ Partial Friend Class frmpvn08
 1770:               ReadSQL2 = ComSQL2.ExecuteReader
 1780:               While ReadSQL2.Read
 1790:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-1791:                   p2 = ReadSQL2("PvnNr")
+1791:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 1792:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 4 and tags its rows R3.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -484,7 +484,7 @@ Partial Friend Class frmpvn08
 2001:               ReadSQL2 = ComSQL2.ExecuteReader
 2002:               While ReadSQL2.Read
 2003:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2004:                   p2 = ReadSQL2("PvnNr")
+2004:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2005:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 6 and tags its rows R4. Parskveids 5
                             ' is read last, as K.
@@ -555,7 +555,7 @@ Partial Friend Class frmpvn08
 2046:               ReadSQL2 = ComSQL2.ExecuteReader
 2047:               While ReadSQL2.Read
 2048:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2049:                   p2 = ReadSQL2("PvnNr")
+2049:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2050:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 7 and tags its rows R5.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -625,7 +625,7 @@ Partial Friend Class frmpvn08
 2093:               ReadSQL2 = ComSQL2.ExecuteReader
 2094:               While ReadSQL2.Read
 2095:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2096:                   p2 = ReadSQL2("PvnNr")
+2096:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2097:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 8 and tags its rows R6.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -695,7 +695,7 @@ Partial Friend Class frmpvn08
 2138:               ReadSQL2 = ComSQL2.ExecuteReader
 2139:               While ReadSQL2.Read
 2140:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2141:                   p2 = ReadSQL2("PvnNr")
+2141:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2142:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 9 and tags its rows R7.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -765,7 +765,7 @@ Partial Friend Class frmpvn08
 2183:               ReadSQL2 = ComSQL2.ExecuteReader
 2184:               While ReadSQL2.Read
 2185:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2186:                   p2 = ReadSQL2("PvnNr")
+2186:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2187:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 10 and tags its rows R8.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -835,7 +835,7 @@ Partial Friend Class frmpvn08
 2228:               ReadSQL2 = ComSQL2.ExecuteReader
 2229:               While ReadSQL2.Read
 2230:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2231:                   p2 = ReadSQL2("PvnNr")
+2231:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2232:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 11 and tags its rows R9.
                             p3 += CDec(ReadSQL2("SummaLVL"))
@@ -905,7 +905,7 @@ Partial Friend Class frmpvn08
 2291:               ReadSQL2 = ComSQL2.ExecuteReader
 2292:               While ReadSQL2.Read
 2293:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2294:                   p2 = ReadSQL2("PvnNr")
+2294:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2295:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 30 and tags its rows I. Column "6" is
                             ' 3 here.
@@ -976,7 +976,7 @@ Partial Friend Class frmpvn08
 2398:               ReadSQL2 = ComSQL2.ExecuteReader
 2399:               While ReadSQL2.Read
 2400:                   p1 = CStr(ReadSQL2("Name")) & " " & CStr(ReadSQL2("Vards"))
-2401:                   p2 = ReadSQL2("PvnNr")
+2401:                   p2 = If(IsDBNull(ReadSQL2("PvnNr")), "", CStr(ReadSQL2("PvnNr")))
 2402:                   If Not PartI.ContainsValue(CStr(ReadSQL2("DKonts"))) Then
                             ' This block handles Parskveids 5 and tags its rows K. Column "6" is 3
                             ' here. These rows come after all others in the grid.
