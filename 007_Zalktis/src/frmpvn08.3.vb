@@ -180,7 +180,7 @@ Partial Class frmpvn08
 170:                        _Datuk = _datu.ExecuteReader
 180:                        While _Datuk.Read = True
 181:                            _Nosauk = CStr(_Datuk.Item("Name")) & " " & CStr(_Datuk.Item("Vards"))
-182:                            _Pvnn = _Datuk.Item("PvnNr")
+182:                            _Pvnn = If(IsDBNull(_Datuk.Item("PvnNr")), "", CStr(_Datuk.Item("PvnNr")))
 185:                            If _kaskontl.ContainsValue(CStr(_Datuk.Item("DKonts"))) Or _kaskontl.ContainsValue(CStr(_Datuk.Item("KKonts"))) Then
                             Else
 186:                                If _atlikumi.ContainsValue(CStr(_Datuk.Item("KKonts"))) = False And CInt(_Datuk.Item("Hronokont.Tips")) <> 4 Then
@@ -257,7 +257,7 @@ Partial Class frmpvn08
 470:                        _Datuk = _datu.ExecuteReader
 480:                        While _Datuk.Read = True
 481:                            _Nosauk = CStr(_Datuk.Item("Name")) & " " & CStr(_Datuk.Item("Vards"))
-482:                            _Pvnn = _Datuk.Item("PvnNr")
+482:                            _Pvnn = If(IsDBNull(_Datuk.Item("PvnNr")), "", CStr(_Datuk.Item("PvnNr")))
 483:                            If _kaskontl.ContainsValue(CStr(_Datuk.Item("DKonts"))) Or _kaskontl.ContainsValue(CStr(_Datuk.Item("KKonts"))) Then
                             Else
 484:                                If _atlikumi.ContainsValue(CStr(_Datuk.Item("KKonts"))) = False And CInt(_Datuk.Item("Hronokont.Tips")) <> 4 Then
@@ -324,7 +324,7 @@ Partial Class frmpvn08
 770:                        _Datuk = _datu.ExecuteReader
 780:                        While _Datuk.Read = True
 781:                            _Nosauk = CStr(_Datuk.Item("Name")) & " " & CStr(_Datuk.Item("Vards"))
-782:                            _Pvnn = _Datuk.Item("PvnNr")
+782:                            _Pvnn = If(IsDBNull(_Datuk.Item("PvnNr")), "", CStr(_Datuk.Item("PvnNr")))
 783:                            If _kaskontl.ContainsValue(CStr(_Datuk.Item("DKonts"))) Or _kaskontl.ContainsValue(CStr(_Datuk.Item("KKonts"))) Then
                             Else
 784:                                If _atlikumi.ContainsValue(CStr(_Datuk.Item("KKonts"))) = False And CInt(_Datuk.Item("Hronokont.Tips")) <> 4 Then
@@ -394,7 +394,7 @@ Partial Class frmpvn08
 1070:                       _Datuk = _datu.ExecuteReader
 1080:                       While _Datuk.Read = True
 1081:                           _Nosauk = CStr(_Datuk.Item("Name")) & " " & CStr(_Datuk.Item("Vards"))
-1082:                           _Pvnn = _Datuk.Item("PvnNr")
+1082:                           _Pvnn = If(IsDBNull(_Datuk.Item("PvnNr")), "", CStr(_Datuk.Item("PvnNr")))
 1083:                           If _kaskontl.ContainsValue(CStr(_Datuk.Item("DKonts"))) Or _kaskontl.ContainsValue(CStr(_Datuk.Item("KKonts"))) Then
                             Else
 1084:                               If _atlikumi.ContainsValue(CStr(_Datuk.Item("KKonts"))) And CInt(_Datuk.Item("Hronokont.Tips")) <> 4 Then
@@ -462,7 +462,7 @@ Partial Class frmpvn08
 1370:                       _Datuk = _datu.ExecuteReader
 1380:                       While _Datuk.Read = True
 1381:                           _Nosauk = CStr(_Datuk.Item("Name")) & " " & CStr(_Datuk.Item("Vards"))
-1382:                           _Pvnn = _Datuk.Item("PvnNr")
+1382:                           _Pvnn = If(IsDBNull(_Datuk.Item("PvnNr")), "", CStr(_Datuk.Item("PvnNr")))
 1383:                           If _kaskontl.ContainsValue(CStr(_Datuk.Item("DKonts"))) Or _kaskontl.ContainsValue(CStr(_Datuk.Item("KKonts"))) Then
                             Else
 1384:                               If _atlikumi.ContainsValue(CStr(_Datuk.Item("KKonts"))) = False And CInt(_Datuk.Item("Hronokont.Tips")) <> 4 Then
@@ -532,7 +532,7 @@ Partial Class frmpvn08
 1770:                       _Datuk = _datu.ExecuteReader
 1780:                       While _Datuk.Read = True
 1781:                           _Nosauk = CStr(_Datuk.Item("Name")) & " " & CStr(_Datuk.Item("Vards"))
-1782:                           _Pvnn = _Datuk.Item("PvnNr")
+1782:                           _Pvnn = If(IsDBNull(_Datuk.Item("PvnNr")), "", CStr(_Datuk.Item("PvnNr")))
 1783:                           If _kaskontl.ContainsValue(CStr(_Datuk.Item("DKonts"))) Or _kaskontl.ContainsValue(CStr(_Datuk.Item("KKonts"))) Then
                             Else
 1784:                               If _atlikumi.ContainsValue(CStr(_Datuk.Item("KKonts"))) And CInt(_Datuk.Item("Hronokont.Tips")) <> 4 Then
