@@ -214,7 +214,7 @@ Partial Class frmpvn09
 170:                        rsr1 = Contextr1.ExecuteReader
 180:                        Do While rsr1.Read
 190:                            PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-191:                            PVNNr = rsr1("PvnNr")
+191:                            PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 192:                            If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 193:                            If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 194:                            DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -291,7 +291,7 @@ Partial Class frmpvn09
 470:                        rsr1 = Contextr1.ExecuteReader
 480:                        Do While rsr1.Read
 490:                            PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-491:                            PVNNr = rsr1("PvnNr")
+491:                            PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 492:                            If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 493:                            If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 494:                            DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -359,7 +359,7 @@ Partial Class frmpvn09
 1470:                       rsr1 = Contextr1.ExecuteReader
 1480:                       Do While rsr1.Read
 1490:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-1491:                           PVNNr = rsr1("PvnNr")
+1491:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 1492:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 1493:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 1494:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -427,7 +427,7 @@ Partial Class frmpvn09
 1770:                       rsr1 = Contextr1.ExecuteReader
 1780:                       Do While rsr1.Read
 1790:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-1791:                           PVNNr = rsr1("PvnNr")
+1791:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 1792:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 1793:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 1794:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -495,7 +495,7 @@ Partial Class frmpvn09
 2001:                       rsr1 = Contextr1.ExecuteReader
 2002:                       Do While rsr1.Read
 2003:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2004:                           PVNNr = rsr1("PvnNr")
+2004:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2005:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2006:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2007:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -563,7 +563,7 @@ Partial Class frmpvn09
 2046:                       rsr1 = Contextr1.ExecuteReader
 2047:                       Do While rsr1.Read
 2048:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2049:                           PVNNr = rsr1("PvnNr")
+2049:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2050:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2051:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2052:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -631,7 +631,7 @@ Partial Class frmpvn09
 2093:                       rsr1 = Contextr1.ExecuteReader
 2094:                       Do While rsr1.Read
 2095:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2096:                           PVNNr = rsr1("PvnNr")
+2096:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2097:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2098:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2099:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -699,7 +699,7 @@ Partial Class frmpvn09
 2138:                       rsr1 = Contextr1.ExecuteReader
 2139:                       Do While rsr1.Read
 2140:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2141:                           PVNNr = rsr1("PvnNr")
+2141:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2142:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2143:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2144:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -767,7 +767,7 @@ Partial Class frmpvn09
 2183:                       rsr1 = Contextr1.ExecuteReader
 2184:                       Do While rsr1.Read
 2185:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2186:                           PVNNr = rsr1("PvnNr")
+2186:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2187:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2188:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2189:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -835,7 +835,7 @@ Partial Class frmpvn09
 2228:                       rsr1 = Contextr1.ExecuteReader
 2229:                       Do While rsr1.Read
 2230:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2231:                           PVNNr = rsr1("PvnNr")
+2231:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2232:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2233:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2234:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -903,7 +903,7 @@ Partial Class frmpvn09
 2291:                       rsr1 = Contextr1.ExecuteReader
 2292:                       Do While rsr1.Read
 2293:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2294:                           PVNNr = rsr1("PvnNr")
+2294:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2295:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2296:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2297:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -972,7 +972,7 @@ Partial Class frmpvn09
 2398:                       rsr1 = Contextr1.ExecuteReader
 2399:                       Do While rsr1.Read
 2400:                           PirmVards = CStr(rsr1("Name")) & " " & CStr(rsr1("Vards"))
-2401:                           PVNNr = rsr1("PvnNr")
+2401:                           PVNNr = If(IsDBNull(rsr1("PvnNr")), "", CStr(rsr1("PvnNr")))
 2402:                           If Not hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaBezPVN = SummaBezPVN + CDec(rsr1("SummaLVL"))
 2403:                           If hs.ContainsValue(CStr(rsr1("DKonts"))) Then SummaPVN = SummaPVN + CDec(rsr1("SummaLVL"))
 2404:                           DocNr = CStr(rsr1("Hrono.Rezerve1")) & " " & CStr(rsr1("Docnr"))
@@ -1193,8 +1193,8 @@ Partial Class frmpvn09
 9560:       Exit Sub
 ' Errors anywhere above land here. Erl() reports the last numeric line label passed, so an error
 ' on an unlabelled statement is reported under the label before it. Rows added before the error
-' stay in the grid. A NULL in any column read with CStr, or in PvnNr, raises a conversion error
-' and also ends up here.
+' stay in the grid. A NULL in any column read with CStr raises a conversion error and also ends
+' up here.
 Error_Handler:
 9580:       Cursor = Cursors.Default
 9590:       ErrorSystem.Kluda("frmpvn09", "AprekinatPVN1I", Erl(), Err.Number, Err.Source, Err.Description)
