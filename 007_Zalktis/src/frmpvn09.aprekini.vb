@@ -32,9 +32,9 @@ Partial Class frmpvn09
 
 25:     Dim PVN1III As Boolean = True
 26:     Dim Nosaukums As String = ""
-        ' PvnNr, Name, Vards, Rezerve1, Docnr and DocName go through CStr or a String assignment,
-        ' which throws on DBNull. Datums and PersonalID are assigned the same way. A null in any
-        ' of them ends the run through Error_Handler.
+        ' Name, Vards, Rezerve1, Docnr and DocName go through CStr, which throws on DBNull. Datums
+        ' and PersonalID are assigned the same way. A null in any of them ends the run through
+        ' Error_Handler. A null PvnNr gives "".
         Dim Reg_Nr As String = ""
         ' SummaNod sums SummaLVL over the document's postings whose KKonts is not in Konti and
         ' whose Hronokont.Tips is not 4. PvnNod sums the postings whose KKonts is in Konti. The
@@ -172,7 +172,7 @@ Partial Class frmpvn09
 
 181:                        Nosaukums = CStr(DBread1("Name")) + " " + CStr(DBread1("Vards"))
 
-182:                        Reg_Nr = DBread1("PvnNr")
+182:                        Reg_Nr = If(IsDBNull(DBread1("PvnNr")), "", CStr(DBread1("PvnNr")))
 
 185:                        If KontiAtstaj.ContainsValue(CStr(DBread1("DKonts"))) Or
                                      KontiAtstaj.ContainsValue(CStr(DBread1("KKonts"))) Then
@@ -291,7 +291,7 @@ Partial Class frmpvn09
 480:                    While DBread1.Read
 
 481:                        Nosaukums = CStr(DBread1("Name")) + " " + CStr(DBread1("Vards"))
-482:                        Reg_Nr = DBread1("PvnNr")
+482:                        Reg_Nr = If(IsDBNull(DBread1("PvnNr")), "", CStr(DBread1("PvnNr")))
 483:                        If KontiAtstaj.ContainsValue(CStr(DBread1("DKonts"))) Or
                                 KontiAtstaj.ContainsValue(CStr(DBread1("KKonts"))) Then
 
@@ -390,7 +390,7 @@ Partial Class frmpvn09
 780:                    While DBread1.Read
 
 781:                        Nosaukums = CStr(DBread1("Name")) + " " + CStr(DBread1("Vards"))
-782:                        Reg_Nr = DBread1("PvnNr")
+782:                        Reg_Nr = If(IsDBNull(DBread1("PvnNr")), "", CStr(DBread1("PvnNr")))
 783:                        If KontiAtstaj.ContainsValue(CStr(DBread1("DKonts"))) Or
                                 KontiAtstaj.ContainsValue(CStr(DBread1("KKonts"))) Then
 
@@ -487,7 +487,7 @@ Partial Class frmpvn09
 1080:                   While DBread1.Read
 
 1081:                       Nosaukums = CStr(DBread1("Name")) + " " + CStr(DBread1("Vards"))
-1082:                       Reg_Nr = DBread1("PvnNr")
+1082:                       Reg_Nr = If(IsDBNull(DBread1("PvnNr")), "", CStr(DBread1("PvnNr")))
 1083:                       If KontiAtstaj.ContainsValue(CStr(DBread1("DKonts"))) Or
                                 KontiAtstaj.ContainsValue(CStr(DBread1("KKonts"))) Then
 
@@ -587,7 +587,7 @@ Partial Class frmpvn09
 1380:                   While DBread1.Read
 
 1381:                       Nosaukums = CStr(DBread1("Name")) + " " + CStr(DBread1("Vards"))
-1382:                       Reg_Nr = DBread1("PvnNr")
+1382:                       Reg_Nr = If(IsDBNull(DBread1("PvnNr")), "", CStr(DBread1("PvnNr")))
 
 1383:                       If KontiAtstaj.ContainsValue(CStr(DBread1("DKonts"))) Or
                                     KontiAtstaj.ContainsValue(CStr(DBread1("KKonts"))) Then
@@ -684,7 +684,7 @@ Partial Class frmpvn09
 1780:                   While DBread1.Read
 
 1781:                       Nosaukums = CStr(DBread1("Name")) + " " + CStr(DBread1("Vards"))
-1782:                       Reg_Nr = DBread1("PvnNr")
+1782:                       Reg_Nr = If(IsDBNull(DBread1("PvnNr")), "", CStr(DBread1("PvnNr")))
 
 1783:                       If KontiAtstaj.ContainsValue(CStr(DBread1("DKonts"))) Or
                                    KontiAtstaj.ContainsValue(CStr(DBread1("KKonts"))) Then
