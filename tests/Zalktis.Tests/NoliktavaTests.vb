@@ -149,6 +149,16 @@ Public Class NoliktavaTests
     End Sub
 
     <Fact>
+    Public Sub WaybillWithNoVatRateSetTakesTheDefault21Percent()
+        DatuIevade.SetAtslega("PVNlikme", "")
+        Dim pz15 = Atvert(New frmpz15)
+        Ievadit(pz15.IGrid1, 0, "Nosaukums", "Galds")
+        Ievadit(pz15.IGrid1, 0, "Daudzums", "1")
+        Ievadit(pz15.IGrid1, 0, "Cena", "100")
+        Assert.Equal(21D, CDec(pz15.IGrid2.Cells("rindaPVN", "SummaVAL").Value))
+    End Sub
+
+    <Fact>
     Public Sub SavedReceiptIsInTheJournalAndTheDocumentList()
         Sanemt("IP-2")
         ' The saved receipt leaves an empty new one behind, its totals with it.
