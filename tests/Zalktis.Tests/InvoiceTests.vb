@@ -503,4 +503,15 @@ Public Class InvoiceTests
         Assert.Equal("Rēķins nav iegrāmatots.", d.Label1.Text)
     End Sub
 
+    <Fact>
+    Public Sub InvoiceWithNoClientChosenFromTheListIsRefused()
+        Dim f = Atvērt(New Frmrekins())
+        f.tb_DocNr.Text = "R-10"
+        Aizpildīt(f, {New Decimal() {1D, 10D}})
+        f.cbx_Klients.SelectedIndex = -1
+        f.btn_Save.PerformClick()
+        Assert.Equal("Nav norādīts klients no klientu saraksta!", Ziņas.Teksti.Last())
+        Assert.Equal(0, Skaits("SELECT COUNT(*) FROM Hrono"))
+    End Sub
+
 End Class
