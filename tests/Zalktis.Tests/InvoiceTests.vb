@@ -514,4 +514,12 @@ Public Class InvoiceTests
         Assert.Equal(0, Skaits("SELECT COUNT(*) FROM Hrono"))
     End Sub
 
+    <Fact>
+    Public Sub StoredLineWithoutAPriceOpensWithItsSumPerUnit()
+        Dim id = Rēķins("R-11", {4D, 25D})
+        Apkope.SQLizpilde("UPDATE Hronokont SET Cena = 0 WHERE Tips = 1 AND HronoID = " & id, "tests")
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(id, False)
+        Assert.Equal(25D, CDec(Formas.Frmrekins.IGrid1.Cells(0, "Cena").Value))
+    End Sub
+
 End Class
