@@ -522,4 +522,24 @@ Public Class InvoiceTests
         Assert.Equal(25D, CDec(Formas.Frmrekins.IGrid1.Cells(0, "Cena").Value))
     End Sub
 
+    <Fact>
+    Public Sub UniversalInvoiceTheMailerFailedToSendIsNotReportedAsSent()
+        DatuIevade.SetAtslega("automatizetais-epasta-sutisanas-veids", "1")
+        DatuIevade.SetAtslega("Epasts-Adrese", "rekini@zalktis.lv")
+        DatuIevade.SetAtslega("Epasts-ServeraAdrese", "127.0.0.1")
+        DatuIevade.SetAtslega("Epasts-ServeraPorts", "1")
+        Dim f = Atvērt(New frmunirekins())
+        f.DateTimePicker1.Value = Datums
+        f.txtFields.Text = "U-4"
+        Zalktis_Citi.ComboIeraksts.SetComboIerakstsID(f.ComboBox1, Klients)
+        If f.IGrid1.Rows.Count = 0 Then f.Command2.PerformClick()
+        f.IGrid1.Cells(0, "Nosaukums").Value = "Remonts"
+        Labot(f, f.IGrid1, 0, "Cena", 100D)
+        f.Button3.PerformClick()
+        Zalktis_Citi.Dažādi.AtvertGramatojumu(CInt(DAL.SelectScalar("tests", "SELECT HronoID FROM Hrono WHERE Tips = 17")), True)
+        Formas.frmunirekins.Button6.PerformClick()
+        Assert.DoesNotContain("Šī vēstule jau ir izsūtīta!", Ziņas.Teksti)
+        Assert.Equal(0, Skaits("SELECT COUNT(*) FROM EPastsZurnals"))
+    End Sub
+
 End Class
