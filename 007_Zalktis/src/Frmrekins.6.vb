@@ -318,7 +318,9 @@ Partial Friend Class Frmrekins
 ' Every executable line carries a numeric label so that Erl here reports the last label reached
 ' before the failure, and that label is logged along with the error.
 Label9040:
+        Cursor = Cursors.Default
 9040:   ErrorSystem.Kluda(Name, "btn_SendEmail_Click", CStr(Erl()), CStr(Err.Number), Err.Source, Err.Description)
+        If attachedFile <> "" Then IO.File.Delete(attachedFile)
 
     End Sub
 
