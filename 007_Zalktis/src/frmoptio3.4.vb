@@ -464,7 +464,9 @@ Partial Public Class frmoptio3
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Label40.Text = ""
+        Dim oldImage As Image = PictureBoxPavadzimeV3.Image
         PictureBoxPavadzimeV3.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 
@@ -519,7 +521,9 @@ Partial Public Class frmoptio3
                     Label40.Text = f.FileName
                     Pasākums = 220
                     ' Image.FromFile keeps the file locked while the image is loaded.
+                    Dim oldImage As Image = PictureBoxPavadzimeV3.Image
                     PictureBoxPavadzimeV3.Image = Image.FromFile(f.FileName)
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                 Else
                     Label40.Text = ""
                     PictureBoxPavadzimeV3.Image = Nothing
