@@ -354,6 +354,7 @@ Partial Public Class frmoptio3
 
 
                 Case "Aploksne".ToLower
+                    ComboBox3.Items.Clear()
                     ComboBox3.Items.Add("Aploksne DL (110x220 mm)")
                     ComboBox3.SelectedIndex = 0
                     Dim RizekiemVieta As Integer = Val(Zalktis_DB.DatuIegūšana.GetAtslega("araploksnes-firmas-rekv-vieta"))
@@ -373,6 +374,7 @@ Partial Public Class frmoptio3
                     End If
 
                 Case "Noliktava".ToLower
+                    ComboBox5.Items.Clear()
                     pos = 8220 : ComboBox5.Items.Add("Nē")
                     pos = 8230 : ComboBox5.Items.Add("Jā")
 
