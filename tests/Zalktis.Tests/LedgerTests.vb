@@ -422,6 +422,15 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub CurrencyDifferenceWindowWithoutACurrencyAccountDoesNotWarnAgainWhenReactivated()
+        DAL.CRUD("tests", "DELETE FROM Account WHERE Valuta = 'USD'")
+        Dim f = Atvērt(Formas.frmvalkurss)
+        Zinas.Teksti.Clear()
+        Dialogi.Izsaukt(f, "frmvalkurss_Activated")
+        Assert.Empty(Zinas.Teksti)
+    End Sub
+
+    <Fact>
     Public Sub PaymentOrderWithoutAmountAndCurrencyDifferenceWithoutRateAreRefused()
         Dim m = Atvērt(Formas.frmmu)
         m.Combo1.SelectedValue = "2620"
