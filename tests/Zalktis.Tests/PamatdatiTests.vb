@@ -398,6 +398,16 @@ Public Class PamatdatiTests
     End Sub
 
     <Fact>
+    Public Sub ClearingTheVidCertificateEmptiesTheUsersStoredNameAndDate()
+        DatuIevade.SetAtslegaByUserID("vid-eds-api-sertifikats", "sertifikats")
+        DatuIevade.SetAtslegaByUserID("vid-eds-api-datums", "01-01-2025")
+        Dim f = Izvēlne(Of frmoptio3)(Formas.frmMain.mnuToolsOptions)
+        f.DotNetBarTabcontrol1.SelectedTab = f.Datuapmaina
+        f.btn_ClearCertificate.PerformClick()
+        Assert.Equal({"", ""}, DatuIegūšana.GetMultiKeyValuesbyUserID({"vid-eds-api-sertifikats", "vid-eds-api-datums"}))
+    End Sub
+
+    <Fact>
     Public Sub EmailAndSystemLogsListTheirRowsNewestFirst()
         DatuIevade.AddEPastsZurnals(Klients, "gramatvediba@pircejs.lv", "Rēķins Nr.R-1", 5)
         DatuIevade.AddEPastsZurnals(Klients, "gramatvediba@pircejs.lv", "Rēķins Nr.R-2", 6)
