@@ -408,6 +408,15 @@ Public Class PamatdatiTests
     End Sub
 
     <Fact>
+    Public Sub PrintSettingsVisitedTwiceOfferTheTwoSendingMethodsOnce()
+        Dim f = Izvēlne(Of frmoptio3)(Formas.frmMain.mnuToolsOptions)
+        f.DotNetBarTabcontrol1.SelectedTab = f.Druka
+        f.DotNetBarTabcontrol1.SelectedTab = f.Parejiedati
+        f.DotNetBarTabcontrol1.SelectedTab = f.Druka
+        Assert.Equal(2, f.ComboBox7.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub EmailAndSystemLogsListTheirRowsNewestFirst()
         DatuIevade.AddEPastsZurnals(Klients, "gramatvediba@pircejs.lv", "Rēķins Nr.R-1", 5)
         DatuIevade.AddEPastsZurnals(Klients, "gramatvediba@pircejs.lv", "Rēķins Nr.R-2", 6)
