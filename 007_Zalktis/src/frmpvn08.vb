@@ -56,8 +56,8 @@ Partial Friend Class frmpvn08
         Dim p6 As Integer
 28:
         ' Each account code is stored as both key and value, so ContainsValue gives the same
-        ' answer as ContainsKey. The table is cleared after every group, because Add fails on a
-        ' key already present.
+        ' answer as ContainsKey. The table is cleared after every group, so each group sees only
+        ' its own accounts; an account listed twice in a group is taken once.
         Dim PartI As New Hashtable
         ' This holds column "1" of the row that starts a merge and is copied to the new V row.
         Dim sPvn As String
@@ -167,7 +167,7 @@ Partial Friend Class frmpvn08
 111:
                 Else
 112:                While ReadSQL.Read
-113:                    PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+113:                    If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 114:
                     End While
 115:
@@ -251,7 +251,7 @@ Partial Friend Class frmpvn08
 406:
             Else
 407:            While ReadSQL.Read
-408:                PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+408:                If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 409:
                 End While
 410:
@@ -322,7 +322,7 @@ Partial Friend Class frmpvn08
 1406:
             Else
 1407:           While ReadSQL.Read
-1408:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+1408:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 1409:
                 End While
 1410:
@@ -392,7 +392,7 @@ Partial Friend Class frmpvn08
 1706:
             Else
 1707:           While ReadSQL.Read
-1708:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+1708:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 1709:
                 End While
 1710:
@@ -462,7 +462,7 @@ Partial Friend Class frmpvn08
 1986:
             Else
 1987:           While ReadSQL.Read
-1988:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+1988:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 1989:
                 End While
 1990:
@@ -533,7 +533,7 @@ Partial Friend Class frmpvn08
 2033:
             Else
 2034:           While ReadSQL.Read
-2035:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2035:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2036:
                 End While
 2037:
@@ -603,7 +603,7 @@ Partial Friend Class frmpvn08
 2080:
             Else
 2081:           While ReadSQL.Read
-2082:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2082:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2083:
                 End While
 2084:
@@ -673,7 +673,7 @@ Partial Friend Class frmpvn08
 2125:
             Else
 2126:           While ReadSQL.Read
-2127:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2127:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2128:
                 End While
 2129:
@@ -743,7 +743,7 @@ Partial Friend Class frmpvn08
 2170:
             Else
 2171:           While ReadSQL.Read
-2172:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2172:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2173:
                 End While
 2174:
@@ -813,7 +813,7 @@ Partial Friend Class frmpvn08
 2215:
             Else
 2216:           While ReadSQL.Read
-2217:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2217:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2218:
                 End While
 2219:
@@ -883,7 +883,7 @@ Partial Friend Class frmpvn08
 2278:
             Else
 2279:           While ReadSQL.Read
-2280:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2280:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2281:
                 End While
 2282:
@@ -954,7 +954,7 @@ Partial Friend Class frmpvn08
 2385:
             Else
 2386:           While ReadSQL.Read
-2387:               PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
+2387:               If Not PartI.ContainsKey(CStr(ReadSQL("Parskkonts"))) Then PartI.Add(CStr(ReadSQL("Parskkonts")), CStr(ReadSQL("Parskkonts")))
 2388:
                 End While
 2389:
@@ -1187,8 +1187,7 @@ Partial Friend Class frmpvn08
 4170:   Cursor = Cursors.Default
 9560:   Exit Sub
 
-' Every runtime error in the method jumps here, including a duplicate account code within one
-' group (Hashtable.Add throws on a repeated key) and a null field met by CStr. Rows already added
+' Every runtime error in the method jumps here, including a null field met by CStr. Rows already added
 ' stay in the grid. Erl() reports the last numeric label passed, so new statements need labels of
 ' their own or error reports point at the wrong step.
 ErrorHandler:
