@@ -72,10 +72,9 @@ Partial Class frmpvn09
         Dim rsr1 As OleDb.OleDbDataReader = Nothing
 27:
 28:
-        ' Account codes of the group being processed; key and value are the same code. Add
-        ' throws on a duplicate code within one group, which ends the whole method through the
-        ' error handler. The hashtable must therefore be cleared before the next group is
-        ' loaded.
+        ' Account codes of the group being processed; key and value are the same code. A code
+        ' listed twice within one group is taken once. The hashtable must be cleared before the
+        ' next group is loaded.
         Dim hs As New Hashtable
 55:
         ' Codes that are never merged per partner. Every group code written above is listed
@@ -191,7 +190,7 @@ Partial Class frmpvn09
 111:
                 Else
 112:                    Do While rsr.Read
-113:                        hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+113:                        If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 114:
                     Loop
 115:
@@ -268,7 +267,7 @@ Partial Class frmpvn09
 406:
                 Else
 407:                    Do While rsr.Read
-408:                        hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+408:                        If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 409:
                     Loop
 410:
@@ -336,7 +335,7 @@ Partial Class frmpvn09
 1406:
                 Else
 1407:                   Do While rsr.Read
-1408:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+1408:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 1409:
                     Loop
 1410:
@@ -404,7 +403,7 @@ Partial Class frmpvn09
 1706:
                 Else
 1707:                   Do While rsr.Read
-1708:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+1708:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 1709:
                     Loop
 1710:
@@ -472,7 +471,7 @@ Partial Class frmpvn09
 1986:
                 Else
 1987:                   Do While rsr.Read
-1988:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+1988:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 1989:
                     Loop
 1990:
@@ -540,7 +539,7 @@ Partial Class frmpvn09
 2033:
                 Else
 2034:                   Do While rsr.Read
-2035:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2035:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2036:
                     Loop
 2037:
@@ -608,7 +607,7 @@ Partial Class frmpvn09
 2080:
                 Else
 2081:                   Do While rsr.Read
-2082:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2082:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2083:
                     Loop
 2084:
@@ -676,7 +675,7 @@ Partial Class frmpvn09
 2125:
                 Else
 2126:                   Do While rsr.Read
-2127:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2127:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2128:
                     Loop
 2129:
@@ -744,7 +743,7 @@ Partial Class frmpvn09
 2170:
                 Else
 2171:                   Do While rsr.Read
-2172:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2172:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2173:
                     Loop
 2174:
@@ -812,7 +811,7 @@ Partial Class frmpvn09
 2215:
                 Else
 2216:                   Do While rsr.Read
-2217:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2217:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2218:
                     Loop
 2219:
@@ -880,7 +879,7 @@ Partial Class frmpvn09
 2278:
                 Else
 2279:                   Do While rsr.Read
-2280:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2280:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2281:
                     Loop
 2282:
@@ -948,7 +947,7 @@ Partial Class frmpvn09
 2385:
                 Else
 2386:                   Do While rsr.Read
-2387:                       hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
+2387:                       If Not hs.ContainsKey(CStr(rsr("Parskkonts"))) Then hs.Add(CStr(rsr("Parskkonts")), CStr(rsr("Parskkonts")))
 2388:
                     Loop
 2389:
