@@ -53,13 +53,11 @@ Partial Class frmpvn08
         ' may take, so a document with no posting read stays out of the merge.
         Dim _persid As Integer = -1
 27:
-        ' Accounts of the current report row. It is cleared after every section, because
-        ' Hashtable.Add throws on a key that is already present. The same throw happens if one
-        ' list returns an account twice, and control then passes to ERR_.
+        ' Accounts of the current report row. It is cleared after every section, so each
+        ' section sees only its own accounts; an account a list returns twice is taken once.
         Dim _atlikumi As New Hashtable
 28:
-        ' Accounts read once and checked in every section. A duplicate account here also
-        ' throws in Add.
+        ' Accounts read once and checked in every section.
         Dim _kaskontl As New Hashtable
 30:
         ' Partner, name and number copied from the first row of a merge group into the new "V"
@@ -91,7 +89,7 @@ Partial Class frmpvn08
 56:                 _kont.CommandText = _refresh
 57:                 _DrSql = _kont.ExecuteReader  'datus konkrētiem kontiem
 61:                 While _DrSql.Read = True
-62:                     _kaskontl.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+62:                     If Not _kaskontl.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _kaskontl.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 63:                 End While
 65:                 _DrSql.Close()
 
@@ -160,7 +158,7 @@ Partial Class frmpvn08
 105:                    Kluda = False
 106:                Else
 107:                    While _DrSql.Read = True
-108:                        _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+108:                        If Not _atlikumi.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 109:                    End While
 110:                End If
 111:                _DrSql.Close()
@@ -238,7 +236,7 @@ Partial Class frmpvn08
 405:                    Kluda = False
 406:                Else
 407:                    While _DrSql.Read = True
-408:                        _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+408:                        If Not _atlikumi.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 409:                    End While
 410:                End If
 411:                _DrSql.Close()
@@ -305,7 +303,7 @@ Partial Class frmpvn08
 705:                    Kluda = False
 706:                Else
 707:                    While _DrSql.Read = True
-708:                        _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+708:                        If Not _atlikumi.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 709:                    End While
 710:                End If
 711:                _DrSql.Close()
@@ -375,7 +373,7 @@ Partial Class frmpvn08
 1005:                   Kluda = False
 1006:               Else
 1007:                   While _DrSql.Read = True
-1008:                       _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+1008:                       If Not _atlikumi.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 1009:                   End While
 1010:               End If
 1011:               _DrSql.Close()
@@ -443,7 +441,7 @@ Partial Class frmpvn08
 1305:                   Kluda = False
 1306:               Else
 1307:                   While _DrSql.Read = True
-1308:                       _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+1308:                       If Not _atlikumi.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 1309:                   End While
 1310:               End If
 1311:               _DrSql.Close()
@@ -513,7 +511,7 @@ Partial Class frmpvn08
 1705:                   Kluda = False
 1706:               Else
 1707:                   While _DrSql.Read = True
-1708:                       _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
+1708:                       If Not _atlikumi.ContainsKey(CStr(_DrSql.Item("Parskkonts"))) Then _atlikumi.Add(CStr(_DrSql.Item("Parskkonts")), CStr(_DrSql.Item("Parskkonts")))
 1709:                   End While
 1710:               End If
 1711:               _DrSql.Close()
