@@ -71,15 +71,13 @@ Partial Class frmpvn09
                 'Konstruējam SQL kādi kontu tipi nodokļus neatzīst, piem 105 01
 55:             KontuSaraksts = "SELECT Parskkonts FROM Parskats INNER JOIN Parskchild ON Parskats.ParskID = ParskChild.ParskID WHERE Parskveids = 100 And Parskatkods = 105"
 56:             DBkom.CommandText = KontuSaraksts
-                ' KontiAtstaj and Konti are filled with Hashtable.Add, which throws when the key
-                ' is already present. An account repeated within one list query therefore ends the
-                ' run through Error_Handler. Konti is cleared between sections so that each
-                ' section sees only its own accounts, and so that an account shared by two lists
-                ' does not throw.
+                ' An account repeated within one list query is taken once into KontiAtstaj or
+                ' Konti. Konti is cleared between sections so that each section sees only its own
+                ' accounts.
 57:             DBread = DBkom.ExecuteReader
 
 61:             While DBread.Read
-62:                 KontiAtstaj.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+62:                 If Not KontiAtstaj.ContainsKey(CStr(DBread("Parskkonts"))) Then KontiAtstaj.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                 End While
 65:             DBread.Close()
 
@@ -133,7 +131,7 @@ Partial Class frmpvn09
 105:                PVN1III = False
                 Else
 107:                While DBread.Read
-108:                    Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+108:                    If Not Konti.ContainsKey(CStr(DBread("Parskkonts"))) Then Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                     End While
                 End If
 111:            DBread.Close()
@@ -261,7 +259,7 @@ Partial Class frmpvn09
 405:                PVN1III = False
                 Else
 407:                While DBread.Read
-408:                    Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+408:                    If Not Konti.ContainsKey(CStr(DBread("Parskkonts"))) Then Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                     End While
                 End If
 411:            DBread.Close()
@@ -360,7 +358,7 @@ Partial Class frmpvn09
 705:                PVN1III = False
                 Else
 707:                While DBread.Read
-708:                    Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+708:                    If Not Konti.ContainsKey(CStr(DBread("Parskkonts"))) Then Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                     End While
                 End If
 711:            DBread.Close()
@@ -458,7 +456,7 @@ Partial Class frmpvn09
 1005:               PVN1III = False
                 Else
 1007:               While DBread.Read
-1008:                   Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+1008:                   If Not Konti.ContainsKey(CStr(DBread("Parskkonts"))) Then Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                     End While
                 End If
 1011:           DBread.Close()
@@ -558,7 +556,7 @@ Partial Class frmpvn09
 1305:               PVN1III = False
                 Else
 1307:               While DBread.Read
-1308:                   Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+1308:                   If Not Konti.ContainsKey(CStr(DBread("Parskkonts"))) Then Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                     End While
                 End If
 1311:           DBread.Close()
@@ -655,7 +653,7 @@ Partial Class frmpvn09
 1705:               PVN1III = False
                 Else
 1707:               While DBread.Read
-1708:                   Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
+1708:                   If Not Konti.ContainsKey(CStr(DBread("Parskkonts"))) Then Konti.Add(CStr(DBread("Parskkonts")), CStr(DBread("Parskkonts")))
                     End While
                 End If
 1711:           DBread.Close()
