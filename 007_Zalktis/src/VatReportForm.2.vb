@@ -7,8 +7,8 @@ Partial Friend Class VatReportForm
     ''' Parskveids 1, 4, 5, 6 and 3 give column "3" codes 41, 42, 44, 48.2 and 41.1, and every such
     ''' row gets "6" = "1". The optional steps then add combined rows marked "V" (per partner), "T"
     ''' (below threshold) and "X" (above 1430 with no PvnNr). Any runtime error jumps to
-    ''' ErrorHandler and leaves the grid with whatever rows were already added. That includes a
-    ''' duplicate Parskkonts within one group, which makes Hashtable.Add throw.
+    ''' ErrorHandler and leaves the grid with whatever rows were already added. A Parskkonts
+    ''' listed twice within one group is taken once.
     ''' </summary>
     Private Sub AprekinatPVN1III()
 10:     On Error GoTo ErrorHandler
@@ -37,7 +37,8 @@ Partial Friend Class VatReportForm
         Dim exist As Boolean = True
 26:     Dim debet As String = ""
         ' Gets the partner's Name and Vards joined by a space. A null in either of them, or in
-        ' PvnNr, Rezerve1 or Docnr, fails the string conversion and ends the run in ErrorHandler.
+        ' Rezerve1 or Docnr, fails the string conversion and ends the run in ErrorHandler. A null
+        ' PvnNr gives "".
         Dim konts As String = ""
         ' Per-entry amount: SummaLVL of lines whose KKonts is outside the current group and whose
         ' Tips is not 4. Lines with either side in ExceptKontsList (Parskveids 100) are left out
@@ -68,7 +69,7 @@ Partial Friend Class VatReportForm
 56:     MyCommandSelect.CommandText = m
 57:     MyReaderSelect = MyCommandSelect.ExecuteReader
 61:     Do While MyReaderSelect.Read
-62:         ExceptKontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
+62:         If Not ExceptKontsList.ContainsKey(CStr(MyReaderSelect.Item("Parskkonts"))) Then ExceptKontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
 63:     Loop
 65:     MyReaderSelect.Close()
 70:     Select Case ComboBox2.SelectedIndex
@@ -124,7 +125,7 @@ Partial Friend Class VatReportForm
 106:    Else
 107:        Do While MyReaderSelect.Read
                 'iekļauj konta numuru sarakstā
-108:            KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
+108:            If Not KontsList.ContainsKey(CStr(MyReaderSelect.Item("Parskkonts"))) Then KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
 109:        Loop
 110:    End If
 111:    MyReaderSelect.Close()
@@ -138,7 +139,7 @@ Partial Friend Class VatReportForm
 170:            MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 180:            Do While MyReaderSelect2.Read
 181:                konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
-182:                debet = MyReaderSelect2.Item("PvnNr")
+182:                debet = If(IsDBNull(MyReaderSelect2.Item("PvnNr")), "", CStr(MyReaderSelect2.Item("PvnNr")))
                     'summas, kuras jāsummē pirms ailē iekļaušanas
 185:                If Not (ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("DKonts"))) Or ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts")))) Then
 186:                    If Not KontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts"))) And Not CInt(MyReaderSelect2.Item("Hronokont.Tips")) = 4 Then
@@ -184,7 +185,7 @@ Partial Friend Class VatReportForm
 405:        exist = False
 406:    Else
 407:        Do While MyReaderSelect.Read
-408:            KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
+408:            If Not KontsList.ContainsKey(CStr(MyReaderSelect.Item("Parskkonts"))) Then KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
 409:        Loop
 410:    End If
 411:    MyReaderSelect.Close()
@@ -198,7 +199,7 @@ Partial Friend Class VatReportForm
 470:            MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 480:            Do While MyReaderSelect2.Read
 481:                konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
-482:                debet = MyReaderSelect2.Item("PvnNr")
+482:                debet = If(IsDBNull(MyReaderSelect2.Item("PvnNr")), "", CStr(MyReaderSelect2.Item("PvnNr")))
 483:                If Not (ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("DKonts"))) Or ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts")))) Then
 484:                    If Not KontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts"))) And Not CInt(MyReaderSelect2.Item("Hronokont.Tips")) = 4 Then
 485:                        dsumma += CDec(MyReaderSelect2.Item("SummaLVL"))
@@ -240,7 +241,7 @@ Partial Friend Class VatReportForm
 705:        exist = False
 706:    Else
 707:        Do While MyReaderSelect.Read
-708:            KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
+708:            If Not KontsList.ContainsKey(CStr(MyReaderSelect.Item("Parskkonts"))) Then KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
 709:        Loop
 710:    End If
 711:    MyReaderSelect.Close()
@@ -254,7 +255,7 @@ Partial Friend Class VatReportForm
 770:            MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 780:            Do While MyReaderSelect2.Read
 781:                konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
-782:                debet = MyReaderSelect2.Item("PvnNr")
+782:                debet = If(IsDBNull(MyReaderSelect2.Item("PvnNr")), "", CStr(MyReaderSelect2.Item("PvnNr")))
 783:                If Not (ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("DKonts"))) Or ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts")))) Then
 784:                    If Not KontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts"))) And Not CInt(MyReaderSelect2.Item("Hronokont.Tips")) = 4 Then
 785:                        dsumma += CDec(MyReaderSelect2.Item("SummaLVL"))
@@ -296,7 +297,7 @@ Partial Friend Class VatReportForm
 1005:       exist = False
 1006:   Else
 1007:       Do While MyReaderSelect.Read
-1008:           KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
+1008:           If Not KontsList.ContainsKey(CStr(MyReaderSelect.Item("Parskkonts"))) Then KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
 1009:       Loop
 1010:   End If
 1011:   MyReaderSelect.Close()
@@ -310,7 +311,7 @@ Partial Friend Class VatReportForm
 1070:           MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 1080:           Do While MyReaderSelect2.Read
 1081:               konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
-1082:               debet = MyReaderSelect2.Item("PvnNr")
+1082:               debet = If(IsDBNull(MyReaderSelect2.Item("PvnNr")), "", CStr(MyReaderSelect2.Item("PvnNr")))
                     'summas, kuras jāsummē pirms ailē iekļaušanas
 1083:               If Not (ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("DKonts"))) Or ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts")))) Then
 1084:                   If Not KontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts"))) And Not CInt(MyReaderSelect2.Item("Hronokont.Tips")) = 4 Then
@@ -353,7 +354,7 @@ Partial Friend Class VatReportForm
 1705:       exist = False
 1706:   Else
 1707:       Do While MyReaderSelect.Read
-1708:           KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
+1708:           If Not KontsList.ContainsKey(CStr(MyReaderSelect.Item("Parskkonts"))) Then KontsList.Add(CStr(MyReaderSelect.Item("Parskkonts")), CStr(MyReaderSelect.Item("Parskkonts")))
 1709:       Loop
 1710:   End If
 1711:   MyReaderSelect.Close()
@@ -367,7 +368,7 @@ Partial Friend Class VatReportForm
 1770:           MyReaderSelect2 = MyCommandSelect2.ExecuteReader
 1780:           Do While MyReaderSelect2.Read
 1781:               konts = CStr(MyReaderSelect2.Item("Name")) & " " & CStr(MyReaderSelect2.Item("Vards"))
-1782:               debet = MyReaderSelect2.Item("PvnNr")
+1782:               debet = If(IsDBNull(MyReaderSelect2.Item("PvnNr")), "", CStr(MyReaderSelect2.Item("PvnNr")))
                     'summas, kuras jāsummē pirms ailē iekļaušanas
 1783:               If Not (ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("DKonts"))) Or ExceptKontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts")))) Then
 1784:                   If KontsList.ContainsValue(CStr(MyReaderSelect2.Item("KKonts"))) And Not CInt(MyReaderSelect2.Item("Hronokont.Tips")) = 4 Then
