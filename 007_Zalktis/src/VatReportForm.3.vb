@@ -38,6 +38,11 @@ Partial Friend Class VatReportForm
 61:         Label3.Text = ""
 
 620:        SQLcomm.CommandText = AprekinatSqlPVN2()
+            If SQLcomm.CommandText = "" Then
+                SQLcomm.Dispose()
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
 
 630:        Dim SQLReader As OleDb.OleDbDataReader = SQLcomm.ExecuteReader()
 
@@ -135,10 +140,10 @@ ErrorHandler:
 400:                ParSQL = " AND Datums >= #07/01/" & Gads & " 00:00:00 AM# "
 410:                ParSQL = ParSQL & " AND Datums < #12/31/" & Gads & " 23:59:59 PM# "
 420:
-            ' Any other index only shows a message. ParSQL stays empty, so the query is still
-            ' built, with no date condition.
+            ' With no period chosen the function returns Nothing, and AprekinatPVN2 stops.
             Case Else
 430:                MessageBox.Show("Kļūda case izvēlē, selectindex vērtība: " & ComboBox2.SelectedIndex)
+                Exit Function
 440:
         End Select
 
