@@ -94,7 +94,7 @@ Partial Friend Class VatReportForm
 180:        End If
 181:    Next i
 185:    For i = 0 To IGridPVN2.Rows.Count - 1
-186:        If CStr(IGridPVN2.Cells(i, "PvnNr").Value).Length < 3 Then
+186:        If Len(CStr(IGridPVN2.Cells(i, "PvnNr").Value)) < 3 Then
 187:            MessageBox.Show("Sarakstā darījuma partnerim nav norādīts korekts PVN numurs!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 188:            IGridPVN2.SetCurCell(i, "PvnNr")
 189:            IGridPVN2.Cells(i, "PvnNr").EnsureVisible()
@@ -103,7 +103,7 @@ Partial Friend Class VatReportForm
 194:        End If
         Next i
 285:    For i = 0 To IGridPVN2.Rows.Count - 1
-286:        If CStr(IGridPVN2.Cells(i, "ValstsKods").Value).Length < 2 Then
+286:        If Len(CStr(IGridPVN2.Cells(i, "ValstsKods").Value)) < 2 Then
 287:            MessageBox.Show("Sarakstā darījuma partnerim nav norādīts korekts valsts kods!", "d", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 288:            IGridPVN2.SetCurCell(i, "ValstsKods")
 289:            IGridPVN2.Cells(i, "ValstsKods").EnsureVisible()
