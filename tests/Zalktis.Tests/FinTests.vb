@@ -194,6 +194,23 @@ Public Class FinTests
     End Sub
 
     <Fact>
+    Public Sub VatAnnexITakesAnAccountLinkedOnBothSidesOnce()
+        Piesaistīt(101, 1, "5722", "AD+")
+        Piesaistīt(101, 1, "5722", "AK-")
+        PārdošanaUnPirkums()
+
+        Atvērt("Command3")
+        Dim f = Formas.frmpvn09
+        f.ComboBox1.Text = "2024"
+        f.ComboBox2.SelectedIndex = 2
+        f.ToolStripButton1.PerformClick()
+        Assert.Equal(1, f.IGridPVN1I.Rows.Count)
+        Assert.Equal(400D, CDec(f.IGridPVN1I.Cells(0, "Summa").Value))
+        Assert.Equal(84D, CDec(f.IGridPVN1I.Cells(0, "PVN").Value))
+        Assert.Empty(Ziņas.Teksti)
+    End Sub
+
+    <Fact>
     Public Sub ProfitAndLossLinesSumTheLinkedTurnoverAndPrint()
         Piesaistīt(200, 1, "6110", "AK+")
         Piesaistīt(200, 2, "7110", "AD-")
