@@ -282,6 +282,7 @@ kluda:
 	''' </summary>
 	Private Sub Combo3_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo3.SelectedIndexChanged
 10:		On Error GoTo kluda
+		Dim datareader As OleDbDataReader = Nothing
 		
 20:		Dim i As Integer
 		
@@ -339,7 +340,7 @@ kluda:
 1560:		End If
 			
 1570:		DataComm.CommandText = SQLcomm
-1571:		Dim datareader As OleDbDataReader = DataComm.ExecuteReader
+1571:		datareader = DataComm.ExecuteReader
 			
 			''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 1590:		While datareader.Read
@@ -430,6 +431,7 @@ kluda:
 9020:	Me.Cursor = Cursors.Default
 		
 9030:	ErrorSystem.Kluda(Me.Name, "Combo3_Click", Erl(), Err.Number, Err.Source, Err.Description)
+		If datareader IsNot Nothing AndAlso Not datareader.IsClosed Then datareader.Close()
 9040:	Err.Clear()
 		
 	End Sub
