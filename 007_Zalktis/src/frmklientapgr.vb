@@ -580,7 +580,7 @@ ErrorHandler:
 30:
 100:    DBcmd1.CommandText = "SELECT * FROM Account WHERE Konts = ?"
         DBcmd1.Parameters.AddWithValue("@Konts", Trim(CStr(IGrid4.Cells(0, 0).Value)))
-101:    Dim DBreader1 As OleDbDataReader = DBcmd1.ExecuteReader()
+101:    Using DBreader1 As OleDbDataReader = DBcmd1.ExecuteReader()
 
 110:    If DBreader1.Read = False Then
 120:        Label4.Text = ""
@@ -590,6 +590,7 @@ ErrorHandler:
 150:
         End If
 160:    DBreader1.Close()
+        End Using
 170:    DBcmd1.Dispose()
 
         'Saldā apgrozījumā
