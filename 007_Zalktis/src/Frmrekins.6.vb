@@ -350,6 +350,7 @@ Label9040:
     ''' </summary>
     Private Sub btn_spec_Click(sender As Object, e As EventArgs) Handles btn_spec.Click
 
+        Dim attachedFile As String = ""
         Try
 10:         Dim RekinaEpasts As String = ""
 
@@ -401,7 +402,7 @@ Label9040:
 300:        Dim i As Integer = 0
 310:        Dim gi As Decimal = 0
 
-320:        Dim attachedFile As String = IO.Path.Combine(IO.Path.GetTempPath(),
+320:        attachedFile = IO.Path.Combine(IO.Path.GetTempPath(),
                                         Process.GetCurrentProcess().Id.ToString & "_" &
                                         String.Format("{0:yyyyMMdd.HHmmss}", Date.Now) & ".pdf")
 
@@ -528,7 +529,9 @@ Label9040:
         Catch ex As Exception
             ' Any failure in this path is written to the FileDbPaz log channel and not shown to
             ' the user, including failures after the email was sent.
+            Cursor = Cursors.Default
             Logs.WriterExceptionLogRecord(ex, "Zalktis/Ozoliņa rēķina sūtīšana", Logs.Channels.FileDbPaz)
+            If attachedFile <> "" Then IO.File.Delete(attachedFile)
         End Try
 
     End Sub
