@@ -83,7 +83,7 @@ Friend Class frmMUzurnals
 330:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "2").Value = CDate(Rezultats("Datums"))
 340:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "3").Value = CStr(Rezultats("DocName")) & " " & CStr(Rezultats("Serija")) & " " & CStr(Rezultats("DocNr"))
 350:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "4").Value = CStr(Rezultats("Name")) & " " & CStr(Rezultats("Vards"))
-360:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "5").Value = CStr(Rezultats("Pamatojums"))
+360:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "5").Value = Rezultats("Pamatojums").ToString
 370:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "6").Value = CStr(Rezultats("HronoID"))
 380:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "7").Value = CDec(Rezultats("R7"))
 390:                    IGrid1.Cells(IGrid1.Rows.Count - 1, "8").Value = CDec(Rezultats("R8"))
@@ -240,8 +240,7 @@ Kluda:
 9000:   Exit Function
 Kluda:
 9020:   Me.Cursor = Cursors.Default
-9030:   Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Function Aprekinatsub1", CStr(Erl), CStr(Err.Number), Err.Source, Err.Description)
-9040:   Err.Clear()
+9030:   Err.Raise(Err.Number, Err.Source, Err.Description)
 
     End Function
 
