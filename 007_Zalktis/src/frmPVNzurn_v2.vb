@@ -102,7 +102,7 @@ Friend Class frmPVNzurn_v2
                         IGrid1.Cells(IGrid1.Rows.Count - 1, "4").Value = CStr(savaR("Name")) & " " & CStr(savaR("Vards"))
                         IGrid1.Cells(IGrid1.Rows.Count - 1, "5").Value = CStr(savaR("PVNnr"))
 
-                        IGrid1.Cells(IGrid1.Rows.Count - 1, "6").Value = CStr(savaR("Pamatojums"))
+                        IGrid1.Cells(IGrid1.Rows.Count - 1, "6").Value = savaR("Pamatojums").ToString
 
                         IGrid1.Cells(IGrid1.Rows.Count - 1, "7").Value = CStr(savaR("HronoID"))
                         '****** Aprēķināt ieņēmumus bez PVN
@@ -201,7 +201,6 @@ Ending:
 
 ErrorHandler:
         Cursor = Cursors.Default
-        Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Function Aprekinatsub1", Erl(), Err.Number, Err.Source, Err.Description)
         Err.Raise(Err.Number, Err.Source, Err.Description)
     End Function
 
