@@ -1,4 +1,0 @@
-Partial Class aralguatskaitesVSAOI
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class

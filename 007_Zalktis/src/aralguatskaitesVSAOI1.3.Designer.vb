@@ -1,4 +1,0 @@
-Partial Public Class aralguatskaitesVSAOI1
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class aralguatskaitesVSAOI2
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
