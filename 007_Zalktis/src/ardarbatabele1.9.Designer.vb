@@ -1,4 +1,0 @@
-Partial Class ardarbatabele1
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
