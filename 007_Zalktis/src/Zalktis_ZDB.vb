@@ -23,7 +23,7 @@ Public Class Zalktis_ZDB
         Try
             ' The document database path is the main DataSource with "Doc" appended. For example,
             ' "Data.vdb" becomes "Data.vdbDoc".
-            Dim dbPath As String = Module1.DBcnn.DataSource & "Doc"
+            Dim dbPath As String = Globals.DBcnn.DataSource & "Doc"
             ' Exclusive mode means the open fails while any other connection holds this file, and
             ' that failure is returned as False.
             Dim connectionString As String = $"Data Source = '{dbPath}';Open Mode = ExclusiveReadWrite;"
@@ -2054,10 +2054,10 @@ Public Class Zalktis_ZDB
             Dim sql As String = "SELECT [Values] FROM [Keypairs] WHERE [Atslega] = @Atslega"
 
 
-            ' Reads through Module1.ConnectienStringForCode and never the developer connection
+            ' Reads through Globals.ConnectienStringForCode and never the developer connection
             ' string. Values saved with DeveloperMode True are read back only if both strings
             ' point at the same file.
-            Using connection As New VistaDBConnection(Module1.ConnectienStringForCode)
+            Using connection As New VistaDBConnection(Globals.ConnectienStringForCode)
                 Using command As New VistaDBCommand("", connection)
                     connection.Open()
                     command.CommandText = sql

@@ -8,7 +8,7 @@ Partial Public Class arkase5
     ''' <summary>
     ''' Uses the shared connection, which must already be open because this class never opens it.
     ''' </summary>
-    Dim cmd As New OleDbCommand("", Module1.DBcnn)
+    Dim cmd As New OleDbCommand("", Globals.DBcnn)
     Dim dread As OleDbDataReader
     ''' <summary>
     ''' Index of the last filled entry. A value of -1 means no vouchers, so the first FetchData call

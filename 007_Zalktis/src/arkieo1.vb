@@ -1,4 +1,4 @@
-Imports Zalktis.Module1
+Imports Zalktis.Globals
 Imports Zalktis.Zalktis_DB
 
 ''' <summary>
@@ -21,8 +21,8 @@ Public Class arkieo1
 10:     On Error GoTo Err_Renamed
         ' Label16 is replaced further down with the order's own currency code; only Label17 keeps
         ' the balance currency.
-        Label16.Text = "Summa, Ls" & Module1.Sistēmdati.BilancesValuta
-        Label17.Text = "Pārrēķināts uz " & Module1.Sistēmdati.BilancesValuta
+        Label16.Text = "Summa, Ls" & Globals.Sistēmdati.BilancesValuta
+        Label17.Text = "Pārrēķināts uz " & Globals.Sistēmdati.BilancesValuta
 
 13:     Label36.Text = "(" & DatuIegūšana.GetAtslega("kieo-gramatvedis-paraksts-atsifrejums") & ")"
 14:     Label35.Text = "(" & DatuIegūšana.GetAtslega("kieo-kasieris-paraksts-atsifrejums") & ")"

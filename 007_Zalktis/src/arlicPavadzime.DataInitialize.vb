@@ -61,7 +61,7 @@ Partial Public Class arlicPavadzime
 
 
 182:    If Izsniedza = "" Then
-183:        Label77.Text = "Izsniedza: " & Module1.Sistēmdati.LietName
+183:        Label77.Text = "Izsniedza: " & Globals.Sistēmdati.LietName
 184:        Label78.Text = ""
 185:        Label79.Text = "Paraksts:______________________"
         Else
@@ -78,7 +78,7 @@ Partial Public Class arlicPavadzime
 194:    TextBox1.Text = ""
 
 
-195:    Me.Label60.Text = "Summa, " & Module1.Sistēmdati.BilancesValutaKods
+195:    Me.Label60.Text = "Summa, " & Globals.Sistēmdati.BilancesValutaKods
 
 
 196:    dread.Close()
@@ -110,7 +110,7 @@ Partial Public Class arlicPavadzime
 320:    dread.Close()
 
 
-405:    If RekinaVal = Module1.Sistēmdati.BilancesValuta Then
+405:    If RekinaVal = Globals.Sistēmdati.BilancesValuta Then
 
 406:        If RekinaVal = "LVL" Then
                 ' Any balance currency other than LVL is named euro.

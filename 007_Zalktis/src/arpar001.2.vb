@@ -16,7 +16,7 @@ Partial Public Class arpar001
     Private Sub arpar001_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
-50:     Me.Label154.Text = "Mērvienība: " & Module1.Sistēmdati.BilancesValuta
+50:     Me.Label154.Text = "Mērvienība: " & Globals.Sistēmdati.BilancesValuta
         'PĀRSKATA PERIODS
 200:    Me.Label312.Text = "Pārskata periods: " & frmpar001.DateTimePicker1.Value.ToString("yyyy.\g\a\d\a dd.") & Zalktis.Zalktis_Citi.Dažādi.Menesis(frmpar001.DateTimePicker1.Value.Month) & " - " & frmpar001.DateTimePicker2.Value.ToString("yyyy.\g\a\d\a dd.") & Zalktis.Zalktis_Citi.Dažādi.Menesis(frmpar001.DateTimePicker2.Value.Month)
 

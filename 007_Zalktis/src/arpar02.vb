@@ -9,7 +9,7 @@ Public Class arpar02
   Private Sub arpar02_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) _
    Handles Me.DataInitialize
 10: On Error GoTo Err_
-50: Label154.Text = "Mērvienība: " & Module1.Sistēmdati.BilancesValuta
+50: Label154.Text = "Mērvienība: " & Globals.Sistēmdati.BilancesValuta
 
 
 200: Label28.Text = "Pārskata periods: " & frmpar02.DateTimePicker1.Value.ToString("yyyy.\g\a\d\a dd.") & Zalktis_Citi.Dažādi.Menesis(frmpar02.DateTimePicker1.Value.Month) & " - " & frmpar02.DateTimePicker2.Value.ToString("yyyy.\g\a\d\a dd.") & Zalktis_Citi.Dažādi.Menesis(frmpar02.DateTimePicker2.Value.Month)

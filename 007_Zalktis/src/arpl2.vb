@@ -61,7 +61,7 @@ Public Class arpl2
 
 10:     On Error GoTo ErrorHandler
 20:
-22:     Dim cmd As New OleDbCommand("", Module1.DBcnn)
+22:     Dim cmd As New OleDbCommand("", Globals.DBcnn)
 23:
 
         ' The count query and the data query must keep the same FROM, WHERE and AvotsAtlase.
@@ -278,7 +278,7 @@ Public Class arpl2
 8000:   reader.Close()
 8020:   cmd.Dispose()
 
-8100:   TextBox3.Text = Module1.Sistēmdati.BilancesValuta
+8100:   TextBox3.Text = Globals.Sistēmdati.BilancesValuta
 
 9000:   Exit Sub
 

@@ -24,8 +24,8 @@ Partial Public Class arpz04
 140:    Label10.Text = DatuIegūšana.GetAtslega("NMR")
 150:    Label3.Text = Dažādi.ZalktisVersija()
 160:    Label32.Text = "Konts:" & frmpz04.Combo1.Text & ", Klients: " & frmpz04.Combo2.Text & ", Preču grupa: " & frmpz04.Combo4.Text & ", Prece: " & frmpz04.Combo3.Text & ", laika periodā no: " & frmpz04.DateTimePicker1.Value.ToString("dd.MM.yyyy.") & " līdz " & frmpz04.DateTimePicker2.Value.ToString("dd.MM.yyyy.") & IIf(frmpz04.Check1.Checked, " Kontēti dokumenti, ", "") & IIf(frmpz04.Check2.Checked, " nekontēti dokumenti.", "")
-        Label34.Text = "Summa, " & Module1.Sistēmdati.BilancesValuta
-        Label28.Text = "Summa, " & Module1.Sistēmdati.BilancesValuta
+        Label34.Text = "Summa, " & Globals.Sistēmdati.BilancesValuta
+        Label28.Text = "Summa, " & Globals.Sistēmdati.BilancesValuta
 230:    Me.Fields.Add("1")
 240:    Me.Fields.Add("K2")
 250:    Me.Fields.Add("3")

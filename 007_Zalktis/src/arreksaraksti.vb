@@ -1,4 +1,4 @@
-Imports Zalktis.Module1
+Imports Zalktis.Globals
 Imports System.ComponentModel.Design
 Imports Zalktis.Zalktis_DB
 Imports Zalktis.Zalktis_Citi

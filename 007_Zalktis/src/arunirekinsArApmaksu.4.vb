@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports Zalktis.Module1
+Imports Zalktis.Globals
 Partial Public Class arunirekinsArApmaksu
     Inherits GrapeCity.ActiveReports.SectionReport
 

@@ -20,7 +20,7 @@ Public Class arvirsgr
 140:     Me.Label10.Text = DatuIegūšana.GetAtslega("NMR")
 150:     Me.Label3.Text = Dažādi.ZalktisVersija()
 160:     Me.Label12.Text = "Virsgrāmata laikā no " & frmvirsg.DateTimePicker1.Value.ToString("dd.MM.yyyy") & " līdz " & frmvirsg.DateTimePicker2.Value.ToString("dd.MM.yyyy")
-170:     Me.Label27.Text = "Kopā," & Module1.Sistēmdati.BilancesValuta & ":"
+170:     Me.Label27.Text = "Kopā," & Globals.Sistēmdati.BilancesValuta & ":"
 
 230:     Me.Fields.Add("1")
 240:     Me.Fields.Add("2")

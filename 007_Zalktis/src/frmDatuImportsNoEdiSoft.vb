@@ -387,7 +387,7 @@ Kluda:
 1000:   '--CENAS-------------------------
 1010:   For n As Integer = 0 To IGrid1.Rows.Count - 1
 
-1020:       m = Zalktis_DB.DatuIegūšana.DabutPrecesCenas(CInt(Zalktis_DB.DatuIegūšana.DabutPrecuSarakstsIDNoSvitrkods(CStr(IGrid1.Cells(n, "EAN").Value))), Module1.Sistēmdati.BilancesValutaKods)
+1020:       m = Zalktis_DB.DatuIegūšana.DabutPrecesCenas(CInt(Zalktis_DB.DatuIegūšana.DabutPrecuSarakstsIDNoSvitrkods(CStr(IGrid1.Cells(n, "EAN").Value))), Globals.Sistēmdati.BilancesValutaKods)
 
 1030:       If Cena = 0 Then IGrid1.Cells(n, "Cena").Value = 0
 1040:       If Cena = 1 Then IGrid1.Cells(n, "Cena").Value = CStr(m.Cena_pard)
@@ -400,7 +400,7 @@ Kluda:
 1110:
 1120:   For n As Integer = 0 To IGrid1.Rows.Count - 1
 1130:       If PreviousKods <> IGrid1.Cells(n, "PNR").Value Then
-1140:           karticasID = Zalktis_DB.DatuIevade.AddHrono(Me.Name, -1, If(KkontetnosPVN, 1, 0), CDate(IIf(Datums = 1, CDate(IGrid1.Cells(n, "Datums").Value), IGrid1.Cells(n, "PDatums").Value)), CDate(IGrid1.Cells(n, "PDatums").Value), CDate("1900.01.01"), 10, "Pavadzīme", CStr(IGrid1.Cells(n, "PNR").Value), Module1.Sistēmdati.BilancesValutaKods, Zalktis_DB.DatuPārbaude.KlientsNMREksiste(CStr(IGrid1.Cells(n, "Sanem").Value)), "Pasūtījums Nr." & CStr(IGrid1.Cells(n, "PNR").Value), "", "", "", "", CStr(IGrid1.Cells(n, "PiegVieta").Value), -1)
+1140:           karticasID = Zalktis_DB.DatuIevade.AddHrono(Me.Name, -1, If(KkontetnosPVN, 1, 0), CDate(IIf(Datums = 1, CDate(IGrid1.Cells(n, "Datums").Value), IGrid1.Cells(n, "PDatums").Value)), CDate(IGrid1.Cells(n, "PDatums").Value), CDate("1900.01.01"), 10, "Pavadzīme", CStr(IGrid1.Cells(n, "PNR").Value), Globals.Sistēmdati.BilancesValutaKods, Zalktis_DB.DatuPārbaude.KlientsNMREksiste(CStr(IGrid1.Cells(n, "Sanem").Value)), "Pasūtījums Nr." & CStr(IGrid1.Cells(n, "PNR").Value), "", "", "", "", CStr(IGrid1.Cells(n, "PiegVieta").Value), -1)
 1150:           PreviousKods = CStr(IGrid1.Cells(n, "PNR").Value)
 1151:           IGrid1.Rows(n).Tag = karticasID
 1160:       End If

@@ -118,7 +118,7 @@ Public Class frmZalktis_Dokumentu_Eksports
                         Dim Atrasts = Konti.Select("Konts = '" & Konts.Replace("'", "''") & "'")
                         l(Puse & "Konts") = Konts
                         l(Puse & "Nosaukums") = If(Atrasts.Length > 0, Convert.ToString(Atrasts(0)("Nosaukums")), "")
-                        l(Puse & "Valuta") = If(Atrasts.Length > 0, Convert.ToString(Atrasts(0)("Valuta")), Module1.Sistēmdati.BilancesValuta)
+                        l(Puse & "Valuta") = If(Atrasts.Length > 0, Convert.ToString(Atrasts(0)("Valuta")), Globals.Sistēmdati.BilancesValuta)
                         l(Puse & "Tips") = If(Atrasts.Length > 0, Atrasts(0)("Tips"), 0)
                         l(Puse & "Daudzums") = k("Ddaudzums")
                     Next

@@ -95,7 +95,7 @@ Partial Friend Class frmkontamaina
         '==================================================================================================================
 
 
-700:    DatuIevade.AddSistemzurnals(Module1.Sistēmdati.LietName, "Kontu plānā konts " & Val(Combo1.Text) & " nomainīts uz kontu " & Text1.Text)
+700:    DatuIevade.AddSistemzurnals(Globals.Sistēmdati.LietName, "Kontu plānā konts " & Val(Combo1.Text) & " nomainīts uz kontu " & Text1.Text)
 710:    MessageBox.Show("Operācija ir izpildīta !" & vbNewLine & "Konts " & Val(Combo1.Text) & " nomainīts uz kontu " & Text1.Text, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         'paslepam formu
 720:    Me.Close()

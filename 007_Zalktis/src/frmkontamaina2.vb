@@ -82,7 +82,7 @@ Friend Class frmkontamaina2
 680:        KriterijaV(0) = Trim(Val(Combo1.Text))
 690:        DAL.CRUD(Me.Name, "DELETE FROM Account WHERE Konts = @VecaisKonts", Kriterija, KriterijaV)
 
-700:        Call DatuIevade.AddSistemzurnals(Module1.Sistēmdati.LietName, "Kontu plānā konts " & Val(Combo1.Text) & " nomainīts uz kontu " & Trim(Val(ComboBox1.Text)))
+700:        Call DatuIevade.AddSistemzurnals(Globals.Sistēmdati.LietName, "Kontu plānā konts " & Val(Combo1.Text) & " nomainīts uz kontu " & Trim(Val(ComboBox1.Text)))
 
 710:        MessageBox.Show("Operācija ir izpildīta !" & vbNewLine & "Konts " & Val(Combo1.Text) & " nomainīts uz kontu " & Trim(Val(ComboBox1.Text)), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

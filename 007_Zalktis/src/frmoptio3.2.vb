@@ -215,7 +215,7 @@ Partial Public Class frmoptio3
 
                     ' The bank list is read over its own connection. Using closes the connection
                     ' even if reading throws; the reader is closed only on the normal path.
-                    Using Savienojums As New VistaDB.Provider.VistaDBConnection(Module1.ConnectienStringForCode)
+                    Using Savienojums As New VistaDB.Provider.VistaDBConnection(Globals.ConnectienStringForCode)
                         Using Komanda As New VistaDB.Provider.VistaDBCommand("", Savienojums)
                             Savienojums.Open()
                             Combo2.Items.Clear()

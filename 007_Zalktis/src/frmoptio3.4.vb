@@ -8,7 +8,7 @@ Imports Msg
 Imports Zalktis.Zalktis_DAL
 Imports Zalktis.Zalktis_DB
 Imports Zalktis.Zalktis_Ex
-Imports Zalktis.Module1
+Imports Zalktis.Globals
 
 Partial Public Class frmoptio3
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports Zalktis.Module1
+Imports Zalktis.Globals
 Imports Zalktis.Zalktis_Citi
 Imports Zalktis.Zalktis_Izvade
 Imports Zalktis.ProgrammConstants

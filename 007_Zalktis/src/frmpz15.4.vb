@@ -30,7 +30,7 @@ Partial Friend Class frmpz15
             kluda = 1220
             Dim i As Integer
             Dim txt As String
-            For i = 0 To Module1.Tekstu_Sagatves_Daudzums - 1
+            For i = 0 To Globals.Tekstu_Sagatves_Daudzums - 1
                 kluda = 1230
                 ' Str gives a non-negative number a leading space, which Trim removes: i = 3 gives
                 ' the key "txtrekinsapmaksa3".
@@ -52,7 +52,7 @@ Partial Friend Class frmpz15
             kluda = 1310
             Combo6.Items.Clear()
             kluda = 1320
-            For i = 0 To Module1.Tekstu_Sagatves_Daudzums - 1
+            For i = 0 To Globals.Tekstu_Sagatves_Daudzums - 1
                 kluda = 1330
                 txt = Trim(Zalktis_DB.DatuIegūšana.GetAtslega(("txtrekinstransp" + Trim(Str(i)))))
                 kluda = 1340
@@ -70,7 +70,7 @@ Partial Friend Class frmpz15
             kluda = 1410
             Combo7.Items.Clear()
             kluda = 1420
-            For i = 0 To Module1.Tekstu_Sagatves_Daudzums - 1
+            For i = 0 To Globals.Tekstu_Sagatves_Daudzums - 1
                 kluda = 1430
                 txt = Trim(Zalktis_DB.DatuIegūšana.GetAtslega(("txtrekinssoferis" + Trim(Str(i)))))
                 kluda = 1440

@@ -337,7 +337,7 @@ Public Class AlgaTests
             Dim kodi = mape & ".vdb6"
             IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "kodi.vdb6"), kodi)
             RunSqlite(kodi, "DELETE FROM KeyPairs WHERE Atslega = 'urlskaitlislv';")
-            Module1.ConnectienStringForCode = "Data Source =" & kodi
+            Globals.ConnectienStringForCode = "Data Source =" & kodi
             Zalktis_ZDB.SetValueToAtslegaCode("urlskaitlislv", "127.0.0.1:" & httpsPort)
             Sistēmdati.BilancesValuta = "EUR"
             DatuIevade.SetAtslega("NMR", "40003000001")

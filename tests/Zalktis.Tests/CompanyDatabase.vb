@@ -30,7 +30,7 @@ Public MustInherit Class CompanyDatabase
             splash.Close()
         Next
         Assert.True(DAL.OpenAccessDBConnection("tests", DataFile))
-        Module1.ConnectienStringForCode = Module1.ConnectienStringForCode.Substring(0, Module1.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
+        Globals.ConnectienStringForCode = Globals.ConnectienStringForCode.Substring(0, Globals.ConnectienStringForCode.IndexOf("Data Source =") + 13) &
             IO.Path.Combine(IO.Path.GetDirectoryName(GetType(CompanyDatabase).Assembly.Location), "kodi.vdb6")
     End Sub
 

@@ -13,7 +13,7 @@ Partial Friend Class VatReportForm
 22:     Nosaci = ""
         ' Reducing the text to an integer keeps anything but digits out of the date literals.
         Dim Gads As String = CInt(Val(ComboBox1.Text)).ToString()
-30:     Dim cmd5 As OleDbCommand = New OleDbCommand("", Module1.DBcnn)
+30:     Dim cmd5 As OleDbCommand = New OleDbCommand("", Globals.DBcnn)
 31:     Dim dr1 As OleDbDataReader
 
 40:     Cursor = Cursors.WaitCursor

@@ -32,9 +32,9 @@ Friend Class ErrorSystem
                 vbCrLf & "Programmas versija: " & My.Application.Info.Title & " " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & _
                 My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision & "." & _
                 vbCrLf & "Programmas datums:" & My.Computer.FileSystem.GetFileInfo(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe").LastWriteTime.ToString  '211112.
-230:    If Module1.DBcnn.State = ConnectionState.Open Then
-231:        Forma.Text1.Text &= vbCrLf & "Datubāzes faila adrese: " & Module1.DBcnn.DataSource.ToString  '211112.
-            Forma.Text1.Text &= vbCrLf & "Diska info: " & FailuSistēma.GetDriveType(Module1.DBcnn.DataSource.ToString).ToString  '211112.
+230:    If Globals.DBcnn.State = ConnectionState.Open Then
+231:        Forma.Text1.Text &= vbCrLf & "Datubāzes faila adrese: " & Globals.DBcnn.DataSource.ToString  '211112.
+            Forma.Text1.Text &= vbCrLf & "Diska info: " & FailuSistēma.GetDriveType(Globals.DBcnn.DataSource.ToString).ToString  '211112.
 232:
         End If
 
@@ -74,9 +74,9 @@ L0:
             Kurarinda = 131 : ForNrows1 &= vbCrLf & "==================================================" & Environment.NewLine & "Dators un lietotājs:" & Dažādi.IegutDatorVardu & "/" & Dažādi.IegutLietotajVardu
             Kurarinda = 132 : ForNrows1 &= vbCrLf & "Datubāzes dzinējs: "
 
-            'Protams datubazes dzinēju izmanto tos, kas ir Module1
+            'Protams datubazes dzinēju izmanto tos, kas ir Globals
             Kurarinda = 141
-            Kurarinda = 150 : ForNrows1 &= Module1.DBcnn.ToString & "; versija: "
+            Kurarinda = 150 : ForNrows1 &= Globals.DBcnn.ToString & "; versija: "
             Kurarinda = 151 : If Dažādi.ExistFile(Environment.GetFolderPath(Environment.SpecialFolder.System) & "\msjetoledb40.dll") Then ForNrows1 &= FileVersionInfo.GetVersionInfo(Environment.GetFolderPath(Environment.SpecialFolder.System) & "\msjetoledb40.dll").FileVersion
             Kurarinda = 160 : ForNrows1 &= vbCrLf & "Net.Framework versija: " & Environment.Version.ToString
             Kurarinda = 175 : ForNrows1 &= "; " & DatinessaglabaLic(0) & "-" & DatinessaglabaLic(1)
@@ -91,12 +91,12 @@ L0:
                     My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision & "." & _
                     vbCrLf & "Programmas datums:" & My.Computer.FileSystem.GetFileInfo(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe").LastWriteTime.ToString  '211112.
 
-            Kurarinda = 230 : If Module1.DBcnn.State = ConnectionState.Open Then
-                Kurarinda = 231 : ForNrows1 &= vbCrLf & "Datubāzes faila adrese: " & Module1.DBcnn.DataSource.ToString  '211112.
+            Kurarinda = 230 : If Globals.DBcnn.State = ConnectionState.Open Then
+                Kurarinda = 231 : ForNrows1 &= vbCrLf & "Datubāzes faila adrese: " & Globals.DBcnn.DataSource.ToString  '211112.
                 Kurarinda = 232 : End If
-            Kurarinda = 233 : If Module1.DBcnn.State = ConnectionState.Open Then
-                Kurarinda = 234 : If Module1.DBcnn.DataSource.ToString.Substring(0, 1) <> "/" And Module1.DBcnn.DataSource.ToString.Substring(0, 1) <> "\" Then
-                    Kurarinda = 235 : ForNrows1 &= vbCrLf & "Diska info: " & My.Computer.FileSystem.GetDriveInfo(Module1.DBcnn.DataSource.ToString.Substring(0, 1)).DriveType.ToString  '211112.
+            Kurarinda = 233 : If Globals.DBcnn.State = ConnectionState.Open Then
+                Kurarinda = 234 : If Globals.DBcnn.DataSource.ToString.Substring(0, 1) <> "/" And Globals.DBcnn.DataSource.ToString.Substring(0, 1) <> "\" Then
+                    Kurarinda = 235 : ForNrows1 &= vbCrLf & "Diska info: " & My.Computer.FileSystem.GetDriveInfo(Globals.DBcnn.DataSource.ToString.Substring(0, 1)).DriveType.ToString  '211112.
                     Kurarinda = 236 : End If
                 Kurarinda = 237 : End If
 

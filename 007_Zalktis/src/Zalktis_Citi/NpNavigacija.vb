@@ -12,8 +12,8 @@ Public Class ReportSystem
     ''' </summary>
     Public Shared Function SetFileString(ByVal Kods As String, ByVal Saturs As String, Optional Pw As String = "") As Boolean
         Try
-            If Pw = "" Then Pw = Module1.Parole
-            Using Savienojums = New VistaDB.Provider.VistaDBConnection(Module1.ConnectienStringForCodeOnlyForDeveloping)
+            If Pw = "" Then Pw = Globals.Parole
+            Using Savienojums = New VistaDB.Provider.VistaDBConnection(Globals.ConnectienStringForCodeOnlyForDeveloping)
                 Using Komanda = New VistaDB.Provider.VistaDBCommand("", Savienojums)
                     Savienojums.Open()
                     Komanda.CommandText = "SELECT count(*) FROM Reports WHERE Kods= @Kods"
@@ -47,7 +47,7 @@ Public Class ReportSystem
     Friend Shared Function GetFileString(ByVal Kods As String) As String
         Try
             Dim Teksts As String
-            Using Savienojums = New VistaDB.Provider.VistaDBConnection(Module1.ConnectienStringForCode)
+            Using Savienojums = New VistaDB.Provider.VistaDBConnection(Globals.ConnectienStringForCode)
                 Using Komanda = New VistaDB.Provider.VistaDBCommand("", Savienojums)
                     Savienojums.Open()
                     Komanda.CommandText = "SELECT Saturs FROM Reports WHERE Kods = @Kods"

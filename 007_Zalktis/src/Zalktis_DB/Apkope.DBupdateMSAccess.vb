@@ -18,7 +18,7 @@ Partial Friend Class Apkope
 32:         Return Atb
         End If
 
-45:     Dim Komanda As OleDbCommand = New OleDbCommand("", Module1.DBcnn)
+45:     Dim Komanda As OleDbCommand = New OleDbCommand("", Globals.DBcnn)
 
 60:     If Val(DatuIegūšana.GetAtslega("versija")) = 0 Then
 61:         Komanda.CommandText = "BEGIN TRANSACTION"

@@ -256,7 +256,7 @@ L0:
 
             '' Ja valūta ir Ls, uztaisit, lai Summa iegulst Summa Ls laukā, jo žurnālā tā ir vienīgā summa, kura tiek izm, un projekta progr tikai tā strādā
             '' Ja uzliek nez kadu citu valūtu, piem. Dm un tā iegulst Summa laukā, tad projekta programma to izrēķina kā Dm mainot Ls skaitu.
-900:        If Valuta = Module1.Sistēmdati.BilancesValuta Then 'Ls
+900:        If Valuta = Globals.Sistēmdati.BilancesValuta Then 'Ls
 910:            Summa = SummaBIL
 920:
             End If
@@ -325,7 +325,7 @@ L0:
             '---------------------------------------------------------------------------------------------------------------------------
             '*** LOG ***
 1810:       cmd.CommandText = "INSERT INTO Log (HronoID, Operacija, Summa, Valuta, SummaLVL, Debets, Kredits, Ierakstaliet, Ierakstadat) " &
-                                " VALUES (" & HronoID & "," & CStr(IIf(HronoJauns, 1, 2)) & "," & Zalktis.Zalktis_Citi.Dažādi.xmlCiparuParbaude(Zalktis.Zalktis_Citi.Dažādi.Apalot(Summa)) & ", '" & Microsoft.VisualBasic.Left(Valuta, 3) & "', " & Zalktis.Zalktis_Citi.Dažādi.xmlCiparuParbaude(Zalktis.Zalktis_Citi.Dažādi.Apalot(SummaBIL)) & ", '" & CStr(IIf(hronokontsNauds = 1, Trim(CStr(Val(DKonts))), " ")) & "', '" & CStr(IIf(hronokontsNauds = 1, Trim(CStr(Val(KKonts))), " ")) & "', '" & Microsoft.VisualBasic.Left(Zalktis.Zalktis_Citi.Dažādi.sql_txt(Module1.Sistēmdati.LietName), 250) & "', #" & DateTime.Now.ToString("MM\/dd\/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture) & "#)"
+                                " VALUES (" & HronoID & "," & CStr(IIf(HronoJauns, 1, 2)) & "," & Zalktis.Zalktis_Citi.Dažādi.xmlCiparuParbaude(Zalktis.Zalktis_Citi.Dažādi.Apalot(Summa)) & ", '" & Microsoft.VisualBasic.Left(Valuta, 3) & "', " & Zalktis.Zalktis_Citi.Dažādi.xmlCiparuParbaude(Zalktis.Zalktis_Citi.Dažādi.Apalot(SummaBIL)) & ", '" & CStr(IIf(hronokontsNauds = 1, Trim(CStr(Val(DKonts))), " ")) & "', '" & CStr(IIf(hronokontsNauds = 1, Trim(CStr(Val(KKonts))), " ")) & "', '" & Microsoft.VisualBasic.Left(Zalktis.Zalktis_Citi.Dažādi.sql_txt(Globals.Sistēmdati.LietName), 250) & "', #" & DateTime.Now.ToString("MM\/dd\/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture) & "#)"
 1920:       cmd.ExecuteNonQuery()
 
             '*** Atjauno saites ***

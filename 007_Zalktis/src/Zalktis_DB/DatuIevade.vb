@@ -47,7 +47,7 @@ Partial Friend Class DatuIevade
         End If
 
         'pieņemam, ka ja informācijas pievienojot vēl nekā nav, tad pievienojam, bet ja ir, tad pārveidojam!
-100:    Using DBCommand As New OleDbCommand("", Module1.DBcnn)
+100:    Using DBCommand As New OleDbCommand("", Globals.DBcnn)
             ' The key is trimmed and its quotes are doubled in the count, the insert and the
             ' update alike. This way the lookup and the stored key always match.
             With DBCommand
@@ -309,7 +309,7 @@ ErrorHandler:
 
 20:     Dim tmpID As Integer = -1
 
-160:    Using DBCommand As New OleDbCommand("", Module1.DBcnn)
+160:    Using DBCommand As New OleDbCommand("", Globals.DBcnn)
 1020:       With DBCommand
 1030:           .CommandText = "SELECT COUNT(*) FROM ACdetala WHERE ACdetalaID = " & ACdetalaID
 1040:           If CInt(.ExecuteScalar()) <= 0 Then
@@ -379,7 +379,7 @@ ErrorHandler:
 
 20:     Dim tmpID As Integer = -1
 
-160:    Dim DBCommand As New OleDbCommand("", Module1.DBcnn)
+160:    Dim DBCommand As New OleDbCommand("", Globals.DBcnn)
 1020:   With DBCommand
 1030:       .CommandText = "SELECT COUNT(*) FROM AC WHERE ACID = " & ACID
 1040:       If CInt(.ExecuteScalar()) <= 0 Then

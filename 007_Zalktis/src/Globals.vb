@@ -5,7 +5,7 @@ Imports System.Diagnostics.CodeAnalysis
 Imports System.Globalization
 Imports System.Data.OleDb
 
-Module Module1
+Module Globals
 
     ''' <summary>
     ''' Module fields initialize in textual order. Parole must stay declared above both connection
