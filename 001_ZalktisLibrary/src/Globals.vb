@@ -2,7 +2,7 @@ Option Explicit On
 Imports System.Net.Http
 
 
-Module Module1
+Module Globals
 
     Friend Parole As String        'lietotāja parole
 
@@ -62,7 +62,7 @@ Module Module1
 
 #Region "Class proto.- lievo 2021"
     Structure Datins
-        Friend DBrežīms As Module1.ZalktisDBType
+        Friend DBrežīms As Globals.ZalktisDBType
         Friend DBFails As String
         Friend DBVcnn As String
         Friend BilancesValuta As String
