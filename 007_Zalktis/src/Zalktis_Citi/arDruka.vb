@@ -137,8 +137,7 @@ Izbēgt:
     ''' file raises FileNotFoundException, which the layout methods log.
     ''' </summary>
     Friend Shared Function GetGcImageFromAppFolder(ByVal fileName As String) As GrapeCity.ActiveReports.Document.Drawing.Image
-        Dim resourceKey As String = System.IO.Path.GetFileNameWithoutExtension(fileName)
-        Dim obj = CType(Nothing, Object)
+        Dim obj As Object = Nothing
         Try
             obj = My.Resources.ikonas.demo
         Catch
