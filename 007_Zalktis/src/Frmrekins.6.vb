@@ -295,7 +295,7 @@ Partial Friend Class Frmrekins
 4426:       If Dažādi.DerigaEAdrese(DatuIegūšana.GetAtslega("Kopijas-uz-Epasts-Adresi")) _
             Then MItem.CC = DatuIegūšana.GetAtslega("Kopijas-uz-Epasts-Adresi")
 4428:       MItem.Attachments.Add(attachedFile, Reflection.Missing.Value,
-                                  CInt(Int(MItem.Body.Length + 1)), "Rekins")
+                                  MItem.Body.Length + 1, "Rekins")
 4429:       MItem.Send()
 4430:       oAppe = Nothing
 4431:       MItem = Nothing

@@ -54,7 +54,7 @@ Partial Public Class aralgusaraksts11
 120:    Label21.Text = "Nodokļu maks.reģ.nr. " & Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
 130:    Label20.Text = ""
 
-140:    Label27.Text = "Atļauju izmaksāt " & CDec(dread("Izmaksa")).ToString("0.00") & IIf(Sistēmdati.BilancesValuta = "LVL", " Ls ", " € ") & "(" & Zalktis_Citi.Dažādi.CipariToTekstsLv(Int(CDec(dread("Izmaksa")))) & IIf(Sistēmdati.BilancesValuta = "LVL", " Ls ", " € ") & CDec((CDec(dread("Izmaksa")) - Int(CDec(dread("Izmaksa")))) * 100).ToString("00") & " " & IIf(Sistēmdati.BilancesValuta = "LVL", " sant.", " centi ") & ")"
+140:    Label27.Text = "Atļauju izmaksāt " & CDec(dread("Izmaksa")).ToString("0.00") & IIf(Sistēmdati.BilancesValuta = "LVL", " Ls ", " € ") & "(" & Zalktis_Citi.Dažādi.CipariToTekstsLv(Int(CDec(dread("Izmaksa")))) & IIf(Sistēmdati.BilancesValuta = "LVL", " Ls ", " € ") & ((CDec(dread("Izmaksa")) - Int(CDec(dread("Izmaksa")))) * 100).ToString("00") & " " & IIf(Sistēmdati.BilancesValuta = "LVL", " sant.", " centi ") & ")"
 150:    Label29.Text = "Vadītājs: _____________(" & Zalktis_DB.DatuIegūšana.GetAtslega("Direktors") & ")"
 
         ' Papildus rakstame periodu un 'PK iepriekšējās nodaļiņās

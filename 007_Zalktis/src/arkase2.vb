@@ -91,7 +91,7 @@ Public Class arkase2
         ' Six values, because each of the three SELECTs has two positional placeholders. All six
         ' take the same account, so only the count has to match the query.
         For i As Integer = 1 To 6
-            Me.cmd.Parameters.AddWithValue("?", CStr(frmkasear.KontsSarakstsPieCombo1(frmkasear.Combo1.SelectedIndex)))
+            Me.cmd.Parameters.AddWithValue("?", frmkasear.KontsSarakstsPieCombo1(frmkasear.Combo1.SelectedIndex))
         Next
 890:    dread = cmd.ExecuteReader
 

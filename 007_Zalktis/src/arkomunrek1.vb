@@ -122,7 +122,7 @@ Public Class arkomunrek1
            & vbCrLf & "Pārmaksas summa: " _
            & Sistēmdati.BilancesValutaKods & " " & (-parāds).ToString("0.00") _
            & System.Environment.NewLine _
-           & If(-parāds - CDec(APMTR) > 0, "Kopā ar šo rēķina summu jums atlikusī pārmaksa: " & Sistēmdati.BilancesValutaKods & (-parāds - APMTR).ToString("0.00"), _
+           & If(-parāds - APMTR > 0, "Kopā ar šo rēķina summu jums atlikusī pārmaksa: " & Sistēmdati.BilancesValutaKods & (-parāds - APMTR).ToString("0.00"), _
                                            "Kopā ar šo rēķinu jums jāmaksā atlikušais parāds: " & Sistēmdati.BilancesValutaKods & Math.Abs(-parāds - APMTR).ToString("0.00"))
          Else
            ' Clears the designer placeholder text when the balance is exactly zero.

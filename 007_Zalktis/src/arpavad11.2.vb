@@ -139,7 +139,7 @@ Partial Public Class arpavad11
 
         'Kaut kādas izmaiņas
 500:    If DataAvots = "frmpz15" Then
-501:        If Convert.ToInt32(Vecakforma.cbx_PrintTemplates.SelectedValue) = CInt(5) Then
+501:        If Convert.ToInt32(Vecakforma.cbx_PrintTemplates.SelectedValue) = 5 Then
 510:            Me.Label95.Text = "Svars, kg/gab."
 
 530:            Me.Label61.Text = "Materiālu veids"

@@ -17,7 +17,7 @@ Public Class arpz05
 150:    Me.Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
 160:    Me.Label32.Text = frmpz05.Combo1.Text
 161:    Me.Label2.Text = frmpz05.ComboBox1.Text
-170:    Me.Label46.Text = CType(frmpz05.DateTimePicker1.Value, Date).ToString("dd.MM.yyyy.")
+170:    Me.Label46.Text = frmpz05.DateTimePicker1.Value.ToString("dd.MM.yyyy.")
 180:    Me.Label13.Text = frmpz05.CB_Projekts.Text
 190:    Me.Label14.Text = frmpz05.CB_Agents.Text
         ' Replaces the designer's fixed currency in both value column captions.

@@ -387,7 +387,7 @@ Kluda:
 1000:   '--CENAS-------------------------
 1010:   For n As Integer = 0 To IGrid1.Rows.Count - 1
 
-1020:       m = Zalktis_DB.DatuIegūšana.DabutPrecesCenas(CInt(Zalktis_DB.DatuIegūšana.DabutPrecuSarakstsIDNoSvitrkods(CStr(IGrid1.Cells(n, "EAN").Value))), Globals.Sistēmdati.BilancesValutaKods)
+1020:       m = Zalktis_DB.DatuIegūšana.DabutPrecesCenas(Zalktis_DB.DatuIegūšana.DabutPrecuSarakstsIDNoSvitrkods(CStr(IGrid1.Cells(n, "EAN").Value)), Globals.Sistēmdati.BilancesValutaKods)
 
 1030:       If Cena = 0 Then IGrid1.Cells(n, "Cena").Value = 0
 1040:       If Cena = 1 Then IGrid1.Cells(n, "Cena").Value = CStr(m.Cena_pard)

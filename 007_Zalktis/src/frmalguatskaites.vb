@@ -187,7 +187,7 @@ Friend Class frmalguatskaites
                 MItem.Subject = temats
                 MItem.Body = DatuIegūšana.GetAtslega("Epasts-pavadvestule-teksts")
                 MItem.To = adrese
-                MItem.Attachments.Add(fails, Reflection.Missing.Value, CInt(Int(MItem.Body.Length + 1)), "Algas lapiņa")
+                MItem.Attachments.Add(fails, Reflection.Missing.Value, MItem.Body.Length + 1, "Algas lapiņa")
                 MItem.Send()
                 nosutits = True
             End If

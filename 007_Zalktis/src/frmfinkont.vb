@@ -168,7 +168,7 @@ Friend Class frmfinkont
         Try
             Dim Druka As New frmpirmsdruka
             Dim Rep As New arfinkont
-            Rep.SetParskats(CInt(ComboBox1.SelectedValue), CStr(ComboBox1.Text))
+            Rep.SetParskats(CInt(ComboBox1.SelectedValue), ComboBox1.Text)
             Rep.Run()
             Druka.Viewer1.Document = Rep.Document
             Dažādi.ParaditF(Druka)

@@ -184,7 +184,7 @@ Partial Public Class frmoptio3
 
                     TextBoxBankaTeksts.Text = Zalktis_DB.DatuIegūšana.GetAtslega("ppr-banka-v3")
                     TextBoxTitulTeksts.Text = Zalktis_DB.DatuIegūšana.GetAtslega("ppr-labeltituls-3")
-                    Label40.Text = CType(Zalktis_DB.DatuIegūšana.GetAtslega("ppr-bilde-v3"), String)
+                    Label40.Text = Zalktis_DB.DatuIegūšana.GetAtslega("ppr-bilde-v3")
 
                     ' The image is loaded only when the file exists; otherwise the box keeps
                     ' whatever image it already had. Image.FromFile keeps the file locked while

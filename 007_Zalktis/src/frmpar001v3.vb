@@ -131,7 +131,7 @@ Friend Class frmpar001v3
                 ' For an MDI child, ParentForm is the main window. The form opens at 5,5 and is
                 ' 100 pixels smaller than that window in each direction, but only when it is not
                 ' minimised or maximised.
-                Me.SetBounds((5), (5), CInt(ParentForm.Width - 100), CInt(ParentForm.Height - 100))
+                Me.SetBounds((5), (5), ParentForm.Width - 100, ParentForm.Height - 100)
             End If
 
 130:        IGrid1.Rows.Clear() 'izdzēš visas rindas

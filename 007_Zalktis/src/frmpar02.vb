@@ -976,11 +976,11 @@ Kluda:
         ' DateTimePicker1_ValueChanged has already set DateTimePicker4 to the day before
         ' DateTimePicker1; this repeats it. For DateTimePicker1 = 01.01.Y, DateTimePicker4 becomes
         ' 31.12.(Y-1) and DateTimePicker3 becomes 01.01.(Y-1).
-        Me.DateTimePicker4.Value = CDate(DateAdd(DateInterval.Day, -1, DateTimePicker1.Value))
+        Me.DateTimePicker4.Value = DateAdd(DateInterval.Day, -1, DateTimePicker1.Value)
         ' DateTimePicker3 is derived from DateTimePicker1, so it must be assigned after it. It is
         ' set only here, so a later change of the current period start does not move the previous
         ' period start.
-        Me.DateTimePicker3.Value = CDate(DateAdd(DateInterval.Year, -1, DateTimePicker1.Value))
+        Me.DateTimePicker3.Value = DateAdd(DateInterval.Year, -1, DateTimePicker1.Value)
         ' Widths and heights are fitted after all texts are in place; fitting earlier would size
         ' to empty cells.
         Me.IGrid1.Cols(0).AutoWidth()
@@ -1128,7 +1128,7 @@ Kluda:
         If DateTimePicker1.Value > DateTimePicker2.Value Then
             DateTimePicker2.Value = DateTimePicker1.Value
         End If
-        Me.DateTimePicker4.Value = CDate(DateAdd(DateInterval.Day, -1, DateTimePicker1.Value))
+        Me.DateTimePicker4.Value = DateAdd(DateInterval.Day, -1, DateTimePicker1.Value)
     End Sub
 
     ''' <summary>

@@ -977,7 +977,7 @@ Kļūda:
       ' Non-numeric text, including an emptied cell, commits as Integer 0 rather than 0D; CDec in
       ' Parekinat reads it as 0 either way.
       If IsNumeric(e.NewText) = False Then
-        e.NewValue = CInt(0)
+        e.NewValue = 0
       End If
       ' IsNumeric and CDec both parse with the current culture, so the decimal separator accepted
       ' is the one in the user's regional settings.

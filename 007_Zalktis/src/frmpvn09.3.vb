@@ -48,12 +48,12 @@ Partial Class frmpvn09
                     Case 0 To 11  ' // 1 To 12
 
                         ' Dates are written month first, as the # date literal reads them.
-                        mekletajs = " AND Datums >= #" & CInt(ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
+                        mekletajs = " AND Datums >= #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/01/"
                         mekletajs = mekletajs & gads & " 00:00:00 AM# "
                         ' Day 0 of the following month is the last day of the chosen month. For
                         ' example, index 1 (February) in a leap year gives 29. For index 11, month
                         ' 13 rolls into the next year, and day 0 still gives 31.
-                        mekletajs = mekletajs & " AND Datums < #" & CInt(ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
+                        mekletajs = mekletajs & " AND Datums < #" & (ComboBox2.SelectedIndex + 1).ToString("00") & "/" & DateSerial(Val(ComboBox1.Text), ComboBox2.SelectedIndex + 1 + 1, 0).Day.ToString("00") & "/"
                         mekletajs = mekletajs & gads & " 23:59:59 PM# "
 
                     Case 12 ' (1k)

@@ -322,7 +322,7 @@ Beigas:
 1720:
             ' One list object backs the Debets, Kredits and NolDebets columns here and the four
             ' IGrid2 cells below, so any later change to it shows in every one of them.
-            CType(IGrid1.Cols("Debets").CellStyle, TenTec.Windows.iGridLib.iGCellStyle).DropDownControl = c
+            IGrid1.Cols("Debets").CellStyle.DropDownControl = c
 1730:
             IGrid1.SelCellsBackColorNoFocus = Color.White
 1740:
@@ -330,7 +330,7 @@ Beigas:
 1750:
             IGrid1.Cols("Debets").CellStyle.SingleClickEdit = iGBool.True
 1751:
-            CType(IGrid1.Cols("Kredits").CellStyle, TenTec.Windows.iGridLib.iGCellStyle).DropDownControl = c
+            IGrid1.Cols("Kredits").CellStyle.DropDownControl = c
 1752:
             IGrid1.SelCellsBackColorNoFocus = Color.White
 1753:
@@ -338,7 +338,7 @@ Beigas:
 1754:
             IGrid1.Cols("Kredits").CellStyle.SingleClickEdit = iGBool.True
 1755:
-            CType(IGrid1.Cols("NolDebets").CellStyle, TenTec.Windows.iGridLib.iGCellStyle).DropDownControl = c
+            IGrid1.Cols("NolDebets").CellStyle.DropDownControl = c
 1756:
             IGrid1.Cols("NolDebets").CellStyle.TypeFlags = CType(12, iGCellTypeFlags)
 1757:

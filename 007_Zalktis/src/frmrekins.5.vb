@@ -178,7 +178,7 @@ Partial Friend Class Frmrekins
                 ' Value is assigned, so the box stays unticked on the form.
                 If Me.DateTimePicker2.Checked = False Then
 360:
-                    DateTimePicker2.Value = CDate(#1/1/1900#)
+                    DateTimePicker2.Value = #1/1/1900#
 370:
                     Me.DateTimePicker2.Checked = False
 380:

@@ -169,7 +169,7 @@ Partial Friend Class DatuIevade
 
 L0:
 9020:   AddHrono = -1
-9050:   Zalktis.Zalktis_Citi.ErrorSystem.Kluda("cls_Zalktis_DB", "AddHrono-" & CStr(HronoID) & "-" & GadaID & "; Avots: " & CStr(Avots), Erl, Err.Number, Err.Source, Err.Description)
+9050:   Zalktis.Zalktis_Citi.ErrorSystem.Kluda("cls_Zalktis_DB", "AddHrono-" & CStr(HronoID) & "-" & GadaID & "; Avots: " & Avots, Erl, Err.Number, Err.Source, Err.Description)
 9060:   Err.Clear()
     End Function
 
