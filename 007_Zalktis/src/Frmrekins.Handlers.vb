@@ -107,7 +107,7 @@ kluda:
 1040:       cb_Agent.Items.Add(New ComboIeraksts(-1, ""))
 1050:       For Each Klients As DataRow In Klienti.Rows
 1060:           cbx_Carrier.Items.Add(New ComboIeraksts(CInt(Klients("PersonalID")), Convert.ToString(Klients("CustomerName"))))
-1070:           If CInt(Klients("Tips")) = 4 Then cb_Agent.Items.Add(New ComboIeraksts(CInt(Klients("PersonalID")), Convert.ToString(Klients("CustomerName"))))
+1070:           If CInt(Klients("Tips")) = KlientsTipi.Darbinieks Then cb_Agent.Items.Add(New ComboIeraksts(CInt(Klients("PersonalID")), Convert.ToString(Klients("CustomerName"))))
             Next
 1080:       Dim Tukšs As DataRow = Klienti.NewRow()
 1090:       Tukšs("PersonalID") = -1

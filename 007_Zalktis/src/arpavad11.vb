@@ -138,7 +138,7 @@ Partial Public Class arpavad11
 3240:               If rs.Read Then
 
 3250:                   Label37.Text = rs("Name").ToString & " " & rs("Vards").ToString
-3260:                   If CInt(rs("Tips")) = 0 Then Label38.Text = rs("NmrNr").ToString Else If CInt(rs("RaditPKrekinos")) = 1 Then Label38.Text = rs("NmrNr").ToString Else Label38.Text = ""
+3260:                   If CInt(rs("Tips")) = KlientsTipi.JuridiskaPersona Then Label38.Text = rs("NmrNr").ToString Else If CInt(rs("RaditPKrekinos")) = 1 Then Label38.Text = rs("NmrNr").ToString Else Label38.Text = ""
 3270:                   Label39.Text = rs("PvnNr").ToString
 3280:                   Label40.Text = rs("Adressstreet").ToString & ", " & rs("Adresscity").ToString & ", " & rs("Pastaindekss").ToString
 3290:                   Label41.Text = Vecakforma.Combo9.Text

@@ -79,7 +79,7 @@ Partial Public Class arpavad15
 4231:                   Lasitajs = Komanda.ExecuteReader
 4240:                   If Lasitajs.Read Then
 4250:                       Label37.Text = CStr(Lasitajs.Item("Name")) & " " & CStr(Lasitajs.Item("Vards"))
-4260:                       If CInt(Lasitajs.Item("Tips")) = 0 Then
+4260:                       If CInt(Lasitajs.Item("Tips")) = KlientsTipi.JuridiskaPersona Then
                                 ' Customers with Tips 0 always show their registration number.
                                 ' Other types show it only when RaditPKrekinos is 1.
                                 Label38.Text = Lasitajs.Item("NmrNr").ToString

@@ -124,7 +124,7 @@ Partial Public Class arpavad16
 4240:                   If KS.Read Then
 
 4250:                       Label37.Text = KS("Name") & " " & KS("Vards")
-4260:                       If CInt(KS("Tips")) = 0 Then
+4260:                       If CInt(KS("Tips")) = KlientsTipi.JuridiskaPersona Then
                             ' A customer with Tips 0 always shows NmrNr.
                             Label38.Text = KS("NmrNr")
                         Else

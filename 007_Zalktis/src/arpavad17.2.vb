@@ -88,7 +88,7 @@ Partial Public Class arpavad17
 3531:				mDRd = mDC.ExecuteReader
 3540:				If mDRd.Read() Then
 3550:					Label37.Text = CStr(mDRd.Item("Name")) & " " & CStr(mDRd.Item("Vards"))
-3560:					If CInt(mDRd.Item("Tips")) = 0 Then
+3560:					If CInt(mDRd.Item("Tips")) = KlientsTipi.JuridiskaPersona Then
 						Label38.Text = mDRd.Item("NmrNr")
 					Else
 						' A customer with Tips 0 always shows the registration number. Other types

@@ -104,7 +104,7 @@ Partial Public Class arpavad20
 3540:               If objRead.Read Then
 3550:                   TextBox5.Text = objRead("Name") & " " & objRead("Vards")
 
-3560:                   If CInt(objRead("Tips")) = 0 Then
+3560:                   If CInt(objRead("Tips")) = KlientsTipi.JuridiskaPersona Then
                             ' Type 0 parties always show their registration number. Other types
                             ' show it only when RaditPKrekinos is 1.
                             Label38.Text = objRead("NmrNr")

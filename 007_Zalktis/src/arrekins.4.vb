@@ -255,7 +255,7 @@ Partial Public Class arrekins
 790:            If tmp.Read Then
 800:                Me.Label37.Text = tmp.Item("Name") & " " & tmp.Item("Vards")
 810:                Me.Label40.Text = tmp.Item("Adressstreet") & ", " & tmp.Item("Adresscity") & ", " & tmp.Item("Pastaindekss")
-820:                If CInt(tmp.Item("Tips")) = 0 Then
+820:                If CInt(tmp.Item("Tips")) = KlientsTipi.JuridiskaPersona Then
                         ' Tips 0 always shows the registration number. Other types show it only
                         ' when RaditPKrekinos is 1.
                         Me.Label38.Text = tmp.Item("NmrNr").ToString()

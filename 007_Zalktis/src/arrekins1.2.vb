@@ -240,7 +240,7 @@ Partial Public Class arrekins1
                     '
 3550:               Label37.Text = CStr(dr("Name")) & " " & CStr(dr("Vards"))
                     '
-3560:               If CInt(dr("Tips")) = 0 Then
+3560:               If CInt(dr("Tips")) = KlientsTipi.JuridiskaPersona Then
                         ' Type 0 always shows the registration number. Other types show it only
                         ' when RaditPKrekinos is 1. A null in either column makes CInt throw,
                         ' which stops the fill at this point.

@@ -153,7 +153,7 @@ Public Class arrekins12
 
 680:                Label40.Text = Convert.ToString(myReader("Adressstreet")) & ", " & Convert.ToString(myReader("Adresscity")) & ", " & Convert.ToString(myReader("Pastaindekss"))  ' Adrese
 
-690:                If CInt(myReader("Tips")) = 0 Then ' Ir klients
+690:                If CInt(myReader("Tips")) = KlientsTipi.JuridiskaPersona Then ' Ir klients
                         ' For Tips 0 the registration number is always printed.
                         Label38.Text = Convert.ToString(myReader("NmrNr"))
                     Else

@@ -196,7 +196,7 @@ Partial Public Class arrekins2
 650:            If rst1.Read Then
 670:                Label37.Text = CStr(rst1.Item("Name")) & " " & CStr(rst1.Item("Vards"))
 680:                Label40.Text = CStr(rst1.Item("Adressstreet")) & ", " & CStr(rst1.Item("Adresscity")) & ", " & CStr(rst1.Item("Pastaindekss"))
-690:                If CInt(rst1.Item("Tips")) = 0 Then
+690:                If CInt(rst1.Item("Tips")) = KlientsTipi.JuridiskaPersona Then
                         ' Type 0 always shows the registration number. Other types show it only
                         ' when RaditPKrekinos is 1. CStr fails on a database null in any of these
                         ' columns, and that failure jumps to the error handler.

@@ -189,7 +189,7 @@ Partial Public Class arrekins_en1
 810:                Label40.Text = CStr(dr("Adressstreet")) & ", " & CStr(dr("Adresscity")) & ", " & CStr(dr("Pastaindekss"))
                     '-------------------------------------------------
                     '---19.04.2023--------
-820:                If CInt(dr("Tips")) = 0 Then
+820:                If CInt(dr("Tips")) = KlientsTipi.JuridiskaPersona Then
                         ' When Tips is 0, the registration number is always shown.
                         Label38.Text = dr("NmrNr")
                     Else

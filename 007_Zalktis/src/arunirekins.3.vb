@@ -281,7 +281,7 @@ ErrorHandler:
         '810:
         Label40.Text = rd("Adressstreet") & ", " & rd("Adresscity") & ", " & rd("Pastaindekss")
         '820:
-        If CInt(rd("Tips")) = 0 Then
+        If CInt(rd("Tips")) = KlientsTipi.JuridiskaPersona Then
           ' Tips 0 always shows NmrNr. Other types show it only when RaditPKrekinos is 1.
           Label38.Text = rd("NmrNr")
         Else

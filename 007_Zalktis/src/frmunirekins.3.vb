@@ -157,7 +157,7 @@ ErrorHandler:
 
 1061:               Me.Combo6.Items.Add(New Zalktis_Citi.ComboIeraksts(CInt(RSrekins("PersonalID")), CStr(RSrekins("Name")) & " " & CStr(RSrekins("Vards"))))
 
-1082:               If CInt(RSrekins("Tips")) = 4 Then
+1082:               If CInt(RSrekins("Tips")) = KlientsTipi.Darbinieks Then
 1083:                   Me.Combo14.Items.Add(New Zalktis_Citi.ComboIeraksts(CInt(RSrekins("PersonalID")), CStr(RSrekins("Name")) & " " & CStr(RSrekins("Vards"))))
 1085:
                     End If

@@ -249,7 +249,7 @@ L0:
 590:
             ' Personal rows of Tips 4 go into the agent combo as well as the client list. The
             ' agent combo's index 0 entry was added above.
-            If CInt(dr("Tips")) = 4 Then
+            If CInt(dr("Tips")) = KlientsTipi.Darbinieks Then
 600:
                 cbx_Agent.Items.Add(New Zalktis_Citi.ComboIeraksts(CInt(dr("PersonalID")), CStr(dr("Name")) & " " & CStr(dr("Vards"))))
 620:
