@@ -99,16 +99,16 @@ Friend Class frmgrama
             IGrid1.Cols("4").CellStyle.BackColor = System.Drawing.Color.Lime
 
             Dim Konti As New iGDropDownList
-            Using issuedate As New OleDbCommand("SELECT Konts, Nosaukums FROM Account WHERE Sinan = 1 ORDER BY Konts", DBcnn)
-                Using DR As OleDbDataReader = issuedate.ExecuteReader
+            Using komanda As New OleDbCommand("SELECT Konts, Nosaukums FROM Account WHERE Sinan = 1 ORDER BY Konts", DBcnn)
+                Using DR As OleDbDataReader = komanda.ExecuteReader
                     Do While DR.Read
                         Konti.Items.Add(CStr(DR("Konts")), CStr(DR("Konts")) & " - " & CStr(DR("Nosaukums")))
                     Loop
                 End Using
 
                 ' Suggests up to 10 document names already used on postings.
-                issuedate.CommandText = "SELECT TOP 10 DocName FROM Hrono WHERE Tips = 0 GROUP BY DocName ORDER BY DocName"
-                Using DR As OleDbDataReader = issuedate.ExecuteReader
+                komanda.CommandText = "SELECT TOP 10 DocName FROM Hrono WHERE Tips = 0 GROUP BY DocName ORDER BY DocName"
+                Using DR As OleDbDataReader = komanda.ExecuteReader
                     Do While DR.Read
                         Combo3.Items.Add(CStr(DR("DocName")))
                     Loop
@@ -148,8 +148,8 @@ Friend Class frmgrama
 
             ' The balance currency must stay item 0.
             Combo5.Items.Add(Sistēmdati.BilancesValuta)
-            Using issuedate As New OleDbCommand("SELECT Kods FROM Nauda ORDER BY Kods", DBcnn)
-                Using DR As OleDbDataReader = issuedate.ExecuteReader
+            Using komanda As New OleDbCommand("SELECT Kods FROM Nauda ORDER BY Kods", DBcnn)
+                Using DR As OleDbDataReader = komanda.ExecuteReader
                     Do While DR.Read
                         If CStr(DR("Kods")) <> Sistēmdati.BilancesValuta Then Combo5.Items.Add(CStr(DR("Kods")))
                     Loop
@@ -265,11 +265,11 @@ Friend Class frmgrama
             ' The duplicate check covers only posted records with the same series and number in
             ' the same calendar year, other than the one being edited.
             If Val(DatuIegūšana.GetAtslega("frmgrama-nr-kontrole")) = 1 Then
-                Using issuedate As New OleDbCommand("SELECT * FROM Hrono WHERE Rezerve1 = ? AND Docnr = ? AND Kontets = 1 AND HronoID <> ? AND YEAR(Datums) = '" & DateTimePicker1.Value.ToString("yyyy") & "'", DBcnn)
-                    issuedate.Parameters.AddWithValue("@Rezerve1", Trim(TextBox1.Text))
-                    issuedate.Parameters.AddWithValue("@Docnr", Text1.Text)
-                    issuedate.Parameters.AddWithValue("@HronoID", hronoidentifikācija)
-                    Using DR As OleDbDataReader = issuedate.ExecuteReader
+                Using komanda As New OleDbCommand("SELECT * FROM Hrono WHERE Rezerve1 = ? AND Docnr = ? AND Kontets = 1 AND HronoID <> ? AND YEAR(Datums) = '" & DateTimePicker1.Value.ToString("yyyy") & "'", DBcnn)
+                    komanda.Parameters.AddWithValue("@Rezerve1", Trim(TextBox1.Text))
+                    komanda.Parameters.AddWithValue("@Docnr", Text1.Text)
+                    komanda.Parameters.AddWithValue("@HronoID", hronoidentifikācija)
+                    Using DR As OleDbDataReader = komanda.ExecuteReader
                         If DR.Read Then
                             If MessageBox.Show("Datubāzē ir grāmatojums ar tādu pašu sēriju un numuru datumā:" & CDate(DR("Datums")).ToString("dd.MM.yyyy") & vbCrLf & "Vai tomēr grāmatot šo jauno grāmatojumu?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> System.Windows.Forms.DialogResult.Yes Then
                                 Exit Sub

@@ -27,17 +27,17 @@ Friend Class frmkvits
         On Error GoTo ErrorHandler
 20:
 
-        Using issuedate As New OleDb.OleDbCommand("", DBcnn)
+        Using komanda As New OleDb.OleDbCommand("", DBcnn)
 100:
             hronoidentifikācija = IDE
 110:
             Me.Label5.Text = CStr(IDE)
 120:
-            issuedate.CommandText = "SELECT GadaID FROM Hrono WHERE HronoID = " & IDE
+            komanda.CommandText = "SELECT GadaID FROM Hrono WHERE HronoID = " & IDE
 130:
             ' ExecuteScalar returns Nothing when no Hrono row matches. In that case the label
             ' shows only the ID, without the year number.
-            If Not IsNothing(issuedate.ExecuteScalar) Then Me.Label5.Text = CStr(IDE) & ",(Gada nr." & CStr(CInt(issuedate.ExecuteScalar)) & ")"
+            If Not IsNothing(komanda.ExecuteScalar) Then Me.Label5.Text = CStr(IDE) & ",(Gada nr." & CStr(CInt(komanda.ExecuteScalar)) & ")"
 140:
         End Using
 210:
@@ -477,14 +477,14 @@ ErrorHandler:
 30:
 40:
         Dim saglabatcombobox As Integer
-        Using issuedate As New OleDb.OleDbCommand("", DBcnn)
+        Using komanda As New OleDb.OleDbCommand("", DBcnn)
 50:
 100:
             saglabatcombobox = Combo4.SelectedIndex
 1000:
-            issuedate.CommandText = "SELECT PersonalID, Name, Vards, Tips FROM Personal WHERE Tips < 5 ORDER BY Name"
+            komanda.CommandText = "SELECT PersonalID, Name, Vards, Tips FROM Personal WHERE Tips < 5 ORDER BY Name"
 1001:
-            Dim DR As OleDb.OleDbDataReader = issuedate.ExecuteReader
+            Dim DR As OleDb.OleDbDataReader = komanda.ExecuteReader
 1010:
             Combo4.Items.Clear()
 1020:
@@ -525,7 +525,7 @@ ErrorHandler:
 40:
         Label5.Text = "Jauns"
 50:
-        Dim issuedate As New OleDb.OleDbCommand("", DBcnn)
+        Dim komanda As New OleDb.OleDbCommand("", DBcnn)
 51:
 60:
         Cursor = Cursors.WaitCursor
@@ -579,9 +579,9 @@ ErrorHandler:
         IGrid1.Cols(8).CellStyle.FormatString = "{0:0.00}"
 600:
         ' Suggests up to 10 series already used on receipts.
-        issuedate.CommandText = "SELECT TOP 10 Rezerve1 FROM Hrono WHERE Tips = 20 GROUP BY Rezerve1 ORDER BY Rezerve1"
+        komanda.CommandText = "SELECT TOP 10 Rezerve1 FROM Hrono WHERE Tips = 20 GROUP BY Rezerve1 ORDER BY Rezerve1"
 601:
-        Dim DR As OleDb.OleDbDataReader = issuedate.ExecuteReader
+        Dim DR As OleDb.OleDbDataReader = komanda.ExecuteReader
 610:
         Do While DR.Read
 620:
@@ -592,9 +592,9 @@ ErrorHandler:
         DR.Close()
 660:
         ' The Text2 default comes from the newest receipt.
-        issuedate.CommandText = "SELECT TOP 1 Rezerve2 FROM Hrono WHERE Tips = 20 ORDER BY HronoID DESC"
+        komanda.CommandText = "SELECT TOP 1 Rezerve2 FROM Hrono WHERE Tips = 20 ORDER BY HronoID DESC"
 661:
-        DR = issuedate.ExecuteReader
+        DR = komanda.ExecuteReader
 670:
         If DR.Read Then
 680:
@@ -604,9 +604,9 @@ ErrorHandler:
 690:
         DR.Close()
 810:
-        issuedate.CommandText = "SELECT Nosaukums, ID FROM Prece WHERE PakPreGru = 2 OR PakPreGru = 3 ORDER BY Nosaukums"
+        komanda.CommandText = "SELECT Nosaukums, ID FROM Prece WHERE PakPreGru = 2 OR PakPreGru = 3 ORDER BY Nosaukums"
 811:
-        DR = issuedate.ExecuteReader
+        DR = komanda.ExecuteReader
 812:
         Dim iGDropDownList As New TenTec.Windows.iGridLib.iGDropDownList
 813:
@@ -744,9 +744,9 @@ ErrorHandler:
 2305:
         If Combo3.Sorted Then MsgBox("JĀBŪT COMBO5.SORTED=FALSE ! LABOT !")
 2310:
-        issuedate.CommandText = "SELECT * FROM Nauda ORDER BY Kods"
+        komanda.CommandText = "SELECT * FROM Nauda ORDER BY Kods"
 2311:
-        DR = issuedate.ExecuteReader
+        DR = komanda.ExecuteReader
 2320:
         Do While DR.Read
 2330:
@@ -760,7 +760,7 @@ ErrorHandler:
         ' and account lists and computes the totals.
         Combo3.Text = DatuIegūšana.GetAtslega("Bilancesvaluta")
 3000:
-        issuedate.Dispose()
+        komanda.Dispose()
 9010:
         Exit Sub
 ErrorHandler:
@@ -910,7 +910,7 @@ ErrorHandler:
 30:
         Dim numbers, numbers2, gramahr As Integer
         Dim savahronindeksis As Integer
-        Dim issuedate As New System.Data.OleDb.OleDbCommand("", DBcnn)
+        Dim komanda As New System.Data.OleDb.OleDbCommand("", DBcnn)
 40:
 105:
         txtFields.Text = Trim(txtFields.Text)
@@ -926,11 +926,11 @@ ErrorHandler:
         ' number in the same calendar year.
         If Val(DatuIegūšana.GetAtslega("frmgrama-nr-kontrole")) = 1 Then
 150:
-            issuedate.CommandText = "SELECT * FROM Hrono WHERE Rezerve1 = ? AND Docnr = ? AND Kontets = 1 AND YEAR(Datums) = '" & Me.DateTimePicker1.Value.ToString("yyyy") & "'"
-            issuedate.Parameters.AddWithValue("@Rezerve1", Trim(Combo1.Text))
-            issuedate.Parameters.AddWithValue("@Docnr", Trim(txtFields.Text))
+            komanda.CommandText = "SELECT * FROM Hrono WHERE Rezerve1 = ? AND Docnr = ? AND Kontets = 1 AND YEAR(Datums) = '" & Me.DateTimePicker1.Value.ToString("yyyy") & "'"
+            komanda.Parameters.AddWithValue("@Rezerve1", Trim(Combo1.Text))
+            komanda.Parameters.AddWithValue("@Docnr", Trim(txtFields.Text))
 151:
-            Dim DR As OleDb.OleDbDataReader = issuedate.ExecuteReader
+            Dim DR As OleDb.OleDbDataReader = komanda.ExecuteReader
 160:
             If DR.Read Then
 170:
@@ -938,7 +938,7 @@ ErrorHandler:
 180:
                     DR.Close()
 190:
-                    issuedate.Dispose()
+                    komanda.Dispose()
 191:
                     Exit Sub
                 End If
@@ -947,7 +947,7 @@ ErrorHandler:
 194:
             DR.Close()
             ' The command is reused later, so these two parameters must not remain attached to it.
-            issuedate.Parameters.Clear()
+            komanda.Parameters.Clear()
 195:
         End If
 300:
@@ -976,7 +976,7 @@ ErrorHandler:
 631:
             If IGrid2.Cells(0, 3).Text = "" Or IGrid2.Cells(0, 4).Text = "" Then
 632:
-                issuedate.Dispose()
+                komanda.Dispose()
 633:
                 MessageBox.Show("Nav ievadīts atlaides kontējumam konts(i) !", "Neiespējama saglabāšana datu bāzē", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 634:
@@ -995,7 +995,7 @@ ErrorHandler:
 681:
             If IGrid2.Cells(2, 3).Text = "" Or IGrid2.Cells(2, 4).Text = "" Then
 682:
-                issuedate.Dispose()
+                komanda.Dispose()
 683:
                 MessageBox.Show("Nav ievadīts PVN kontējumam konts(i) !", "Neiespējama saglabāšana datu bāzē", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 684:
@@ -1007,7 +1007,7 @@ ErrorHandler:
         ' Blocked periods are checked by receipt date before anything is written.
         If DatuPārbaude.IrBloketsDatums(Me.DateTimePicker1.Value) Then
 910:
-            issuedate.Dispose()
+            komanda.Dispose()
 920:
             MessageBox.Show("Nav iespējams iegrāmatojums noblokētā laika periodā." & vbCrLf & "Parametru izmainīšanai skatieties Administratora rīkos !", "Neizpildāmā operācija", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 930:
@@ -1020,7 +1020,7 @@ ErrorHandler:
 1130:
             If Not DatuPārbaude.KontsEksiste(IGrid1.Cells(numbers, 9).Value) Then
 1131:
-                issuedate.Dispose()
+                komanda.Dispose()
 1140:
                 MessageBox.Show("Nav norādīts debeta konts no kontu plāna preču sarakstā!", "", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 1141:
@@ -1035,7 +1035,7 @@ ErrorHandler:
 1210:
             If Not DatuPārbaude.KontsEksiste(IGrid1.Cells(numbers, 10).Value) Then
 1211:
-                issuedate.Dispose()
+                komanda.Dispose()
 1220:
                 MessageBox.Show("Nav norādīts kredīta konts no kontu plāna preču sarakstā!", "", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 1221:
@@ -1087,9 +1087,9 @@ ErrorHandler:
         If Val(DatuIegūšana.GetAtslega("frmgrama-karta-radit")) = 1 Then
 5410:
             Dim DR As OleDb.OleDbDataReader
-            issuedate.CommandText = "SELECT * FROM Hrono WHERE HronoID = " & savahronindeksis
+            komanda.CommandText = "SELECT * FROM Hrono WHERE HronoID = " & savahronindeksis
 5411:
-            DR = issuedate.ExecuteReader
+            DR = komanda.ExecuteReader
 5420:
             If DR.Read = False Then
 5430:
@@ -1109,7 +1109,7 @@ ErrorHandler:
 5490:
         End If
 5500:
-        issuedate.Dispose()
+        komanda.Dispose()
 6000:
 6010:
         Call Pārbūvēttabulu()
@@ -1187,7 +1187,7 @@ ErrorHandler:
 10:
         On Error GoTo ErrorHandler
 20:
-        Dim issuedate As New OleDb.OleDbCommand("", DBcnn)
+        Dim komanda As New OleDb.OleDbCommand("", DBcnn)
 30:
 100:
         ' The price keeps four more decimals than Apalot alone would keep, and the quantity keeps
@@ -1202,10 +1202,10 @@ ErrorHandler:
         ' name.
         If e.ColIndex = 0 Then
 131:
-            issuedate.CommandText = "SELECT * FROM Prece WHERE PreceID = ?"
-            issuedate.Parameters.AddWithValue("@PreceID", CStr(IGrid1.Cells(e.RowIndex, e.ColIndex).Value))
+            komanda.CommandText = "SELECT * FROM Prece WHERE PreceID = ?"
+            komanda.Parameters.AddWithValue("@PreceID", CStr(IGrid1.Cells(e.RowIndex, e.ColIndex).Value))
 132:
-            Dim dr As OleDb.OleDbDataReader = issuedate.ExecuteReader
+            Dim dr As OleDb.OleDbDataReader = komanda.ExecuteReader
 140:
             If dr.Read Then
 150:
@@ -1220,11 +1220,11 @@ ErrorHandler:
         ' A known product name fills in the unit and the default price.
         If e.ColIndex = 1 Or e.ColIndex = 0 Then
 160:
-            issuedate.Parameters.Clear()
-            issuedate.CommandText = "SELECT * FROM Prece WHERE Nosaukums = ?"
-            issuedate.Parameters.AddWithValue("@Nosaukums", CStr(IGrid1.Cells(e.RowIndex, 1).Value))
+            komanda.Parameters.Clear()
+            komanda.CommandText = "SELECT * FROM Prece WHERE Nosaukums = ?"
+            komanda.Parameters.AddWithValue("@Nosaukums", CStr(IGrid1.Cells(e.RowIndex, 1).Value))
 161:
-            Dim dr As OleDb.OleDbDataReader = issuedate.ExecuteReader
+            Dim dr As OleDb.OleDbDataReader = komanda.ExecuteReader
 170:
             If dr.Read Then
 180:
@@ -1238,7 +1238,7 @@ ErrorHandler:
 230:
         End If
 240:
-        issuedate.Dispose()
+        komanda.Dispose()
 250:
         ' Account columns do not change any amount, so no recalculation is done for them.
         If Not (e.ColIndex = 9 Or e.ColIndex = 10) Then
@@ -1275,7 +1275,7 @@ ErrorHandler:
 40:
 50:
         Dim SQLkonts As String
-        Dim issuedate As New OleDb.OleDbCommand("", DBcnn)
+        Dim komanda As New OleDb.OleDbCommand("", DBcnn)
 60:
 80:
         Dim DR As OleDb.OleDbDataReader
@@ -1287,20 +1287,20 @@ ErrorHandler:
 120:
 130:
             SQLkonts = "SELECT * FROM Account WHERE Sinan = 1 AND Tips <> 4 AND Valuta = ? ORDER BY Konts"
-            issuedate.Parameters.AddWithValue("@Valuta", Trim(Combo3.Text))
+            komanda.Parameters.AddWithValue("@Valuta", Trim(Combo3.Text))
 140:
         Else
 150:
 160:
             SQLkonts = "SELECT * FROM Account WHERE Sinan = 1 AND ((Tips = 0 AND Valuta = ?) OR (Tips <> 4 AND Valuta = ?)) ORDER BY Konts"
-            issuedate.Parameters.AddWithValue("@Valuta1", Trim(Combo3.Text))
-            issuedate.Parameters.AddWithValue("@Valuta2", Trim(Combo3.Text))
+            komanda.Parameters.AddWithValue("@Valuta1", Trim(Combo3.Text))
+            komanda.Parameters.AddWithValue("@Valuta2", Trim(Combo3.Text))
 170:
         End If
 179:
-        issuedate.CommandText = SQLkonts
+        komanda.CommandText = SQLkonts
 180:
-        DR = issuedate.ExecuteReader()
+        DR = komanda.ExecuteReader()
 190:
         Do While DR.Read
 200:
@@ -1311,7 +1311,7 @@ ErrorHandler:
         DR.Close()
 230:
 
-        issuedate.Dispose()
+        komanda.Dispose()
 
 706:
         iGDropDownList.AutoWidth = True
