@@ -1,4 +1,0 @@
-Partial Public Class arunirekinsArApmaksu
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
