@@ -1,4 +1,4 @@
-' Members that InitializeComponent and the other pieces use and no piece of this report declares.
+' The constructor, which no other piece of this report holds.
 Partial Public Class arreksaraksti_01
     Inherits GrapeCity.ActiveReports.SectionReport
 

@@ -1,4 +1,4 @@
-' Members that InitializeComponent and the other pieces use and no piece of this report declares.
+' The constructor and Dispose, which no other piece of this report holds.
 Partial Public Class arunirekins
     Inherits GrapeCity.ActiveReports.SectionReport
 
