@@ -1,4 +1,0 @@
-Partial Public Class arpar001
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
