@@ -1,4 +1,0 @@
-Partial Public Class arpvn05
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
