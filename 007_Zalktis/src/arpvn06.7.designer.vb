@@ -1,3 +1,0 @@
-Partial Class arpvn06
-    Inherits GrapeCity.ActiveReports.SectionReport
-End Class
