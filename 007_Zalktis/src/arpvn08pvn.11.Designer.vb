@@ -1,4 +1,0 @@
-Partial Class arpvn08pvn
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class arpvn08pvn
-	Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
