@@ -6,10 +6,10 @@ namespace ObdeNia.Models
     /// </summary>
     public class Vat_Entries
     {
-        public A A { get; set; }
+        public VatEntry A { get; set; }
     }
 
-    public class A
+    public class VatEntry
     {
         public string VATid { get; set; }
         public int percentage { get; set; }
