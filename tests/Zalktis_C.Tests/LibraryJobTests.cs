@@ -37,7 +37,7 @@ namespace Zalktis_C.Tests
         }
 
         [Fact]
-        public void ReadInvoiceData0_PrintsTheInvoiceReadFromUbl()
+        public void PrintInvoiceData_PrintsTheInvoiceReadFromUbl()
         {
             var invoice = new EInvoice();
             invoice.LoadXML(
@@ -58,7 +58,7 @@ namespace Zalktis_C.Tests
             TextWriter console = Console.Out;
             var printed = new StringWriter();
             Console.SetOut(printed);
-            try { DeSerialize.ReadInvoiceData0(invoice.Document); }
+            try { DeSerialize.PrintInvoiceData(invoice.Document); }
             finally { Console.SetOut(console); }
 
             string text = printed.ToString();

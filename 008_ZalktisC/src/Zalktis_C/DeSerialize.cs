@@ -165,7 +165,7 @@ namespace Zalktis_C
         /// and DocumentCurrencyCode are read without null checks, so any of them
         /// being absent throws.
         /// </summary>
-        public static void ReadInvoiceData0(InvoiceType invoice)
+        public static void PrintInvoiceData(InvoiceType invoice)
         {
             // Access the invoice data here
             Console.WriteLine($"UBLVersionID: {invoice.UBLVersionID.Value}");
