@@ -127,26 +127,26 @@ namespace Zalktis_C
             try
             {
                 List<Zalktis_C.Models.UBL.UBLMessageDataLine> Lines = new List<Zalktis_C.Models.UBL.UBLMessageDataLine>();
-                foreach (InvoiceLineType la in invoice.InvoiceLine)
+                foreach (InvoiceLineType invoiceLine in invoice.InvoiceLine)
                 {
                     Zalktis_C.Models.UBL.UBLMessageDataLine Line = new Zalktis_C.Models.UBL.UBLMessageDataLine();
                     {
-                        Line.LineID = la.ID;
-                        Line.SellersItemIdentification = la.Item.SellersItemIdentification.ID.Value;
-                        Line.Name = la.Item.Name;
-                        Line.TaxCategoryID = la.Item.ClassifiedTaxCategory[0].ID.Value;
-                        Line.TaxPercent = la.Item.ClassifiedTaxCategory[0].Percent.Value;
-                        Line.InvoicedQuantity = la.InvoicedQuantity.Value;
-                        Line.InvoicedQuantityUnitCode = la.InvoicedQuantity.unitCode;
-                        Line.PriceAmount = la.Price.PriceAmount.Value;
+                        Line.LineID = invoiceLine.ID;
+                        Line.SellersItemIdentification = invoiceLine.Item.SellersItemIdentification.ID.Value;
+                        Line.Name = invoiceLine.Item.Name;
+                        Line.TaxCategoryID = invoiceLine.Item.ClassifiedTaxCategory[0].ID.Value;
+                        Line.TaxPercent = invoiceLine.Item.ClassifiedTaxCategory[0].Percent.Value;
+                        Line.InvoicedQuantity = invoiceLine.InvoicedQuantity.Value;
+                        Line.InvoicedQuantityUnitCode = invoiceLine.InvoicedQuantity.unitCode;
+                        Line.PriceAmount = invoiceLine.Price.PriceAmount.Value;
 
                         // Only the first allowance or charge is read. A true charge indicator
                         // gives 1 and false gives 2.
-                        Line.CargeIndicator = ((bool)la.AllowanceCharge[0].ChargeIndicator == true) ? 1 : 2;
-                        Line.MultiplierFactorNumeric = la.AllowanceCharge[0].MultiplierFactorNumeric.Value;
-                        Line.Charge_Amount = la.AllowanceCharge[0].Amount.Value;
+                        Line.CargeIndicator = ((bool)invoiceLine.AllowanceCharge[0].ChargeIndicator == true) ? 1 : 2;
+                        Line.MultiplierFactorNumeric = invoiceLine.AllowanceCharge[0].MultiplierFactorNumeric.Value;
+                        Line.Charge_Amount = invoiceLine.AllowanceCharge[0].Amount.Value;
 
-                        Line.LineExtensionAmount = la.LineExtensionAmount.Value;
+                        Line.LineExtensionAmount = invoiceLine.LineExtensionAmount.Value;
                     }
                     Lines.Add(Line);
                 }
