@@ -63,11 +63,9 @@ namespace ObdeNia
 
                 DataSet ds = new DataSet();
 
-                XmlDocument xmls = new XmlDocument();
-
                 // The reply JSON is wrapped under a single RootObject element because XML needs
                 // one root; a null or non-JSON reply throws here and ends in the catch.
-                xmls = JsonConvert.DeserializeXmlNode(response, "RootObject");
+                XmlDocument xmls = JsonConvert.DeserializeXmlNode(response, "RootObject");
 
                 // ReadXml infers tables from element nesting, so each nested object or array in
                 // the reply becomes its own DataTable linked by generated relation columns.

@@ -29,7 +29,7 @@ namespace Zalktis_C
                 new ConfigurationOptions(Sid.ThumbPrint,
                                         System.Security.Cryptography.X509Certificates.StoreLocation.CurrentUser,
                                         Sid.ServiceAddress));
-                var eAddressMessageSendingResult = eadrese.SendEInvoice(
+                return eadrese.SendEInvoice(
                     new EInvoiceMessage()
                     {
                         MessageTitle = Sid.MessageTitle,
@@ -39,8 +39,6 @@ namespace Zalktis_C
                         MessageTo = Sid.MessageTo,
                         EInvoice = einvoice
                     });
-
-                return eAddressMessageSendingResult;
 
             }
             catch (Exception er)
