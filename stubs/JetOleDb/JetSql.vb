@@ -7,7 +7,7 @@ Namespace Global.System.Data.OleDb
 
     Friend NotInheritable Class JetSql
 
-        Private Enum K
+        Private Enum TokenKind
             Space
             Text
             Name
@@ -18,9 +18,9 @@ Namespace Global.System.Data.OleDb
         End Enum
 
         Private Class Tok
-            Public Kind As K
+            Public Kind As TokenKind
             Public Text As String
-            Public Sub New(kind As K, text As String)
+            Public Sub New(kind As TokenKind, text As String)
                 Me.Kind = kind
                 Me.Text = text
             End Sub
@@ -76,7 +76,7 @@ Namespace Global.System.Data.OleDb
                     While j < n AndAlso Char.IsWhiteSpace(sql(j))
                         j += 1
                     End While
-                    r.Add(New Tok(K.Space, " "))
+                    r.Add(New Tok(TokenKind.Space, " "))
                 ElseIf c = "'"c OrElse c = """"c Then
                     ' Access takes both quotes for text; SQLite only the single one.
                     Dim sb As New Text.StringBuilder
@@ -94,18 +94,18 @@ Namespace Global.System.Data.OleDb
                         j += 1
                     Loop
                     j += 1
-                    r.Add(New Tok(K.Text, Quote(sb.ToString())))
+                    r.Add(New Tok(TokenKind.Text, Quote(sb.ToString())))
                 ElseIf c = "#"c Then
                     j = sql.IndexOf("#"c, i + 1)
                     If j < 0 Then Throw New InvalidOperationException("Syntax error in date in query expression '" & sql & "'.")
-                    r.Add(New Tok(K.Text, Quote(ParseDateLiteral(sql.Substring(i + 1, j - i - 1)).ToString(DateFormat, Globalization.CultureInfo.InvariantCulture))))
+                    r.Add(New Tok(TokenKind.Text, Quote(ParseDateLiteral(sql.Substring(i + 1, j - i - 1)).ToString(DateFormat, Globalization.CultureInfo.InvariantCulture))))
                     j += 1
                 ElseIf c = "["c Then
                     j = sql.IndexOf("]"c, i) + 1
                     If j = 0 Then Throw New InvalidOperationException("Invalid bracketing of name in '" & sql & "'.")
-                    r.Add(New Tok(K.Quoted, sql.Substring(i, j - i)))
+                    r.Add(New Tok(TokenKind.Quoted, sql.Substring(i, j - i)))
                 ElseIf c = "?"c Then
-                    r.Add(New Tok(K.Param, ""))
+                    r.Add(New Tok(TokenKind.Param, ""))
                 ElseIf c = "@"c Then
                     Dim system = j < n AndAlso sql(j) = "@"c
                     If system Then j += 1
@@ -113,9 +113,9 @@ Namespace Global.System.Data.OleDb
                         j += 1
                     End While
                     If system AndAlso sql.Substring(i + 2, j - i - 2).ToUpperInvariant() = "IDENTITY" Then
-                        r.Add(New Tok(K.Sym, "last_insert_rowid()"))
+                        r.Add(New Tok(TokenKind.Sym, "last_insert_rowid()"))
                     Else
-                        r.Add(New Tok(K.Param, sql.Substring(i, j - i).ToUpperInvariant()))
+                        r.Add(New Tok(TokenKind.Param, sql.Substring(i, j - i).ToUpperInvariant()))
                     End If
                 ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso j < n AndAlso Char.IsDigit(sql(j))) Then
                     While j < n AndAlso (Char.IsDigit(sql(j)) OrElse sql(j) = "."c OrElse
@@ -123,15 +123,15 @@ Namespace Global.System.Data.OleDb
                                         ((sql(j) = "-"c OrElse sql(j) = "+"c) AndAlso (sql(j - 1) = "E"c OrElse sql(j - 1) = "e"c)))
                         j += 1
                     End While
-                    r.Add(New Tok(K.Number, sql.Substring(i, j - i)))
+                    r.Add(New Tok(TokenKind.Number, sql.Substring(i, j - i)))
                 ElseIf Char.IsLetter(c) OrElse c = "_"c Then
                     While j < n AndAlso (Char.IsLetterOrDigit(sql(j)) OrElse sql(j) = "_"c OrElse sql(j) = "$"c)
                         j += 1
                     End While
-                    r.Add(New Tok(K.Name, sql.Substring(i, j - i)))
+                    r.Add(New Tok(TokenKind.Name, sql.Substring(i, j - i)))
                 Else
                     If j < n AndAlso {"<=", ">=", "<>", "!=", "||"}.Contains(sql.Substring(i, 2)) Then j += 1
-                    r.Add(New Tok(K.Sym, If(c = "&"c, "||", sql.Substring(i, j - i))))
+                    r.Add(New Tok(TokenKind.Sym, If(c = "&"c, "||", sql.Substring(i, j - i))))
                 End If
                 i = j
             End While
@@ -143,13 +143,13 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Shared Function Up(t As Tok) As String
-            Return If(t.Kind = K.Name, t.Text.ToUpperInvariant(), t.Text)
+            Return If(t.Kind = TokenKind.Name, t.Text.ToUpperInvariant(), t.Text)
         End Function
 
         Private Shared Function Words(t As List(Of Tok)) As List(Of Integer)
             Dim w As New List(Of Integer)
             For i = 0 To t.Count - 1
-                If t(i).Kind <> K.Space Then w.Add(i)
+                If t(i).Kind <> TokenKind.Space Then w.Add(i)
             Next
             Return w
         End Function
@@ -166,7 +166,7 @@ Namespace Global.System.Data.OleDb
         Private Shared Function Closing(t As List(Of Tok), open As Integer) As Integer
             Dim depth = 0
             For i = open To t.Count - 1
-                If t(i).Kind = K.Sym Then
+                If t(i).Kind = TokenKind.Sym Then
                     If t(i).Text = "(" Then depth += 1
                     If t(i).Text = ")" Then depth -= 1
                     If depth = 0 Then Return i
@@ -218,7 +218,7 @@ Namespace Global.System.Data.OleDb
             Dim names As New Dictionary(Of String, Integer)
             Dim count = 0
             For Each x In t
-                If x.Kind <> K.Param Then Continue For
+                If x.Kind <> TokenKind.Param Then Continue For
                 Dim index As Integer
                 If x.Text = "" OrElse Not names.TryGetValue(x.Text, index) Then
                     count += 1
@@ -246,7 +246,7 @@ Namespace Global.System.Data.OleDb
             Dim open As New Stack(Of Integer)
             Dim depth = 0
             For i = 0 To t.Count - 1
-                If t(i).Kind = K.Sym AndAlso t(i).Text = ")" Then
+                If t(i).Kind = TokenKind.Sym AndAlso t(i).Text = ")" Then
                     depth -= 1
                     While open.Count > 0 AndAlso blockDepth(open.Peek()) > depth
                         open.Pop()
@@ -264,7 +264,7 @@ Namespace Global.System.Data.OleDb
                 End If
                 blockOf(i) = If(open.Count > 0, open.Peek(), -1)
                 onBlockLevel(i) = blockOf(i) >= 0 AndAlso blockDepth(blockOf(i)) = depth
-                If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then depth += 1
+                If t(i).Kind = TokenKind.Sym AndAlso t(i).Text = "(" Then depth += 1
             Next
             If blockDepth.Count < 2 Then Exit Sub
 
@@ -280,10 +280,10 @@ Namespace Global.System.Data.OleDb
                         inFrom(b) = False
                 End Select
                 If Not inFrom(b) Then Continue For
-                If t(i).Kind = K.Name OrElse t(i).Kind = K.Quoted Then names(b).Add(Unbracket(t(i).Text))
-                If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then
+                If t(i).Kind = TokenKind.Name OrElse t(i).Kind = TokenKind.Quoted Then names(b).Add(Unbracket(t(i).Text))
+                If t(i).Kind = TokenKind.Sym AndAlso t(i).Text = "(" Then
                     Dim n = i + 1
-                    While n < t.Count AndAlso t(n).Kind = K.Space
+                    While n < t.Count AndAlso t(n).Kind = TokenKind.Space
                         n += 1
                     End While
                     If n < t.Count AndAlso Up(t(n)) = "SELECT" Then subquery(b) = True
@@ -291,8 +291,8 @@ Namespace Global.System.Data.OleDb
             Next
 
             For i = 0 To t.Count - 3
-                If (t(i).Kind <> K.Name AndAlso t(i).Kind <> K.Quoted) OrElse t(i + 1).Text <> "." OrElse
-                   (t(i + 2).Kind <> K.Name AndAlso t(i + 2).Kind <> K.Quoted) OrElse (i > 0 AndAlso t(i - 1).Text = ".") Then Continue For
+                If (t(i).Kind <> TokenKind.Name AndAlso t(i).Kind <> TokenKind.Quoted) OrElse t(i + 1).Text <> "." OrElse
+                   (t(i + 2).Kind <> TokenKind.Name AndAlso t(i + 2).Kind <> TokenKind.Quoted) OrElse (i > 0 AndAlso t(i - 1).Text = ".") Then Continue For
                 Dim b = blockOf(i)
                 If b < 0 OrElse Not subquery(b) Then Continue For
                 Dim known = False
@@ -318,22 +318,22 @@ Namespace Global.System.Data.OleDb
             Dim depth = 0
             For p = 4 To w.Count
                 Dim x = If(p < w.Count, t(w(p)), Nothing)
-                If x IsNot Nothing AndAlso x.Kind = K.Sym AndAlso x.Text = "(" Then depth += 1
-                If x IsNot Nothing AndAlso x.Kind = K.Sym AndAlso x.Text = ")" Then depth -= 1
+                If x IsNot Nothing AndAlso x.Kind = TokenKind.Sym AndAlso x.Text = "(" Then depth += 1
+                If x IsNot Nothing AndAlso x.Kind = TokenKind.Sym AndAlso x.Text = ")" Then depth -= 1
                 If depth > 0 Then Continue For
-                If x Is Nothing OrElse (x.Kind = K.Sym AndAlso x.Text = ",") OrElse Up(x) = "FROM" Then
+                If x Is Nothing OrElse (x.Kind = TokenKind.Sym AndAlso x.Text = ",") OrElse Up(x) = "FROM" Then
                     ' SELECT * or an expression with no name of its own: left to SQLite.
                     If last Is Nothing OrElse last = "*" Then Exit Sub
                     names.Add(last)
                     last = Nothing
                     If x Is Nothing OrElse Up(x) = "FROM" Then Exit For
-                ElseIf x.Kind = K.Name OrElse x.Kind = K.Quoted OrElse (x.Kind = K.Sym AndAlso x.Text = "*") Then
+                ElseIf x.Kind = TokenKind.Name OrElse x.Kind = TokenKind.Quoted OrElse (x.Kind = TokenKind.Sym AndAlso x.Text = "*") Then
                     last = x.Text
                 Else
                     last = Nothing
                 End If
             Next
-            t.Insert(w(2) + 1, New Tok(K.Sym, " (" & String.Join(", ", names) & ")"))
+            t.Insert(w(2) + 1, New Tok(TokenKind.Sym, " (" & String.Join(", ", names) & ")"))
         End Sub
 
         ''' <summary>A query that reads from queries in parentheses ("SELECT * FROM (SELECT Hrono.HronoID
@@ -346,7 +346,7 @@ Namespace Global.System.Data.OleDb
             Dim segment = first
             Dim i = first
             While i <= last
-                If i < last AndAlso t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then
+                If i < last AndAlso t(i).Kind = TokenKind.Sym AndAlso t(i).Text = "(" Then
                     Dim c = Closing(t, i)
                     RewriteDerivedTables(t, i + 1, c)
                     i = c + 1
@@ -367,12 +367,12 @@ Namespace Global.System.Data.OleDb
             Dim level As New List(Of Integer)
             Dim i = first
             While i < last
-                If t(i).Kind = K.Sym AndAlso t(i).Text = "(" Then
+                If t(i).Kind = TokenKind.Sym AndAlso t(i).Text = "(" Then
                     level.Add(i)
                     i = Closing(t, i) + 1
                     Continue While
                 End If
-                If t(i).Kind <> K.Space Then level.Add(i)
+                If t(i).Kind <> TokenKind.Space Then level.Add(i)
                 i += 1
             End While
             Dim from = level.FindIndex(Function(x) Up(t(x)) = "FROM")
@@ -382,18 +382,18 @@ Namespace Global.System.Data.OleDb
             Dim p = from + 1
             While p < level.Count AndAlso Not clauses.Contains(Up(t(level(p))))
                 Dim x = t(level(p))
-                If x.Kind = K.Name AndAlso {"JOIN", "ON", "INNER", "LEFT", "RIGHT", "OUTER"}.Contains(Up(x)) Then Exit Sub
-                If x.Kind = K.Sym AndAlso x.Text = "(" Then
+                If x.Kind = TokenKind.Name AndAlso {"JOIN", "ON", "INNER", "LEFT", "RIGHT", "OUTER"}.Contains(Up(x)) Then Exit Sub
+                If x.Kind = TokenKind.Sym AndAlso x.Text = "(" Then
                     derived = True
-                ElseIf x.Kind = K.Name OrElse x.Kind = K.Quoted Then
+                ElseIf x.Kind = TokenKind.Name OrElse x.Kind = TokenKind.Quoted Then
                     If Up(x) <> "AS" Then names.Add(Unbracket(x.Text).ToUpperInvariant())
                 End If
                 p += 1
             End While
             If Not derived Then Exit Sub
             For Each w In level
-                If w + 2 < last AndAlso t(w).Kind = K.Name AndAlso t(w + 1).Kind = K.Sym AndAlso t(w + 1).Text = "." AndAlso
-                   (t(w + 2).Kind = K.Name OrElse t(w + 2).Kind = K.Quoted) AndAlso Not names.Contains(Up(t(w))) Then
+                If w + 2 < last AndAlso t(w).Kind = TokenKind.Name AndAlso t(w + 1).Kind = TokenKind.Sym AndAlso t(w + 1).Text = "." AndAlso
+                   (t(w + 2).Kind = TokenKind.Name OrElse t(w + 2).Kind = TokenKind.Quoted) AndAlso Not names.Contains(Up(t(w))) Then
                     t(w).Text = ""
                     t(w + 1).Text = ""
                 End If
@@ -406,7 +406,7 @@ Namespace Global.System.Data.OleDb
                 If Up(t(i)) <> "TOP" Then Continue For
                 Dim w = Words(t)
                 Dim p = w.IndexOf(i)
-                If p < 1 OrElse p + 1 >= w.Count OrElse t(w(p + 1)).Kind <> K.Number Then Continue For
+                If p < 1 OrElse p + 1 >= w.Count OrElse t(w(p + 1)).Kind <> TokenKind.Number Then Continue For
                 Dim sel = If(Up(t(w(p - 1))) = "SELECT", w(p - 1), If(p > 1 AndAlso Up(t(w(p - 2))) = "SELECT", w(p - 2), -1))
                 If sel < 0 Then Continue For
                 Dim n = t(w(p + 1)).Text
@@ -415,14 +415,14 @@ Namespace Global.System.Data.OleDb
                 Dim depth = 0
                 Dim e = sel
                 While e < t.Count
-                    If t(e).Kind = K.Sym AndAlso t(e).Text = "(" Then depth += 1
-                    If t(e).Kind = K.Sym AndAlso t(e).Text = ")" Then
+                    If t(e).Kind = TokenKind.Sym AndAlso t(e).Text = "(" Then depth += 1
+                    If t(e).Kind = TokenKind.Sym AndAlso t(e).Text = ")" Then
                         depth -= 1
                         If depth < 0 Then Exit While
                     End If
                     e += 1
                 End While
-                t.Insert(e, New Tok(K.Sym, " LIMIT " & n & " "))
+                t.Insert(e, New Tok(TokenKind.Sym, " LIMIT " & n & " "))
             Next
         End Sub
 
@@ -431,7 +431,7 @@ Namespace Global.System.Data.OleDb
             Dim w = Words(t)
             For p = 1 To w.Count - 2
                 Dim x = t(w(p))
-                If x.Kind = K.Sym AndAlso x.Text = "+" AndAlso (t(w(p - 1)).Kind = K.Text OrElse t(w(p + 1)).Kind = K.Text) Then x.Text = "||"
+                If x.Kind = TokenKind.Sym AndAlso x.Text = "+" AndAlso (t(w(p - 1)).Kind = TokenKind.Text OrElse t(w(p + 1)).Kind = TokenKind.Text) Then x.Text = "||"
             Next
         End Sub
 
@@ -439,13 +439,13 @@ Namespace Global.System.Data.OleDb
             Dim i = 0
             While i < t.Count
                 Dim w = i + 1
-                While w < t.Count AndAlso t(w).Kind = K.Space
+                While w < t.Count AndAlso t(w).Kind = TokenKind.Space
                     w += 1
                 End While
-                If t(i).Kind = K.Name AndAlso NumericFunctions.Contains(Up(t(i))) AndAlso w < t.Count AndAlso t(w).Text = "(" Then
+                If t(i).Kind = TokenKind.Name AndAlso NumericFunctions.Contains(Up(t(i))) AndAlso w < t.Count AndAlso t(w).Text = "(" Then
                     Dim c = Closing(t, w)
-                    t.Insert(Math.Min(c + 1, t.Count), New Tok(K.Sym, " AS NUMERIC)"))
-                    t.Insert(i, New Tok(K.Sym, "CAST("))
+                    t.Insert(Math.Min(c + 1, t.Count), New Tok(TokenKind.Sym, " AS NUMERIC)"))
+                    t.Insert(i, New Tok(TokenKind.Sym, "CAST("))
                     i += 1
                 End If
                 i += 1
@@ -461,7 +461,7 @@ Namespace Global.System.Data.OleDb
         Private Shared Function ColumnDefinition(t As List(Of Tok), first As Integer, last As Integer, dropNullability As Boolean) As String
             Dim w As New List(Of Integer)
             For i = first To last - 1
-                If t(i).Kind <> K.Space Then w.Add(i)
+                If t(i).Kind <> TokenKind.Space Then w.Add(i)
             Next
             If w.Count < 2 OrElse {"CONSTRAINT", "PRIMARY", "UNIQUE", "FOREIGN"}.Contains(Up(t(w(0)))) Then Return Join(t, first, last)
             Dim type = Up(t(w(1)))
@@ -487,10 +487,10 @@ Namespace Global.System.Data.OleDb
             Dim close = Closing(t, open)
             Dim start = open + 1
             For i = open + 1 To close
-                If i = close OrElse (t(i).Text = "," AndAlso t(i).Kind = K.Sym) Then
+                If i = close OrElse (t(i).Text = "," AndAlso t(i).Kind = TokenKind.Sym) Then
                     r.Add(ColumnDefinition(t, start, i, dropNullability))
                     start = i + 1
-                ElseIf t(i).Text = "(" AndAlso t(i).Kind = K.Sym Then
+                ElseIf t(i).Text = "(" AndAlso t(i).Kind = TokenKind.Sym Then
                     i = Closing(t, i)
                 End If
             Next
