@@ -3,7 +3,7 @@
 # (stubs/LocalServices) that Zalktis.exe.config points at; builds first where nothing is built yet.
 set -u
 cd "$(dirname "$0")"
-exe=007_Zalktis/src/bin/Debug/net48/Zalktis.exe
+exe=Zalktis/bin/Debug/net48/Zalktis.exe
 services=stubs/LocalServices/bin/Debug/net48/LocalServices.exe
 [ -f "$exe" ] && [ -f "$services" ] || dotnet build Zalktis.sln -nologo -v q || exit 1
 # Once for the user running it: Mono trusts the certificate of the replacement's https port.

@@ -1,5 +1,5 @@
 // Stand-in for the UN/CEFACT Cross Industry Invoice (D16B, EN 16931) schema classes that
-// 005's CII/CIIToUBL.cs reads: the types and members it calls, serialized by
+// Lorlarex.EInvoicing's CII/CIIToUBL.cs reads: the types and members it calls, serialized by
 // System.Xml.Serialization in the rsm, ram and udt namespaces of a CII document. The namespace
 // is the one CIIToUBL.cs resolves them in.
 using System.Xml.Serialization;

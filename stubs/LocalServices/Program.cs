@@ -1,6 +1,6 @@
 // Stand-in for the outside services the code posts to: the tax office's EDS API (DDZ v4 reports),
 // the EDS security-token service, Telema's sign-in, the company register lookup, Obratec's sales
-// invoices and the error-log collectors of 001, 007 and 008. One small HTTP server on 127.0.0.1
+// invoices and the error-log collectors of ZalktisLibrary, Zalktis and Zalktis_C. One small HTTP server on 127.0.0.1
 // (and https, given a port) that answers from what it is sent and from the files in its data
 // folder; nothing is forwarded anywhere.
 //   LocalServices.exe [--port 5799] [--https-port 5798] [--folder LocalServicesData]

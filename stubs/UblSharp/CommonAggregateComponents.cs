@@ -1,5 +1,5 @@
 // Stand-in for the UblSharp library (UBL 2.1 document types): the aggregate components of an
-// invoice that the callers in 005, 007 and 008 use, in the element order of the UBL 2.1 schema.
+// invoice that the callers in Lorlarex.EInvoicing, Zalktis and Zalktis_C use, in the element order of the UBL 2.1 schema.
 // List members are never null, so callers may count them at once.
 using System.Collections.Generic;
 using System.Xml.Serialization;

@@ -1,6 +1,6 @@
 // Stand-in for the UblSharp library (UBL 2.1 document types): the core component value bases
 // that the unqualified data types of UnqualifiedDataTypes.cs build on. Written from the calls in
-// 005 and 008; only what they use.
+// Lorlarex.EInvoicing and Zalktis_C; only what they use.
 using System.Globalization;
 using System.Xml.Serialization;
 

@@ -1,6 +1,6 @@
 // Stand-in for the UblSharp library (UBL 2.1 document types): the Invoice document, serialized
 // by System.Xml.Serialization as a UBL 2.1 Invoice in the Invoice-2 namespace with its cac and
-// cbc children. Only the members the callers in 005, 007 and 008 use.
+// cbc children. Only the members the callers in Lorlarex.EInvoicing, Zalktis and Zalktis_C use.
 using System.Collections.Generic;
 using System.Xml.Serialization;
 using UblSharp.CommonAggregateComponents;

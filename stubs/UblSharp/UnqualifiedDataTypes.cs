@@ -1,5 +1,5 @@
 // Stand-in for the UblSharp library (UBL 2.1 document types): the unqualified data types with
-// the implicit conversions the callers in 005, 007 and 008 rely on. Only the members they use.
+// the implicit conversions the callers in Lorlarex.EInvoicing, Zalktis and Zalktis_C rely on. Only the members they use.
 using System;
 using System.Globalization;
 using System.Xml.Serialization;

@@ -2,7 +2,7 @@
 // that keeps every sent message, with its files, in a folder on this machine named by the
 // appSettings key "EAddressFolder", and hands them out again as received messages. The register
 // of e-addresses is made of the senders and recipients of the messages sent through it. Only the
-// members 005's EAddress/EInvoiceService.cs calls.
+// members Lorlarex.EInvoicing's EAddress/EInvoiceService.cs calls.
 using System;
 using System.Collections.Generic;
 using System.Configuration;

@@ -1,5 +1,5 @@
 // Stand-in for the e-address (DIV) service client Vraa.Div.Client: the message, its document
-// and files, as 005's EAddress/EInvoiceService.cs builds and reads them (see IntegrationClient.cs).
+// and files, as Lorlarex.EInvoicing's EAddress/EInvoiceService.cs builds and reads them (see IntegrationClient.cs).
 using System;
 using System.Collections.Generic;
 using System.Xml.Serialization;

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' A fresh company database for each test: made from the shipped schema script with the README's
-''' command (sqlite3 file.zal &lt; 007_Zalktis/src/Data/Zalktis.sql) and opened the way the program
+''' command (sqlite3 file.zal &lt; Zalktis/Data/Zalktis.sql) and opened the way the program
 ''' opens one (DAL.OpenAccessDBConnection on the shared DBcnn).
 ''' </summary>
 Public MustInherit Class CompanyDatabase
@@ -9,7 +9,7 @@ Public MustInherit Class CompanyDatabase
     Protected ReadOnly DataFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "zalktis-" & Guid.NewGuid().ToString("N") & ".zal")
 
     Protected Sub New()
-        RunSqlite(DataFile, IO.File.ReadAllText(RepositoryFile("007_Zalktis/src/Data/Zalktis.sql")))
+        RunSqlite(DataFile, IO.File.ReadAllText(RepositoryFile("Zalktis/Data/Zalktis.sql")))
         ' The program-wide state starts as the program's own does (no user, no currency), whatever
         ' an earlier test set in it.
         Sistēmdati = New Datins

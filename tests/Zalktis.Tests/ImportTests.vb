@@ -108,7 +108,7 @@ Public Class ImportTests
 
         ' A second company's database, opened as the program opens one, reads the file back.
         Dim otrs = IO.Path.Combine(Mape, "otrs.zal")
-        RunSqlite(otrs, IO.File.ReadAllText(RepositoryFile("007_Zalktis/src/Data/Zalktis.sql")))
+        RunSqlite(otrs, IO.File.ReadAllText(RepositoryFile("Zalktis/Data/Zalktis.sql")))
         Assert.True(DAL.OpenAccessDBConnection("tests", otrs))
         Zinas.Faili.Enqueue(fails)
         Atvērt(Formas.frmZalktis_Dokumentu_Imports).Button1.PerformClick()
