@@ -10,7 +10,7 @@ Partial Public Class arpavad101
     ''' documents dated Oct–Dec 2013 or EUR documents dated Jan–Jun 2014. With 0.702804 LVL per
     ''' euro, 100 LVL becomes 142.29 EUR.
     ''' </summary>
-    Private Sub arpavad10_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpavad101_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kļūda
 
 

@@ -10,7 +10,7 @@ Partial Public Class arpavad101
     ''' DataAvots picks the source grid and ia is the next row to read. It only advances after the
     ''' fields are filled.
     ''' </summary>
-    Private Sub arpavad10_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arpavad101_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kļūda
 20:
 30:     eArgs.EOF = False
@@ -63,7 +63,7 @@ Kļūda:
     ''' ib counts page ends. Starting from 0, the first page end makes it 1 and then 2, so Label92
     ''' shows 2.
     ''' </summary>
-    Private Sub arpavad10_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
+    Private Sub arpavad101_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Kļūda
 20:
 30:     If ib = 0 Then ib = 1
@@ -85,7 +85,7 @@ Kļūda:
     ''' <summary>
     ''' This runs before any FetchData, so the page setup is in place before rows are printed.
     ''' </summary>
-    Private Sub arpavad10_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpavad101_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kļūda
 100:    arDruka.arSetPortrets(Me)
 9000:   Exit Sub

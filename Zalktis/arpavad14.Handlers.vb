@@ -14,7 +14,7 @@ Partial Public Class arpavad14
     ''' inches at 0.3937 per cm, so 3 cm gives 1.1811. CInt rounds the value to a whole number of
     ''' centimetres first. Fields "1" to "8" must be added here, before FetchData assigns them.
     ''' </summary>
-    Private Sub arpavad13_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arpavad14_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 
 10:     On Error GoTo KludasApstrade
 
@@ -141,7 +141,7 @@ KludasApstrade:
     ''' and, below it, the other currency at 0.702804 LVL per euro. For example, 10.00 LVL becomes
     ''' 10 / 0.702804 = 14.23€. Prices keep up to six decimals and sums keep two.
     ''' </summary>
-    Private Sub arpavad13_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arpavad14_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 
 10:     On Error GoTo KludasApstrade
 20:
@@ -209,7 +209,7 @@ KludasApstrade:
     ''' <summary>
     ''' ll is the page counter shown in the footer, together with the note number taken from Label5.
     ''' </summary>
-    Private Sub arpavad13_PageEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.PageEnd
+    Private Sub arpavad14_PageEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.PageEnd
 
 10:     On Error GoTo KludasApstrade
 20:

@@ -63,7 +63,7 @@ ErrorYYY:
     ''' <summary>
     ''' On the first page end, ln goes from 0 to 1 to 2, so Label92 shows 2.
     ''' </summary>
-    Private Sub arpavad11_PageEnd(sender As Object, e As System.EventArgs) Handles Me.PageEnd
+    Private Sub arpavad15_PageEnd(sender As Object, e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Error_Renamed
 20:
 
@@ -87,7 +87,7 @@ Error_Renamed:
 #End Region
 
 #Region "ReportEnd"
-    Private Sub arpavad11_ReportEnd(sender As Object, e As System.EventArgs)
+    Private Sub arpavad15_ReportEnd(sender As Object, e As System.EventArgs)
         ' DataAvots must be set again before this report is run a second time.
         DataAvots = Nothing
     End Sub
@@ -95,7 +95,7 @@ Error_Renamed:
 
 #Region "ReportStart"
     Dim lm, ln As Integer
-    Private Sub arpavad11_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpavad15_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo Error_Renamed
 20:     lm = 0

@@ -52,7 +52,7 @@ Kluda:
     ''' mh is Static, so it keeps counting across page ends of this report instance; on the first
     ''' page end it goes 0 to 1 to 2.
     ''' </summary>
-    Private Sub arpavad11_PageEnd(sender As Object, e As EventArgs) Handles Me.PageEnd
+    Private Sub arpavad16_PageEnd(sender As Object, e As EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Error_Renamed
 
 20:     Static mh As Integer
@@ -78,13 +78,13 @@ Error_Renamed:
 9040:   Err.Clear()
     End Sub
 
-    Private Sub arpavad11_ReportEnd(sender As Object, e As EventArgs)
+    Private Sub arpavad16_ReportEnd(sender As Object, e As EventArgs)
         ' Drops the data source reference once the report has finished.
         DataAvots = Nothing
 
     End Sub
 
-    Private Sub arpavad11_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpavad16_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Error_Renamed
 
 100:    arDruka.arSetPortrets(Me)

@@ -231,7 +231,7 @@ Kluda:
     ''' sum. In the two date windows the conversion note uses the fixed rate 0.702804 LVL per euro.
     ''' For example, 100 LVL shows 142.29 EUR, and 100 EUR shows 70.28 LVL.
     ''' </summary>
-    Private Sub arpavad10_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arpavad20_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kluda
 
 40:     Dim augsa As Decimal
@@ -286,7 +286,7 @@ Kluda:
     ''' <summary>
     ''' Returns one IGrid1 row per call and signals EOF once hy passes the last row.
     ''' </summary>
-    Private Sub arpavad10_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arpavad20_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 
 20:
@@ -334,7 +334,7 @@ Kluda:
     ''' The first call turns 0 into 2, and each later call adds 1. The value is shown next to the
     ''' document number.
     ''' </summary>
-    Private Sub arpavad10_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
+    Private Sub arpavad20_PageEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.PageEnd
 10:     On Error GoTo Kluda
 
 20:
@@ -361,7 +361,7 @@ Kluda:
     ''' <summary>
     ''' Applies portrait page setup before any section is rendered.
     ''' </summary>
-    Private Sub arpavad10_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpavad20_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kluda
 
 100:    arSetPortrets(Me)
