@@ -1,6 +1,6 @@
 Partial Public Class arpar14_2
 
-    Private Sub arsaimnd_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpar14_2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrHandler
         ' First day of the chosen year and month. If the year text is not numeric, this jumps to
         ' ErrHandler and skips the labels and Fields.Add calls.
@@ -97,7 +97,7 @@ ErrHandler:
     ''' bound to text boxes. When fh passes the last row, EOF ends the report, so an empty grid
     ''' prints only the headers.
     ''' </summary>
-    Private Sub arsaimnd_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpar14_2_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrHandler
 20:
 30:     eArgs.EOF = False

@@ -12,7 +12,7 @@ Public Class arSaimnZurnals_2022
     ''' DataField values, with IenApgr feeding the total column. The licence text must be longer
     ''' than 8 characters: characters 0-3 and 5-8 become, e.g., "ABCDxEFGH" → "ABCD-EFGH".
     ''' </summary>
-    Private Sub arsaimnd_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arSaimnZurnals_2022_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
         Dim ldDatums As New Date(CInt(frmSaimnZurnals_2022.CBgads.Text), ComboIeraksts.IegūtComboIerakstsID(frmSaimnZurnals_2022.CBmenesis), 1)
@@ -88,7 +88,7 @@ ErrorHandler:
     ''' One detail row per IGrid1 row. EOF is cleared for each call, and set once ec passes the last
     ''' index, so an empty grid ends at once. Grid column keys must match the field names.
     ''' </summary>
-    Private Sub arsaimnd_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arSaimnZurnals_2022_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 
 
@@ -134,7 +134,7 @@ ErrorHandler:
 9030:   Err.Clear()
 9050:   eArgs.EOF = True
     End Sub
-    Private Sub arpar14_2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arSaimnZurnals_2022_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    arDruka.arSetAinava(Me)

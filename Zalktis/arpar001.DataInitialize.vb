@@ -116,7 +116,7 @@ ErrorHandler:
     ''' <summary>
     ''' Sets the page to portrait before any data is laid out.
     ''' </summary>
-    Private Sub arpar01_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpar001_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    Zalktis.Zalktis_Citi.arDruka.arSetPortrets(Me)
 9000:   Exit Sub

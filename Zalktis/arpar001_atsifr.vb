@@ -476,7 +476,7 @@ Public Class arpar001_atsifr
     ''' dates set. The prior period is the same dates one year back; DateAdd turns 29 Feb 2024 into
     ''' 28 Feb 2023. The Label312 header uses the picker values as chosen, before the Check1 shift.
     ''' </summary>
-    Private Sub arpar01_atsifr_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpar001_atsifr_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo diErr
 
 50:     Dim Komanda As New OleDb.OleDbCommand("", DBcnn)
@@ -609,7 +609,7 @@ diErr:
     ''' <summary>
     ''' Called once per detail row; sets EOF at the first empty Numurs slot.
     ''' </summary>
-    Private Sub arpar01_atsifr_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpar001_atsifr_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo diErr
         ' Static keeps the read position between FetchData calls on this instance.
         Static skaititajs As Integer = 0
@@ -637,7 +637,7 @@ diErr:
         eArgs.EOF = True
     End Sub
 
-    Private Sub arpar011_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpar001_atsifr_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo diErr
 100:    Call arSetPortrets(Me)
 9000:   Exit Sub

@@ -54,7 +54,7 @@ Partial Public Class arpar001v2
     Private WithEvents Label87 As GrapeCity.ActiveReports.SectionReportModel.Label
 
 
-    Private Sub arpar01v2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpar001v2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorPoint
 50:     Label154.Text = "Mērvienība: " & Sistēmdati.BilancesValuta
 200:    Label312.Text = "Pārskata periods: " + frmpar001v2.DateTimePicker1.Value.ToString("yyyy.\g\a\d\a dd.") + Menesis(frmpar001v2.DateTimePicker1.Value.Month) + " - " + frmpar001v2.DateTimePicker2.Value.ToString("yyyy.\g\a\d\a dd.") + Menesis(frmpar001v2.DateTimePicker2.Value.Month)
@@ -196,7 +196,7 @@ ErrorPoint:
     ''' Applies arSetPortrets to this report at start. A failure is logged and cleared, so rendering
     ''' continues with the report's existing page settings.
     ''' </summary>
-    Private Sub arpar01_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpar001v2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorPoint
 
 100:    arSetPortrets(Me)

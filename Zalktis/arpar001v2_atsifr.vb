@@ -206,7 +206,7 @@ Kluda:
         eArgs.EOF = True
     End Sub
 
-    Private Sub arpar011_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpar001v2_atsifr_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo Kluda
 

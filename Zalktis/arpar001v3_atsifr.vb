@@ -168,7 +168,7 @@ Kluda:
     ''' <summary>
     ''' Supplies one buffered row per call. Setting EOF stops the report.
     ''' </summary>
-    Private Sub arpar01v3_atsifr_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arpar001v3_atsifr_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
         '  * Nolasa nākošo sarašta apjomu vai signalizē EOF
 
 10:     On Error GoTo Kluda
@@ -201,7 +201,7 @@ Kluda:
         eArgs.EOF = True
     End Sub
 
-    Private Sub arpar011_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpar001v3_atsifr_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo Kluda
 

@@ -149,7 +149,7 @@ Err_:
 9020:   Err.Clear()
     End Sub
 
-    Private Sub arpar011_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
+    Private Sub arpar011_atsifr_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 
 10:     On Error GoTo Err_
 

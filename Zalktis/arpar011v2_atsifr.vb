@@ -164,7 +164,7 @@ err_:
         eArgs.EOF = True
     End Sub
 
-    Private Sub arpar011v2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpar011v2_atsifr_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo err_
 100:    arSetPortrets(Me)
 9000:   Exit Sub

@@ -256,11 +256,10 @@ Label1:
     End Sub
 
     ''' <summary>
-    ''' The handler name says arpar011v2, but errors are logged as "arpar011v3". Search the log by
-    ''' the logged name, not the method name. The report instance is passed to
+    ''' Errors are logged as "arpar011v3" under "ReportStart". The report instance is passed to
     ''' arDruka.arSetPortrets, and the page settings it applies are the ones the report prints with.
     ''' </summary>
-    Private Sub arpar011v2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpar011v3_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
 
 10:     On Error GoTo Label1
 

@@ -645,7 +645,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub arpar011v3_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpar011v3_atsifr_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo ErrorHandler
 

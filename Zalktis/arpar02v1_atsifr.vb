@@ -218,7 +218,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub arpar02v1_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpar02v1_atsifr_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 
 
 10:     On Error GoTo ErrorHandler

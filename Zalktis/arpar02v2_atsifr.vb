@@ -170,7 +170,7 @@ EndSub:
     ''' <summary>
     ''' The page orientation is set before any section is laid out.
     ''' </summary>
-    Private Sub arpar02v2_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpar02v2_atsifr_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo EndSub
 
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

@@ -4,7 +4,7 @@
 ''' </summary>
 Partial Public Class arpar14
 
-    Private Sub arsaimnd_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpar14_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrHandler
         ' First day of the chosen year and month. If the year text is not numeric, this jumps to
         ' ErrHandler and skips the labels and Fields.Add calls.
@@ -102,7 +102,7 @@ ErrHandler:
     ''' Copies grid columns 0 to 23 of row fh into fields "1" to "24", each bound to its text box. When fh passes the last row, EOF ends the report, so an empty grid
     ''' prints only the headers.
     ''' </summary>
-    Private Sub arsaimnd_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpar14_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrHandler
 20:
 30:     eArgs.EOF = False
@@ -145,7 +145,7 @@ ErrHandler:
 9050:   eArgs.EOF = True
     End Sub
 
-    Private Sub arpar14_2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpar14_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrHandler
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)
 

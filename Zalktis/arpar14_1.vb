@@ -4,7 +4,7 @@
 ''' </summary>
 Partial Public Class arpar14_1
 
-    Private Sub arsaimnd_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpar14_1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrHandler
         ' First day of the chosen year and month. If the year text is not numeric, this jumps to
         ' ErrHandler and skips the labels and Fields.Add calls.
@@ -99,7 +99,7 @@ ErrHandler:
     ''' bound to text boxes. When fh passes the last row, EOF ends the report, so an empty grid
     ''' prints only the headers.
     ''' </summary>
-    Private Sub arsaimnd_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpar14_1_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrHandler
 20:
 30:     eArgs.EOF = False
@@ -142,7 +142,7 @@ ErrHandler:
 9050:   eArgs.EOF = True
     End Sub
 
-    Private Sub arpar14_2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpar14_1_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrHandler
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)
 

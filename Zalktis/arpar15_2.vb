@@ -4,7 +4,7 @@
 ''' </summary>
 Partial Public Class arpar15_2
 
-    Private Sub arsaimnd_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpar15_2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrHandler
         ' The month of the journal, as frmMUzurnals chose it.
         Dim periodaDatums As Date = frmMUzurnals.DateTimePicker1.Value
@@ -79,7 +79,7 @@ ErrHandler:
     ''' bound to text boxes. When fh passes the last row, EOF ends the report, so an empty grid
     ''' prints only the headers.
     ''' </summary>
-    Private Sub arsaimnd_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpar15_2_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrHandler
 20:
 30:     eArgs.EOF = False
@@ -120,7 +120,7 @@ ErrHandler:
 9050:   eArgs.EOF = True
     End Sub
 
-    Private Sub arpar14_2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpar15_2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrHandler
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)
 

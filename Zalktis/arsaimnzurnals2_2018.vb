@@ -19,7 +19,7 @@ Public Class arSaimnZurnals2_2018
     ''' Fields must be added here, before FetchData assigns them. Their names must match the text
     ''' boxes' DataField values.
     ''' </summary>
-    Private Sub arsaimnd_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arSaimnZurnals2_2018_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kļūda
 
 40:     Label27.Text = "Ieņēmumi, " & Sistēmdati.BilancesValutaKods
@@ -104,7 +104,7 @@ Kļūda:
     ''' field names: field "19" takes cell "18", field "191" takes cell "181", and field "24" takes
     ''' cell "23". An empty grid ends the report at once, with no detail rows.
     ''' </summary>
-    Private Sub arsaimnd_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arSaimnZurnals2_2018_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kļūda
 
 20:
@@ -156,7 +156,7 @@ Kļūda:
 
     End Sub
 
-    Private Sub arpar14_2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arSaimnZurnals2_2018_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kļūda
 
 100:    arSetAinava(Me)
