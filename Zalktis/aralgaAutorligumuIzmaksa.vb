@@ -8,7 +8,7 @@ Public Class aralgaAutorligumuIzmaksa
     Private cmd As New OleDb.OleDbCommand("", DBcnn)
     Private dread As OleDb.OleDbDataReader
 
-    Private Sub Aralgasar1_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub aralgaAutorligumuIzmaksa_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 
 10:     On Error GoTo Error1
 
@@ -112,7 +112,7 @@ Error1:
     ''' Called once per detail row. When the reader runs out, it closes the reader, disposes the
     ''' command and sets EOF to end the report.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralgaAutorligumuIzmaksa_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 
 10:     On Error GoTo Error1
 
@@ -158,7 +158,7 @@ Error1:
     End Sub
 
 
-    Private Sub ar_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
+    Private Sub aralgaAutorligumuIzmaksa_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 
 10:     On Error GoTo Error1
 

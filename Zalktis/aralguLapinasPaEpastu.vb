@@ -1670,7 +1670,7 @@ Public Class aralguLapinasPaEpastu
     ''' any FetchData call. The numbered labels let Erl report which step failed, so a new statement
     ''' without its own label is reported under the previous number.
     ''' </summary>
-    Private Sub aralgasar1_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub aralguLapinasPaEpastu_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:
         On Error GoTo errorhandler
 40:
@@ -1933,7 +1933,7 @@ errorhandler:
     ''' Called once per payslip. Setting EOF to True ends the report. Until then each call copies
     ''' one reader row into the fields and the timesheet labels.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralguLapinasPaEpastu_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:
         On Error GoTo errorhandler
 30:
@@ -2088,7 +2088,7 @@ errorhandler:
     ''' <summary>
     ''' Sets up the page before any data is read.
     ''' </summary>
-    Private Sub aralgusaraksts1_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub aralguLapinasPaEpastu_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:
         On Error GoTo errorhandler
 

@@ -16,7 +16,7 @@ Partial Public Class aralguatskaitesVSAOI1
     ''' the one cursor is shared by all of them. Each grid must have the columns PK, VU, "2" to "7",
     ''' OivDatums and Stundas. The numeric line labels are what Erl reports to the log.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralguatskaitesVSAOI1_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Error_
 20:
 30:     eArgs.EOF = False

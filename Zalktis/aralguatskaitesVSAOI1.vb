@@ -14,7 +14,7 @@ Partial Public Class aralguatskaitesVSAOI1
     ''' every marker blank. The checks are separate If statements rather than an ElseIf chain, but
     ''' each tests a different index, so at most one of them fires.
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub aralguatskaitesVSAOI1_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 40:     Label92.Text = Dažādi.ZalktisVersija

@@ -24,7 +24,7 @@ Partial Public Class aralguatskaitesVSAOI2
     ''' any data is fetched. The month label takes its year and month number from the form's date
     ''' picker, for example month 3 gives the year followed by ".gada " and Menesis(3).
     ''' </summary>
-    Private Sub aralguatskaitesVSAOI_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub aralguatskaitesVSAOI2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kluda
 
 40:     Label92.Text = Zalktis_Citi.Dažādi.ZalktisVersija

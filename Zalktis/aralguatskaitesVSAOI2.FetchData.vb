@@ -18,7 +18,7 @@ Partial Public Class aralguatskaitesVSAOI2
     '******************************************************************************************************************************************   
     ' Nolasīs datus no izvēlētās cilnes tabulas un pievienos tos atskaitei
     '******************************************************************************************************************************************
-    Private Sub aralguatskaitesVSAOI_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralguatskaitesVSAOI2_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo 9030
 20:
 30:     eArgs.EOF = False
@@ -214,7 +214,7 @@ Partial Public Class aralguatskaitesVSAOI2
     '******************************************************************************************************************************************
     ' Iestatīs izdrukai portreta izkārtojumu
     '******************************************************************************************************************************************
-    Private Sub aralguatskaitesVSAOI1_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub aralguatskaitesVSAOI2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo 9030
 
 100:    arDruka.arSetPortrets(Me)

@@ -150,7 +150,7 @@ ErrorHandler:
     ''' <summary>
     ''' Runs before any row is fetched, so the landscape setup from arSetAinava covers every page.
     ''' </summary>
-    Private Sub araralguatskaitesZinasparIzmFP_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub aralguatskaitesZinasparIzmFP_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)
 9000:   Exit Sub

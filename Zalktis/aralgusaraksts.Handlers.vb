@@ -11,7 +11,7 @@ Partial Public Class aralgusaraksts
     ''' labels, declares fields "1" to "33" and leaves a row reader open for FetchData. The field
     ''' names added here must match the ones FetchData writes by name.
     ''' </summary>
-    Private Sub Aralgasar1_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub aralgusaraksts_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 20:     Label48.Text = "Izmaksa, " & Sistēmdati.BilancesValuta
@@ -143,7 +143,7 @@ ErrorHandler:
     ''' Called once per detail row. Each call reads one row into fields "1" to "33". Fields "14" and
     ''' "29" both show Iempensijuf.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(ByVal sender As System.Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralgusaraksts_FetchData(ByVal sender As System.Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 
 20:     Static i As Integer = 1
@@ -209,7 +209,7 @@ ErrorHandler:
     ''' <summary>
     ''' Hands this report to arDruka.arSetAinava at report start.
     ''' </summary>
-    Private Sub ar_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub aralgusaraksts_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    Call arDruka.arSetAinava(Me)

@@ -35,7 +35,7 @@ Public Class aralgusaraksts1
     ''' The first query only checks that the list has rows and gives the month for the header. An
     ''' empty list shows a message and disposes the report.
     ''' </summary>
-    Private Sub aralgasar1_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub aralgusaraksts1_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
 
 10:     On Error GoTo ErrorHandler
 
@@ -205,7 +205,7 @@ ErrorHandler:
     ''' Each call fills one payslip from the next row of the third query. Setting EOF to True ends
     ''' the report. Fields 2 to 35 reach the text boxes through their DataField names.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
+    Private Sub aralgusaraksts1_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 
 10:     On Error GoTo ErrorHandler
 

@@ -12,7 +12,7 @@ Partial Public Class aralgusaraksts11
     ''' which fills the header, period and approval text. Fields "1" to "33" are then registered,
     ''' and the per-employee reader is opened and left open for FetchData.
     ''' </summary>
-    Private Sub Aralgasar1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub aralgusaraksts11_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 20:     Label48.Text = "Izmaksa, " & Sistēmdati.BilancesValuta
@@ -133,7 +133,7 @@ ErrorHandler:
     ''' DataInitialize. At the end of the data, the reader and command are released and EOF stops
     ''' the report.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralgusaraksts11_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 
         ' Static keeps the running row number across FetchData calls on this instance. Nothing
@@ -199,7 +199,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub aralgusaraksts11_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    arDruka.arSetAinava(Me)
 9000:   Exit Sub

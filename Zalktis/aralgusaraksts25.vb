@@ -2,7 +2,7 @@ Public Class aralgusaraksts25
     Dim cmd As New OleDb.OleDbCommand("", DBcnn)
     Dim dread As OleDb.OleDbDataReader
 
-    Private Sub aralgusaraksts21_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub aralgusaraksts25_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
         On Error GoTo ErrorHandler
         Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
         Label20.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company") & ", reģ. nr. " & Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
@@ -34,7 +34,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub aralgusaraksts21_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub aralgusaraksts25_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
         On Error GoTo ErrorHandler
         eArgs.EOF = False
         ' When no rows remain, the report ends and the reader and command are released.
@@ -62,7 +62,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub aralgusaraksts20_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub aralgusaraksts25_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
         On Error GoTo ErrorHandler
         Zalktis_Citi.arDruka.arSetPortrets(Me)
         Exit Sub

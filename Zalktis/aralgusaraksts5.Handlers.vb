@@ -8,7 +8,7 @@ Partial Public Class aralgusaraksts5
     ''' frmalguatskaites, then leaves dread open on the monthly query for FetchData to read. The
     ''' numeric line labels are what Erl reports to the error log, so keep them when editing.
     ''' </summary>
-    Private Sub aralgasar1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub aralgusaraksts5_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 50:     Dim rek As New TabulaKlientaNotikums

@@ -20,7 +20,7 @@ Public Class aralgusaraksts8
     ''' Fills the header and leaves dread open on the grouped query. FetchData then reads one
     ''' territory per call.
     ''' </summary>
-    Private Sub aralgusaraksts3_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub aralgusaraksts8_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
 
 10:     On Error GoTo ErrorHandler
 11:

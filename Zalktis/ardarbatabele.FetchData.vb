@@ -7,7 +7,7 @@ Partial Public Class ardarbatabele
     ''' exact text "0" turns into a blank cell, so a value such as "0.0" still prints. A DBNull day
     ''' makes CStr throw, which ends the report through the handler below.
     ''' </summary>
-    Private Sub aralgasar1_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub ardarbatabele_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 
 20:     Dim ST As Decimal

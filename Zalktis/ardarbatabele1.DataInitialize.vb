@@ -10,7 +10,7 @@ Partial Public Class ardarbatabele1
     ''' is day 11 and cannot clash with day 1. Any error skips every later step, including the field
     ''' declarations.
     ''' </summary>
-    Private Sub ardarbatabele_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub ardarbatabele1_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo L0
 20:
 30:

@@ -3,7 +3,7 @@ Imports GrapeCity.ActiveReports
 Partial Public Class ardarbatabele1
     Inherits GrapeCity.ActiveReports.SectionReport
 
-    Private Sub aralgasar1_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub ardarbatabele1_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kluda
 
 21:     Static x As Integer = 0
