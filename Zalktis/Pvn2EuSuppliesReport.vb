@@ -1639,7 +1639,7 @@ Public Class Pvn2EuSuppliesReport
     ''' An error here is logged and swallowed, so any header cells not yet set keep their
     ''' design-time text.
     ''' </summary>
-    Private Sub arpvn07pvn2_DataInitialize(ByVal sender As System.Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub Pvn2EuSuppliesReport_DataInitialize(ByVal sender As System.Object, ByVal e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo BeigasDataInitialize
 20:     If Sistēmdati.BilancesValuta = "EUR" Then
             ' Any other currency leaves the designer heading in lats.
@@ -1700,7 +1700,7 @@ BeigasDataInitialize:
     ''' The counter is a Static local. It keeps its value between calls and nothing in this class
     ''' resets it, so one report instance walks the grid once, from row 0 upward.
     ''' </summary>
-    Private Sub arpvn2v01_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub Pvn2EuSuppliesReport_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo BeigasFetchData
 20:     Static rindaskaits As Integer = 0
 
@@ -1725,7 +1725,7 @@ BeigasFetchData:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub arpvn07pvn2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub Pvn2EuSuppliesReport_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Beigas
 
 100:    arDruka.arSetPortrets(Me)

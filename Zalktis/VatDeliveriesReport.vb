@@ -19,7 +19,7 @@ Public Class VatDeliveriesReport
     ''' padded to two digits; for example, index 2 gives "03". Characters past the end of a short
     ''' string come back empty, which leaves those boxes blank.
     ''' </summary>
-    Private Sub arpvn2v01_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub VatDeliveriesReport_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Pret
 20:
 110: Me.Fields.Add("2")
@@ -67,7 +67,7 @@ Pret:
     ''' after it are not printed. The reader is closed and the command disposed when Read
     ''' returns False or after an error.
     ''' </summary>
-    Private Sub arpvn2v01_FetchData(ByVal sender As Object, ByVal eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub VatDeliveriesReport_FetchData(ByVal sender As Object, ByVal eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Pret
 30:         eArgs.EOF = False
 
@@ -94,7 +94,7 @@ Pret:
 9060:  eArgs.EOF = True
     End Sub
 
-    Private Sub arpvn2v01_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub VatDeliveriesReport_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Pret
 100:    arDruka.arSetPortrets(Me)
 9000: Exit Sub

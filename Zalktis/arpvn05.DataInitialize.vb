@@ -11,7 +11,7 @@ Partial Public Class arpvn05
     ''' Fills every form field from the current state of frmpvn05's controls when this event runs.
     ''' Later edits on that window reach the report only if the event runs again.
     ''' </summary>
-    Private Sub arpvn031_1dala_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpvn05_DataInitialize(sender As Object, e As EventArgs)
         Const RoutineName As String = "ActiveReport_DataInitialize"
 10:     On Error GoTo ErrorHandler
 20:

@@ -10,7 +10,7 @@ Partial Public Class arpvn05a
     ''' ErrorHandler, so every box after the failing line stays as designed and the report still
     ''' prints.
     ''' </summary>
-    Private Sub arpvn031_1dala_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpvn05a_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
 10:     On Error GoTo ErrorHandler
 
 20:
@@ -196,7 +196,7 @@ ErrorHandler:
     ''' Runs before rendering, so the page orientation set by arSetPortrets applies to every page. A
     ''' failure is logged and the report keeps its designed orientation.
     ''' </summary>
-    Private Sub arpvn05_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpvn05a_ReportStart(sender As Object, e As EventArgs)
 10:     On Error GoTo ErrorHandler
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)
 9000:   Exit Sub

@@ -47,7 +47,7 @@ Partial Public Class arpvn07pvn1i
     ''' Adds the field names "1" to "8" that FetchData later fills by the same keys, so both lists
     ''' must stay in step. It also writes the header boxes one character per label.
     ''' </summary>
-    Private Sub arpvn33_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpvn07pvn1i_DataInitialize(sender As Object, e As EventArgs)
 
 10:     On Error GoTo Vill
 20:
@@ -147,7 +147,7 @@ Vill:
     ''' between calls and only ever moves forward. When it passes the last row, EOF ends the report,
     ''' so an empty grid prints no detail rows.
     ''' </summary>
-    Private Sub ar_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpvn07pvn1i_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
 
 
 10:     On Error GoTo Vill
@@ -186,7 +186,7 @@ Vill:
 9060:   eArgs.EOF = True
 
     End Sub
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpvn07pvn1i_ReportStart(sender As Object, e As EventArgs)
 
 10:     On Error GoTo Vill
 

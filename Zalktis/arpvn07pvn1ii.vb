@@ -27,7 +27,7 @@ Partial Public Class arpvn07pvn1ii
     ''' Fields "1" to "9" must exist before FetchData assigns them by name. Their names match the
     ''' grid column keys.
     ''' </summary>
-    Private Sub arpvn36_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpvn07pvn1ii_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
 10:     On Error GoTo ErrorHandler
 20:
 50:     If Sistēmdati.BilancesValuta = "EUR" Then
@@ -125,7 +125,7 @@ ErrorHandler:
     ''' instance. Each call copies grid row i into fields "1" to "9" and advances by one. EOF is set
     ''' once i passes the last row, so an empty grid gives no detail rows.
     ''' </summary>
-    Private Sub arpvn36_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpvn07pvn1ii_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
 10:     On Error GoTo ErrorHandler
 20:     Static i As Integer = 0
 30:     eArgs.EOF = False
@@ -158,7 +158,7 @@ ErrorHandler:
 #End Region
 
 
-    Private Sub arpvn36_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpvn07pvn1ii_ReportStart(sender As Object, e As EventArgs)
 10:     On Error GoTo ErrorHandler
 100:    arDruka.arSetAinava(Me)
 9000:   Exit Sub

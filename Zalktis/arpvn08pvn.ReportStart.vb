@@ -4,7 +4,7 @@ Imports Zalktis.Zalktis_Citi
 Partial Public Class arpvn08pvn
     Inherits GrapeCity.ActiveReports.SectionReport
 
-    Private Sub arpvn08_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpvn08pvn_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    arDruka.arSetPortrets(Me)
 9000:   Exit Sub

@@ -5,7 +5,7 @@ Partial Public Class arpvn09pvn
     ''' <summary>
     ''' Errors are logged and cleared, so the report still runs.
     ''' </summary>
-    Private Sub arpvn09_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpvn09pvn_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ERR_Renamed
 
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

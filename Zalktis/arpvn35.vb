@@ -23,7 +23,7 @@ Partial Public Class arpvn35
     ''' Fields "1" to "8" must exist before FetchData sets them by name, and their names match the
     ''' grid column keys read there.
     ''' </summary>
-    Private Sub arpvn33_DataInitialize(sender As Object, e As System.EventArgs) 'Pirms atsvaidzināšanas, aizpilda
+    Private Sub arpvn35_DataInitialize(sender As Object, e As System.EventArgs) 'Pirms atsvaidzināšanas, aizpilda
 
 10:     On Error GoTo ErrorHandler
 20:
@@ -103,7 +103,7 @@ ErrorHandler:
     ''' value between calls and across later runs of this report instance, and nothing here resets
     ''' it.
     ''' </summary>
-    Private Sub ar_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpvn35_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
 
 10:     On Error GoTo ErrorHandler
 20:     Static i As Integer = 0

@@ -25,7 +25,7 @@ Partial Public Class arpvn38
     ''' Field names "1" to "8" must match the keys filled in FetchData, and they are added before
     ''' any row is fetched.
     ''' </summary>
-    Private Sub arpvn33_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpvn38_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
 10:     On Error GoTo ErrorHandler
 20:
 100:    Me.Fields.Add("1")
@@ -106,7 +106,7 @@ ErrorHandler:
     ''' Supplies one grid row per call until the report is told EOF. An empty grid ends the report
     ''' at once, because 0 &gt; -1.
     ''' </summary>
-    Private Sub ar_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
+    Private Sub arpvn38_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs)
 10:     On Error GoTo ErrorHandler
 
 20:     Static Ieraksts As Integer = 0
@@ -141,7 +141,7 @@ ErrorHandler:
     ''' <summary>
     ''' Runs once before any data is read.
     ''' </summary>
-    Private Sub arpvn35_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arpvn38_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
 10:     On Error GoTo ErrorHandler
 
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)

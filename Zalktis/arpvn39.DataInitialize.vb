@@ -58,7 +58,7 @@ Partial Public Class arpvn39
     Private WithEvents Line4 As GrapeCity.ActiveReports.SectionReportModel.Line
     Private WithEvents Line5 As GrapeCity.ActiveReports.SectionReportModel.Line
 
-    Private Sub arpvn37_DataInitialize(sender As Object, e As EventArgs)
+    Private Sub arpvn39_DataInitialize(sender As Object, e As EventArgs)
 10:     On Error GoTo L0
 20:
 100:    Me.Fields.Add("1")
@@ -137,7 +137,7 @@ L0:
     ''' EOF is reset to False on every call. An empty grid sets EOF on the first call, so the report
     ''' has no detail rows.
     ''' </summary>
-    Private Sub arpvn37_FetchData(sender As Object, eArgs As FetchEventArgs)
+    Private Sub arpvn39_FetchData(sender As Object, eArgs As FetchEventArgs)
 10:     On Error GoTo L0
 20:
         ' Static keeps the row cursor between FetchData calls. Each call reads one grid row and
@@ -168,7 +168,7 @@ L0:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub arpvn37_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arpvn39_ReportStart(sender As Object, e As EventArgs)
 10:     On Error GoTo L0
 100:    arDruka.arSetAinava(Me)
 9000:   Exit Sub

@@ -23,7 +23,7 @@ Kļūda:
     ''' instance and is not reset here. Field "1" gets n + 1, so grid row 0 prints as 1. With 3 grid
     ''' rows, the fourth call sees n = 3 and ends the report; an empty grid prints no rows.
     ''' </summary>
-    Private Sub arpvn621_FetchData(sender As Object, eArgs As FetchEventArgs)
+    Private Sub arpvn63_FetchData(sender As Object, eArgs As FetchEventArgs)
 10:     On Error GoTo Kļūda
 20:     Static n As Integer = 0
 30:     eArgs.EOF = False

@@ -90,7 +90,7 @@ Partial Public Class arpvn63
     ''' before an error, so an unnumbered new statement would be logged under the number of the line
     ''' above it.
     ''' </summary>
-    Private Sub arpvn621_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub arpvn63_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs)
 10:     On Error GoTo ErrorHandler
 20:
 40:     Label47.Text = Zalktis_Citi.Dažādi.ZalktisVersija

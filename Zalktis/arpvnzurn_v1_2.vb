@@ -1456,7 +1456,7 @@ Public Class arpvnzurn_v1_2
     ''' The field names "1".."33" must be registered here before FetchData reads them by name. Their
     ''' names must also equal the DataField strings of the detail text boxes, which use "15".."33".
     ''' </summary>
-    Private Sub arpvnzurnals_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpvnzurn_v1_2_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kļūda
 
 50:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija()
@@ -1528,7 +1528,7 @@ Kļūda:
     '***********************************
     ' Apraksts: Pārskata datu padošana atskaites sagatavei
     '***********************************
-    Private Sub arpvnzurnals_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpvnzurn_v1_2_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kļūda
 
 30:     eArgs.EOF = False
@@ -1585,7 +1585,7 @@ Kļūda:
     ''' This runs once before data is fetched. Any error is logged and cleared, so the report goes
     ''' on without this step.
     ''' </summary>
-    Private Sub arpar12_2_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
+    Private Sub arpvnzurn_v1_2_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kļūda
 
 100:    Call Zalktis_Citi.arDruka.arSetAinava(Me)

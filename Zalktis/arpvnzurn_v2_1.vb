@@ -20,7 +20,7 @@ Public Class arpvnzurn_v2_1
     ''' to these names by DataField, so the strings must match exactly. The period title comes from
     ''' the picker: year 2024, month 3 gives "par 2024.gada  " followed by Menesi(3).
     ''' </summary>
-    Private Sub arpvnzurnals_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub arpvnzurn_v2_1_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 50:     Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija()
 52:     LabelMaksatajs.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company") & ", " & Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
@@ -74,7 +74,7 @@ ErrorHandler:
     ''' empty grid, Rows.Count - 1 is -1, so 0 &gt; -1 ends the data at once and no detail rows
     ''' print.
     ''' </summary>
-    Private Sub arpvnzurnals_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arpvnzurn_v2_1_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 20:
 30:     eArgs.EOF = False
@@ -131,7 +131,7 @@ ErrorHandler:
     ''' If this call fails, the error is logged and swallowed. The report then keeps the designer
     ''' page settings, which are already landscape.
     ''' </summary>
-    Private Sub arpar12_2_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
+    Private Sub arpvnzurn_v2_1_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)
 9000:   Exit Sub
