@@ -148,7 +148,7 @@ InitializeErr:
   ''' Hands one buffered line to the report per call. After the last one, EOF is set and every
   ''' buffer is cut down to a single element.
   ''' </summary>
-  Private Sub arkase2_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
+  Private Sub arkase_FetchData(sender As Object, eArgs As SectionReport.FetchEventArgs) Handles Me.FetchData
 10: On Error GoTo InitializeErr
 
 20: Static i As Integer = 0

@@ -4,7 +4,7 @@ Public Class arkasesord
     ''' line skips them and FetchData then fails. Their names match the DataField of the detail and
     ''' total text boxes.
     ''' </summary>
-    Private Sub argrama_DataInitialize(sender As System.Object, e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arkasesord_DataInitialize(sender As System.Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo labError
 
 130:    Me.PageSettings.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Portrait
@@ -46,7 +46,7 @@ labError:
     ''' For booking types 2 and 4 the Combo6 account goes to debit and the row's account to credit;
     ''' otherwise they swap. Val then Str keeps only Combo6's leading number.
     ''' </summary>
-    Private Sub argrama_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arkasesord_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo labError
 20:
 30:     eArgs.EOF = False

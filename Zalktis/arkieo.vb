@@ -1649,7 +1649,7 @@ Public Class arkieo
     ''' very end. An error earlier jumps to the handler and skips that registration, and FetchData's
     ''' own handler then ends the report.
     ''' </summary>
-    Private Sub argrama_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub arkieo_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo 9020
         ' Label16 is overwritten later with the order's currency code. Label17 keeps the balance
         ' currency.

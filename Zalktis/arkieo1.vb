@@ -17,7 +17,7 @@ Public Class arkieo1
     ''' Builds the header and footer texts. The amount in words uses the fractional part times 100
     ''' for the minor unit, so 125.40 gives "40".
     ''' </summary>
-    Private Sub argrama_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arkieo1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Err_Renamed
         ' Label16 is replaced further down with the order's own currency code; only Label17 keeps
         ' the balance currency.
@@ -159,7 +159,7 @@ Err_Renamed:
     ''' One grid row per call; with 3 rows, calls 1 to 3 read rows 0 to 2 and the fourth sets EOF.
     ''' Field "1" takes the numeric value of Combo6 on every row.
     ''' </summary>
-    Private Sub arkieo_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arkieo1_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Err_Renamed
 
 

@@ -14,7 +14,7 @@ Public Class arkizo
     ''' of 12.5 prints "12.50" and then 50 in the minor unit. An empty cell makes CDec fail and
     ''' jumps to the error handler, which skips every later step, including Fields.Add.
     ''' </summary>
-    Private Sub argrama_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arkizo_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo 9030
 11:     Label17.Text = "Pārrēķināts uz " & Sistēmdati.BilancesValuta
         ' Label16 is overwritten later with the voucher's own currency code. Label17 keeps the
@@ -136,7 +136,7 @@ Public Class arkizo
     ''' Hands out one grid row per call, with kq as the row index. It ends the data once kq passes
     ''' the last row. On any error it logs the error and also ends the data.
     ''' </summary>
-    Private Sub argrama_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arkizo_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo 9030
 20:
 30:     eArgs.EOF = False

@@ -19,7 +19,7 @@ Partial Public Class arkvits
     ''' error jumps to errExit and skips every step after it, so later labels keep their designer
     ''' text.
     ''' </summary>
-    Private Sub argrama_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arkvits_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo errExit
 20:
 30:     Dim i As Integer

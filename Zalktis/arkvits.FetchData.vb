@@ -10,7 +10,7 @@ Partial Public Class arkvits
     ''' <summary>
     ''' Each call prints one grid row. With 3 rows, kw 0 to 2 print as nr 1 to 3, and kw 3 sets EOF.
     ''' </summary>
-    Private Sub argrama_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arkvits_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 
 10:     On Error GoTo ErrorHandler
 20:

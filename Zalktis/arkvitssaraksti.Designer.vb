@@ -788,7 +788,7 @@ ErrorHandler:
 9040:	Err.Clear()
 	End Sub
 
-	Private Sub arpzsaraksti_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
+	Private Sub arkvitssaraksti_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 
 10:		On Error GoTo ErrorHandler
 20:

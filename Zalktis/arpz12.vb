@@ -13,7 +13,7 @@ Partial Public Class arpz12
     ''' These field names must match the DataField of the detail and footer text boxes and exist
     ''' before FetchData assigns them.
     ''' </summary>
-    Private Sub argrama_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub arpz12_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 910:    Me.Fields.Add("Nr")
@@ -45,7 +45,7 @@ ErrorHandler:
     ''' grid prints no detail rows. Nr is 1-based: row 0 prints as 1. The same column "1" cell gives
     ''' its Text for the name and its Value for the code.
     ''' </summary>
-    Private Sub ActiveReport_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
+    Private Sub arpz12_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 10:     On Error GoTo ErrorHandler
 20:
 30:     eArgs.EOF = False

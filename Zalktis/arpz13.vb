@@ -1067,7 +1067,7 @@ Public Class arpz13
     ''' detail and footer text boxes, or those boxes print empty. Header labels are read from
     ''' frmpz13, so that form must be filled before the report runs.
     ''' </summary>
-    Private Sub ar_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arpz13_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 910:    Fields.Add("Nr")
@@ -1104,7 +1104,7 @@ ErrorHandler:
     ''' the fourth call lz = 3 and 2 &lt; 3 ends the report. An empty grid gives Count - 1 = -1, so
     ''' EOF comes on the first call and no rows print.
     ''' </summary>
-    Private Sub ActiveReport_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arpz13_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 
 30:     eArgs.EOF = False

@@ -4,7 +4,7 @@ Partial Public Class arpz16
     ''' Fields must exist before FetchData assigns them. Grid row 1 holds the finished product shown
     ''' in the footer. Material rows start at row 3.
     ''' </summary>
-    Private Sub ar_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arpz16_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 910:    Me.Fields.Add("Nr")
 920:    Me.Fields.Add("PreceID")
@@ -40,7 +40,7 @@ ErrorHandler:
 9030:   Call Zalktis_Citi.ErrorSystem.Kluda("arpz16", "DataInitialize", Erl, Err.Number, Err.Source, Err.Description)
 End Sub
 
-    Private Sub ActiveReport_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
+    Private Sub arpz16_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 10:     On Error GoTo err_
 20:     Static I As Integer = 3
 30:     eArgs.EOF = False

@@ -1318,7 +1318,7 @@ Public Class arpz17
   ''' "Uzcen%". Otherwise that column and its footer total stay blank. The header text is read from
   ''' frmpz17 at this moment, so that form must still be open and filled.
   ''' </summary>
-  Private Sub ar_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+  Private Sub arpz17_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 
 10: On Error GoTo L0
 
@@ -1357,7 +1357,7 @@ L0:
   ''' Rows.Count - 2 &lt; [me], so the last grid row is never printed. For example, with 5 grid
   ''' rows, indexes 0..3 print and index 4 ends the data.
   ''' </summary>
-  Private Sub ActiveReport_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+  Private Sub arpz17_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 
 10: On Error GoTo L0
 20:

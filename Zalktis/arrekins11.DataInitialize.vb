@@ -9,7 +9,7 @@ Partial Public Class arrekins11
     ''' Fills the invoice from the parent form and the database before the report runs. The numbered
     ''' labels are what Erl reports to the error handler, so new statements should get numbers too.
     ''' </summary>
-    Private Sub arrekins1_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arrekins11_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo L0
 20:     Dim NmrCom As New OleDb.OleDbCommand("", DBcnn)
 21:

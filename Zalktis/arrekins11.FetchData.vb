@@ -16,7 +16,7 @@ Partial Public Class arrekins11
     ''' instance walks the grid once. An error logs and sets EOF, ending the report at the failing
     ''' row.
     ''' </summary>
-    Private Sub arrekins1_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arrekins11_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Latvijas_Bankas_Labojumi_Err
 20:     Static mt As Integer = 0
 
@@ -49,7 +49,7 @@ Latvijas_Bankas_Labojumi_Err:
     ''' Counter starts at 0 and becomes 2 on the first call, so the end of page n sets page number
     ''' n+1 for the next page's header.
     ''' </summary>
-    Private Sub arrekins1_PageEnd(sender As Object, e As EventArgs) Handles Me.PageEnd
+    Private Sub arrekins11_PageEnd(sender As Object, e As EventArgs) Handles Me.PageEnd
 10:     On Error GoTo VecāksUzdevumiIzv_Err
 
 20:     Static mv As Integer
@@ -71,7 +71,7 @@ VecāksUzdevumiIzv_Err:
 9040:   Err.Clear()
     End Sub
 
-    Private Sub arrekins1_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arrekins11_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo VecāksUzdevumiIzv_Err
 
         'Vienmēr nāk nu visvispirms

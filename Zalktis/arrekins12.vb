@@ -39,7 +39,7 @@ Public Class arrekins12
     ''' rate. The total in words splits the absolute value, so -123.45 prints "Minus", the words for
     ''' 123, the currency name, "45" and the cents name.
     ''' </summary>
-    Private Sub arrekins_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arrekins12_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 
         Dim myDaudzums, mySumma, mySummaVAL, myAtlaide As Decimal
 10:     On Error GoTo Kluda
@@ -267,7 +267,7 @@ Kluda:
     ''' names set here must match those added in DataInitialize and the DataField values in the
     ''' designer.
     ''' </summary>
-    Private Sub arrekins_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arrekins12_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 
 10:     On Error GoTo Kluda
 
@@ -302,7 +302,7 @@ Kluda:
     ''' <summary>
     ''' Page setup runs here; a failure is logged and the report still runs.
     ''' </summary>
-    Private Sub arrekins_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
+    Private Sub arrekins12_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 
 10:     On Error GoTo Kluda
 

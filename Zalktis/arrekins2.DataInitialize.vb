@@ -13,7 +13,7 @@ Partial Public Class arrekins2
     ''' first. In the fourth quarter of 2013, an LVL total gets a EUR line (100.00 / 0.702804 =
     ''' 142.29). In the first half of 2014, a EUR total gets an LVL line instead.
     ''' </summary>
-    Private Sub arrekins_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arrekins2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo error_
 
 31:     Dim topposition As Decimal
@@ -308,7 +308,7 @@ error_:
     ''' passes the last row, EOF is set, so an empty grid prints no detail rows. The field names
     ''' must match those added in DataInitialize.
     ''' </summary>
-    Private Sub arrekins_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arrekins2_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo error_
 30:     eArgs.EOF = False
 50:     If Vecākforma.IGrid1.Rows.Count - 1 < mw Then

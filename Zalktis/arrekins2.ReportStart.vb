@@ -3,7 +3,7 @@ Imports Zalktis.Zalktis_Citi
 Partial Public Class arrekins2
     Inherits GrapeCity.ActiveReports.SectionReport
 
-    Private Sub arrekins_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arrekins2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:         On Error GoTo ErrorHandler
 
 100:        arDruka.arSetPortrets(Me)

@@ -24,7 +24,7 @@ Partial Public Class arrekins_akts2
     ''' Uzstadijumi must be called first. With no client selected, the customer name and number
     ''' print empty. Only the first grid row's "Nosaukums" is used as the work.
     ''' </summary>
-    Private Sub arrekins_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arrekins_akts2_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kludums
 40:     Dim KLIENTSNOSAUKUMS As String = ""
 41:     Dim KLIENTSNR As String = ""
@@ -62,7 +62,7 @@ Kludums:   'Atkļūdošanas tabula
 9040:   Err.Clear()
     End Sub
 
-    Private Sub arrekins_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arrekins_akts2_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kludums
 
         ' With no records, the header and footer print once and the zero-height Detail section
@@ -76,7 +76,7 @@ Kludums:   'Atkļūdošanas tabula
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub arrekins_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arrekins_akts2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Kludums
 
 100:    arDruka.arSetPortrets(Me)

@@ -12,7 +12,7 @@ Partial Public Class arrekins_en1
     ''' January to June 2014. For example, a total of 100 LVL divided by 0.702804 is about 142.287
     ''' before Apalot is applied.
     ''' </summary>
-    Private Sub arrekins_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arrekins_en1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Err_
 31:     '-------------------------------------------
         Dim p As Decimal
@@ -333,7 +333,7 @@ Err_:
     ''' grid row 0 prints as 1. EOF is raised once the index passes the last grid row, and an empty
     ''' grid gives no detail rows.
     ''' </summary>
-    Private Sub arrekins_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arrekins_en1_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Err_Fetching
 20:     '------------------------------------------------------------
 30:     eArgs.EOF = False
@@ -363,7 +363,7 @@ Err_Fetching:
 
     End Sub
 
-    Private Sub arrekins_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arrekins_en1_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Err_
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)
 9000:   Exit Sub

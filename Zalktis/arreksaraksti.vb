@@ -112,7 +112,7 @@ kluda:
 
     End Sub
 
-    Private Sub arreksaraksts_ReportStart(sender As Object, e As EventArgs) Handles MyBase.ReportStart
+    Private Sub arreksaraksti_ReportStart(sender As Object, e As EventArgs) Handles MyBase.ReportStart
 
 10:     On Error GoTo kluda
 

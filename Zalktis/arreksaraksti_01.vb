@@ -117,7 +117,7 @@ ERR_:
     ''' This runs once per record. EOF is set and the reader and command are released when no row is
     ''' left.
     ''' </summary>
-    Private Sub arreksaraksti_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arreksaraksti_01_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ERR_
 30:     eArgs.EOF = False
 50:     If Not dread.Read Then
@@ -153,7 +153,7 @@ ERR_:
         cmd.Dispose()
     End Sub
 
-    Private Sub arreksaraksts_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arreksaraksti_01_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ERR_
 100:    arDruka.arSetPortrets(Me)
 9000:   Exit Sub

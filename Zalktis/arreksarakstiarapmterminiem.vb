@@ -21,7 +21,7 @@ Public Class arreksarakstiarapmterminiem
     ''' <summary>
     ''' The Fields.Add names must match the controls' DataField values, or those boxes print empty.
     ''' </summary>
-    Private Sub arreksaraksti_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arreksarakstiarapmterminiem_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
         'Setting Report and Page Headers
@@ -66,7 +66,7 @@ ErrorHandler:
     ''' <summary>
     ''' Called once per report row. With 3 grid rows, calls 1–3 read rows 0–2 and call 4 sets EOF.
     ''' </summary>
-    Private Sub arreksaraksti_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arreksarakstiarapmterminiem_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
         'Get records
 10:     On Error GoTo ErrorHandler
 20:
@@ -105,7 +105,7 @@ ErrorHandler:
 
     End Sub
   
-    Private Sub arreksaraksts_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arreksarakstiarapmterminiem_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    Zalktis_Citi.arDruka.arSetAinava(Me)

@@ -7,7 +7,7 @@ Partial Public Class arunirekinsArApmaksu
     ''' Sets up the report once before any rows are fetched. The field names added here must match
     ''' the names that FetchData writes to.
     ''' </summary>
-    Private Sub arunirekins_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arunirekinsArApmaksu_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo hell
 
 
@@ -384,7 +384,7 @@ hell:
     ''' row io into the fields declared in DataInitialize and then moves on. With 3 rows, io 0 to 2
     ''' give data and io 3 sets EOF.
     ''' </summary>
-    Private Sub arunirekins_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arunirekinsArApmaksu_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo hell
 
 20:     'tiek atgriezts ieraksta beigu stavoklis <<end-of-file>> 

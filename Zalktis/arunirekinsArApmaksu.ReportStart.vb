@@ -4,7 +4,7 @@ Partial Public Class arunirekinsArApmaksu
     Inherits GrapeCity.ActiveReports.SectionReport
 
 
-    Private Sub arunirekins_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arunirekinsArApmaksu_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:      On Error GoTo ErrorHandler
         rpt = New arunirekinsSubReports
         rpt.Uzstadijumi(Vecākforma)

@@ -6,7 +6,7 @@ Public Class arvalkurss
     ''' order, or figures print under the wrong captions. The numbered lines feed Erl in the error
     ''' report.
     ''' </summary>
-    Private Sub argrama_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arvalkurss_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
 140:    Label1.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company")
@@ -42,7 +42,7 @@ ErrorHandler:
     End Sub
 
 
-    Private Sub argrama_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arvalkurss_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
         ' Ending the data on the first fetch prints no detail rows, so everything shown comes from
         ' the header labels filled in DataInitialize.
         eArgs.EOF = True
