@@ -3,7 +3,7 @@ Imports Zalktis.Zalktis_Ex
 
 Partial Public Class arSplash
     Inherits GrapeCity.ActiveReports.SectionReport
-    Private Sub ar_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub arSplash_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
         Try
 
             Me.Label20.Text = Dažādi.ZalktisVersija()
@@ -15,7 +15,7 @@ Partial Public Class arSplash
         End Try
     End Sub
     Dim hi As Integer
-    Private Sub ar_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arSplash_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
         Try
             eArgs.EOF = False
             ' Rows end once hi passes the last grid row, so an empty grid prints no rows.
@@ -34,7 +34,7 @@ Partial Public Class arSplash
         End Try
     End Sub
 
-    Private Sub ar_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.ReportStart
+    Private Sub arSplash_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.ReportStart
         Try
             arDruka.arSetPortrets(Me)
         Catch ex As Exception

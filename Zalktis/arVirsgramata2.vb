@@ -20,7 +20,7 @@ Public Class arVirsgramata2
     ''' These field names must match the DataField of the detail and total boxes and the grid column
     ''' keys.
     ''' </summary>
-    Private Sub arvirsgr_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arVirsgramata2_DataInitialize(sender As Object, e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo err_
 
 130:    Label9.Text = DatuIegūšana.GetAtslega("Company")
@@ -58,7 +58,7 @@ err_:
     ''' Copies grid row nl into the report fields. A grid with 3 rows prints rows 0 to 2, and the
     ''' fourth call sets EOF. An empty grid prints no detail rows.
     ''' </summary>
-    Private Sub arvirsgr_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arVirsgramata2_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo err_
 20:
 30:     eArgs.EOF = False
@@ -90,7 +90,7 @@ err_:
 9060:   eArgs.EOF = True
 
     End Sub
-    Private Sub arvirsgr_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arVirsgramata2_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo err_
 
 100:    Call arSetAinava(Me)

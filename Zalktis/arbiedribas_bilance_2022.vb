@@ -161,7 +161,7 @@ Label1:
     ''' <summary>
     ''' Any error is logged and cleared, and the report still goes on to render.
     ''' </summary>
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arbiedribas_bilance_2022_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10: On Error GoTo Label1
 100:  Zalktis_Citi.arDruka.arSetPortrets(Me)
 

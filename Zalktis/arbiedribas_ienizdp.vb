@@ -92,7 +92,7 @@ Err_:
     ''' Applies portrait layout when the report starts. An error here is logged and the report
     ''' continues with its existing layout.
     ''' </summary>
-    Private Sub ar_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arbiedribas_ienizdp_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
 10:     On Error GoTo Err_
 
 100:    arDruka.arSetPortrets(Me)

@@ -28,7 +28,7 @@ Partial Public Class arbiedribas_ienizdp_2015
 #Region " Reporta datu notikumu funkcijas "
 
     ' Notikums tiek izsaukts, kad beidzas reporta datu(SQL) ielāde, bet pirms reports tiek palaists(iebarots ar datiem)
-    Private Sub arbiedribas_ienizdp_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub arbiedribas_ienizdp_2015_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs)
 
         '-  - - -    L O K A L I    - - -
         Dim i As Short
@@ -138,7 +138,7 @@ Kluda:
     ''' Sets portrait orientation when the report starts. This is separate from DataInitialize,
     ''' which only fills label text.
     ''' </summary>
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs)
+    Private Sub arbiedribas_ienizdp_2015_ReportStart(sender As Object, e As EventArgs)
 10:     On Error GoTo Kluda
         ' Noliek pareizu orientāciju
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

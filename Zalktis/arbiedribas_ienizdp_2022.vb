@@ -74,7 +74,7 @@ Partial Public Class arbiedribas_ienizdp_2022
     ''' must stay unique. The date format escapes "gada" as literal text: 5 March 2022 gives
     ''' "2022.gada 05." followed by Dažādi.Menesis(3).
     ''' </summary>
-    Private Sub arbiedribas_ienizdp_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arbiedribas_ienizdp_2022_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Label_Err
 100:    Label154.Text = "Mērvienība: " & Sistēmdati.BilancesValuta
 
@@ -176,7 +176,7 @@ Label_Err:
     ''' Runs at report start and passes the whole report to arDruka.arSetPortrets. Errors are logged
     ''' and cleared, so the report still runs if that call fails.
     ''' </summary>
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arbiedribas_ienizdp_2022_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Label_Err
 
 100:    arDruka.arSetPortrets(Me)

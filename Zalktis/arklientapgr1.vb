@@ -21,7 +21,7 @@ Public Class arklientapgr1
     ''' Uzstadijumi must run first so Vecākforma is set. Fields are added here, before FetchData
     ''' assigns them by name. Footer balances come from fixed IGrid2 rows 0, 2, 3 and 5.
     ''' </summary>
-    Private Sub arkontapgr_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arklientapgr1_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Kļūda
 30:     Me.PageSettings.Orientation = PageOrientation.Landscape
 60:     Label20.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company")
@@ -66,7 +66,7 @@ Kļūda:
     ''' Feeds one row of IGrid1 per call; ne is the grid row, grid columns "3" to "12" go to fields
     ''' "1" to "10". An empty grid ends the report on the first call, with no detail rows.
     ''' </summary>
-    Private Sub arkontapgr_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arklientapgr1_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Kļūda
 20:
 30:     eArgs.EOF = False

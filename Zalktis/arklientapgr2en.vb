@@ -26,7 +26,7 @@ Public Class arklientapgr2en
     ''' form's SQL by document and sums debit and credit. For example, 70.28 LVL at the 2013 year
     ''' end prints as 70.28 / 0.702804 = 100.00 EUR.
     ''' </summary>
-    Private Sub arklientapgr2_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
+    Private Sub arklientapgr2en_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
         Dim AktaParaksts As String = String.Empty
@@ -87,7 +87,7 @@ ErrorHandler:
     ''' turnover and the end balance. State 5 gives the EUR row or stops, and state 6 stops. IGrid2
     ''' rows 0, 1 and 2 hold opening, turnover and end; columns 1 and 2 hold debit and credit.
     ''' </summary>
-    Private Sub arklientapgr2_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arklientapgr2en_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
         ' Static keeps the state between calls on this report instance. Nothing shown resets it,
         ' so each run needs a new report.
         Static it As Integer
@@ -168,7 +168,7 @@ ErrorHandler:
 9080:   cmd.Dispose()
     End Sub
 
-    Private Sub arklientapgr2_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arklientapgr2en_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    arDruka.arSetPortrets(Me)

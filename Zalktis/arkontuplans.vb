@@ -29,7 +29,7 @@ ErrorHandler:
     ''' Each call supplies one grid row; kv is a Static row index that survives between calls. An
     ''' empty grid ends the data on the first call, so no detail rows print.
     ''' </summary>
-    Private Sub arklientapgr_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arkontuplans_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 20:     Static kv As Integer
 

@@ -82,7 +82,7 @@ ErrorHandler:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub ar_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub arpl1_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 10:     On Error GoTo ErrorHandler
 
 100:    arSetPortrets(Me)

@@ -350,7 +350,7 @@ ErrorHandler:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub ar_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arpl2_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 
 10:     On Error GoTo ErrorHandler
 

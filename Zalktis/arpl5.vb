@@ -1323,7 +1323,7 @@ ErrorLabel:
     ''' Errors here are logged and cleared, so the report still runs. Landscape orientation is also
     ''' set in the designer and again in DataInitialize.
     ''' </summary>
-    Private Sub ar_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
+    Private Sub arpl5_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 10:     On Error GoTo ErrorLabel
 100:    arDruka.arSetAinava(Me)
 9000:   Exit Sub

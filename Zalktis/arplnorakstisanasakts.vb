@@ -1007,7 +1007,7 @@ Public Class arplnorakstisanasakts
     ''' shows them, with no formatting or checks here. Only the company details come from
     ''' GetAtslega.
     ''' </summary>
-    Private Sub arplnorakstīšanasakts_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arplnorakstisanasakts_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Err_
 
 116:    Label3.Text = Zalktis_Citi.Dažādi.ZalktisVersija
@@ -1048,7 +1048,7 @@ Err_:
     ''' records, so the zero-height Detail prints nothing. The header and footer then print once,
     ''' giving a single page.
     ''' </summary>
-    Private Sub arplnorakstīšanasakts_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arplnorakstisanasakts_FetchData(sender As Object, eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo Err_
 30:     eArgs.EOF = True
 
@@ -1066,7 +1066,7 @@ Err_:
     ''' Runs when the report starts, after InitializeComponent has built the layout. Whatever
     ''' arSetPortrets sets on the report therefore applies over the designer values.
     ''' </summary>
-    Private Sub arpl1_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arplnorakstisanasakts_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Err_
 
 100:    Zalktis_Citi.arDruka.arSetPortrets(Me)

@@ -15,7 +15,7 @@ Public Class arplsanemsanasakts
     ''' Every value comes from the controls of frmPLsanemsanasakts, so that form must be filled
     ''' before the report runs.
     ''' </summary>
-    Private Sub arplnorakstīšanasakts_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
+    Private Sub arplsanemsanasakts_DataInitialize(sender As Object, e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo Err_
 
 116:    Label3.Text = ZalktisVersija()
@@ -68,7 +68,7 @@ Err_:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub arpl1_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+    Private Sub arplsanemsanasakts_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
 10:     On Error GoTo Err_
 
 100:    arSetPortrets(Me)

@@ -17,7 +17,7 @@ Public Class arprecusaraksts
     ''' Fields must be registered here before FetchData assigns them, with names matching each
     ''' control's DataField. An error in the header lines above skips these registrations.
     ''' </summary>
-    Private Sub arhrono_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub arprecusaraksts_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
 
 10:     On Error GoTo ErrorExit
 
@@ -59,7 +59,7 @@ ErrorExit:
     ''' lo reaches 3; an empty grid ends the report at once. Cell keys must match the registered
     ''' field names.
     ''' </summary>
-    Private Sub arhrono_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
+    Private Sub arprecusaraksts_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 10:     On Error GoTo ErrorExit
 20:
 30:     eArgs.EOF = False

@@ -6,7 +6,7 @@ Public Class arreceptesjauns
     ''' Field names "1" to "4" must match the detail text boxes' DataField and the grid column keys
     ''' read in FetchData. The date prints as year, the literal ".gada", day, then the month text.
     ''' </summary>
-    Private Sub argrama_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
+    Private Sub arreceptesjauns_DataInitialize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DataInitialize
 10:     On Error GoTo ErrorHandler
 
         '---------------------------------------
@@ -53,7 +53,7 @@ ErrorHandler:
     ''' in the footer instead. n keeps its value between calls and moves one row per fetch. With 6
     ''' grid rows, rows 3, 4 and 5 print, then EOF ends the detail.
     ''' </summary>
-    Private Sub argrama_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub arreceptesjauns_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 20:     Static n As Integer = 3
 

@@ -51,7 +51,7 @@ ErrorHandler:
     ''' Returns one row per call. When the rows run out, it closes the reader and disposes the
     ''' command before setting EOF, so each report instance can run only once.
     ''' </summary>
-    Private Sub arklientapgr2_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub arsasaite_FetchData(sender As Object, eArgs As FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo ErrorHandler
 30:     eArgs.EOF = False
 

@@ -11,7 +11,7 @@ Public Class arVirsgramata
     ''' DataField of the detail and footer text boxes. The footer grand totals sum fields "3" to
     ''' "8".
     ''' </summary>
-    Private Sub arvirsgr_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub arVirsgramata_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
 10:     On Error GoTo ErrorHandler
 130:    Label9.Text = Zalktis_DB.DatuIegūšana.GetAtslega("Company")
 140:    Label10.Text = Zalktis_DB.DatuIegūšana.GetAtslega("NMR")
@@ -35,7 +35,7 @@ ErrorHandler:
     ''' Stops once nk passes the last grid row. With 10 rows, rows 0 to 9 print and EOF is set at nk
     ''' = 10.
     ''' </summary>
-    Private Sub arvirsgr_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
+    Private Sub arVirsgramata_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles MyBase.FetchData
 10:     On Error GoTo ErrorHandler
 20:
 30:     eArgs.EOF = False
@@ -60,7 +60,7 @@ ErrorHandler:
 9060:   eArgs.EOF = True
     End Sub
 
-    Private Sub arvirsgr_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
+    Private Sub arVirsgramata_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 10:     On Error GoTo ErrorHandler
         arDruka.arSetPortrets(Me)
 9000:   Exit Sub
