@@ -380,7 +380,7 @@ Kļūda:
 	''' The rate is read again on every activation, so a rate entered in frmValuta shows up when the
 	''' user returns to this form.
 	''' </summary>
-	Private Sub frmAtlikj_Activated(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Activated
+	Private Sub FrmSakumaatlikjauns_Activated(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Activated
 
 10:		On Error GoTo Kļūda
 
@@ -403,7 +403,7 @@ Kļūda:
 	''' filled when the amount handler runs. The grid column keys "1" and "2" are column indexes 0
 	''' and 1.
 	''' </summary>
-	Private Sub frmAtlikj_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Load
+	Private Sub FrmSakumaatlikjauns_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Load
 		Dim rsa As DataTable
 		Dim rwa As DataRow
 		Dim xDrop As iGDropDownList

@@ -47,7 +47,7 @@ Errorhandler:
     ''' Reloads the whole recipe list each time the form is activated, so changes made in
     ''' frmreceptesjauns show on return. It is also called directly after a delete or copy.
     ''' </summary>
-    Private Sub frmrcp_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
+    Private Sub Frmreceptes_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
 10:     On Error GoTo Errorhandler
 
 25:     Dim komanda_Recepšu_saraksts As OleDb.OleDbCommand = New OleDb.OleDbCommand("", DBcnn)
@@ -92,7 +92,7 @@ Errorhandler:
     ''' hidden ID), while index 1 is "Nr.". Keep this offset in mind when addressing cells by key or
     ''' by number.
     ''' </summary>
-    Private Sub frmrcp_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
+    Private Sub Frmreceptes_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
 10:     On Error GoTo Errorhandler
 
 
@@ -193,7 +193,7 @@ Errorhandler:
 150:    If MessageBox.Show("Vai izdzēst recepti ar Nr. " & "'" & CStr(iGrid1.Cells(iGrid1.CurRow.Index(), 1).Value) & "' no saraksta", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 160:        SQLizpilde("DELETE FROM Rcp WHERE RcpSarakstsID = " & CStr(iGrid1.Cells(iGrid1.CurRow.Index(), "1").Value), Me.Name)
 170:        SQLizpilde("DELETE FROM RcpSaraksts WHERE RcpSarakstsID = " & CStr(iGrid1.Cells(iGrid1.CurRow.Index(), "1").Value), Me.Name)
-180:        Call frmrcp_Activated(Me, New System.EventArgs())
+180:        Call Frmreceptes_Activated(Me, New System.EventArgs())
 200:    End If
 
 
@@ -233,7 +233,7 @@ Errorhandler:
 260:        Next
 270:        RcpInfo.Clear()
 
-580:        Call frmrcp_Activated(Me, New System.EventArgs())
+580:        Call Frmreceptes_Activated(Me, New System.EventArgs())
 600:    End If
 
 

@@ -258,7 +258,7 @@ ErrorHandler:
     ''' Stores the three entries, trimmed, under fixed keys so they are remembered on close. The
     ''' key names must stay as they are for the stored values to be found again.
     ''' </summary>
-    Private Sub frmpvn07_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub VatReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 10:         On Error GoTo ErrorHandler
 

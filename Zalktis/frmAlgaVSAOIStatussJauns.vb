@@ -20,7 +20,7 @@ Err_:
     End Sub
     Dim JaunaStatusaIevade As Boolean = False
 
-    Private Sub frmCitasIzmaksasJauns_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmAlgaVSAOIStatussJauns_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 10:       On Error GoTo Err_
         Dim g As OleDb.OleDbDataReader = Nothing
         AlgaVSAOIStatussID = frmdarbinieks.IGridVSAOIStatuss.Tag
@@ -83,7 +83,7 @@ Err_:
 9999:   Exit Sub
 Err_:
         If g IsNot Nothing AndAlso Not g.IsClosed Then g.Close()
-10020:  Zalktis_Citi.ErrorSystem.Kluda(Me.Name, NameOf(frmCitasIzmaksasJauns_Load), Erl(), Err.Number, Err.Source, Err.Description)
+10020:  Zalktis_Citi.ErrorSystem.Kluda(Me.Name, NameOf(frmAlgaVSAOIStatussJauns_Load), Erl(), Err.Number, Err.Source, Err.Description)
 10030:  Err.Clear()
     End Sub
 

@@ -40,7 +40,7 @@ Public Class frmDBUsers
         End Try
     End Sub
 
-    Private Sub frmDBLietotaji1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDBUsers_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             With IGrid1
                 ' These column keys are used as cell names in Sarakstuaizpilde and in every button
@@ -86,7 +86,7 @@ Public Class frmDBUsers
 
             ParaditF(frmDBUserDetails)
             ' Mono raises no Activated here when the details window closes, so the list is filled then, if still open.
-            AddHandler frmDBUserDetails.FormClosed, Sub() If Not IsDisposed Then frmDBLietotaji_Activated(Me, EventArgs.Empty)
+            AddHandler frmDBUserDetails.FormClosed, Sub() If Not IsDisposed Then frmDBUsers_Activated(Me, EventArgs.Empty)
 
         Catch ex As Exception
             ErrorSystem.KludaEx("Button1_Click", ex)
@@ -193,7 +193,7 @@ Public Class frmDBUsers
     ''' Refills on every activation, so changes made in other windows show up when this form regains
     ''' focus, and when frmDBUserDetails closes (Button1_Click).
     ''' </summary>
-    Private Sub frmDBLietotaji_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmDBUsers_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try
             Sarakstuaizpilde()
         Catch ex As Exception

@@ -130,7 +130,7 @@ Public Class frmDatuImportsNoCostPocket
 
     End Sub
 
-    Private Sub frmDatuImports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoCostPocket_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
         Catch ex As Exception
             Zalktis_Citi.ErrorSystem.KludaEx("frmDatuImportsNoCostPocket:Load", ex)

@@ -151,7 +151,7 @@ Button1_Error:
     ''' <summary>
     ''' The grid is read-only, so every value comes from the imported file.
     ''' </summary>
-    Private Sub frmDazaduDatuImportsEksports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoDAIS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 10:     On Error GoTo frmDazaduDatuImportsEksports_Error
 20:
 30:

@@ -275,7 +275,7 @@ Kluda:
     ''' The column keys created here are the names that the readers and the save code look cells up
     ''' by. Cena stays hidden until the save fills it in.
     ''' </summary>
-    Private Sub frmDažāduDatuImportsEksports_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoEdiSoft_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo Kluda
 100:    IGrid1.Cols.Add("PNR", "Pasūt.Nr.")
 110:    IGrid1.Cols.Add("PDatums", "Pasūt.Datums")

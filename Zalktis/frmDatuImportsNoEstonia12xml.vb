@@ -102,7 +102,7 @@ Public Class frmDatuImportsNoEstonia12xml
         End Try
     End Sub
 
-    Private Sub frmDatuImports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoEstonia12xml_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             DataGridView1.ReadOnly = True

@@ -80,7 +80,7 @@ Public Class frmDatuImportsNoPayTaq
 
     End Sub
 
-    Private Sub frmDatuImports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoPayTaq_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 

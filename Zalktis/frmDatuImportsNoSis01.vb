@@ -9,7 +9,7 @@ Public Class frmDatuImportsNoSis01
     ''' Builds the grid columns at runtime; later code looks every cell up by these column names, so
     ''' renaming one here means renaming it everywhere.
     ''' </summary>
-    Private Sub frmDatuImports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoSis01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dgv.Rows.Clear()
             Dgv.Columns.Add("Datums", "Datums")

@@ -15,7 +15,7 @@ Public Class frmDatuImportsNoSis02
         Me.InitializeComponent()
     End Sub
 
-    Private Sub frmDatuImports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoSis02_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             Dgv.Rows.Clear()

@@ -270,7 +270,7 @@ Public Class frmDatuImportsNoUniFiedPost
     End Sub
 
 
-    Private Sub frmDatuImports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoUniFiedPost_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
         Catch ex As Exception
             Zalktis.Zalktis_Citi.ErrorSystem.KludaEx("frmDatuImportsNoUnifiedPost:frmDatuImports_Load", ex)

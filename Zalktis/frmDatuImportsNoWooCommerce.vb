@@ -93,7 +93,7 @@ Public Class frmDatuImportsNoWooCommerce
 
     End Sub
 
-    Private Sub frmDatuImports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDatuImportsNoWooCommerce_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
 

@@ -200,7 +200,7 @@ ErrorHandler:
     ''' The column keys "1" to "10" are how the other methods address cells. ID is added first, so
     ''' sorting on column 0 in Button2_Click sorts by ID.
     ''' </summary>
-    Private Sub frmDažāduDatuImportsEksports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDazaduDatuImportsEksports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 10:     On Error GoTo ErrorHandler
 

@@ -249,7 +249,7 @@ Kluda:
     ''' addresses cells both by key and by index, so the order of these Adds must stay as it is. In
     ''' indexes 6 to 21 the format shows zero as a blank cell.
     ''' </summary>
-    Private Sub frmpar14_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMUzurnals_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Dim X As Integer
 

@@ -276,7 +276,7 @@ ErrorHandler:
     ''' amounts. The format shows zero as a blank cell and negatives with a minus sign. Column 17 is
     ''' the income total and column 23 the expense total.
     ''' </summary>
-    Private Sub frmpar14_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSaimnZurnals_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         'Kad forma ielādējas
         '------------------------------------------------------------------------------------------------------------
 10:     On Error GoTo ErrorHandler

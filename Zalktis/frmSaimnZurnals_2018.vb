@@ -274,7 +274,7 @@ ErrorHandler:
     ''' index. Inserting or reordering a column shifts every index-based loop, including the
     ''' highlights at indexes 17 and 26, which are the two KOPĀ columns with keys "17" and "23".
     ''' </summary>
-    Private Sub frmpar14_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSaimnZurnals_2018_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
 21:
 30:     IGrid1.Rows.Clear()

@@ -294,7 +294,7 @@ Errors:
     Cursor = Cursors.Default
     Err.Raise(Err.Number, Err.Source, Err.Description)
   End Function
-  Private Sub frmpar14_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+  Private Sub frmSaimnZurnals_2022_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
     Dim iCol As Integer
     Dim i As Integer
     Dim k As Integer

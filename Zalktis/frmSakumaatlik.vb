@@ -15,7 +15,7 @@ Friend Class frmSakumaatlik
 
 	''' <summary>
 	''' Reloads the grid and totals from all Tips = 100 postings. Cells are written by index, so the
-	''' columns built in frmAtlik_Load must already exist. Column 0 holds HronoID, which the reverse
+	''' columns built in frmSakumaatlik_Load must already exist. Column 0 holds HronoID, which the reverse
 	''' and edit buttons read.
 	''' </summary>
 	Private Sub Atlikapr()
@@ -214,7 +214,7 @@ ErrorHandler:
 	''' Refreshes on every activation, so changes made in FrmSakumaatlikjauns show once focus
 	''' returns.
 	''' </summary>
-	Private Sub frmAtlik_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+	Private Sub frmSakumaatlik_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 10:		On Error GoTo ErrorHandler
 
 20:		Call Atlikapr()
@@ -225,7 +225,7 @@ ErrorHandler:
 250:	Call Zalktis_Citi.ErrorSystem.Kluda(Me.Name, "Form_Activate", Erl(), Err.Number, Err.Source, Err.Description)
 	End Sub
 
-	Private Sub frmAtlik_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmSakumaatlik_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:		On Error GoTo ErrorHandler
 
 60:

@@ -152,7 +152,7 @@ Friend Class frmbiedribas_bilance_2022
     ''' Builds the fixed 38-row layout with zero amounts and sets the date to today. Row keys set
     ''' here are the only way the rest of the form finds a line.
     ''' </summary>
-    Private Sub frmbiedribas_ienizdp_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmbiedribas_bilance_2022_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim iecnum As Integer
         Try
             iecnum = 120

@@ -110,7 +110,7 @@ Friend Class frmbiedribas_ienizdp_2022
         End Try
     End Sub
 
-    Private Sub frmbiedribas_ienizdp_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub frmbiedribas_ienizdp_2022_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
         Dim v As Integer
         Try
             v = 130

@@ -28,7 +28,7 @@ Friend Class frmdokautonumuracija
     '-----------------------------------
     'Loads form and fills information
     '-----------------------------------
-    Private Sub frmauton_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmdokautonumuracija_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         ' Rows.Clear empties rows only, and the columns are added here. Column keys "1" to "6" are
         ' what every Cells(row, col) lookup here and in FormClosed relies on. Because they are
@@ -282,7 +282,7 @@ ErrorHandler:
     ''' stored as text as they are. Columns "3" to "5" go through Val: blank or non-numeric text
     ''' becomes 0, "12abc" becomes 12, and Val reads only "." as a decimal point, so "1,5" gives 1.
     ''' </summary>
-    Private Sub frmauton_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmdokautonumuracija_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Same key format as in Load: "04", "05" or "01" followed by the account number, also used
         ' as the settings infix.
         Dim i As String

@@ -115,7 +115,7 @@ ErrorHandler:
     ''' Items are written as "Konts - Nosaukums". Command1_Click gets the number back with Val, so
     ''' "2310 - Kase" gives 2310. If the item text changes, that lookup breaks.
     ''' </summary>
-    Private Sub frmkontm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmkontamaina_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
 
 

@@ -98,7 +98,7 @@ ErrorHandler:
 	''' <summary>
 	''' Only accounts with Sinan = 1 are offered, sorted by Konts.
 	''' </summary>
-	Private Sub frmkontm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmkontamaina2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 10:     On Error GoTo ErrorHandler
 

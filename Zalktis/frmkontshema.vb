@@ -58,7 +58,7 @@ ErrorHandler:
     ''' 16, 24, 26, 28, 30 and 38, so adding or removing a row shifts every later index in both
     ''' methods.
     ''' </summary>
-    Private Sub frmpzpar_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmkontshema_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
 
 11:     Cursor = Cursors.WaitCursor
@@ -446,7 +446,7 @@ ErrorHandler:
     ''' row 3 is saved under debpvn5, debpvn10 and debpvn12, and row 5 under debpvn18, debpvn21 and
     ''' debpvn22, but Load reads only debpvn5 and debpvn18.
     ''' </summary>
-    Private Sub frmpzpar_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmkontshema_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 10:     On Error GoTo ErrorHandler
 20:
 30:     DatuIevade.SetAtslega("frmpzpar-ienrek-debizdev", IGrid1.Cells(1, 1).Value)

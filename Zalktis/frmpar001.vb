@@ -160,7 +160,7 @@ Uzticamiekluda:
         Err.Clear()
     End Sub
 
-    Private Sub frmpar01_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmpar001_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:
         On Error GoTo Uzticamiekluda
 120:

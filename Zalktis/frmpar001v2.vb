@@ -174,7 +174,7 @@ ErrorHandler:
     ''' line code. Column 2 is never filled here. Both amount columns start at 0D, so Parekinat's
     ''' CDec calls have a number to convert before any data is fetched.
     ''' </summary>
-    Private Sub frmpar01_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmpar001v2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 10:     On Error GoTo ErrorHandler
 

@@ -124,7 +124,7 @@ Friend Class frmpar001v3
     ''' A failure while building rows is only logged, and it leaves the grid partly built for later
     ''' handlers that expect every key.
     ''' </summary>
-    Private Sub frmpar01_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub frmpar001v3_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
         Try
 
 120:        If WindowState = FormWindowState.Normal Then

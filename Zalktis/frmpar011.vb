@@ -129,7 +129,7 @@ ErrHandler:
     ''' any extra row would have no key and any missing row would make a key lookup fail. Each
     ''' amount starts as Decimal zero so Parekinat can add it before any fetch.
     ''' </summary>
-    Private Sub frmpar01_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmpar011_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrHandler
 
 120:    If Me.WindowState = FormWindowState.Normal Then

@@ -180,7 +180,7 @@ Err_Renamed:
     ''' so a zero amount shows as a dash. The period defaults to 1 January of the current year
     ''' through today.
     ''' </summary>
-    Private Sub frmpar01_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmpar011v2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 10:     On Error GoTo Err_Renamed
 

@@ -157,7 +157,7 @@ ErrorHandler:
     ''' "all" item at index 0 with ItemData -1, which Atlasebezdatuma reads as no filter. Real rows
     ''' follow, each with its table ID as ItemData.
     ''' </summary>
-    Private Sub frmplats_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmplatskaites_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
 
 31:     Using cmd As New OleDbCommand("", DBcnn)
@@ -260,7 +260,7 @@ ErrorHandler:
 
     ''' <summary>
     ''' Builds the filter part of a WHERE clause from the four combos. Index 0 of each combo carries
-    ''' ItemData -1 (set in frmplats_Load) and adds no condition. With all four on their first item,
+    ''' ItemData -1 (set in frmplatskaites_Load) and adds no condition. With all four on their first item,
     ''' the result is empty. Each condition starts with AND and ends with a space, so it can only
     ''' follow an existing WHERE condition. Because PLgrupa.PLgrupaID and PLsaraksts.PLsarakstsID
     ''' are qualified, the calling query must include both tables.

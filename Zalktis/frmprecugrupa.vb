@@ -34,7 +34,7 @@ Friend Class frmprecugrupa
 
 300:    Zalktis_DB.DatuIevade.AddPrece(jaunpreceid, jsaukums, "0", 1, "", "", "", Now, "", "", "", "", 0, 0D)
 
-560:    frmprgru_Activated(Me, New System.EventArgs())
+560:    frmprecugrupa_Activated(Me, New System.EventArgs())
 
 
 9999: Exit Sub
@@ -64,7 +64,7 @@ End Sub
 130:            MessageBox.Show("Šo preci vai pakalpojumu nevar izdzēst, jo ar to ir saistīti " & atbilde & " kontējumi.", "Neizpildāmā operācija", MessageBoxButtons.OK, MessageBoxIcon.Stop)
 140:        Else       
 160:         Zalktis_DB.Apkope.SQLizpilde("DELETE FROM Prece WHERE PreceID = '" & Replace(CType(IGrid1.Cells(IGrid1.CurRow.Index, 0).Value, String), "'", "''") & "'", Me.Name)
-180:            frmprgru_Activated(Me, New System.EventArgs())
+180:            frmprecugrupa_Activated(Me, New System.EventArgs())
 190:        End If
 200:    End If
 210:    saraksts1.Dispose()
@@ -92,7 +92,7 @@ ErrorHandler:
         End If
 
 200:    Zalktis_DB.Apkope.SQLizpilde("UPDATE Prece SET Nosaukums = '" & Replace(jsaukums, "'", "''") & "' WHERE PreceID = '" & Replace(CType(IGrid1.Cells(IGrid1.CurRow.Index, 0).Value, String), "'", "''") & "'", Me.Name)
-210:    frmprgru_Activated(Me, New System.EventArgs())
+210:    frmprecugrupa_Activated(Me, New System.EventArgs())
 
 
 9999: Exit Sub
@@ -105,7 +105,7 @@ End Sub
 ''' Runs on every activation and is also called directly after each edit to reload the grid. It
 ''' lists only Prece rows with PakPreGru = 1, sorted by name.
 ''' </summary>
-Private Sub frmprgru_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
+Private Sub frmprecugrupa_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
 10: On Error GoTo ErrorHandler
 
 15:	Dim saraksts1 As New OleDb.OleDbCommand("", DBcnn)
@@ -148,7 +148,7 @@ End Sub
 ''' The columns are added once here, and the Activated handler fills them by index, so their order
 ''' must stay ID first, then name.
 ''' </summary>
-Private Sub frmprgru_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+Private Sub frmprecugrupa_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 10: On Error GoTo ErrorHandler
 
 20: If Me.WindowState = System.Windows.Forms.FormWindowState.Normal Then

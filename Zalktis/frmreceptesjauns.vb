@@ -63,7 +63,7 @@ ErrorHandler:
     ''' headers, row 1 is the finished product, and rows 3 onward are raw materials. The columns are
     ''' code, name (a dropdown of PreceID), unit and quantity.
     ''' </summary>
-    Private Sub frmrcpj_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub frmreceptesjauns_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 
 10:     On Error GoTo ErrorHandler
 

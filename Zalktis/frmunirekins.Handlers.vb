@@ -105,7 +105,7 @@ ErrorHandler:
     ''' Staff lists reload only when flagged. The exchange rate and the three text choice lists
     ''' refresh on every activation.
     ''' </summary>
-    Private Sub frmrekins_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmunirekins_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 10:     On Error GoTo ErrorHandler
 20:
 30:     Dim ID_StarpFormu_Pagajušais As Integer = -1

@@ -17,7 +17,7 @@ Partial Friend Class frmunirekins
     ''' Each reader must be closed before the next ExecuteReader on the same connection, or that
     ''' call fails.
     ''' </summary>
-    Private Sub frmrekins_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub frmunirekins_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 10:     On Error GoTo ErrorHandler
         Dim Lasitajs As System.Data.OleDb.OleDbDataReader = Nothing
 30:     hronoidentifikācija = -1
