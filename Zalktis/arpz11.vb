@@ -3,7 +3,7 @@ Partial Public Class arpz11
     ''' These field names must match the DataField values in the designer. The labels are filled
     ''' from Frmpz11, so that form must hold this document's values.
     ''' </summary>
-    Private Sub argrama_DataInitialize(ByVal sender As Object, _
+    Private Sub arpz11_DataInitialize(ByVal sender As Object, _
                                        ByVal e As System.EventArgs) _
                                        Handles Me.DataInitialize
 10:     On Error GoTo errproc
@@ -48,7 +48,7 @@ errproc:
     ''' = 3 EOF is set. Column "1" gives the name from its Text and the code from its Value. Nr is
     ''' lx + 1, so the first row prints as 1.
     ''' </summary>
-    Private Sub ActiveReport_FetchData(ByVal sender As Object, _
+    Private Sub arpz11_FetchData(ByVal sender As Object, _
                                   ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 10:     On Error GoTo errproc
 20:
