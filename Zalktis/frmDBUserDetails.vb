@@ -42,7 +42,7 @@ Public Class frmDBUserDetails
                 Exit Sub
             End If
             ' AddNewUser refuses an address another user already has, with its own message.
-            If LoginData.AddNewUser(EMail, Vards, Uzvards, SHA.GenerateSHA256String(TextBox4.Text.Trim()), ComboBox1.SelectedIndex) <> -1 Then
+            If LoginData.AddNewUser(EMail, Vards, Uzvards, SHA.GeneratePasswordHash(TextBox4.Text.Trim()), ComboBox1.SelectedIndex) <> -1 Then
                 ShowMessage(ZalktisVersija(), "Jauns lietotājs pievienots!", MsgButtons.OK, MsgIcons.Information, "")
                 Me.Close()
             End If

@@ -163,7 +163,7 @@ Public Class frmSplash
             ShowMessage(Dažādi.ZalktisVersija(), "Jūs ievadījāt ļoti īsu vārdu vai uzvārdu. Nepieciešams garāks!", MsgButtons.OK, MsgIcons.Warning, "")
             Return -1
         End If
-        Return LoginData.AddFirstAdminLietotajs(Email, Vards.Trim(), Uzvards.Trim(), SHA.GenerateSHA256String(Parole.Trim()))
+        Return LoginData.AddFirstAdminLietotajs(Email, Vards.Trim(), Uzvards.Trim(), SHA.GeneratePasswordHash(Parole.Trim()))
     End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, ToolStripButton1.Click

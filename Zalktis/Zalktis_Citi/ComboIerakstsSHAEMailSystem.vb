@@ -125,6 +125,24 @@ Namespace Zalktis_Citi
 
             Return builder.ToString()
         End Function
+        ' A password is kept as a salted PBKDF2 hash: "PBKDF2$salt$hash" in Base64.
+        Public Shared Function GeneratePasswordHash(ByVal parole As String) As String
+            Dim salt(15) As Byte
+            Using rng As New RNGCryptoServiceProvider()
+                rng.GetBytes(salt)
+            End Using
+            Using kdf As New Rfc2898DeriveBytes(parole, salt, 100000, HashAlgorithmName.SHA256)
+                Return "PBKDF2$" & Convert.ToBase64String(salt) & "$" & Convert.ToBase64String(kdf.GetBytes(32))
+            End Using
+        End Function
+        ' A hash stored before salting is the plain SHA-256 of the password.
+        Public Shared Function CheckPasswordHash(ByVal parole As String, ByVal hash As String) As Boolean
+            If hash Is Nothing OrElse Not hash.StartsWith("PBKDF2$") Then Return hash = GenerateSHA256String(parole)
+            Dim daļas As String() = hash.Split("$"c)
+            Using kdf As New Rfc2898DeriveBytes(parole, Convert.FromBase64String(daļas(1)), 100000, HashAlgorithmName.SHA256)
+                Return Convert.ToBase64String(kdf.GetBytes(32)) = daļas(2)
+            End Using
+        End Function
         Public Shared Function GenerateSHA512String(ByVal inputString As String) As String
             Dim hasher512 As SHA512 = SHA512.Create()
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(inputString)

@@ -106,7 +106,7 @@ Namespace Zalktis_DB
 
             Try
                 Dim HashDB As String = DAL.SelectScalar("CheckPSW; LietotajsID=" & LietotajsID.ToString, "SELECT Hash FROM lietotajs WHERE LomaID<>0 and LietotajsID=" & LietotajsID)
-                If HashDB = SHA.GenerateSHA256String(PSW) Then
+                If SHA.CheckPasswordHash(PSW, HashDB) Then
                     rez = True
                 End If
 
@@ -121,7 +121,6 @@ Namespace Zalktis_DB
             Return rez
         End Function
 
-        'mainīt vai uztaisīt jaunu SHA!!!
         Friend Shared Function UpdatePSW(LietotajsID As Integer, PSW As String) As Boolean
             UpdatePSW = Nothing
 
@@ -130,7 +129,7 @@ Namespace Zalktis_DB
             Dim rez As Boolean = False
             PSW = PSW.Trim
 
-            Dim hash As String = SHA.GenerateSHA256String(PSW)
+            Dim hash As String = SHA.GeneratePasswordHash(PSW)
 
             Try
 

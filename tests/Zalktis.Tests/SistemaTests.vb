@@ -112,7 +112,10 @@ Public Class SistemaTests
         Assert.False(LoginData.CheckPSW(ID, Parole))
         ' Every state of the user stays in its history, with who made the change.
         Assert.Equal(2, CInt(DAL.SelectScalar("tests", "SELECT Count(*) FROM LietotajsHistory WHERE LietotajsID = ?", {"@ID"}, {ID})))
-        Assert.Equal(ID, CInt(DAL.SelectScalar("tests", "SELECT ChangeByUserID FROM LietotajsHistory WHERE Hash = ?", {"@Hash"}, {Zalktis_Citi.SHA.GenerateSHA256String("Jauna123")})))
+        Dim hash = DAL.SelectScalar("tests", "SELECT Hash FROM Lietotajs WHERE LietotajsID = ?", {"@ID"}, {ID})
+        Assert.Equal(ID, CInt(DAL.SelectScalar("tests", "SELECT ChangeByUserID FROM LietotajsHistory WHERE Hash = ?", {"@Hash"}, {hash})))
+        ' The password is kept salted, not as its plain SHA-256.
+        Assert.NotEqual(Zalktis_Citi.SHA.GenerateSHA256String("Jauna123"), hash)
     End Sub
 
     <Fact>
