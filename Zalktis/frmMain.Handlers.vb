@@ -43,7 +43,7 @@ Partial Friend Class frmMain
 210:        If NZiņa <> String.Empty Then
 211:            SQL = New OleDbCommand(String.Empty, DBcnn)
 220:            SQL.CommandText = "Update Personal SET P = ? WHERE PersonalID = ?"
-            SQL.Parameters.AddWithValue("@P", NZiņa)
+            SQL.Parameters.AddWithValue("@P", SHA.GeneratePasswordHash(NZiņa))
             SQL.Parameters.AddWithValue("@PersonalID", Sistēmdati.LietID)
 
 221:            SQL.ExecuteNonQuery()
