@@ -1054,9 +1054,11 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
 
             public override Aggregates.Aggregate Combine(Aggregates.Aggregate agg1, ref Aggregates.Aggregate agg2)
             {
-                // An empty left side gives the right side unchanged.
+                // An empty side gives the other side unchanged.
                 if (agg1.VariantData.IsNull)
                     return agg2;
+                if (agg2.VariantData.IsNull)
+                    return agg1;
                 var fia1 = (Aggregates.Aggregate)agg1.VariantData.ToObject();
                 var fia2 = (Aggregates.Aggregate)agg2.VariantData.ToObject();
                 fia1.Combine(ref fia2);
