@@ -1061,7 +1061,7 @@ namespace GrapeCity.ActiveReports.Core.Data.DataEngine.Functions
                     return agg1;
                 var fia1 = (Aggregates.Aggregate)agg1.VariantData.ToObject();
                 var fia2 = (Aggregates.Aggregate)agg2.VariantData.ToObject();
-                fia1.Combine(ref fia2);
+                fia1 = fia1.Combine(ref fia2);
                 return new Aggregates.Aggregate(Aggregates.AggregateFunction.AggregateIf,
                     Variant.FromObject(fia1), 0);
             }
