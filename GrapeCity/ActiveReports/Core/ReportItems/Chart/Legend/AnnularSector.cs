@@ -215,7 +215,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
             // Calculate the vector of the point and the center.
             localVector = VectorFactory._buildVectorByTwoPoints(point1.x, point1.y, center.x, center.y);
-            direction = vector._scalar(vector._magnitude());
+            direction = vector._normalize();
             projection = direction._scalar(localVector.Dot(direction));
             dxdyPoint = GeometryFactory.buildPoint(projection.X + point1.x, projection.Y + point1.y);
 
