@@ -106,7 +106,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
          var plotRect = calcParams._plotLogicRect;
 
          //注意动态计算纵坐标轴偏移-》动态调整轴的刻度
-         if (_needLayoutAxisAgain(plotRect))
+         if (plotRect != null && _needLayoutAxisAgain(plotRect))
          {
             calcParams = layoutBuilder._layoutCoordinateSystem(context, rect, plot, this);
             plotRect = calcParams._plotLogicRect;
