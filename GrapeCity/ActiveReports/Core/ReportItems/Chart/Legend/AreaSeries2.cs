@@ -510,7 +510,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend {
             }
 
             xValues.Add(sx.Value);
-            yValues.Add(yvalues.upperY.Value);
+            yValues.Add(yvalues.upperY ?? double.NaN);
           }
 
           _mergeBaseLinesToSeries(yColumns, baseLines, xValues, yValues, baseLine);
