@@ -117,9 +117,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     return ValueScaleType.Categorical;
                 }
 
-                if (aggregatorModel._aggregate != Aggregate.None)
+                if (aggregatorModel._aggregate != null)
                 {
-                    return ValueScaleType.Categorical;
+                    return ValueScaleType.Numerical;
                 }
             }
 
