@@ -219,6 +219,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         public override void _refresh(IChartRenderer renderer)
         {
+            this._textBoundsGetter = null;
             if (text.Length <= 0)
             {
                 this._textSize = GeometryFactory.buildSize(0, 0);
