@@ -63,14 +63,14 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     var identifiers = new ItemIdentifierResolver(aggregated);
                     var result = parser.evaluate(expression, identifiers, null, scope);
 
+                    // set output as dataField as the property
+                    HashHelper._setPropertyValue(aggregated, aggregation.outputAs, ValueConverter2.ToObject(result));
+
                     if (dataField == null)
                     {
                         // first result's type is adopted as whole stream type
                         dataField = CreateOutputDataField(aggregated, aggregation.outputAs, dataSource);
                     }
-
-                    // set output as dataField as the property
-                    HashHelper._setPropertyValue(aggregated, aggregation.outputAs, ValueConverter2.ToObject(result));
                 }
 
                 if (dataSource._schema._getDataField(aggregation.outputAs) == null)
