@@ -79,6 +79,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     }
 
                     list.Add(pointView);
+                    continue;
                 }
 
                 var pointKey = DataPoint2._generateKey(valueDefinition, valuesName);
