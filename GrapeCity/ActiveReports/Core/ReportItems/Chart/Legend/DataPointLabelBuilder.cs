@@ -72,8 +72,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 											Chart._dataPointKeysMap._set(key, keyedViews);
 										}
 										ArrayExtensions.Append(keyedViews, new IPointView2[] { pointView });
+										continue;
 									}
-									// Empty points also pass through here; when no entry exists
+									// Only empty points pass through here; when no entry exists
 									// for their key, the new list is not stored in the map.
 									ChartValue pointKey = DataPoint2._generateKey(valuesName, label);
 									List<IPointView2> pointViews = Chart._dataPointKeysMap._get(pointKey);
