@@ -315,9 +315,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend {
       //
       OnApplySeriesStyle(style);
       //
-      ApplySelectedStyle(style, context);
-      //
       ApplyDefaultStyle(style, context);
+      //
+      ApplySelectedStyle(style, context);
     }
 
 
