@@ -16,7 +16,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             get
             {
                 return ArrayExtensions.Map<ICategoryValue, IAxisValue>(values, (IAxisValue value) => {
-                    if (!(value is ICategoryValuesHolder))
+                    if (!(value is ICategoryValue))
                     {
                         return null;
                     }
