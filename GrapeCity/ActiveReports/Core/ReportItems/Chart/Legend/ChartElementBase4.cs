@@ -15,6 +15,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         {
             _option = option;
             _pluginCollection = coordinateSystem._pluginCollection;
+            _coordinateSystemType = coordinateSystem._getType();
             axisViewBuilder = viewBuilder;
             _orientation = orientation;
         }
