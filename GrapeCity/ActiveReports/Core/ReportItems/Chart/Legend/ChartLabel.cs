@@ -192,7 +192,14 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 {
                     if (MathHelper.abs(_origin.x - GetCenterX()) < _offset)
                     {
-                        _angle = MathHelper.acos((_origin.x - GetCenterX()) / _offset);
+                        double angle = MathHelper.acos((_origin.x - GetCenterX()) / _offset);
+
+                        if (_angle > MathHelper.PI && _angle < HashHelper.TwoPi)
+                        {
+                            angle = HashHelper.TwoPi - angle;
+                        }
+
+                        _angle = angle;
                         previousY = _origin.y;
                         _origin.y = MathHelper.sin(_angle) * _offset.Value + GetCenterY();
                         rect.top += _origin.y - previousY;
