@@ -119,7 +119,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 							}
 							if (primaryDefinition != null)
 							{
-								ArrayExtensions.Append(coordinateSystem._axisDefinitions, primaryDefinition);
+								if (ArrayExtensions.indexOf(coordinateSystem._axisDefinitions, primaryDefinition) == -1)
+								{
+									ArrayExtensions.Append(coordinateSystem._axisDefinitions, primaryDefinition);
+								}
 								ArrayExtensions.Append(plot._axisOptions, primaryAxis);
 							}
 						}
@@ -132,7 +135,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 							}
 							if (secondaryDefinition != null)
 							{
-								ArrayExtensions.Append(coordinateSystem._axisDefinitions, secondaryDefinition);
+								if (ArrayExtensions.indexOf(coordinateSystem._axisDefinitions, secondaryDefinition) == -1)
+								{
+									ArrayExtensions.Append(coordinateSystem._axisDefinitions, secondaryDefinition);
+								}
 								ArrayExtensions.Append(plot._axisOptions, secondaryAxis);
 							}
 						}
