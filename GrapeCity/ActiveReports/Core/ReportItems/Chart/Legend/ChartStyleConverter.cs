@@ -405,6 +405,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 center.x = ArrayExtensions.Get(positions, EmbeddedArrays.GetInt(0)).offset;
             }
 
+            if (positions.Count <= EmbeddedArrays.GetInt(1))
+                return center;
             keyword = ArrayExtensions.Get(positions, EmbeddedArrays.GetInt(1)).keyword;
             if ((int)keyword == EmbeddedArrays.GetInt(14))
             {
