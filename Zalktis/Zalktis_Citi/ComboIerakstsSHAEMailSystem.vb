@@ -131,16 +131,17 @@ Namespace Zalktis_Citi
             Using rng As New RNGCryptoServiceProvider()
                 rng.GetBytes(salt)
             End Using
-            Using kdf As New Rfc2898DeriveBytes(parole, salt, 100000, HashAlgorithmName.SHA256)
-                Return "PBKDF2$" & Convert.ToBase64String(salt) & "$" & Convert.ToBase64String(kdf.GetBytes(32))
-            End Using
+            Return "PBKDF2$" & Convert.ToBase64String(salt) & "$" & PBKDF2(parole, salt)
         End Function
         ' A hash stored before salting is the plain SHA-256 of the password.
         Public Shared Function CheckPasswordHash(ByVal parole As String, ByVal hash As String) As Boolean
             If hash Is Nothing OrElse Not hash.StartsWith("PBKDF2$") Then Return hash = GenerateSHA256String(parole)
             Dim daļas As String() = hash.Split("$"c)
-            Using kdf As New Rfc2898DeriveBytes(parole, Convert.FromBase64String(daļas(1)), 100000, HashAlgorithmName.SHA256)
-                Return Convert.ToBase64String(kdf.GetBytes(32)) = daļas(2)
+            Return PBKDF2(parole, Convert.FromBase64String(daļas(1))) = daļas(2)
+        End Function
+        Private Shared Function PBKDF2(ByVal parole As String, ByVal salt As Byte()) As String
+            Using kdf As New Rfc2898DeriveBytes(parole, salt, 100000, HashAlgorithmName.SHA256)
+                Return Convert.ToBase64String(kdf.GetBytes(32))
             End Using
         End Function
         Public Shared Function GenerateSHA512String(ByVal inputString As String) As String
