@@ -167,7 +167,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         private static GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.LinearGradientOption ParseLinearGradient(System.String value, GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.IJsonConversionConfig context)
         {
-            GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.MatchResult linearGradientArray = GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.StringUtil.match(value, new GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.JsRegExp(@"(.*?)(repeating-)?linear-gradient\(([^)]*)\)", ""));
+            GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.MatchResult linearGradientArray = GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.StringUtil.match(value, new GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.JsRegExp(@"(repeating-)?linear-gradient\(([^)]*)\)", ""));
             if (linearGradientArray == null)
             {
                 return null;
