@@ -360,7 +360,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.ArrayExtensions.Set<System.String>(list, 0, item);
             }
 
-            if (GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.StringUtil.slice(GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.ArrayExtensions.Get<System.String>(list, 0), 0, 2) == "to")
+            if (GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.StringUtil.slice(GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.ArrayExtensions.Get<System.String>(list, 0), 0, 2) == "To")
             {
                 System.Int32? sideOrCorner = GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.EnumHelper._toEnumValueOrNull(GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend.ArrayExtensions.Get<System.String>(list, 0), typeof(GrapeCity.DataVisualization.Options.GradientSideOrCorner));
                 if (sideOrCorner == null)
