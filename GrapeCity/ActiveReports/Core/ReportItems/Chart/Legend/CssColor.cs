@@ -95,7 +95,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 return "#" + StringUtil.slice(NumberExtensions.toString(0x1000000 +
                     ((int)Red << 16) +
                     ((int)_green << 8) +
-                    Blue, 16), 1);
+                    (int)Blue, 16), 1);
             }
 
             return HashHelper._format("rgba({0}, {1}, {2}, {3})", Red, _green, Blue, alpha / 255);
