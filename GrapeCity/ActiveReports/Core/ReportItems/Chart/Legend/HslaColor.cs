@@ -36,7 +36,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend {
     }
     public override System.String _toCss() {
       Double a = MathHelper.round(this._alpha * 100);
-      if(a > 0.99) {
+      if(a > 99) {
         return HashHelper._format("hsl({0}, {1}%, {2}%)", new object[] { this.Hue, MathHelper.round(this._saturation * 100), MathHelper.round(this._lightness * 100) });
       }
       return HashHelper._format("hsla({0}, {1}%, {2}%, {3})", new object[] { this.Hue, MathHelper.round(this._saturation * 100), MathHelper.round(this._lightness * 100), a / 100 });
