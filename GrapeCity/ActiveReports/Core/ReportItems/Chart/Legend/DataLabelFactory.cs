@@ -9,7 +9,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
     public static IJunctionSource _build(ITextContent content, AnnotationOption option, IStyle2 style)
     {
       System.Nullable<GrapeCity.DataVisualization.Options.DataLabelShapeType> shape = option.shape;
-      if (shape.GetValueOrDefault() == GrapeCity.DataVisualization.Options.DataLabelShapeType.None && shape.HasValue)
+      if (shape.GetValueOrDefault() == (GrapeCity.DataVisualization.Options.DataLabelShapeType)EmbeddedArrays.GetInt(0) && shape.HasValue)
       {
         BubbleCalloutShape bubble = new BubbleCalloutShape(content.Text)
         {
