@@ -637,7 +637,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                             }
                             else
                             {
-                                IPoint2 fp = GetPolarPoint(iRadius, _getStartAngle()); IPoint2 sp = GetPolarPoint(oRadius, _getStartAngle());
+                                IPoint2 fp = GetPolarPoint(iRadius, _getStartAngle() - Math.PI * 3 / 2); IPoint2 sp = GetPolarPoint(oRadius, _getStartAngle() - Math.PI * 3 / 2);
                                 return new List<ITrackerRenderable>() { new PolylineShape2(a, fp, sp, donutShape) };
                             }
                         }
