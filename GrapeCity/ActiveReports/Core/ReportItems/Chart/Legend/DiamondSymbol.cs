@@ -44,8 +44,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             var points = new List<IPoint2>();
             ArrayExtensions.Append(points, new IPoint2[] { GeometryFactory.buildPoint(boundingRect.center.x, boundingRect.center.y + boundingRect.height * 0.5) });
             ArrayExtensions.Append(points, new IPoint2[] { GeometryFactory.buildPoint(boundingRect.center.x - boundingRect.width * 0.5, boundingRect.center.y) });
-            ArrayExtensions.Append(points, new IPoint2[] { GeometryFactory.buildPoint(boundingRect.center.x + boundingRect.width * 0.5, boundingRect.center.y) });
             ArrayExtensions.Append(points, new IPoint2[] { GeometryFactory.buildPoint(boundingRect.center.x, boundingRect.center.y - boundingRect.height * 0.5) });
+            ArrayExtensions.Append(points, new IPoint2[] { GeometryFactory.buildPoint(boundingRect.center.x + boundingRect.width * 0.5, boundingRect.center.y) });
 
             var diamond = new PolygonShape3(points);
 
