@@ -197,7 +197,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 g = _itemizedLegendView()._legendListView()._groupMaxWidth();
                 if (g.HasValue)
                 {
-                    c = MathHelper.min(new double?[] { d, b.width });
+                    c = MathHelper.min(new double?[] { g, b.width });
                 }
                 else
                 {
