@@ -514,7 +514,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 if(groupMaxWidth.HasValue)
                 {
                     double?[] widths=new double?[EmbeddedArrays.GetInt(2)];
-                    widths[EmbeddedArrays.GetInt(0)]=groupWidth;
+                    widths[EmbeddedArrays.GetInt(0)]=groupMaxWidth;
                     widths[EmbeddedArrays.GetInt(1)]=measureSize.width;
                     width=MathHelper.min(widths);
                 }
