@@ -123,7 +123,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       }
 
       renderer.beginTransform();
-      double strokeWidth = (double)renderer.strokeWidth;
+      double strokeWidth = (double)this.GetBackgroundStyle().strokeWidth;
       IRectangle backgroundRect = GeometryFactory.buildRectangle(strokeWidth, strokeWidth, this.innerSize.width, this.innerSize.height);
       StyleBuilder._applyAllStyle(renderer, this.GetBackgroundStyle());
       renderer.drawRect(backgroundRect.left, backgroundRect.top, backgroundRect.width, backgroundRect.height, null, null);
