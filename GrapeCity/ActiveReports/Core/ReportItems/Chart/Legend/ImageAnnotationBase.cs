@@ -95,8 +95,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         protected override void UpdateLayout()
         {
             var def = this.GetOption();
-            _innerHeight = def.height;
-            _innerWidth = def.width;
+            _innerHeight = _getHeight();
+            _innerWidth = _getWidth();
             var annotationImagePath = this._positionImageAnnotation();
             annotationImagePath.imageWidth = _innerWidth;
             annotationImagePath.imageHeight = _innerHeight;
