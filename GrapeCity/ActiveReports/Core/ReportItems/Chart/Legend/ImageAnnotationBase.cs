@@ -97,10 +97,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             var def = this.GetOption();
             _innerHeight = _getHeight();
             _innerWidth = _getWidth();
+            AnnotationLayoutHelper._layout(this);
             var annotationImagePath = this._positionImageAnnotation();
             annotationImagePath.imageWidth = _innerWidth;
             annotationImagePath.imageHeight = _innerHeight;
-            AnnotationLayoutHelper._layout(this);
         }
         #endregion
 
