@@ -337,7 +337,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
 			if (NumberUtil.TypeOf(a) != NumberUtil.TypeOf(b))
 			{
-				return -1;
+				return StringUtil.localeCompare(NumberUtil.TypeOf(a), NumberUtil.TypeOf(b));
 			}
 
 			return _valueTypeOrder(a) - _valueTypeOrder(b);
