@@ -186,7 +186,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend {
     internal class CartesianPolygonalDefinition : ChartElementBase3 {
         public const string _type = "CartesianPolygonal";
 
-        public CartesianPolygonalDefinition(ICoordinateLayoutDefinition area, HAlign? alignX, VAlign? alignY) : base(area, _type, alignX, alignY, PolarViewBuilder._viewBuilder) { }
+        public CartesianPolygonalDefinition(ICoordinateLayoutDefinition area, HAlign? alignX, VAlign? alignY) : base(area, _type, alignX, alignY, CartesianPolygonalViewBuilder._viewBuilder) { }
     }
     internal class CartesianPolygonalPlugin : ICoordinateSystemDefinitionBuilder, IInterfaceQueryable, IPluginInfo
     {
