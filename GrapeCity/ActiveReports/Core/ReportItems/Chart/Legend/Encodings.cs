@@ -95,8 +95,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
     internal class NumericRangeEncoding : RangeEncodingBase, IRangeFieldEncoding, IFilterableEncoding, IIdentifiedEncoding, EncodingDefinition
     {
         public NumericRangeEncoding(
-            ITypedDataFieldDefinition<IDateDataField> lowerFieldDefinition,
-            ITypedDataFieldDefinition<IDateDataField> upperFieldDefinition,
+            ITypedDataFieldDefinition<IDataField2> lowerFieldDefinition,
+            ITypedDataFieldDefinition<IDataField2> upperFieldDefinition,
             GrapeCity.DataVisualization.Options.Aggregate? aggregate,
             bool excludeNulls,
             IFilterDefinition filterDefinition)
@@ -108,8 +108,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
     internal class DateRangeEncoding : RangeEncodingBase, IRangeFieldEncoding, IFilterableEncoding, IIdentifiedEncoding, EncodingDefinition
     {
         public DateRangeEncoding(
-            ITypedDataFieldDefinition<IDataField2> lowerFieldDefinition,
-            ITypedDataFieldDefinition<IDataField2> upperFieldDefinition,
+            ITypedDataFieldDefinition<IDateDataField> lowerFieldDefinition,
+            ITypedDataFieldDefinition<IDateDataField> upperFieldDefinition,
             GrapeCity.DataVisualization.Options.Aggregate? aggregate,
             bool excludeNulls,
             IFilterDefinition filterDefinition)
