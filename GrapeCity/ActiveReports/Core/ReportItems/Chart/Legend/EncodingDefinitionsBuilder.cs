@@ -300,7 +300,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                                 ._defaultFilterDefinitionBuilder._buildFilterDefinition(a.filter, b);
                 }
 
-                return new DateRangeEncoding(
+                return new NumericRangeEncoding(
                     lowerDataFieldDefinition,
                     upperDataFieldDefinition,
                     a.aggregate,
@@ -327,7 +327,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                                 ._defaultFilterDefinitionBuilder._buildFilterDefinition(a.filter, b);
                 }
 
-                return new NumericRangeEncoding(
+                return new DateRangeEncoding(
                     lowerDataFieldDefinition,
                     upperDataFieldDefinition,
                     a.aggregate,
