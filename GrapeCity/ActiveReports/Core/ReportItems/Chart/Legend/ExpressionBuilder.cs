@@ -24,15 +24,19 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         private string ReplaceFieldReferences(string expression)
         {
             string str = expression;
+            List<string> replaced = new List<string>();
             JsRegExp fieldPattern = new JsRegExp(ResourceStrings.LookupString("", 57893), "g");
             MatchResult match;
-            while ((match = fieldPattern.Exec(str)) != null)
+            while ((match = fieldPattern.Exec(expression)) != null)
             {
                 string field = ArrayExtensions.Get<string>((List<string>)match, 0);
+                if (replaced.Contains(field))
+                    continue;
+                replaced.Add(field);
                 if (new JsRegExp(ResourceStrings.LookupString("", 58008), "").Test(field))
-                    str = StringUtil.replace(expression, field, "_dataContext.$" + StringUtil.substring(field, 1));
+                    str = StringUtil.replace(str, field, "_dataContext.$" + StringUtil.substring(field, 1));
                 else
-                    str = StringUtil.replace(expression, field, "_dataContext[\"" + field);
+                    str = StringUtil.replace(str, field, "_dataContext[\"" + field);
             }
             return str;
         }
