@@ -9,7 +9,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
     public ExpressionFilter(string condition)
     {
-      this.condition = new TextImpl(condition);
+      this.condition = new ExpressionEvaluator3(condition);
     }
 
     public override List<T> _filter(List<T> inputs)
