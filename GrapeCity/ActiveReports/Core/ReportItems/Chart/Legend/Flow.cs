@@ -156,7 +156,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 return 0;
             }
 
-            return weight.Value;
+            return weight ?? 0;
         }
 
         public string _getDefaultFormat(IExpressionSyntax corePart)
