@@ -288,7 +288,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                     o = new System.Nullable<double>(1.0);
                 }
                 double z = (o * j - k * n).Value / (n - 1.0);
-                m = ((k - o * j) * 2.0 + (k + z) * l).Value;
+                m = ((k - o * j) * 0.5 + (k + z) * l).Value;
             }
             if (!e.HasValue)
             {
