@@ -299,13 +299,13 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             }
             if (a.HasValue)
             {
-                f.Minimum = e + m - k * a * 2.0;
-                f.Maximum = e + m + k * a * 2.0;
+                f.Minimum = e + m - k * a * 0.5;
+                f.Maximum = e + m + k * a * 0.5;
             }
             else
             {
-                f.Minimum = e + m - k * 2.0;
-                f.Maximum = e + m + k * 2.0;
+                f.Minimum = e + m - k * 0.5;
+                f.Maximum = e + m + k * 0.5;
             }
             return f;
         }
