@@ -263,7 +263,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             c = GetCartesianGroupView();
             d = c._getCartesianPlotView() as BarPlotView;
             e = c._getXScaleValue(this);
-            f = new AxisRange(new System.Nullable<double>(2.0), new System.Nullable<double>(2.0));
+            f = new AxisRange(new System.Nullable<double>(double.NaN), new System.Nullable<double>(double.NaN));
             g = _getCartesianSeriesView() as CartesianSeriesView;
             h = g._getCluster();
             i = BarClusterTracker._barExtension(d._cartesianCoordinateSystemView());
