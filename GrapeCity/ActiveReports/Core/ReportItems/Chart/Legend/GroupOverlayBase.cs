@@ -33,8 +33,6 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
                 var arh_annotationOverlayItemView = CreateOverlayItem (arl_anchor, arc_groupView);
                 _getAnnotationOverlayItemViews ().Add (arh_annotationOverlayItemView);
-
-                return;
             }
         }
 
