@@ -60,12 +60,12 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         if (pendingItems.Count <= 0)
         {
-          foreach (WaitCompletedHandler callback in waitCallbacks)
+          List<WaitCompletedHandler> callbacks = waitCallbacks;
+          waitCallbacks = new List<WaitCompletedHandler>();
+          foreach (WaitCompletedHandler callback in callbacks)
           {
             callback(this);
           }
-
-          waitCallbacks = new List<WaitCompletedHandler>();
         }
       });
     }
