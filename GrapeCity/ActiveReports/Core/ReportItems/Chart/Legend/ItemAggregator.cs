@@ -125,7 +125,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
                 if (own.Value is ScriptDate)
                 {
-                    if (other.Value is ScriptDate)
+                    if (other != null && other.Value is ScriptDate)
                     {
                         if (own.toString() == other.toString())
                         {
