@@ -61,6 +61,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 return false;
 
             var b = this.lastIndex;
+            if (b > a.Length)
+            {
+                this.lastIndex = 0;
+                return false;
+            }
             var c = b > 0 ? a.Substring(b) : a;
             var d = this.Match(c);
             if (@global)
