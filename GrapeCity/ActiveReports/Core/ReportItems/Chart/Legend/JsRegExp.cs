@@ -79,6 +79,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 return null;
             
             var b = this.lastIndex;
+            if (b > a.Length)
+            {
+                this.lastIndex = 0;
+                return null;
+            }
             var c = b > 0 ? a.Substring(b) : a;
             var d = this.Match(c);
             if (@global)
