@@ -140,7 +140,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.ChartSupport
             }
             else if (key == "i")
             {
-                return new List<string>() { "#019af3", "#a4错4", "#b5c59f", "#5e99c0", "#b19830", "#cb4a38" };
+                return new List<string>() { "#019af3", "#a4a4a4", "#b5c59f", "#5e99c0", "#b19830", "#cb4a38" };
             }
             else if (key == "j")
             {
