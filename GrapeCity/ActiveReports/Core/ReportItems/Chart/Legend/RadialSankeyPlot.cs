@@ -163,8 +163,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             {
                 nodeView._layout(renderer, context);
                 nodeView._setLocation(location.clone());
-                nodeView._getLocation()._radian += nodeView._getWidthInRadian() / EmbeddedArrays.GetDouble(24);
                 nodeView._setWidthInRadian(radianPerWeight * nodeView._weight());
+                nodeView._getLocation()._radian += nodeView._getWidthInRadian() / EmbeddedArrays.GetDouble(24);
                 nodeView._setHeightInRadius(nodeHeight);
                 location._radian += nodeView._getWidthInRadian() + gap;
             }
