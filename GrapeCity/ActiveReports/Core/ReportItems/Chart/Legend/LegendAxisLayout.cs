@@ -61,7 +61,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 				return;
 			}
 			distances = _calculate(ticks);
-            double minLen = distances[0].c();
+            double minLen = distances.Count > 0 ? distances[0].c() : 0;
 			int vertiacalIndex = 0;
 			for (int i = 1; i < distances.Count; i++)
 			{
@@ -74,11 +74,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			double offsetBase = ticks[0].value;
 
 			double valueRange = ticks[ticks.Count - 1].value - offsetBase;
-			double allLen = valueRange * distances[vertiacalIndex].b() / distances[vertiacalIndex].a();
+			double allLen = valueRange == 0 ? 0 : valueRange * distances[vertiacalIndex].b() / distances[vertiacalIndex].a();
 			double maxOfOtherSide = 0;
 			foreach (var tick in ticks)
 			{
-				tick.actualDistance = allLen * (tick.value - offsetBase) / valueRange;
+				tick.actualDistance = valueRange == 0 ? 0 : allLen * (tick.value - offsetBase) / valueRange;
 				maxOfOtherSide = MathHelper.huv(tick._maxSide(), maxOfOtherSide);
 			}
             maxOfOtherSide += BAR_TICK_SPACE;
