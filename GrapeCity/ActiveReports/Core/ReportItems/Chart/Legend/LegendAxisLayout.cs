@@ -61,20 +61,20 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 				return;
 			}
 			distances = _calculate(ticks);
-            double minLen = distances.Count > 0 ? distances[0].c() : 0;
+            double minLen = distances.Count > 0 ? distances[0].GetDensity() : 0;
 			int vertiacalIndex = 0;
 			for (int i = 1; i < distances.Count; i++)
 			{
-				if (minLen > distances[i].c())
+				if (minLen > distances[i].GetDensity())
 				{
-                    minLen = distances[i].c();
+                    minLen = distances[i].GetDensity();
 					vertiacalIndex = i;
 				}
 			}
 			double offsetBase = ticks[0].value;
 
 			double valueRange = ticks[ticks.Count - 1].value - offsetBase;
-			double allLen = valueRange == 0 ? 0 : valueRange * distances[vertiacalIndex].b() / distances[vertiacalIndex].a();
+			double allLen = valueRange == 0 ? 0 : valueRange * distances[vertiacalIndex].GetRequiredLength() / distances[vertiacalIndex].GetValueSpan();
 			double maxOfOtherSide = 0;
 			foreach (var tick in ticks)
 			{
