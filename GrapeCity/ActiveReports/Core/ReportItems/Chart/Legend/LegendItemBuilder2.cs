@@ -59,6 +59,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       List<ItemizedRangeLegendItem> items = BuildRanges(min, max);
       foreach (IPointView2 pointView in pointViews)
       {
+        if (!object.ReferenceEquals(pointView._getPlotDefinition(), plotDefinition))
+        {
+          continue;
+        }
         Nullable<double> value = GetAggregateValue(pointView, encoding);
         if (!value.HasValue || NumberUtil.isNaN(value))
         {
