@@ -28,7 +28,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         public void Push(LegendRow cell)
         {
-            this.height = cell._height();
+            this.height += cell._height();
             if (cell.width > this.width)
             {
                 this.width = cell.width;
