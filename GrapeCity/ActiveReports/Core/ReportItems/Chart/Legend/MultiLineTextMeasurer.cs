@@ -42,7 +42,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 									{
 										return cached.Metrics;
 									}
-									if (maxWidth == cached.Metrics.size.width || overflow == TextOverflow.Wrap)
+									if (maxWidth == cached.Metrics.size.width || (overflow != TextOverflow.Wrap && overflow != TextOverflow.Shrink))
 									{
 										return cached.Metrics;
 									}
