@@ -291,7 +291,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
     protected override ChartAxisView __n41ada064598cacdc267014e0(ICoordinateSystemView view)
     {
-      if (view is CoordinateSystemView2 && view._getDefinition()._getType() == "Bar")
+      if (view is CoordinateSystemView2 && view._getDefinition()._getType() == "VerticalParallelXy")
       {
         return view as ChartAxisView;
       }
