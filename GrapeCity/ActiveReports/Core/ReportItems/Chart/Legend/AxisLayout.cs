@@ -199,7 +199,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         {
             if (view is CoordinateSystemView2)
             {
-                if (view._getDefinition()._getType() == "cartesian_numeric")
+                if (view._getDefinition()._getType() == "HorizontalParallelXy")
                 {
                     return view as ChartAxisView;
                 }
