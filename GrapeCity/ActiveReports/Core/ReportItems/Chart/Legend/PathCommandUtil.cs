@@ -295,6 +295,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             double _angle_extent = GetVectorAngle(_rotated_vector, _opposite_vector);
             if (GetVectorCosine(_rotated_vector, _opposite_vector) <= -1D) _angle_extent = global::System.Math.PI;
             if (GetVectorCosine(_rotated_vector, _opposite_vector) >= 1D) _angle_extent = 0D;
+            if (sweepFlag == 0 && _angle_extent > 0D) _angle_extent -= 2D * global::System.Math.PI;
+            if (sweepFlag == 1 && _angle_extent < 0D) _angle_extent += 2D * global::System.Math.PI;
 
             //According to http://www.w3.org/TR/SVG/implnote.html#ArcOutOfRangeParameters
             //In canvas, we use a counterclockwise param to perform that operation
