@@ -84,8 +84,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
 		private ITransformMatrix BuildTransform(IRectangle source, IRectangle target, double? rotation)
 		{
-			var scaleX = target.width / source.width;
-			var scaleY = target.height / source.height;
+			var scaleX = source.width == 0 ? 1 : target.width / source.width;
+			var scaleY = source.height == 0 ? 1 : target.height / source.height;
 
 			var transform = new Matrix2D(null);
 
