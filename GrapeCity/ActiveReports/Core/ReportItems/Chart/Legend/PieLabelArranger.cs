@@ -48,7 +48,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 }
             }
 
-            double step = MathHelper.sqrt(maxSize.width * maxSize.width - maxSize.height * maxSize.height);
+            double step = MathHelper.sqrt(maxSize.width * maxSize.width + maxSize.height * maxSize.height);
             ArrangeThirdQuarter(thirdQuarter, step);
             ArrangeFirstQuarter(firstQuarter, step);
             ArrangeSecondQuarter(secondQuarter, step);
