@@ -114,7 +114,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             // resolve exact plot area background size
             double? strokeWidth = _getStyle().strokeWidth;
             if (!ColorBuilder._isTransparent(_getStyle().fill) || (strokeWidth.HasValue && strokeWidth.Value > 0))
-                baseRect = RectangleHelper._inflateRectangle(baseRect, -strokeWidth.Value, -strokeWidth.Value);
+                baseRect = RectangleHelper._inflateRectangle(baseRect, -strokeWidth.GetValueOrDefault(), -strokeWidth.GetValueOrDefault());
 
             var baseRegion = RegionBuilder.defaultRegionBuilder.buildRectangleRegion(baseRect.left, baseRect.top,
                 baseRect.width, baseRect.height);
