@@ -27,6 +27,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         public PointerLineAnnotation(double? width = null, double? endOffset = null)
 		{
+			if (width.HasValue) this.width = width.Value;
 			this.endOffset = endOffset;
 		}
 
