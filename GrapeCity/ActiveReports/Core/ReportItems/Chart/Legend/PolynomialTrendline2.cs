@@ -93,7 +93,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			var X = new List<List<double>>();
 			double? o = order;
 			double? interceptValue = intercept;
-			order = MathHelper.min(xs.Count - 1, order);
+			o = MathHelper.min(xs.Count - 1, o);
 
 			//correct some param
 			if (o is null || o < 1)
