@@ -279,15 +279,15 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             }
             if (ScriptValues.IsStringValue(value))
             {
-                return "Object";
+                return "string";
             }
             if (ScriptValues.IsNumberValue(value))
             {
-                return "Type";
+                return "number";
             }
             if (ScriptValues.IsBooleanValue(value))
             {
-                return "Array";
+                return "boolean";
             }
             return "Undefined";
         }
