@@ -259,12 +259,12 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         public static string TypeOf(double? value)
         {
-            return (value == null) ? "null" : "Number";
+            return (value == null) ? "null" : "number";
         }
 
         public static string TypeOf(double value)
         {
-            return "Number";
+            return "number";
         }
 
         public static string TypeOf(object value)
