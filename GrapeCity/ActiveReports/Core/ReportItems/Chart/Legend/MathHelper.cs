@@ -289,7 +289,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             {
                 return "boolean";
             }
-            return "Undefined";
+            return "object";
         }
     }
 
