@@ -251,7 +251,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             JsonElement? b)
         {
         	ValueOption? parsed;
-        	double value = _parseValueWithUnit(a, "pt");
+        	double value = _parseValueWithUnit(a, "px");
             if(!double.IsNaN(value) && (parsed = _pixelValueOption(value, b)) != null) return parsed;
             value = _parseValueWithUnit(a, "");
             if(!double.IsNaN(value) && (parsed = _pixelValueOption(value, b)) != null) return parsed;
