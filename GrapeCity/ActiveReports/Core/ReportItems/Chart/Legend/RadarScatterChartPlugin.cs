@@ -57,7 +57,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         private IPoint2 _polarToCartesian(IPoint2 center, double radius, double angle)
         {
-            double rotated = angle - MathHelper.PI / 2;
+            double rotated = angle + MathHelper.PI / 2;
             double x = center.x + MathHelper.sin(rotated) * radius;
             double y = center.y - MathHelper.cos(rotated) * radius;
             return GeometryFactory.buildPoint(x, y);
