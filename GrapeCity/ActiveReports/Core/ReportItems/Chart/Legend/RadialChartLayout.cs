@@ -518,7 +518,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 }
             }
 
-            op._checkOverlap = false;
+            op._checkOverlap = true;
             return new List<object>() { radiusSum, layoutBounds };
         }
 
