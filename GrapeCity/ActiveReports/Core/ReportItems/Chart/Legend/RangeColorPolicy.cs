@@ -160,8 +160,8 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if (color is ISolidColor)
             {
                 var unit = color as ISolidColor;
-                ArrayExtensions.Append(result, new IGradientStop[] { new ColorStop2(unit.color, max) });
                 ArrayExtensions.Append(result, new IGradientStop[] { new ColorStop2(unit.color, min) });
+                ArrayExtensions.Append(result, new IGradientStop[] { new ColorStop2(unit.color, max) });
             }
             else if (color is ILinearGradient)
             {
