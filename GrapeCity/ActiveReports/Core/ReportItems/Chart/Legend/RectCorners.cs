@@ -194,10 +194,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             IPoint2 center = GeometryFactory.buildPoint(minX + width / 2.0, minY + height / 2.0);
 
             // 然后反向旋转中央位置的坐标
+            matrix.reset();
             matrix.rotate(-rotation, null);
             center = TransformHelper._transformPoint(matrix, center, null);
-
-            matrix.reset();
 
             // 最后 给出新的高和宽
             return new RotatedRectangle(center.x, center.y, width, height, a.angle);
