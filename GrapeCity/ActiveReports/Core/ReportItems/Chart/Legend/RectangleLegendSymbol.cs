@@ -10,7 +10,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         protected override void OnLayoutComplete(IChartRenderer renderer, IRectangle bounds, IRenderContext context)
         {
-            shape=new RectangleShape(bounds.left + bounds.width*0.42, bounds.top + bounds.height*.5, bounds.width*0.69, bounds.height*.95, GetSymbolStyle(context));
+            shape=new RectangleShape(bounds.left, bounds.top, bounds.width, bounds.height, GetSymbolStyle(context));
         }
 
         public override void _render(IChartRenderer renderer, IRenderContext context)
