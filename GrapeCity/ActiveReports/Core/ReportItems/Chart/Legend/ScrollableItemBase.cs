@@ -270,9 +270,9 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 		public void _drawShape(IChartRenderer renderer, IRenderContext context)
 		{
 			renderer.beginTransform();
-			renderer.drawPolygon(xs, ys, null, null);
-			StyleBuilder._applyStyle(renderer, this._getStyle(context));
 			StyleBuilder._clearStyle(renderer);
+			StyleBuilder._applyStyle(renderer, this._getStyle(context));
+			renderer.drawPolygon(xs, ys, null, null);
 			renderer.restoreTransform();
 		}
 	}
