@@ -8,7 +8,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
         public override IAnnotation _clone()
         {
-            SizedBox copy = new SizedBox();
+            SizedBox copy = new SizedBox(this.boxWidth, this.boxHeight);
             if (this.transformInfo != null)
             {
                 copy.transformInfo = this.transformInfo.clone();
