@@ -32,7 +32,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         {
           string s = StringUtil.Trim(enumerator.Current);
           if (this.allowPercent && StringUtil.lastIndexOf(s, "%") >= 0)
-            s = StringUtil.substring(s, 0, (double) (s.Length - 2));
+            s = StringUtil.substring(s, 0, (double) (s.Length - 1));
           if (new JsRegExp("^[-+]?[0-9]*\\.?[0-9]+$", "").Test(s))
             ArrayExtensions.Append(list2, new double[1]{ NumberUtil.parseFloat(s) });
           else
