@@ -43,10 +43,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if (s == "auto")
             {
                 //Auto
-                s = "auto";
+                s = "1*";
             }
 
-            var length = ValueOptionFactory._parseValueWithUnit(s, "auto");
+            var length = ValueOptionFactory._parseValueWithUnit(s, "*");
             if (double.IsNaN(length) == false)
             {
                 //Star
