@@ -18,6 +18,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 				return false;
 			if (!NullableDoubleEqualityComparer._numberEqualityComparer._equalsWith(value1.strokeWidth, value2.strokeWidth))
 				return false;
+			if (!NullableDoubleEqualityComparer._numberEqualityComparer._equalsWith(value1.fillOpacity, value2.fillOpacity))
+				return false;
+			if (!NullableDoubleEqualityComparer._numberEqualityComparer._equalsWith(value1.strokeOpacity, value2.strokeOpacity))
+				return false;
 			
 			return true;
 			
