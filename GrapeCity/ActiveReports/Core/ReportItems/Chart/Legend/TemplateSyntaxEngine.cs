@@ -45,7 +45,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       MatchResult match = placeholder.Exec(text);
       if (match == null)
         return null;
-      string content = ArrayExtensions.Get<string>(match, 0);
+      string content = ArrayExtensions.Get<string>(match, 1);
       string format = null;
       JsRegExp formatPattern = new JsRegExp("^\\s*:(.*)$", "");
       MatchResult formatMatch = formatPattern.Exec(content);
