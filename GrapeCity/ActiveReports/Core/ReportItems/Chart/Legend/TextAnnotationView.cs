@@ -143,6 +143,10 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
     {
       IStyle2 style = StyleCloner._styleCloneMaker._cloneOf(_defaultStyle());
 
+      style.textFill = "black";
+
+      style.fontSize = "16pt";
+
       ChartStyleConverter._applyTextStyleOption(style, _textStyle);
 
       ChartStyleConverter._applyTextStyleOption(style, GetOption().textStyle);
@@ -150,10 +154,6 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
       ChartStyleConverter._applyStyleOption(style, internalStyle);
 
       annotation._applyCustomStyle(style);
-
-      style.textFill = "black";
-
-      style.fontSize = "16pt";
     }
 
     public RotatedRectangle layoutWithInnerAndOutterRotateRect(RotatedRectangle annotationSize, RotatedRectangle markerSize)
