@@ -147,11 +147,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 
       style.fontSize = "16pt";
 
-      ChartStyleConverter._applyTextStyleOption(style, _textStyle);
-
       ChartStyleConverter._applyTextStyleOption(style, GetOption().textStyle);
 
       ChartStyleConverter._applyStyleOption(style, internalStyle);
+
+      ChartStyleConverter._applyTextStyleOption(style, _textStyle);
 
       annotation._applyCustomStyle(style);
     }
