@@ -14,11 +14,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             ISize textSize = default;
             var sample = "AS";
             style=GetSymbolStyle(context);
-            StyleBuilder._clearAllStyle(renderer);
-            textSize = renderer.measureSingleLineString(sample);
             {
                 renderer.beginTransform();
+                StyleBuilder._clearAllStyle(renderer);
                 StyleBuilder._applyAllStyle(renderer,style);
+                textSize = renderer.measureSingleLineString(sample);
                 renderer.restoreTransform();
                 text=new TextShape(sample,(bounds.width-textSize.width)/2.0 + bounds.left,(bounds.height-textSize.height)/2.0 + bounds.top,textSize.width,textSize.height,style);
             }
