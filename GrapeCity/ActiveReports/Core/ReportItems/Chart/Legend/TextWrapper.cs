@@ -139,7 +139,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 				}
 			}
 
-			if (a != null && a != "" && a.search(new JsRegExp(".*", "")) == -1)
+			if (a != null && a != "" && a.search(new JsRegExp("^\\s*$", "")) == -1)
 				e.Append(a);
 
 			return e;
