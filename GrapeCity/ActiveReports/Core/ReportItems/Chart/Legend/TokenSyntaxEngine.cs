@@ -25,7 +25,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
     {
       if (text == null)
         return null;
-      JsRegExp pattern = new JsRegExp("^([^\\[\\]]*)(?:\\[([+-]?\\d+)])?(?:\\.(.*))?$", "");
+      JsRegExp pattern = new JsRegExp("^([^\\[\\].]*)(?:\\[([+-]?\\d+)])?(\\..*)?$", "");
       MatchResult match = pattern.Exec(text);
       if (match == null)
         return null;
