@@ -510,7 +510,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         {
             if (iid == "GrapeCity.ActiveReports.ReportItems.Chart.TreeMapLabelView")
             {
-                return this._drawables;
+                return this._labelView;
             }
             return base.queryInterface(iid);
         }
