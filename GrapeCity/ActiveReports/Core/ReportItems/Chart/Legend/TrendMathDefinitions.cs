@@ -8,7 +8,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 	{
 		private List<double> _coefficients;
 
-		public string TypeName() => "exponential";
+		public string TypeName() => "power";
 
 		/**
 		 * Generate the "Y" part for linear regression.
