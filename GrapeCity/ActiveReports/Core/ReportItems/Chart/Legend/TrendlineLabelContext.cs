@@ -52,11 +52,11 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             }
             else if ((identifier.Length > 31))
             {
-                if ((StringUtil.substring(identifier, 0, 51) == "FunctionOptions.functions.BoundDataValue(This,'"))
+                if ((StringUtil.substring(identifier, 0, 47) == "FunctionOptions.functions.BoundDataValue(This,'"))
                 {
                     if ((owner != null))
                     {
-                        var path = new SlicedPathProvider(StringUtil.substring(identifier, 51));
+                        var path = new SlicedPathProvider(StringUtil.substring(identifier, 47));
                         return path._getValue(owner);
                     }
                 }
