@@ -377,7 +377,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			int result;
 			object[] array = (int.TryParse(indexText, out result) ? new object[1] { result } : new object[1] { indexText });
 			Type type = target.GetType();
-			return type.GetProperty("Item", new Type[1] { typeof(int) }).GetValue(target, array);
+			return type.GetProperty("Item", new Type[1] { array[0].GetType() }).GetValue(target, array);
 		}
 
 		private static void SetIndexedValue(object target, object value, string indexText)
