@@ -908,7 +908,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
             if(!ColorBuilder._isTransparent(renderer.fill)||(renderer.strokeWidth.HasValue&&renderer.strokeWidth.GetValueOrDefault()>EmbeddedArrays.GetDouble(0)))
             {
                 IRectangle bounds=GetBounds();
-                double strokeWidth=renderer.strokeWidth.Value;
+                double strokeWidth=renderer.strokeWidth.GetValueOrDefault();
                 renderer.drawRect(bounds.left+strokeWidth/EmbeddedArrays.GetDouble(24),bounds.top+strokeWidth/EmbeddedArrays.GetDouble(24),bounds.width-strokeWidth,bounds.height-strokeWidth,null,
                 null);
             }
