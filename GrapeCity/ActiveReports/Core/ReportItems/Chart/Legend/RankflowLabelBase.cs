@@ -128,7 +128,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
 			{
 				if (text == null || text == "")
 				{
-					return textOption.showNullRankflowLabel;
+					return textOption != null && textOption.showNullRankflowLabel;
 				}
 			}
 			return visible;
