@@ -150,7 +150,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
         }
 
         override public int validate(int v, string propName, object component) =>
-            _validator.validate(v, propName, component)!.Value;
+            _validator.validate(v, propName, component) ?? throw new ChartErrorException((ErrorCode)EmbeddedArrays.GetInt(34));
 
         public JsonSchemaDescription _getJsonSchemaDescription() =>
             _validator._getJsonSchemaDescription();
