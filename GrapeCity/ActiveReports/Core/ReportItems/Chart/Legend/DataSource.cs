@@ -352,7 +352,7 @@ namespace GrapeCity.ActiveReports.Core.ReportItems.Chart.Legend
                 ArrayExtensions.Append(values, value);
             }
 
-            return (ChartValue)ArrayExtensions.Join(values, "");
+            return (ChartValue)ArrayExtensions.Join(values, " - ");
         }
     }
 
